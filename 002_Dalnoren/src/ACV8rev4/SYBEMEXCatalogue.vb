@@ -1,0 +1,970 @@
+Option Strict Off
+Option Explicit On
+
+Imports System.ComponentModel
+Imports System.Web.Services
+Imports System.Web.Services.Protocols
+Imports System.Xml.Serialization
+
+Namespace Dalnoren.ACV8rev4
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.3752.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Web.Services.WebServiceBindingAttribute(Name:="SYBEMEXCatalogueSoap", [Namespace]:="https://www.partscatalogue.example/services/ACWebV8/")>  _
+    Partial Public Class SYBEMEXCatalogue
+        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+        
+        ''' <summary>
+        ''' Each operation has one cached completion delegate, filled in lazily by its Async method.
+        ''' Nothing keyed by name links them, so adding an operation means adding a matching field,
+        ''' event, sync method, two Async overloads and a completion handler.
+        ''' </summary>
+        Private GetPartsDataMMIOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsDataMMIYROperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsDataLOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetRSSFeedsOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsDataLV8OperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsDataLV8KeyVer5OperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsDataLV8KeyVer6OperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsDataLV8KeyVer6APIVer2OperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private ManageOfflineUsersOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsDataLV8KeyAPOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private ACGetSPrefOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetCrefOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsSecLFTV8OperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsDataLMultiPGV8OperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsDataLMultiPGV8Ver2OperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsSecLFTMultiPGEPSV8OperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsDataLMultiPGV8APOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetSecInfoV8OperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetLoginDECOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private TimeoutTestOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsDataLV8KeyCompOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetPartsDataLMultiPGV8CompOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetSecOthFTProdCodeOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetActNoteOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private GetConsumableUserOperationCompleted As System.Threading.SendOrPostCallback
+        
+        Private ManagePrefsZAOperationCompleted As System.Threading.SendOrPostCallback
+        
+        ''' <summary>
+        ''' This is true when a caller chose UseDefaultCredentials, or when the starting address was
+        ''' not local. It is false only while the constructor's own choice for a local address is in
+        ''' force.
+        ''' </summary>
+        Private useDefaultCredentialsSetExplicitly As Boolean
+        
+        Public Sub New()
+            MyBase.New
+            ' The two literals join into one address. The line break inside the string adds
+            ' nothing to it.
+            Me.Url = "https://www.partscatalogue.example/acv8rev4/GetPartsDataMMI/GetPartsDataMMI.asm"& _ 
+                "x"
+            ' Default credentials are turned on automatically only for a local address. For any
+            ' other address they keep the base-class default, and the flag is set so later address
+            ' changes do not touch them.
+            If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
+                Me.UseDefaultCredentials = true
+                ' This has to run after the line above. The shadowed setter on that line also sets
+                ' the flag to true, so this resets it and records that the value came from the
+                ' constructor, not from a caller.
+                Me.useDefaultCredentialsSetExplicitly = false
+            Else
+                Me.useDefaultCredentialsSetExplicitly = true
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Shadows hides the base property instead of overriding it. Code that reaches this object
+        ''' through a variable of the base type sets the base Url directly, which skips the
+        ''' credential handling below.
+        ''' </summary>
+        Public Shadows Property Url() As String
+            Get
+                Return MyBase.Url
+            End Get
+            Set
+                ' Default credentials are switched off only in one case: the old address was a
+                ' local one, the new one is not, and nobody set UseDefaultCredentials by hand.
+                ' Example: going from a localhost address on port 8080 to a remote https address
+                ' clears it. Once it has been set explicitly, changing the address leaves it
+                ' alone.
+                If (((Me.IsLocalFileSystemWebService(MyBase.Url) = true)  _
+                            AndAlso (Me.useDefaultCredentialsSetExplicitly = false))  _
+                            AndAlso (Me.IsLocalFileSystemWebService(value) = false)) Then
+                    MyBase.UseDefaultCredentials = false
+                End If
+                ' The old address is tested above before it is overwritten here. Storing the new
+                ' value first would make the test compare the new address with itself.
+                MyBase.Url = value
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Shadows as well: only calls made through this class's own type record the explicit
+        ''' setting. A value set through the base type leaves the flag unchanged.
+        ''' </summary>
+        Public Shadows Property UseDefaultCredentials() As Boolean
+            Get
+                Return MyBase.UseDefaultCredentials
+            End Get
+            Set
+                MyBase.UseDefaultCredentials = value
+                ' From here on the Url setter never clears default credentials again, even when
+                ' the address moves away from localhost.
+                Me.useDefaultCredentialsSetExplicitly = true
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Every operation raises its own completed event. An operation's handlers receive only
+        ''' that operation's asynchronous results, never results from blocking calls.
+        ''' </summary>
+        Public Event GetPartsDataMMICompleted As GetPartsDataMMICompletedEventHandler
+        
+        Public Event GetPartsDataMMIYRCompleted As GetPartsDataMMIYRCompletedEventHandler
+        
+        Public Event GetPartsDataLCompleted As GetPartsDataLCompletedEventHandler
+        
+        Public Event GetRSSFeedsCompleted As GetRSSFeedsCompletedEventHandler
+        
+        Public Event GetPartsDataLV8Completed As GetPartsDataLV8CompletedEventHandler
+        
+        Public Event GetPartsDataLV8KeyVer5Completed As GetPartsDataLV8KeyVer5CompletedEventHandler
+        
+        Public Event GetPartsDataLV8KeyVer6Completed As GetPartsDataLV8KeyVer6CompletedEventHandler
+        
+        Public Event GetPartsDataLV8KeyVer6APIVer2Completed As GetPartsDataLV8KeyVer6APIVer2CompletedEventHandler
+        
+        Public Event ManageOfflineUsersCompleted As ManageOfflineUsersCompletedEventHandler
+        
+        Public Event GetPartsDataLV8KeyAPCompleted As GetPartsDataLV8KeyAPCompletedEventHandler
+        
+        Public Event ACGetSPrefCompleted As ACGetSPrefCompletedEventHandler
+        
+        Public Event GetCrefCompleted As GetCrefCompletedEventHandler
+        
+        Public Event GetPartsSecLFTV8Completed As GetPartsSecLFTV8CompletedEventHandler
+        
+        Public Event GetPartsDataLMultiPGV8Completed As GetPartsDataLMultiPGV8CompletedEventHandler
+        
+        Public Event GetPartsDataLMultiPGV8Ver2Completed As GetPartsDataLMultiPGV8Ver2CompletedEventHandler
+        
+        Public Event GetPartsSecLFTMultiPGEPSV8Completed As GetPartsSecLFTMultiPGEPSV8CompletedEventHandler
+        
+        Public Event GetPartsDataLMultiPGV8APCompleted As GetPartsDataLMultiPGV8APCompletedEventHandler
+        
+        Public Event GetSecInfoV8Completed As GetSecInfoV8CompletedEventHandler
+        
+        Public Event GetLoginDECCompleted As GetLoginDECCompletedEventHandler
+        
+        Public Event TimeoutTestCompleted As TimeoutTestCompletedEventHandler
+        
+        Public Event GetPartsDataLV8KeyCompCompleted As GetPartsDataLV8KeyCompCompletedEventHandler
+        
+        Public Event GetPartsDataLMultiPGV8CompCompleted As GetPartsDataLMultiPGV8CompCompletedEventHandler
+        
+        Public Event GetSecOthFTProdCodeCompleted As GetSecOthFTProdCodeCompletedEventHandler
+        
+        Public Event GetActNoteCompleted As GetActNoteCompletedEventHandler
+        
+        Public Event GetConsumableUserCompleted As GetConsumableUserCompletedEventHandler
+        
+        Public Event ManagePrefsZACompleted As ManagePrefsZACompletedEventHandler
+        
+        ''' <summary>
+        ''' Invoke and InvokeAsync find the wire format by the method name passed as a string, which
+        ''' must equal the name of a public method in this class that carries this attribute.
+        ''' Renaming the VB method without changing that string, or the reverse, makes every call to
+        ''' the operation fail. The async methods have no attribute of their own and rely on this
+        ''' one.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsDataMMI", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataMMI(ByVal UserName As String, ByVal PassWord As String, ByVal MMIKey As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String) As System.Data.DataSet
+            ' Invoke blocks until the response arrives. A fault returned by the server or a
+            ' transport failure comes back as an exception, not as a value.
+            Dim results() As Object = Me.Invoke("GetPartsDataMMI", New Object() {UserName, PassWord, MMIKey, SYBEMEXCode, Subpg, ft})
+            ' The single return value of the operation is at index zero. CType passes Nothing
+            ' through unchanged, so an empty result gives Nothing instead of an error.
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        ''' <summary>
+        ''' Starts the call with no userState. Calls started this way cannot be told apart in the
+        ''' completion event.
+        ''' </summary>
+        Public Overloads Sub GetPartsDataMMIAsync(ByVal UserName As String, ByVal PassWord As String, ByVal MMIKey As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String)
+            Me.GetPartsDataMMIAsync(UserName, PassWord, MMIKey, SYBEMEXCode, Subpg, ft, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataMMIAsync(ByVal UserName As String, ByVal PassWord As String, ByVal MMIKey As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal userState As Object)
+            ' The delegate is created once, on the first async call, and reused by every later
+            ' call of this operation on this instance.
+            If (Me.GetPartsDataMMIOperationCompleted Is Nothing) Then
+                Me.GetPartsDataMMIOperationCompleted = AddressOf Me.OnGetPartsDataMMIOperationCompleted
+            End If
+            ' userState is handed back unchanged in the completion arguments. It is also the key
+            ' CancelAsync uses to pick out this call, so concurrent calls need distinct values if
+            ' they are to be told apart or cancelled one by one.
+            Me.InvokeAsync("GetPartsDataMMI", New Object() {UserName, PassWord, MMIKey, SYBEMEXCode, Subpg, ft}, Me.GetPartsDataMMIOperationCompleted, userState)
+        End Sub
+        
+        ''' <summary>
+        ''' The client invokes this through the captured synchronization context. In Windows Forms,
+        ''' a call started on the UI thread therefore completes on the UI thread.
+        ''' </summary>
+        Private Sub OnGetPartsDataMMIOperationCompleted(ByVal arg As Object)
+            ' GetPartsDataMMICompletedEvent is the hidden backing field of the event. When nobody
+            ' has subscribed, the outcome is dropped without notice, and that includes any error.
+            If (Not (Me.GetPartsDataMMICompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                ' The raw results, error, cancelled flag and userState are wrapped without being
+                ' inspected. Callers must check Error and Cancelled themselves.
+                RaiseEvent GetPartsDataMMICompleted(Me, New GetPartsDataMMICompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsDataMMIYR", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataMMIYR(ByVal UserName As String, ByVal PassWord As String, ByVal MMIKey As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetPartsDataMMIYR", New Object() {UserName, PassWord, MMIKey, SYBEMEXCode, Subpg, ft, StYr})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsDataMMIYRAsync(ByVal UserName As String, ByVal PassWord As String, ByVal MMIKey As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String)
+            Me.GetPartsDataMMIYRAsync(UserName, PassWord, MMIKey, SYBEMEXCode, Subpg, ft, StYr, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataMMIYRAsync(ByVal UserName As String, ByVal PassWord As String, ByVal MMIKey As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal userState As Object)
+            If (Me.GetPartsDataMMIYROperationCompleted Is Nothing) Then
+                Me.GetPartsDataMMIYROperationCompleted = AddressOf Me.OnGetPartsDataMMIYROperationCompleted
+            End If
+            Me.InvokeAsync("GetPartsDataMMIYR", New Object() {UserName, PassWord, MMIKey, SYBEMEXCode, Subpg, ft, StYr}, Me.GetPartsDataMMIYROperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsDataMMIYROperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsDataMMIYRCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsDataMMIYRCompleted(Me, New GetPartsDataMMIYRCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Takes the vehicle fields as eleven strings in a fixed order: credentials, SYBEMEXCode,
+        ''' Subpg, ft, the start and end years, Manuf, Model, SModel and EngS.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsDataL", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataL(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetPartsDataL", New Object() {UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsDataLAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String)
+            Me.GetPartsDataLAsync(UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataLAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal userState As Object)
+            If (Me.GetPartsDataLOperationCompleted Is Nothing) Then
+                Me.GetPartsDataLOperationCompleted = AddressOf Me.OnGetPartsDataLOperationCompleted
+            End If
+            Me.InvokeAsync("GetPartsDataL", New Object() {UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS}, Me.GetPartsDataLOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsDataLOperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsDataLCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsDataLCompleted(Me, New GetPartsDataLCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Sends only the credentials.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetRSSFeeds", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetRSSFeeds(ByVal UserName As String, ByVal PassWord As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetRSSFeeds", New Object() {UserName, PassWord})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetRSSFeedsAsync(ByVal UserName As String, ByVal PassWord As String)
+            Me.GetRSSFeedsAsync(UserName, PassWord, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetRSSFeedsAsync(ByVal UserName As String, ByVal PassWord As String, ByVal userState As Object)
+            If (Me.GetRSSFeedsOperationCompleted Is Nothing) Then
+                Me.GetRSSFeedsOperationCompleted = AddressOf Me.OnGetRSSFeedsOperationCompleted
+            End If
+            Me.InvokeAsync("GetRSSFeeds", New Object() {UserName, PassWord}, Me.GetRSSFeedsOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetRSSFeedsOperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetRSSFeedsCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetRSSFeedsCompleted(Me, New GetRSSFeedsCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' The parameter list is identical to GetPartsDataL, but the call goes to a different
+        ''' server operation. Swapping the two method names would silently change which operation
+        ''' runs.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsDataLV8", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataLV8(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetPartsDataLV8", New Object() {UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsDataLV8Async(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String)
+            Me.GetPartsDataLV8Async(UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataLV8Async(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal userState As Object)
+            If (Me.GetPartsDataLV8OperationCompleted Is Nothing) Then
+                Me.GetPartsDataLV8OperationCompleted = AddressOf Me.OnGetPartsDataLV8OperationCompleted
+            End If
+            Me.InvokeAsync("GetPartsDataLV8", New Object() {UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS}, Me.GetPartsDataLV8OperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsDataLV8OperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsDataLV8CompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsDataLV8Completed(Me, New GetPartsDataLV8CompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Adds V8Key and IgnoreEngS after the GetPartsDataLV8 parameters. IgnoreEngS is a string,
+        ''' not a Boolean, so its accepted values are whatever the server expects.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsDataLV8KeyVer5", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataLV8KeyVer5(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetPartsDataLV8KeyVer5", New Object() {UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsDataLV8KeyVer5Async(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String)
+            Me.GetPartsDataLV8KeyVer5Async(UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataLV8KeyVer5Async(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String, ByVal userState As Object)
+            If (Me.GetPartsDataLV8KeyVer5OperationCompleted Is Nothing) Then
+                Me.GetPartsDataLV8KeyVer5OperationCompleted = AddressOf Me.OnGetPartsDataLV8KeyVer5OperationCompleted
+            End If
+            Me.InvokeAsync("GetPartsDataLV8KeyVer5", New Object() {UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS}, Me.GetPartsDataLV8KeyVer5OperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsDataLV8KeyVer5OperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsDataLV8KeyVer5CompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsDataLV8KeyVer5Completed(Me, New GetPartsDataLV8KeyVer5CompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' The signature matches GetPartsDataLV8KeyVer5 and only the operation name differs.
+        ''' Callers pick the server behaviour purely by which method they call.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsDataLV8KeyVer6", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataLV8KeyVer6(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetPartsDataLV8KeyVer6", New Object() {UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsDataLV8KeyVer6Async(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String)
+            Me.GetPartsDataLV8KeyVer6Async(UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataLV8KeyVer6Async(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String, ByVal userState As Object)
+            If (Me.GetPartsDataLV8KeyVer6OperationCompleted Is Nothing) Then
+                Me.GetPartsDataLV8KeyVer6OperationCompleted = AddressOf Me.OnGetPartsDataLV8KeyVer6OperationCompleted
+            End If
+            Me.InvokeAsync("GetPartsDataLV8KeyVer6", New Object() {UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS}, Me.GetPartsDataLV8KeyVer6OperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsDataLV8KeyVer6OperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsDataLV8KeyVer6CompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsDataLV8KeyVer6Completed(Me, New GetPartsDataLV8KeyVer6CompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' ProdCodes takes the place that Subpg has in the other LV8Key calls, and V7Key is
+        ''' appended last. Arguments passed by position from a Ver6 call would land in the wrong
+        ''' fields.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GerYhqrvIfvnEB1AvcMbd1VHAIzp9", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataLV8KeyVer6APIVer2(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal ProdCodes As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String, ByVal V7Key As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GerYhqrvIfvnEB1AvcMbd1VHAIzp9", New Object() {UserName, PassWord, SYBEMEXCode, ProdCodes, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS, V7Key})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsDataLV8KeyVer6APIVer2Async(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal ProdCodes As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String, ByVal V7Key As String)
+            Me.GetPartsDataLV8KeyVer6APIVer2Async(UserName, PassWord, SYBEMEXCode, ProdCodes, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS, V7Key, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataLV8KeyVer6APIVer2Async(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal ProdCodes As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String, ByVal V7Key As String, ByVal userState As Object)
+            If (Me.GetPartsDataLV8KeyVer6APIVer2OperationCompleted Is Nothing) Then
+                Me.GetPartsDataLV8KeyVer6APIVer2OperationCompleted = AddressOf Me.OnGetPartsDataLV8KeyVer6APIVer2OperationCompleted
+            End If
+            Me.InvokeAsync("GerYhqrvIfvnEB1AvcMbd1VHAIzp9", New Object() {UserName, PassWord, SYBEMEXCode, ProdCodes, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS, V7Key}, Me.GetPartsDataLV8KeyVer6APIVer2OperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsDataLV8KeyVer6APIVer2OperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsDataLV8KeyVer6APIVer2CompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsDataLV8KeyVer6APIVer2Completed(Me, New GetPartsDataLV8KeyVer6APIVer2CompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Both hash values and Type go out as strings exactly as passed. This method does no
+        ''' hashing or checking of its own.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/ManageOfflineUsers", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function ManageOfflineUsers(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal MCPwdHash As String, ByVal VRMCode As String, ByVal VRMPwdHash As String, ByVal Email As String, ByVal Type As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("ManageOfflineUsers", New Object() {UserName, PassWord, SYBEMEXCode, MCPwdHash, VRMCode, VRMPwdHash, Email, Type})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub ManageOfflineUsersAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal MCPwdHash As String, ByVal VRMCode As String, ByVal VRMPwdHash As String, ByVal Email As String, ByVal Type As String)
+            Me.ManageOfflineUsersAsync(UserName, PassWord, SYBEMEXCode, MCPwdHash, VRMCode, VRMPwdHash, Email, Type, Nothing)
+        End Sub
+        
+        Public Overloads Sub ManageOfflineUsersAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal MCPwdHash As String, ByVal VRMCode As String, ByVal VRMPwdHash As String, ByVal Email As String, ByVal Type As String, ByVal userState As Object)
+            If (Me.ManageOfflineUsersOperationCompleted Is Nothing) Then
+                Me.ManageOfflineUsersOperationCompleted = AddressOf Me.OnManageOfflineUsersOperationCompleted
+            End If
+            Me.InvokeAsync("ManageOfflineUsers", New Object() {UserName, PassWord, SYBEMEXCode, MCPwdHash, VRMCode, VRMPwdHash, Email, Type}, Me.ManageOfflineUsersOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnManageOfflineUsersOperationCompleted(ByVal arg As Object)
+            If (Not (Me.ManageOfflineUsersCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent ManageOfflineUsersCompleted(Me, New ManageOfflineUsersCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' The same as GetPartsDataLV8KeyVer5, with CarWebCode appended as the last element.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsDataLV8KeyAP", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataLV8KeyAP(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String, ByVal CarWebCode As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetPartsDataLV8KeyAP", New Object() {UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS, CarWebCode})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsDataLV8KeyAPAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String, ByVal CarWebCode As String)
+            Me.GetPartsDataLV8KeyAPAsync(UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS, CarWebCode, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataLV8KeyAPAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String, ByVal CarWebCode As String, ByVal userState As Object)
+            If (Me.GetPartsDataLV8KeyAPOperationCompleted Is Nothing) Then
+                Me.GetPartsDataLV8KeyAPOperationCompleted = AddressOf Me.OnGetPartsDataLV8KeyAPOperationCompleted
+            End If
+            Me.InvokeAsync("GetPartsDataLV8KeyAP", New Object() {UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS, CarWebCode}, Me.GetPartsDataLV8KeyAPOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsDataLV8KeyAPOperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsDataLV8KeyAPCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsDataLV8KeyAPCompleted(Me, New GetPartsDataLV8KeyAPCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Sends the credentials and SYBEMEXCode.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/ACGetSPref", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function ACGetSPref(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("ACGetSPref", New Object() {UserName, PassWord, SYBEMEXCode})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub ACGetSPrefAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String)
+            Me.ACGetSPrefAsync(UserName, PassWord, SYBEMEXCode, Nothing)
+        End Sub
+        
+        Public Overloads Sub ACGetSPrefAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal userState As Object)
+            If (Me.ACGetSPrefOperationCompleted Is Nothing) Then
+                Me.ACGetSPrefOperationCompleted = AddressOf Me.OnACGetSPrefOperationCompleted
+            End If
+            Me.InvokeAsync("ACGetSPref", New Object() {UserName, PassWord, SYBEMEXCode}, Me.ACGetSPrefOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnACGetSPrefOperationCompleted(ByVal arg As Object)
+            If (Not (Me.ACGetSPrefCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent ACGetSPrefCompleted(Me, New ACGetSPrefCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Sends the credentials and Pn.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetCref", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetCref(ByVal UserName As String, ByVal PassWord As String, ByVal Pn As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetCref", New Object() {UserName, PassWord, Pn})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetCrefAsync(ByVal UserName As String, ByVal PassWord As String, ByVal Pn As String)
+            Me.GetCrefAsync(UserName, PassWord, Pn, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetCrefAsync(ByVal UserName As String, ByVal PassWord As String, ByVal Pn As String, ByVal userState As Object)
+            If (Me.GetCrefOperationCompleted Is Nothing) Then
+                Me.GetCrefOperationCompleted = AddressOf Me.OnGetCrefOperationCompleted
+            End If
+            Me.InvokeAsync("GetCref", New Object() {UserName, PassWord, Pn}, Me.GetCrefOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetCrefOperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetCrefCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetCrefCompleted(Me, New GetCrefCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' EngS is a Double here but a String in the GetPartsData L and LV8 families. XML
+        ''' serialization writes a Double culture-invariantly, for example 1.6 becomes "1.6" on any
+        ''' machine locale. String values are sent exactly as given.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GexSwdxvEbyBQLI3", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsSecLFTV8(ByVal UserName As String, ByVal PassWord As String, ByVal SubPg As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Sec As String, ByVal FT As String, ByVal V8Key As String, ByVal IgnoreEngS As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GexSwdxvEbyBQLI3", New Object() {UserName, PassWord, SubPg, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Sec, FT, V8Key, IgnoreEngS})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsSecLFTV8Async(ByVal UserName As String, ByVal PassWord As String, ByVal SubPg As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Sec As String, ByVal FT As String, ByVal V8Key As String, ByVal IgnoreEngS As String)
+            Me.GetPartsSecLFTV8Async(UserName, PassWord, SubPg, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Sec, FT, V8Key, IgnoreEngS, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsSecLFTV8Async(ByVal UserName As String, ByVal PassWord As String, ByVal SubPg As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Sec As String, ByVal FT As String, ByVal V8Key As String, ByVal IgnoreEngS As String, ByVal userState As Object)
+            If (Me.GetPartsSecLFTV8OperationCompleted Is Nothing) Then
+                Me.GetPartsSecLFTV8OperationCompleted = AddressOf Me.OnGetPartsSecLFTV8OperationCompleted
+            End If
+            Me.InvokeAsync("GexSwdxvEbyBQLI3", New Object() {UserName, PassWord, SubPg, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Sec, FT, V8Key, IgnoreEngS}, Me.GetPartsSecLFTV8OperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsSecLFTV8OperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsSecLFTV8CompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsSecLFTV8Completed(Me, New GetPartsSecLFTV8CompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Leads with ProdG and puts SybemexCode after the years, unlike the L family. EngS is a
+        ''' Double. The argument order must match this list exactly.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsDataLMultiPGV8", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataLMultiPGV8(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetPartsDataLMultiPGV8", New Object() {UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsDataLMultiPGV8Async(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String)
+            Me.GetPartsDataLMultiPGV8Async(UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataLMultiPGV8Async(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String, ByVal userState As Object)
+            If (Me.GetPartsDataLMultiPGV8OperationCompleted Is Nothing) Then
+                Me.GetPartsDataLMultiPGV8OperationCompleted = AddressOf Me.OnGetPartsDataLMultiPGV8OperationCompleted
+            End If
+            Me.InvokeAsync("GetPartsDataLMultiPGV8", New Object() {UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key}, Me.GetPartsDataLMultiPGV8OperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsDataLMultiPGV8OperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsDataLMultiPGV8CompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsDataLMultiPGV8Completed(Me, New GetPartsDataLMultiPGV8CompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' The same parameters and order as GetPartsDataLMultiPGV8, sent to a separate operation.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsDataLMultiPGV8Ver2", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataLMultiPGV8Ver2(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetPartsDataLMultiPGV8Ver2", New Object() {UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsDataLMultiPGV8Ver2Async(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String)
+            Me.GetPartsDataLMultiPGV8Ver2Async(UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataLMultiPGV8Ver2Async(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String, ByVal userState As Object)
+            If (Me.GetPartsDataLMultiPGV8Ver2OperationCompleted Is Nothing) Then
+                Me.GetPartsDataLMultiPGV8Ver2OperationCompleted = AddressOf Me.OnGetPartsDataLMultiPGV8Ver2OperationCompleted
+            End If
+            Me.InvokeAsync("GetPartsDataLMultiPGV8Ver2", New Object() {UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key}, Me.GetPartsDataLMultiPGV8Ver2OperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsDataLMultiPGV8Ver2OperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsDataLMultiPGV8Ver2CompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsDataLMultiPGV8Ver2Completed(Me, New GetPartsDataLMultiPGV8Ver2CompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' The same parameters and order as GetPartsDataLMultiPGV8, sent to a separate operation.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsSecLFTMultiPGEPSV8", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsSecLFTMultiPGEPSV8(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetPartsSecLFTMultiPGEPSV8", New Object() {UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsSecLFTMultiPGEPSV8Async(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String)
+            Me.GetPartsSecLFTMultiPGEPSV8Async(UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsSecLFTMultiPGEPSV8Async(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String, ByVal userState As Object)
+            If (Me.GetPartsSecLFTMultiPGEPSV8OperationCompleted Is Nothing) Then
+                Me.GetPartsSecLFTMultiPGEPSV8OperationCompleted = AddressOf Me.OnGetPartsSecLFTMultiPGEPSV8OperationCompleted
+            End If
+            Me.InvokeAsync("GetPartsSecLFTMultiPGEPSV8", New Object() {UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key}, Me.GetPartsSecLFTMultiPGEPSV8OperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsSecLFTMultiPGEPSV8OperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsSecLFTMultiPGEPSV8CompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsSecLFTMultiPGEPSV8Completed(Me, New GetPartsSecLFTMultiPGEPSV8CompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' The GetPartsDataLMultiPGV8 parameters with CarWebCode appended.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsDataLMultiPGV8AP", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataLMultiPGV8AP(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String, ByVal CarWebCode As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetPartsDataLMultiPGV8AP", New Object() {UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key, CarWebCode})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsDataLMultiPGV8APAsync(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String, ByVal CarWebCode As String)
+            Me.GetPartsDataLMultiPGV8APAsync(UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key, CarWebCode, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataLMultiPGV8APAsync(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String, ByVal CarWebCode As String, ByVal userState As Object)
+            If (Me.GetPartsDataLMultiPGV8APOperationCompleted Is Nothing) Then
+                Me.GetPartsDataLMultiPGV8APOperationCompleted = AddressOf Me.OnGetPartsDataLMultiPGV8APOperationCompleted
+            End If
+            Me.InvokeAsync("GetPartsDataLMultiPGV8AP", New Object() {UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key, CarWebCode}, Me.GetPartsDataLMultiPGV8APOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsDataLMultiPGV8APOperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsDataLMultiPGV8APCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsDataLMultiPGV8APCompleted(Me, New GetPartsDataLMultiPGV8APCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' This operation names its password parameter "Password", while most others use
+        ''' "PassWord". Each spelling is part of the XML element name and must be kept as it is.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetSecInfoV8", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetSecInfoV8(ByVal UserName As String, ByVal Password As String, ByVal Sdte As String, ByVal Edte As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetSecInfoV8", New Object() {UserName, Password, Sdte, Edte})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetSecInfoV8Async(ByVal UserName As String, ByVal Password As String, ByVal Sdte As String, ByVal Edte As String)
+            Me.GetSecInfoV8Async(UserName, Password, Sdte, Edte, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetSecInfoV8Async(ByVal UserName As String, ByVal Password As String, ByVal Sdte As String, ByVal Edte As String, ByVal userState As Object)
+            If (Me.GetSecInfoV8OperationCompleted Is Nothing) Then
+                Me.GetSecInfoV8OperationCompleted = AddressOf Me.OnGetSecInfoV8OperationCompleted
+            End If
+            Me.InvokeAsync("GetSecInfoV8", New Object() {UserName, Password, Sdte, Edte}, Me.GetSecInfoV8OperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetSecInfoV8OperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetSecInfoV8CompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetSecInfoV8Completed(Me, New GetSecInfoV8CompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' The credentials here travel under the element names UName and pword, not UserName and
+        ''' PassWord.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetLoginDEC", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetLoginDEC(ByVal UName As String, ByVal pword As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetLoginDEC", New Object() {UName, pword})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetLoginDECAsync(ByVal UName As String, ByVal pword As String)
+            Me.GetLoginDECAsync(UName, pword, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetLoginDECAsync(ByVal UName As String, ByVal pword As String, ByVal userState As Object)
+            If (Me.GetLoginDECOperationCompleted Is Nothing) Then
+                Me.GetLoginDECOperationCompleted = AddressOf Me.OnGetLoginDECOperationCompleted
+            End If
+            Me.InvokeAsync("GetLoginDEC", New Object() {UName, pword}, Me.GetLoginDECOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetLoginDECOperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetLoginDECCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetLoginDECCompleted(Me, New GetLoginDECCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Takes no arguments and returns whatever DataSet the server sends back.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/TimeoutTest", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function TimeoutTest() As System.Data.DataSet
+            ' New Object(-1) {} is an empty array, meaning no parameters. Passing Nothing instead
+            ' would not describe an empty argument list.
+            Dim results() As Object = Me.Invoke("TimeoutTest", New Object(-1) {})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub TimeoutTestAsync()
+            Me.TimeoutTestAsync(Nothing)
+        End Sub
+        
+        Public Overloads Sub TimeoutTestAsync(ByVal userState As Object)
+            If (Me.TimeoutTestOperationCompleted Is Nothing) Then
+                Me.TimeoutTestOperationCompleted = AddressOf Me.OnTimeoutTestOperationCompleted
+            End If
+            Me.InvokeAsync("TimeoutTest", New Object(-1) {}, Me.TimeoutTestOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnTimeoutTestOperationCompleted(ByVal arg As Object)
+            If (Not (Me.TimeoutTestCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent TimeoutTestCompleted(Me, New TimeoutTestCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' The signature matches GetPartsDataLV8KeyVer5 and it targets its own operation name.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsDataLV8KeyComp", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataLV8KeyComp(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetPartsDataLV8KeyComp", New Object() {UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsDataLV8KeyCompAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String)
+            Me.GetPartsDataLV8KeyCompAsync(UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataLV8KeyCompAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal Subpg As String, ByVal ft As String, ByVal StYr As String, ByVal EdYr As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As String, ByVal V8Key As String, ByVal IgnoreEngS As String, ByVal userState As Object)
+            If (Me.GetPartsDataLV8KeyCompOperationCompleted Is Nothing) Then
+                Me.GetPartsDataLV8KeyCompOperationCompleted = AddressOf Me.OnGetPartsDataLV8KeyCompOperationCompleted
+            End If
+            Me.InvokeAsync("GetPartsDataLV8KeyComp", New Object() {UserName, PassWord, SYBEMEXCode, Subpg, ft, StYr, EdYr, Manuf, Model, SModel, EngS, V8Key, IgnoreEngS}, Me.GetPartsDataLV8KeyCompOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsDataLV8KeyCompOperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsDataLV8KeyCompCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsDataLV8KeyCompCompleted(Me, New GetPartsDataLV8KeyCompCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' The same parameters and order as GetPartsDataLMultiPGV8, sent to a separate operation.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetPartsDataLMultiPGV8Comp", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetPartsDataLMultiPGV8Comp(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetPartsDataLMultiPGV8Comp", New Object() {UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetPartsDataLMultiPGV8CompAsync(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String)
+            Me.GetPartsDataLMultiPGV8CompAsync(UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetPartsDataLMultiPGV8CompAsync(ByVal UserName As String, ByVal PassWord As String, ByVal ProdG As String, ByVal Manuf As String, ByVal Model As String, ByVal SModel As String, ByVal EngS As Double, ByVal StYr As String, ByVal EdYr As String, ByVal SybemexCode As String, ByVal Ft As String, ByVal V8Key As String, ByVal userState As Object)
+            If (Me.GetPartsDataLMultiPGV8CompOperationCompleted Is Nothing) Then
+                Me.GetPartsDataLMultiPGV8CompOperationCompleted = AddressOf Me.OnGetPartsDataLMultiPGV8CompOperationCompleted
+            End If
+            Me.InvokeAsync("GetPartsDataLMultiPGV8Comp", New Object() {UserName, PassWord, ProdG, Manuf, Model, SModel, EngS, StYr, EdYr, SybemexCode, Ft, V8Key}, Me.GetPartsDataLMultiPGV8CompOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetPartsDataLMultiPGV8CompOperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetPartsDataLMultiPGV8CompCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetPartsDataLMultiPGV8CompCompleted(Me, New GetPartsDataLMultiPGV8CompCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' The parameter names Mamc, Mfg, Modl, Smod and Engs differ from the other operations and
+        ''' become the element names on the wire. Engs is a Double.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetSecOthFTProdCode", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetSecOthFTProdCode(ByVal UserName As String, ByVal Password As String, ByVal Mamc As String, ByVal ProdCode As String, ByVal Mfg As String, ByVal Modl As String, ByVal Smod As String, ByVal Engs As Double, ByVal StYr As String, ByVal EdYr As String, ByVal FT As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetSecOthFTProdCode", New Object() {UserName, Password, Mamc, ProdCode, Mfg, Modl, Smod, Engs, StYr, EdYr, FT})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetSecOthFTProdCodeAsync(ByVal UserName As String, ByVal Password As String, ByVal Mamc As String, ByVal ProdCode As String, ByVal Mfg As String, ByVal Modl As String, ByVal Smod As String, ByVal Engs As Double, ByVal StYr As String, ByVal EdYr As String, ByVal FT As String)
+            Me.GetSecOthFTProdCodeAsync(UserName, Password, Mamc, ProdCode, Mfg, Modl, Smod, Engs, StYr, EdYr, FT, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetSecOthFTProdCodeAsync(ByVal UserName As String, ByVal Password As String, ByVal Mamc As String, ByVal ProdCode As String, ByVal Mfg As String, ByVal Modl As String, ByVal Smod As String, ByVal Engs As Double, ByVal StYr As String, ByVal EdYr As String, ByVal FT As String, ByVal userState As Object)
+            If (Me.GetSecOthFTProdCodeOperationCompleted Is Nothing) Then
+                Me.GetSecOthFTProdCodeOperationCompleted = AddressOf Me.OnGetSecOthFTProdCodeOperationCompleted
+            End If
+            Me.InvokeAsync("GetSecOthFTProdCode", New Object() {UserName, Password, Mamc, ProdCode, Mfg, Modl, Smod, Engs, StYr, EdYr, FT}, Me.GetSecOthFTProdCodeOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetSecOthFTProdCodeOperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetSecOthFTProdCodeCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetSecOthFTProdCodeCompleted(Me, New GetSecOthFTProdCodeCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Es is sent as a Double and Yr as an Integer, so the server gets numeric XML values.
+        ''' Every other year argument in this class is a free string.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetActNote", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetActNote(ByVal UserName As String, ByVal Password As String, ByVal Mc As String, ByVal Sc As String, ByVal Pr As String, ByVal Man As String, ByVal Model As String, ByVal Smod As String, ByVal Es As Double, ByVal Yr As Integer) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetActNote", New Object() {UserName, Password, Mc, Sc, Pr, Man, Model, Smod, Es, Yr})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetActNoteAsync(ByVal UserName As String, ByVal Password As String, ByVal Mc As String, ByVal Sc As String, ByVal Pr As String, ByVal Man As String, ByVal Model As String, ByVal Smod As String, ByVal Es As Double, ByVal Yr As Integer)
+            Me.GetActNoteAsync(UserName, Password, Mc, Sc, Pr, Man, Model, Smod, Es, Yr, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetActNoteAsync(ByVal UserName As String, ByVal Password As String, ByVal Mc As String, ByVal Sc As String, ByVal Pr As String, ByVal Man As String, ByVal Model As String, ByVal Smod As String, ByVal Es As Double, ByVal Yr As Integer, ByVal userState As Object)
+            If (Me.GetActNoteOperationCompleted Is Nothing) Then
+                Me.GetActNoteOperationCompleted = AddressOf Me.OnGetActNoteOperationCompleted
+            End If
+            Me.InvokeAsync("GetActNote", New Object() {UserName, Password, Mc, Sc, Pr, Man, Model, Smod, Es, Yr}, Me.GetActNoteOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetActNoteOperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetActNoteCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetActNoteCompleted(Me, New GetActNoteCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Sends the credentials and SYBEMEXCode, the same shape as ACGetSPref, but calls a different
+        ''' operation.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/GetConsumableUser", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetConsumableUser(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetConsumableUser", New Object() {UserName, PassWord, SYBEMEXCode})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub GetConsumableUserAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String)
+            Me.GetConsumableUserAsync(UserName, PassWord, SYBEMEXCode, Nothing)
+        End Sub
+        
+        Public Overloads Sub GetConsumableUserAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal userState As Object)
+            If (Me.GetConsumableUserOperationCompleted Is Nothing) Then
+                Me.GetConsumableUserOperationCompleted = AddressOf Me.OnGetConsumableUserOperationCompleted
+            End If
+            Me.InvokeAsync("GetConsumableUser", New Object() {UserName, PassWord, SYBEMEXCode}, Me.GetConsumableUserOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnGetConsumableUserOperationCompleted(ByVal arg As Object)
+            If (Not (Me.GetConsumableUserCompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent GetConsumableUserCompleted(Me, New GetConsumableUserCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Every preference field, including Order and Type, is sent as a string unchanged. Any
+        ''' format rules belong to the server.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("https://www.partscatalogue.example/services/ACWebV8/ManagePrefsZA", RequestNamespace:="https://www.partscatalogue.example/services/ACWebV8/", ResponseNamespace:="https://www.partscatalogue.example/services/ACWebV8/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function ManagePrefsZA(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal BrandName As String, ByVal PrefLevel As String, ByVal PrefixSuffix As String, ByVal Order As String, ByVal Groups As String, ByVal Type As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("ManagePrefsZA", New Object() {UserName, PassWord, SYBEMEXCode, BrandName, PrefLevel, PrefixSuffix, Order, Groups, Type})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        Public Overloads Sub ManagePrefsZAAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal BrandName As String, ByVal PrefLevel As String, ByVal PrefixSuffix As String, ByVal Order As String, ByVal Groups As String, ByVal Type As String)
+            Me.ManagePrefsZAAsync(UserName, PassWord, SYBEMEXCode, BrandName, PrefLevel, PrefixSuffix, Order, Groups, Type, Nothing)
+        End Sub
+        
+        Public Overloads Sub ManagePrefsZAAsync(ByVal UserName As String, ByVal PassWord As String, ByVal SYBEMEXCode As String, ByVal BrandName As String, ByVal PrefLevel As String, ByVal PrefixSuffix As String, ByVal Order As String, ByVal Groups As String, ByVal Type As String, ByVal userState As Object)
+            If (Me.ManagePrefsZAOperationCompleted Is Nothing) Then
+                Me.ManagePrefsZAOperationCompleted = AddressOf Me.OnManagePrefsZAOperationCompleted
+            End If
+            Me.InvokeAsync("ManagePrefsZA", New Object() {UserName, PassWord, SYBEMEXCode, BrandName, PrefLevel, PrefixSuffix, Order, Groups, Type}, Me.ManagePrefsZAOperationCompleted, userState)
+        End Sub
+        
+        Private Sub OnManagePrefsZAOperationCompleted(ByVal arg As Object)
+            If (Not (Me.ManagePrefsZACompletedEvent) Is Nothing) Then
+                Dim invokeArgs As System.Web.Services.Protocols.InvokeCompletedEventArgs = CType(arg,System.Web.Services.Protocols.InvokeCompletedEventArgs)
+                RaiseEvent ManagePrefsZACompleted(Me, New ManagePrefsZACompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState))
+            End If
+        End Sub
+        
+        ''' <summary>
+        ''' Cancels the pending call started with the same userState, and only that call. Calls
+        ''' started without a userState cannot be singled out this way.
+        ''' </summary>
+        Public Shadows Sub CancelAsync(ByVal userState As Object)
+            MyBase.CancelAsync(userState)
+        End Sub
+        
+        Private Function IsLocalFileSystemWebService(ByVal url As String) As Boolean
+            ' Nothing is caught here so it never reaches the Uri constructor. It counts as not
+            ' local.
+            If ((url Is Nothing)  _
+                        OrElse (url Is String.Empty)) Then
+                Return false
+            End If
+            ' A string that is not an absolute URI makes the Uri constructor throw
+            ' UriFormatException. That exception then escapes from the constructor or from the Url
+            ' setter.
+            Dim wsUri As System.Uri = New System.Uri(url)
+            If ((wsUri.Port >= 1024)  _
+                        AndAlso (String.Compare(wsUri.Host, "localHost", System.StringComparison.OrdinalIgnoreCase) = 0)) Then
+                Return true
+            End If
+            Return false
+        End Function
+    End Class
+    
+End Namespace

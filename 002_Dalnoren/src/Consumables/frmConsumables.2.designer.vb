@@ -1,0 +1,73 @@
+Namespace Dalnoren.Consumables
+Partial Class frmConsumables
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents typMain As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnlFilter As System.Windows.Forms.Panel
+    Friend WithEvents pnlNav As System.Windows.Forms.Panel
+    Friend WithEvents pnlToolBar As System.Windows.Forms.Panel
+    Friend WithEvents SearchBox As Dalnoren.SearchBox
+    Friend WithEvents btnBasket As System.Windows.Forms.Button
+    Friend WithEvents typProdGrid As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents txtCustomer As System.Windows.Forms.TextBox
+    Friend WithEvents lblCustomer As System.Windows.Forms.Label
+    Friend WithEvents btnSelect10 As System.Windows.Forms.Button
+    Friend WithEvents btnSelect9 As System.Windows.Forms.Button
+    Friend WithEvents btnSelect8 As System.Windows.Forms.Button
+    Friend WithEvents btnSelect7 As System.Windows.Forms.Button
+    Friend WithEvents btnSelect6 As System.Windows.Forms.Button
+    Friend WithEvents btnSelect5 As System.Windows.Forms.Button
+    Friend WithEvents btnSelect4 As System.Windows.Forms.Button
+    Friend WithEvents btnSelect3 As System.Windows.Forms.Button
+    Friend WithEvents btnSelect2 As System.Windows.Forms.Button
+    Friend WithEvents btnSelect1 As System.Windows.Forms.Button
+    Friend WithEvents lblPrice10 As System.Windows.Forms.Label
+    Friend WithEvents txtAvailable10 As System.Windows.Forms.TextBox
+    Friend WithEvents lblAvailable10 As System.Windows.Forms.Label
+    Friend WithEvents lblPartNo10 As System.Windows.Forms.Label
+    Friend WithEvents lblPart10 As System.Windows.Forms.Label
+    Friend WithEvents lblBrand10 As System.Windows.Forms.Label
+    Friend WithEvents lblBrd10 As System.Windows.Forms.Label
+    Friend WithEvents lblSupplier10 As System.Windows.Forms.Label
+    Friend WithEvents lblSupp10 As System.Windows.Forms.Label
+    Friend WithEvents lblProdDesc10 As System.Windows.Forms.Label
+    Friend WithEvents lblPrice9 As System.Windows.Forms.Label
+    Friend WithEvents txtAvailable9 As System.Windows.Forms.TextBox
+    Friend WithEvents lblAvailable9 As System.Windows.Forms.Label
+    Friend WithEvents lblPartNo9 As System.Windows.Forms.Label
+    Friend WithEvents lblPart9 As System.Windows.Forms.Label
+    Friend WithEvents lblBrand9 As System.Windows.Forms.Label
+    Friend WithEvents lblBrd9 As System.Windows.Forms.Label
+    Friend WithEvents lblSupplier9 As System.Windows.Forms.Label
+    Friend WithEvents lblSupp9 As System.Windows.Forms.Label
+    Friend WithEvents lblProdDesc9 As System.Windows.Forms.Label
+    Friend WithEvents lblPrice8 As System.Windows.Forms.Label
+    Friend WithEvents txtAvailable8 As System.Windows.Forms.TextBox
+    Friend WithEvents lblAvailable8 As System.Windows.Forms.Label
+    Friend WithEvents lblPartNo8 As System.Windows.Forms.Label
+    Friend WithEvents lblPart8 As System.Windows.Forms.Label
+    Friend WithEvents lblBrand8 As System.Windows.Forms.Label
+    Friend WithEvents lblBrd8 As System.Windows.Forms.Label
+    Friend WithEvents lblSupplier8 As System.Windows.Forms.Label
+    Friend WithEvents lblSupp8 As System.Windows.Forms.Label
+    Friend WithEvents lblProdDesc8 As System.Windows.Forms.Label
+    Friend WithEvents lblPrice7 As System.Windows.Forms.Label
+    Friend WithEvents txtAvailable7 As System.Windows.Forms.TextBox
+    Friend WithEvents lblAvailable7 As System.Windows.Forms.Label
+    Friend WithEvents lblPartNo7 As System.Windows.Forms.Label
+    Friend WithEvents lblPart7 As System.Windows.Forms.Label
+    Friend WithEvents lblBrand7 As System.Windows.Forms.Label
+    Friend WithEvents lblBrd7 As System.Windows.Forms.Label
+    Friend WithEvents lblSupplier7 As System.Windows.Forms.Label
+    Friend WithEvents lblSupp7 As System.Windows.Forms.Label
+    Friend WithEvents lblProdDesc7 As System.Windows.Forms.Label
+End Class
+End Namespace

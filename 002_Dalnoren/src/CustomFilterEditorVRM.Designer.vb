@@ -1,0 +1,54 @@
+Namespace Dalnoren
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class CustomFilterEditorVRM
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.chkFilters = New System.Windows.Forms.CheckedListBox()
+        Me.SuspendLayout()
+        '
+        'chkFilters
+        '
+        Me.chkFilters.CheckOnClick = True
+        Me.chkFilters.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.chkFilters.FormattingEnabled = True
+        Me.chkFilters.Location = New System.Drawing.Point(0, 0)
+        Me.chkFilters.Name = "chkFilters"
+        Me.chkFilters.Size = New System.Drawing.Size(321, 299)
+        Me.chkFilters.Sorted = True
+        Me.chkFilters.TabIndex = 0
+        '
+        'CustomFilterEditor
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(246, Byte), Integer), CType(CType(246, Byte), Integer), CType(CType(246, Byte), Integer))
+        Me.Controls.Add(Me.chkFilters)
+        Me.Name = "CustomFilterEditor"
+        Me.Size = New System.Drawing.Size(321, 299)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents chkFilters As System.Windows.Forms.CheckedListBox
+
+End Class
+End Namespace

@@ -1,0 +1,9 @@
+Option Strict Off
+Option Explicit On
+
+Namespace Dalnoren
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+End Class
+End Namespace

@@ -1,0 +1,4 @@
+Namespace Dalnoren
+Public Class WMPlayer
+End Class
+End Namespace

@@ -1,0 +1,71 @@
+Namespace Dalnoren
+Partial Class frmWhatsNew
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdQuit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsscmdQuit As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdPrev As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsscmdPrev As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsscmdNext As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdRunBackup As System.Windows.Forms.Button
+    Friend WithEvents chkVelvoto As System.Windows.Forms.CheckBox
+    Friend WithEvents lstEmails As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lstQuickBranch As System.Windows.Forms.CheckedListBox
+    Friend WithEvents lblDisc As System.Windows.Forms.TextBox
+    Friend WithEvents frmSMS As System.Windows.Forms.GroupBox
+    Friend WithEvents txtMsg As System.Windows.Forms.TextBox
+    Friend WithEvents txtMob As System.Windows.Forms.TextBox
+    Friend WithEvents lblSub As System.Windows.Forms.Label
+    Friend WithEvents lblSMSText As System.Windows.Forms.Label
+    Friend WithEvents lblSMSMobileNo As System.Windows.Forms.Label
+    Friend WithEvents lstSupp As System.Windows.Forms.ListBox
+    Friend WithEvents cmdClearECPLog As System.Windows.Forms.Button
+    Friend WithEvents cmdClearLV As System.Windows.Forms.Button
+    Friend WithEvents fraServerTesting As System.Windows.Forms.GroupBox
+    Friend WithEvents lstMan As System.Windows.Forms.ListBox
+    Friend WithEvents lstTime As System.Windows.Forms.ListBox
+    Friend WithEvents txtUrl As System.Windows.Forms.TextBox
+    Friend WithEvents Option1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Option2 As System.Windows.Forms.RadioButton
+    Friend WithEvents cmdTest As System.Windows.Forms.Button
+    Friend WithEvents cmdStop As System.Windows.Forms.Button
+    Friend WithEvents cmdStart As System.Windows.Forms.Button
+    Friend WithEvents txtInterval As System.Windows.Forms.TextBox
+    Friend WithEvents cmdWriteLog As System.Windows.Forms.Button
+    Friend WithEvents lblServer2 As System.Windows.Forms.Label
+    Friend WithEvents lblScanning As System.Windows.Forms.Label
+    Friend WithEvents Text1 As System.Windows.Forms.TextBox
+    Friend WithEvents lstNew As System.Windows.Forms.ListBox
+    Friend WithEvents lblpdfDoc As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath17 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath16 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath15 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath14 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath13 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath12 As System.Windows.Forms.Label
+    Friend WithEvents lblOnesSelect As System.Windows.Forms.Label
+    Friend WithEvents lblOnes1 As System.Windows.Forms.Label
+    Friend WithEvents lblOnes As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath11 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath10 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath9 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath8 As System.Windows.Forms.Label
+    Friend WithEvents lblCatType As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath7 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath6 As System.Windows.Forms.Label
+    Friend WithEvents lblServer4 As System.Windows.Forms.Label
+    Friend WithEvents lblServer3 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath5 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath4 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath3 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath2 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath1 As System.Windows.Forms.Label
+    Friend WithEvents lblVrm1 As System.Windows.Forms.Label
+    Friend WithEvents lblServer1 As System.Windows.Forms.Label
+    Friend WithEvents lblCustAc1 As System.Windows.Forms.Label
+    Friend WithEvents lblVrmPath0 As System.Windows.Forms.Label
+End Class
+End Namespace

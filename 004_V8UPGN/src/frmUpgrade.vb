@@ -1,0 +1,109 @@
+Option Explicit On
+
+Imports System.Runtime.InteropServices
+Public Class frmUpgrade
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Dim shObj = Activator.CreateInstance(Type.GetTypeFromProgID("Shell.Application"))
+
+    Private Sub frmUpgrade_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Dim Acatini As String = "C:\garrevex\"
+        Dim ZipFileName As String = ""
+
+        Try
+            If IO.File.Exists(Acatini & "noV8upd.dl") Then
+                ListBox1.Items.Add("Found noV8upd.dl")
+                End
+            End If
+            For Each Str As String In Environment.GetCommandLineArgs()
+                If Str.Contains(".zip") Then
+                    ZipFileName = Str
+                    Exit For
+                End If
+            Next
+
+            If ZipFileName <> "" Then
+                lblInfo.Text = "Downloading - Please Wait..."
+
+                Dim dwns As New Net.WebClient
+
+                'Get updated Autocat
+                dwns.DownloadFile(ZipFileName, Acatini & "acatV8.zip")
+                ListBox1.Items.Add("Downloaded acatv8.zip")
+                lblInfo.Text = "Download Complete - Please Wait..."
+
+                If IO.File.Exists(Acatini & "acatV8.zip") Then
+                    If IO.File.Exists(Acatini & "autocat.exe") Then
+                        Try
+                            If IO.File.Exists(Acatini & "oldacatv8.exe") Then
+                                IO.File.Delete(Acatini & "oldacatv8.exe")
+                                ListBox1.Items.Add("autocat.exe = oldacatv8.exe")
+                                ListBox1.Items.Add("Delete oldacatv8.exe")
+                            End If
+                            Rename(Acatini & "autocat.exe", Acatini & "oldacatv8.exe")
+                        Catch ex As Exception
+                            Rename(Acatini & "autocat.exe", Acatini & "oldacatv8" & Now.Hour & Now.Minute & Now.Second & ".exe")
+                            ListBox1.Items.Add("autocat.exe = oldacatv8" & Now.Hour & Now.Minute & Now.Second & ".exe")
+                        End Try
+                    End If
+
+                    Unzip(Acatini)
+                    ListBox1.Items.Add("autocat.exe unzipped")
+
+                    IO.File.Delete(Acatini & "acatV8.zip")
+
+                    If IO.File.Exists(Acatini & "autocat.exe") Then
+                        Try
+                            If IO.File.Exists(Acatini & "oldacat.exe") Then
+                                IO.File.Delete(Acatini & "oldacat.exe")
+                                ListBox1.Items.Add("Delete oldacat.exe")
+                            End If
+                            Rename(Acatini & "acat.exe", Acatini & "oldacat.exe")
+                            ListBox1.Items.Add("acat.exe = oldacat.exe")
+                        Catch ex As Exception
+                            Rename(Acatini & "acat.exe", Acatini & "oldacat" & Now.Hour & Now.Minute & Now.Second & ".exe")
+                            ListBox1.Items.Add("acat.exe = oldacat" & Now.Hour & Now.Minute & Now.Second & ".exe")
+                        End Try
+
+                        If IO.File.Exists(Acatini & "acatV8.zip") Then
+                            IO.File.Delete(Acatini & "acatV8.zip")
+                            ListBox1.Items.Add("Delete acatV8.zip")
+                        End If
+
+                        IO.File.Copy(Acatini & "autocat.exe", Acatini & "acat.exe")
+                        ListBox1.Items.Add("autocat.exe renamed to acat.exe")
+                    End If
+                End If
+            End If
+
+            'Delete old exe
+            Dim oldFiles As [String]() = IO.Directory.GetFiles(Acatini, "oldacat*.exe", IO.SearchOption.TopDirectoryOnly)
+            For Each file As [String] In oldFiles
+                If file <> Acatini & "oldacat.exe" And file <> Acatini & "oldacatv8.exe" Then
+                    Try
+                        IO.File.Delete(file)
+                        ListBox1.Items.Add("Delete - " & file)
+                    Catch ex As Exception
+                    End Try
+                End If
+            Next
+            MsgBox("'Update complete please reload the catalog'", vbInformation)
+            End
+
+        Catch ex As Exception
+            If IO.File.Exists(Acatini & "acatV8.zip") Then
+                IO.File.Delete(Acatini & "acatV8.zip")
+                ListBox1.Items.Add("Delete acatV8.zip")
+            End If
+        End Try
+    End Sub
+
+    Private Sub Unzip(ByVal newpth As String)
+        Dim output As Object
+        Dim input As Object
+        output = shObj.Namespace(Application.StartupPath)
+        input = shObj.NameSpace(newpth & "acatV8.zip")
+        output.CopyHere(input.Items, 4)
+    End Sub
+
+End Class
