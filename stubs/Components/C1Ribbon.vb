@@ -1,0 +1,24 @@
+' Stand-in for ComponentOne's C1.Win.C1Ribbon: the ribbon form base class and its visual styles.
+' A C1RibbonForm is a plain Form here; VisualStyleHolder only records the style that was asked for.
+Namespace C1.Win.C1Ribbon
+
+    Public Enum VisualStyle
+        [Default] = 0
+        Custom = 1
+        Office2007Blue = 2
+        Office2007Black = 3
+        Office2007Silver = 4
+        Office2010Blue = 5
+        Office2010Black = 6
+        Office2010Silver = 7
+        Windows7 = 8
+    End Enum
+
+    Public Class C1RibbonForm
+        Inherits Form
+
+        Public Property VisualStyleHolder As VisualStyle
+
+    End Class
+
+End Namespace
