@@ -1,5 +1,7 @@
-' Stand-in for ComponentOne's C1.Win.C1Ribbon: the ribbon form base class and its visual styles.
-' A C1RibbonForm is a plain Form here; VisualStyleHolder only records the style that was asked for.
+' Stand-in for ComponentOne's C1.Win.C1Ribbon: the ribbon form base class, its visual styles and the
+' status bar. A C1RibbonForm is a plain Form here; VisualStyleHolder only records the style that was
+' asked for. C1StatusBar is a StatusStrip.
+Imports System.ComponentModel
 Namespace C1.Win.C1Ribbon
 
     Public Enum VisualStyle
@@ -19,6 +21,17 @@ Namespace C1.Win.C1Ribbon
 
         Public Property VisualStyleHolder As VisualStyle
 
+    End Class
+
+    Public Class C1StatusBar
+        Inherits StatusStrip
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
     End Class
 
 End Namespace
