@@ -571,11 +571,10 @@ Namespace C1.Win.C1FlexGrid
             End Get
         End Property
 
-        ''' <summary>The row's index in the bound data view, or -1 for an unbound or fixed row.</summary>
+        ''' <summary>The row's place among the data rows (its index in a bound data view), or -1 for a fixed row.</summary>
         Public ReadOnly Property DataIndex As Integer
             Get
-                If Bound Is Nothing Then Return -1
-                Return _index - Grid.Rows.Fixed
+                Return If(_index < Grid.Rows.Fixed, -1, _index - Grid.Rows.Fixed)
             End Get
         End Property
 
@@ -611,10 +610,13 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        Public ReadOnly Property HeightDisplay As Integer
+        Public Property HeightDisplay As Integer
             Get
                 Return If(Not _visible, 0, If(_height >= 0, _height, Grid.Rows.DefaultSize))
             End Get
+            Set(value As Integer)
+                Height = value
+            End Set
         End Property
 
         Public Property Selected As Boolean
@@ -645,9 +647,10 @@ Namespace C1.Win.C1FlexGrid
             End Get
         End Property
 
+        ''' <summary>The style the row is shown with: its own, else the grid's Fixed or Normal style.</summary>
         Public ReadOnly Property StyleDisplay As CellStyle
             Get
-                Return Grid.GetDisplayStyle(_index, -1)
+                Return If(_style, If(_index < Grid.Rows.Fixed, Grid.Styles.Fixed, Grid.Styles.Normal))
             End Get
         End Property
 
@@ -772,9 +775,10 @@ Namespace C1.Win.C1FlexGrid
             End Get
         End Property
 
+        ''' <summary>The style the column is shown with: its own, else the grid's Normal style.</summary>
         Public ReadOnly Property StyleDisplay As CellStyle
             Get
-                Return Grid.GetDisplayStyle(-1, _index)
+                Return If(_style, Grid.Styles.Normal)
             End Get
         End Property
 
