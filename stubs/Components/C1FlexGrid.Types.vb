@@ -387,7 +387,7 @@ Namespace C1.Win.C1FlexGrid
         ''' itself or through a named parent, wins; the rest comes from the base (Normal or Fixed).
         ''' </summary>
         Friend Shared Function Compose(base As CellStyle, ParamArray styles() As CellStyle) As CellStyle
-            Dim s As New CellStyle(base.Name, base, base.Grid)
+            Dim s As New CellStyle(base.Name, base, Nothing)
             For Each st In styles
                 Dim x = st
                 Do While x IsNot Nothing AndAlso x.Parent IsNot Nothing AndAlso x IsNot base
@@ -957,7 +957,7 @@ Namespace C1.Win.C1FlexGrid
                 Return List.IndexOf(row)
             End Function
 
-            ''' <summary>The rows that are selected (ListBox selection mode, or the current row range).</summary>
+            ''' <summary>The rows that are selected: marked ones, and outside ListBox mode the current row range.</summary>
             Public ReadOnly Property Selected As SelectedRowCollection
                 Get
                     Return New SelectedRowCollection(_grid)
@@ -982,7 +982,9 @@ Namespace C1.Win.C1FlexGrid
 
             Friend Sub New(grid As C1FlexGridBase)
                 _grid = grid
-                _rows = grid.Rows.List.FindAll(Function(r) r.Selected)
+                Dim inRange = grid.SelectionMode <> SelectionModeEnum.ListBox AndAlso grid.Row >= grid.Rows.Fixed
+            Dim top = Math.Min(grid.Row, grid.RowSel), bottom = Math.Max(grid.Row, grid.RowSel)
+            _rows = grid.Rows.List.FindAll(Function(r) r.Selected OrElse (inRange AndAlso r.Index >= top AndAlso r.Index <= bottom))
             End Sub
 
             Public ReadOnly Property Count As Integer
