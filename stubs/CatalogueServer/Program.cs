@@ -3,9 +3,12 @@
 // name, whatever the path, from the data set in data/. See the README.
 using System;
 using System.Configuration;
+using System.Diagnostics;
 using System.IO;
+using System.Linq;
 using System.Net;
 using System.Text;
+using System.Threading;
 
 namespace CatalogueServer
 {
@@ -15,6 +18,10 @@ namespace CatalogueServer
 
         static int Main(string[] args)
         {
+            // --parent=<pid>: stop when that process ends (the tests' fixture passes its own).
+            string parent = args.FirstOrDefault(a => a.StartsWith("--parent="));
+            if (parent != null) Watch(int.Parse(parent.Substring(9)));
+            args = args.Where(a => !a.StartsWith("--")).ToArray();
             int port = int.Parse(args.Length > 0 ? args[0] : ConfigurationManager.AppSettings["Port"] ?? "8765");
             string folder = args.Length > 1 ? args[1] : Path.Combine(AppDomain.CurrentDomain.BaseDirectory,
                 ConfigurationManager.AppSettings["DataFolder"] ?? "data");
@@ -28,6 +35,21 @@ namespace CatalogueServer
                 // One request at a time, so the data set needs no locks.
                 Handle(listener.GetContext());
             }
+        }
+
+        static void Watch(int pid)
+        {
+            var watcher = new Thread(() =>
+            {
+                while (true)
+                {
+                    try { if (Process.GetProcessById(pid).HasExited) break; }
+                    catch (ArgumentException) { break; }
+                    Thread.Sleep(1000);
+                }
+                Environment.Exit(0);
+            }) { IsBackground = true };
+            watcher.Start();
         }
 
         static void Handle(HttpListenerContext ctx)

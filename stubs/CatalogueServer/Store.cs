@@ -6,6 +6,7 @@ using System;
 using System.Collections.Generic;
 using System.Data;
 using System.IO;
+using System.IO.Compression;
 using System.Linq;
 
 namespace CatalogueServer
@@ -75,15 +76,29 @@ namespace CatalogueServer
             return string.Equals(Convert.ToString(a).Trim(), (b ?? "").Trim(), StringComparison.OrdinalIgnoreCase);
         }
 
-        // A file under data/files by its path, or else by its name alone, ignoring case; null if none.
+        // A file under data/files by its path, or else by its name alone, ignoring case; a .zip that
+        // is not there is made from the folder of the same name; null if none.
         public byte[] File(string urlPath)
         {
             if (!Directory.Exists(files)) return null;
             string wanted = Uri.UnescapeDataString(urlPath).Replace('\\', '/').Trim('/');
-            string[] all = Directory.GetFiles(files, "*", SearchOption.AllDirectories);
-            string hit = all.FirstOrDefault(f => f.Substring(files.Length + 1).Replace('\\', '/').Equals(wanted, StringComparison.OrdinalIgnoreCase))
+            string hit = Find(Directory.GetFiles(files, "*", SearchOption.AllDirectories), wanted);
+            if (hit != null) return System.IO.File.ReadAllBytes(hit);
+            if (!wanted.EndsWith(".zip", StringComparison.OrdinalIgnoreCase)) return null;
+            string folder = Find(Directory.GetDirectories(files, "*", SearchOption.AllDirectories), wanted.Substring(0, wanted.Length - 4));
+            if (folder == null) return null;
+            var zip = new MemoryStream();
+            using (var archive = new ZipArchive(zip, ZipArchiveMode.Create, true))
+                foreach (string f in Directory.GetFiles(folder, "*", SearchOption.AllDirectories))
+                    using (Stream entry = archive.CreateEntry(f.Substring(folder.Length + 1).Replace('\\', '/')).Open())
+                        entry.Write(System.IO.File.ReadAllBytes(f), 0, (int)new FileInfo(f).Length);
+            return zip.ToArray();
+        }
+
+        string Find(string[] all, string wanted)
+        {
+            return all.FirstOrDefault(f => f.Substring(files.Length + 1).Replace('\\', '/').Equals(wanted, StringComparison.OrdinalIgnoreCase))
                 ?? all.FirstOrDefault(f => Path.GetFileName(f).Equals(Path.GetFileName(wanted), StringComparison.OrdinalIgnoreCase));
-            return hit == null ? null : System.IO.File.ReadAllBytes(hit);
         }
 
         public IEnumerable<string> FileNames(string folder)
