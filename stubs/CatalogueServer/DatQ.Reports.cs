@@ -243,6 +243,18 @@ namespace CatalogueServer
                 .Select(p => S(c.Data.Row("sections", "Sec", S(p, "Sec")), "Supplier")).Distinct()));
         }
 
+        // 277: the account's POS invoice lines, registration^POS part^invoice; 278: the invoices,
+        // invoice^credit note (blank for a sale).
+        public static Reply V277(Call c)
+        {
+            return Reply.Of(Reply.Lines(c.Data.Rows("invoices", "SybemexCode", Code(c)).Select(i => S(i, "Reg") + "^" + S(i, "PosPart") + "^" + S(i, "Invoice"))));
+        }
+
+        public static Reply V278(Call c)
+        {
+            return Reply.Of(Reply.Lines(c.Data.Rows("invoices", "SybemexCode", Code(c)).Select(i => S(i, "Invoice") + "^" + S(i, "Credit")).Distinct()));
+        }
+
         // 274: MAMc = code^VRM^key: the account's earlier lookups of that registration (AC) and the
         // vehicle's series (AC1). 275: MAMc = code^VRM^sub-product: the parts sold against it:
         // POS part^part^product^line^date^sub-product^sub-product name.

@@ -56,8 +56,14 @@ namespace CatalogueServer
                 S(p, "Product") + "^" + S(p, "SubProduct") + "^" + S(p, "Other") + "^" + S(p, "SubProdCode"))));
         }
 
-        // 266: MAMc = code^version: the product list version the program has cached.
-        public static Reply V266(Call c) { return Set(c, "ProdVer", c.Field("MAMc", 2)); }
+        // 266: MAMc = code^version sets the version of the account's product list (the program caches
+        // the list under it); MAMc = code reads it.
+        public static Reply V266(Call c)
+        {
+            DataRow a = Ops.Account(c, Code(c));
+            if (c["MAMc"].Contains("^")) a["ProdVer"] = c.Field("MAMc", 2);
+            return Reply.Of(Reply.Lines(new[] { S(a, "ProdVer") }));
+        }
 
         // 279: the POS product-group mapping: KeyCode^A1^SubProdCode^SubProduct.
         public static Reply V279(Call c)

@@ -39,7 +39,7 @@ namespace CatalogueServer
         // UPmsg(UserName, Password, Mamc, Msgs, Mammsg): the counter messages ("^"-joined).
         public static Reply UPmsg(Call c)
         {
-            Account(c, c["Mamc"])["CtrMsg"] = c["Msgs"].Replace("^", "-");
+            Account(c, c["Mamc"])["CtrMsg"] = c["Msgs"].TrimEnd('^').Replace("^", "-");
             return Reply.Done;
         }
 

@@ -57,7 +57,7 @@ namespace CatalogueServer
 
         // The parts of the asked sub-products (or sections) that fit the vehicle, in the account's
         // order of supplier preference; sections the account has set to 99 are left out.
-        static List<DataRow> Parts(Call c, string code, IEnumerable<string> subProducts, IEnumerable<string> sections, Vehicle v)
+        static List<Tuple<int, DataRow>> Parts(Call c, string code, IEnumerable<string> subProducts, IEnumerable<string> sections, Vehicle v)
         {
             var subs = new HashSet<string>(subProducts.Where(s => s != ""), StringComparer.OrdinalIgnoreCase);
             var secs = new HashSet<string>(sections.Where(s => s != ""), StringComparer.OrdinalIgnoreCase);
@@ -70,15 +70,15 @@ namespace CatalogueServer
                 foreach (DataRow p in c.Data.Rows("parts", "Sec", S(s, "Sec")).Where(p => Fits(p, v)))
                     list.Add(Tuple.Create(pref, p));
             }
-            return list.OrderBy(t => t.Item1).Select(t => t.Item2).ToList();
+            return list.OrderBy(t => t.Item1).ToList();
         }
 
         // One part as the display reads it ("^"-joined): 0 model details, 1 years, 2 part number, 3 position,
         // 4 image, 5 section, 6 sub-product, 7 supplier, 8 description, 9 engine, 10 cylinders,
         // 11 cam, 12 valves, 13 transmission, 14-33 the 20 information fields (captions from
         // GetSInfo), 34 price, 35 fuel code, 36 body code, 37 note, 38 product code,
-        // 39 engine code, 40 BHP, 41 V7 key, 42 V8 key.
-        static string PartLine(Call c, DataRow p, Vehicle v)
+        // 39 engine code, 40 BHP, 41 V7 key, 42 V8 key, 43 the account's preference for the section.
+        static string PartLine(Call c, DataRow p, Vehicle v, int pref)
         {
             DataRow s = c.Data.Row("sections", "Sec", S(p, "Sec"));
             DataRow car = c.Data.Rows("vehicles").FirstOrDefault(x => Store.Same(x["Make"], v.Make) && Store.Same(x["Model"], v.Model)
@@ -94,7 +94,7 @@ namespace CatalogueServer
             };
             f.AddRange(info.Take(20));
             f.AddRange(new[] { S(p, "Price"), car == null ? S(p, "Fuel") : S(car, "Fuel"), S(car, "Body"), S(p, "Note"), S(s, "ProdCode"),
-                S(car, "EngCode"), S(car, "BHP"), S(car, "MSCode"), S(car, "V8Key") });
+                S(car, "EngCode"), S(car, "BHP"), S(car, "MSCode"), S(car, "V8Key"), pref.ToString() });
             return string.Join("^", f);
         }
 
@@ -108,9 +108,10 @@ namespace CatalogueServer
         static Reply PartsReply(Call c, string code, IEnumerable<string> subProducts, IEnumerable<string> sections)
         {
             Vehicle v = Asked(c);
-            List<DataRow> found = Parts(c, code, subProducts, sections, v);
+            var found = Parts(c, code, subProducts, sections, v);
             c.Data.Add("events", "SybemexCode", code, "Kind", "LOOKUP", "Text", v.Make + "^" + v.Model + "^" + v.Year + "^" + string.Join(",", subProducts.Concat(sections)), "Time", DateTime.Now.ToString("s"));
-            return Reply.Of(Reply.Lines(found.Select(p => PartLine(c, p, v))), Reply.Lines(found.Where(p => S(p, "Note") != "").Select(p => NoteLine(c, p))));
+            return Reply.Of(Reply.Lines(found.Select(p => PartLine(c, p.Item2, v, p.Item1))),
+                Reply.Lines(found.Where(p => S(p.Item2, "Note") != "").Select(p => NoteLine(c, p.Item2))));
         }
 
         static string Account(Call c) { return c.Field(c.Has("SYBEMEXCode") ? "SYBEMEXCode" : "SybemexCode", 1); }
