@@ -25,8 +25,8 @@ namespace CatalogueServer
             return Rows(c.Data.Rows("accounts").Where(a => S(a, "ConsumablesOnly") == "1"), "SybemexCode,CustName");
         }
 
-        // GetConsumablesSupplier(SYBEMEXCode): the consumables suppliers (Supplier, Img, TableName, Website).
-        public static Reply GetConsumablesSupplier(Call c) { return Rows(c.Data.Rows("conssuppliers"), "Supplier,Img,TableName,Website"); }
+        // GetConsumablesSupplier(SYBEMEXCode): the consumables suppliers (Supplier, Img, TableName, Website, Logo).
+        public static Reply GetConsumablesSupplier(Call c) { return Rows(c.Data.Rows("conssuppliers"), "Supplier,Img,TableName,Website,Logo"); }
 
         static IEnumerable<DataRow> Consumables(Call c, string supplier)
         {

@@ -70,7 +70,8 @@ namespace CatalogueServer
             return u != null && (string)u["Password"] != "" && Wire((string)u["Password"]) == password ? u : null;
         }
 
-        // GetLoginDEC(UName = user^PC, pword): the account and its settings for a user on a PC it lists;
+        // GetLoginDEC(UName = user^PC, pword): the account and its settings for a user on a PC it lists
+        // ("*" lists every PC);
         // SybemexCode "Invalid PC Name" for a PC not listed; no row for a wrong name or password.
         public static Reply GetLoginDEC(Call c)
         {
@@ -87,7 +88,7 @@ namespace CatalogueServer
             if (user != null)
             {
                 DataRow row = t.NewRow();
-                bool listed = ((string)user["PCs"]).Split(',').Any(p => Store.Same(p, pc));
+                bool listed = ((string)user["PCs"]).Split(',').Any(p => p.Trim() == "*" || Store.Same(p, pc));
                 if (!listed) row["SybemexCode"] = "Invalid PC Name";
                 else
                 {
