@@ -220,5 +220,30 @@ namespace CatalogueServer
             DataRow u = SignedIn(c, c["UserName"], c["Password"]);
             return DataErrors(c, u == null ? "-" : S(u, "SybemexCode"));
         }
+
+        // The FPS parts system (FPSAllServicesRev3, SOAP RPC): PartLookup(sRequest = <PART>p</PART><ACC>acc</ACC>,
+        // sResponse) returns 0 and, in sResponse, that account's lines for the catalogue part:
+        // part~description~price~free stock, joined by "^"; PartsPost(sRequest, sResponse) records a
+        // posted order and answers 0. The ACWeb proxies' PartLookup(request) answers the same text.
+        static string Tag(string text, string tag)
+        {
+            int a = text.IndexOf("<" + tag + ">", StringComparison.OrdinalIgnoreCase), b = text.IndexOf("</" + tag + ">", StringComparison.OrdinalIgnoreCase);
+            return a < 0 || b < a ? "" : text.Substring(a + tag.Length + 2, b - a - tag.Length - 2).Trim();
+        }
+
+        public static Reply PartLookup(Call c)
+        {
+            string request = c.Has("sRequest") ? c["sRequest"] : c["request"];
+            string lines = string.Join("", c.Data.Rows("fpsstock", "PartNo", Tag(request, "PART")).Where(r => Store.Same(r["Account"], Tag(request, "ACC")))
+                .Select(r => S(r, "FpsPart") + "~" + S(r, "Description") + "~" + S(r, "Price") + "~" + S(r, "Free") + "^"));
+            return c.Has("sRequest") ? Reply.Rpc(0, "sRequest", request, "sResponse", lines) : Reply.Text(lines);
+        }
+
+        public static Reply PartsPost(Call c)
+        {
+            string request = c.Has("sRequest") ? c["sRequest"] : c["request"];
+            c.Data.Add("events", "SybemexCode", Tag(request, "ACC"), "Kind", "FPSPOST", "Text", request, "Time", Now());
+            return c.Has("sRequest") ? Reply.Rpc(0, "sRequest", request, "sResponse", "OK") : Reply.Text("OK");
+        }
     }
 }

@@ -19,6 +19,7 @@ namespace CatalogueServer
         public static Reply Of(params DataTable[] tables) { return new DataReply { Data = Set(tables) }; }
         public static Reply Text(string text) { return new TextReply { Value = text ?? "" }; }
         public static Reply Node(XmlElement node) { return new NodeReply { Value = node }; }
+        public static Reply Rpc(int result, params string[] outs) { return new RpcReply { Result = result, Outs = outs }; }
         public static readonly Reply Done = new UpdateReply();
         public static readonly Reply None = new VoidReply();
 
@@ -65,7 +66,21 @@ namespace CatalogueServer
             var text = new StringWriter();
             var w = XmlWriter.Create(text, new XmlWriterSettings { Encoding = Encoding.UTF8, Indent = false });
             w.WriteStartDocument();
-            if (call.Soap)
+            if (call.Soap && this is RpcReply)
+            {
+                // SOAP RPC/encoded: the return value, then the ByRef arguments, each typed.
+                w.WriteStartElement("soap", "Envelope", "http://schemas.xmlsoap.org/soap/envelope/");
+                w.WriteAttributeString("xmlns", "xsi", null, Xsi);
+                w.WriteAttributeString("xmlns", "xsd", null, "http://www.w3.org/2001/XMLSchema");
+                w.WriteStartElement("soap", "Body", "http://schemas.xmlsoap.org/soap/envelope/");
+                w.WriteAttributeString("soap", "encodingStyle", "http://schemas.xmlsoap.org/soap/envelope/", "http://schemas.xmlsoap.org/soap/encoding/");
+                w.WriteStartElement("q1", call.Op + "Response", call.Ns);
+                Inner(w, call);
+                w.WriteEndElement();
+                w.WriteEndElement();
+                w.WriteEndElement();
+            }
+            else if (call.Soap)
             {
                 w.WriteStartElement("soap", "Envelope", "http://schemas.xmlsoap.org/soap/envelope/");
                 w.WriteAttributeString("xmlns", "xsi", null, Xsi);
@@ -139,6 +154,27 @@ namespace CatalogueServer
                 w.WriteElementString("Description", call.Ns, "");
                 w.WriteEndElement();
             }
+        }
+
+        class RpcReply : Reply
+        {
+            public int Result;
+            public string[] Outs;
+            protected override void Inner(XmlWriter w, Call call)
+            {
+                w.WriteStartElement("return");
+                w.WriteAttributeString("type", Xsi, "xsd:byte");
+                w.WriteString(Result.ToString());
+                w.WriteEndElement();
+                for (int i = 0; i + 1 < Outs.Length; i += 2)
+                {
+                    w.WriteStartElement(Outs[i]);
+                    w.WriteAttributeString("type", Xsi, "xsd:string");
+                    w.WriteString(Outs[i + 1]);
+                    w.WriteEndElement();
+                }
+            }
+            protected override void Root(XmlWriter w, Call call) { w.WriteElementString("byte", call.Ns, Result.ToString()); }
         }
 
         class VoidReply : Reply
