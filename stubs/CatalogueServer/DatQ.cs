@@ -13,12 +13,6 @@ namespace CatalogueServer
 
         static string S(DataRow r, string column) { return Convert.ToString(r[column]); }
 
-        static Reply Set(Call c, string column, string value)
-        {
-            Ops.Account(c, Code(c))[column] = value;
-            return Reply.Of(Reply.Lines(new string[0]));
-        }
-
         // The product groups an account uses: its user groups when it has set them, else all.
         public static IEnumerable<DataRow> Products(Call c, string code)
         {
