@@ -699,10 +699,7 @@ Namespace C1.Win.C1FlexGrid
 
         Public Property Caption As String
             Get
-                If Grid.Rows.Fixed > 0 AndAlso Grid.Rows.Count > 0 Then
-                    Dim v = Grid.Rows(0).Values
-                    Return If(v.ContainsKey(Me), Convert.ToString(v(Me)), "")
-                End If
+                If Grid.Rows.Fixed > 0 AndAlso Grid.Rows.Count > 0 Then Return Convert.ToString(Grid.GetData(0, _index))
                 Return _caption
             End Get
             Set(value As String)
@@ -710,6 +707,12 @@ Namespace C1.Win.C1FlexGrid
                 If Grid.Rows.Fixed > 0 AndAlso Grid.Rows.Count > 0 Then Grid.Rows(0).Values(Me) = value
                 Grid.Invalidate()
             End Set
+        End Property
+
+        Friend ReadOnly Property CaptionText As String
+            Get
+                Return _caption
+            End Get
         End Property
 
         Public Property Width As Integer

@@ -301,7 +301,7 @@ Namespace C1.Win.C1FlexGrid
             Dim r = Rows(row), c = Cols(col)
             If r.Bound IsNot Nothing AndAlso c.Field IsNot Nothing Then Return r.Bound.Row(c.Field)
             Dim v As Object = Nothing
-            r.Values.TryGetValue(c, v)
+            If Not r.Values.TryGetValue(c, v) AndAlso row = 0 AndAlso Rows.Fixed > 0 Then v = c.CaptionText
             Return v
         End Function
 
@@ -433,13 +433,13 @@ Namespace C1.Win.C1FlexGrid
                 Next
                 LoadRows()
                 AddHandler _view.ListChanged, AddressOf ViewListChanged
+                If AutoResize Then AutoSizeCols()
             End If
             _row = If(Rows.Count > Rows.Fixed, Rows.Fixed, -1)
             _col = If(Cols.Count > Cols.Fixed, Cols.Fixed, -1)
             _rowSel = _row : _colSel = _col
             If _vBar IsNot Nothing Then _vBar.Value = 0
             RaiseEvent DataBindingComplete(Me, EventArgs.Empty)
-            If _view IsNot Nothing AndAlso HasActiveFilter() Then ApplyFilters()
             Invalidate()
         End Sub
 
@@ -468,6 +468,7 @@ Namespace C1.Win.C1FlexGrid
                 Rows.List.Add(New Row(Me) With {.Bound = _view(i)})
             Next
             RowsChanged()
+            If HasActiveFilter() Then ApplyFilters()
         End Sub
 
         Private Sub ViewListChanged(sender As Object, e As ListChangedEventArgs)
@@ -1027,7 +1028,7 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         Public Sub AutoSizeCols()
-            Using g = CreateGraphics()
+            Using bmp As New Bitmap(1, 1), g = Graphics.FromImage(bmp)
                 For c = 0 To Cols.Count - 1
                     Dim w = 0
                     For r = 0 To Rows.Count - 1
@@ -1039,7 +1040,7 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         Public Sub AutoSizeRows()
-            Using g = CreateGraphics()
+            Using bmp As New Bitmap(1, 1), g = Graphics.FromImage(bmp)
                 For r = 0 To Rows.Count - 1
                     Dim h = Rows.DefaultSize
                     For c = 0 To Cols.Count - 1
