@@ -53,7 +53,7 @@ Namespace C1.Win.C1Input
     Public Class C1DropDownControl
         Inherits C1TextBox
 
-        Private ReadOnly _button As New Button With {.Text = "▼", .Dock = DockStyle.Right, .Width = 18, .TabStop = False, .FlatStyle = FlatStyle.Flat, .Cursor = Cursors.Default}
+        Private ReadOnly _button As New Button With {.Dock = DockStyle.Right, .Width = 18, .TabStop = False, .FlatStyle = FlatStyle.Flat, .Cursor = Cursors.Default, .BackColor = SystemColors.Control}
         Private _form As DropDownForm
         Private _buttons As DropDownControlButtonFlags = DropDownControlButtonFlags.DropDown
 
@@ -62,6 +62,11 @@ Namespace C1.Win.C1Input
 
         Public Sub New()
             _button.FlatAppearance.BorderSize = 0
+            Dim arrow As New Bitmap(9, 5)
+            Using g = Graphics.FromImage(arrow)
+                g.FillPolygon(Brushes.Black, {New Point(0, 0), New Point(9, 0), New Point(4, 5)})
+            End Using
+            _button.Image = arrow
             Controls.Add(_button)
             AddHandler _button.Click, Sub() If DroppedDown Then CloseDropDown(False) Else OpenDropDown()
         End Sub
