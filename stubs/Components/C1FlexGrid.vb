@@ -438,7 +438,7 @@ Namespace C1.Win.C1FlexGrid
             _row = If(Rows.Count > Rows.Fixed, Rows.Fixed, -1)
             _col = If(Cols.Count > Cols.Fixed, Cols.Fixed, -1)
             _rowSel = _row : _colSel = _col
-            If _vBar IsNot Nothing Then _vBar.Value = 0
+            _vBar.Value = 0
             RaiseEvent DataBindingComplete(Me, EventArgs.Empty)
             Invalidate()
         End Sub
@@ -885,15 +885,26 @@ Namespace C1.Win.C1FlexGrid
 #End Region
 
 #Region "Layout and painting"
+        ' The cursor stays on a data cell: the first one when there was none, -1 when there are no data rows.
         Friend Sub RowsChanged()
             Rows.Renumber()
-            If _row >= Rows.Count Then _row = Rows.Count - 1 : _rowSel = _row
+            If Rows.Count <= Rows.Fixed Then
+                _row = -1
+            ElseIf _row < 0 OrElse _row >= Rows.Count Then
+                _row = If(_row < 0, Rows.Fixed, Rows.Count - 1)
+            End If
+            _rowSel = _row
             LayoutChanged()
         End Sub
 
         Friend Sub ColsChanged()
             Cols.Renumber()
-            If _col >= Cols.Count Then _col = Cols.Count - 1 : _colSel = _col
+            If Cols.Count <= Cols.Fixed Then
+                _col = -1
+            ElseIf _col < 0 OrElse _col >= Cols.Count Then
+                _col = If(_col < 0, Cols.Fixed, Cols.Count - 1)
+            End If
+            _colSel = _col
             LayoutChanged()
         End Sub
 
