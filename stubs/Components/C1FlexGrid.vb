@@ -269,8 +269,8 @@ Namespace C1.Win.C1FlexGrid
 
         Public ReadOnly Property BottomRow As Integer
             Get
-                Dim r = TopRow, y = FixedHeight() - RowTop(r)
-                Do While r < Rows.Count - 1 AndAlso RowTop(r + 1) - _vBar.Value + FixedHeight() < ClientSize.Height
+                Dim tops = RowTops(), r = TopRow
+                Do While r < Rows.Count - 1 AndAlso tops(r + 1) + Rows(r + 1).HeightDisplay <= ViewHeight()
                     r += 1
                 Loop
                 Return r
@@ -776,9 +776,10 @@ Namespace C1.Win.C1FlexGrid
         ''' <summary>The cell under a point of the control, or -1 row/column where there is none.</summary>
         Public Function HitTest(x As Integer, y As Integer) As HitTestInfo
             Dim row = -1, col = -1
+            Dim tops = RowTops()
             For r = 0 To Rows.Count - 1
-                Dim b = RowBounds(r)
-                If b.Height > 0 AndAlso y >= b.Top AndAlso y < b.Bottom Then row = r : Exit For
+                Dim h = Rows(r).HeightDisplay
+                If h > 0 AndAlso y >= tops(r) AndAlso y < tops(r) + h AndAlso (r < Rows.Fixed OrElse y >= FixedHeight()) Then row = r : Exit For
             Next
             For c = 0 To Cols.Count - 1
                 Dim b = ColBounds(c)
@@ -947,6 +948,18 @@ Namespace C1.Win.C1FlexGrid
             Return y
         End Function
 
+        ' The top of every row on screen, in one pass.
+        Private Function RowTops() As Integer()
+            Dim tops(Rows.Count - 1) As Integer
+            Dim y = 0
+            For r = 0 To Rows.Count - 1
+                If r = Rows.Fixed Then y -= _vBar.Value
+                tops(r) = y
+                y += Rows(r).HeightDisplay
+            Next
+            Return tops
+        End Function
+
         Private Function RowBounds(row As Integer) As Rectangle
             Dim y = RowTop(row)
             If row >= Rows.Fixed Then y += FixedHeight() - _vBar.Value
@@ -1071,6 +1084,7 @@ Namespace C1.Win.C1FlexGrid
                 g.FillRectangle(b, ClientRectangle)
             End Using
             Dim fh = FixedHeight(), fw = FixedWidth(), vw = ViewWidth(), vh = ViewHeight()
+            Dim tops = RowTops()
             ' Scrollable cells first, then the fixed rows and columns over them.
             For pass = 0 To 3
                 Dim fixedRows = (pass And 1) = 1, fixedCols = (pass And 2) = 2
@@ -1078,7 +1092,7 @@ Namespace C1.Win.C1FlexGrid
                 If clip.Width <= 0 OrElse clip.Height <= 0 Then Continue For
                 g.SetClip(clip)
                 For r = If(fixedRows, 0, Rows.Fixed) To If(fixedRows, Math.Min(Rows.Fixed, Rows.Count), Rows.Count) - 1
-                    Dim rb = RowBounds(r)
+                    Dim rb As New Rectangle(0, tops(r), 0, Rows(r).HeightDisplay)
                     If rb.Height = 0 OrElse rb.Bottom <= clip.Top Then Continue For
                     If rb.Top >= clip.Bottom Then Exit For
                     For c = If(fixedCols, 0, Cols.Fixed) To If(fixedCols, Math.Min(Cols.Fixed, Cols.Count), Cols.Count) - 1
