@@ -50,7 +50,7 @@ Namespace C1.Win.C1Command
 
         Public Event Click(sender As Object, e As ClickEventArgs)
 
-        Public Sub PerformClick()
+        Friend Sub PerformClick()
             If Enabled Then RaiseEvent Click(Me, New ClickEventArgs)
         End Sub
 
@@ -118,10 +118,6 @@ Namespace C1.Win.C1Command
                 Return _strip
             End Get
         End Property
-
-        Public Sub ShowContextMenu(control As Control, pos As Point)
-            Strip.Show(control, pos)
-        End Sub
     End Class
 
     ''' <summary>Holds a form's commands and attaches context menus to its controls.</summary>

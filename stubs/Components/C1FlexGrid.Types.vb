@@ -191,13 +191,9 @@ Namespace C1.Win.C1FlexGrid
 
     Public Class KeyEditEventArgs
         Inherits KeyEventArgs
-        Public Sub New(row As Integer, col As Integer, keyData As Keys)
+        Public Sub New(keyData As Keys)
             MyBase.New(keyData)
-            Me.Row = row
-            Me.Col = col
         End Sub
-        Public ReadOnly Property Row As Integer
-        Public ReadOnly Property Col As Integer
     End Class
 
     Public Class RangeEventArgs
@@ -213,12 +209,6 @@ Namespace C1.Win.C1FlexGrid
 
     Public Class SortColEventArgs
         Inherits EventArgs
-        Public Sub New(col As Integer, order As SortFlags)
-            Me.Col = col
-            Me.Order = order
-        End Sub
-        Public ReadOnly Property Col As Integer
-        Public ReadOnly Property Order As SortFlags
     End Class
 
     Public Class UnboundValueEventArgs
@@ -235,48 +225,33 @@ Namespace C1.Win.C1FlexGrid
 
     Public Class OwnerDrawCellEventArgs
         Inherits EventArgs
-        Public Sub New(g As Graphics, row As Integer, col As Integer, style As CellStyle, bounds As Rectangle, text As String, image As Image)
-            Me.Graphics = g
+        Public Sub New(row As Integer, col As Integer, style As CellStyle, text As String, image As Image)
             Me.Row = row
             Me.Col = col
             Me.Style = style
-            Me.Bounds = bounds
             Me.Text = text
             Me.Image = image
         End Sub
-        Public ReadOnly Property Graphics As Graphics
         Public ReadOnly Property Row As Integer
         Public ReadOnly Property Col As Integer
-        Public ReadOnly Property Bounds As Rectangle
         Public Property Style As CellStyle
         Public Property Text As String
         Public Property Image As Image
-        Public Property Handled As Boolean
     End Class
 
     Public Structure CellRange
         Public r1 As Integer
         Public c1 As Integer
-        Public r2 As Integer
-        Public c2 As Integer
+        Friend r2 As Integer
+        Friend c2 As Integer
         Public ReadOnly Property TopRow As Integer
             Get
                 Return Math.Min(r1, r2)
             End Get
         End Property
-        Public ReadOnly Property BottomRow As Integer
-            Get
-                Return Math.Max(r1, r2)
-            End Get
-        End Property
         Public ReadOnly Property LeftCol As Integer
             Get
                 Return Math.Min(c1, c2)
-            End Get
-        End Property
-        Public ReadOnly Property RightCol As Integer
-            Get
-                Return Math.Max(c1, c2)
             End Get
         End Property
     End Structure
@@ -935,18 +910,6 @@ Namespace C1.Win.C1FlexGrid
                 End Get
             End Property
 
-            Public Function Add() As Row
-                Count += 1
-                Return List(List.Count - 1)
-            End Function
-
-            Public Function Insert(index As Integer) As Row
-                Dim r As New Row(_grid)
-                List.Insert(index, r)
-                _grid.RowsChanged()
-                Return r
-            End Function
-
             Public Sub Remove(index As Integer)
                 RemoveRange(index, 1)
             End Sub
@@ -955,10 +918,6 @@ Namespace C1.Win.C1FlexGrid
                 List.RemoveRange(index, count)
                 _grid.RowsChanged()
             End Sub
-
-            Public Function IndexOf(row As Row) As Integer
-                Return List.IndexOf(row)
-            End Function
 
             ''' <summary>The rows that are selected: marked ones, and outside ListBox mode the current row range.</summary>
             Public ReadOnly Property Selected As SelectedRowCollection

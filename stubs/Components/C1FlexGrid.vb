@@ -31,15 +31,12 @@ Namespace C1.Win.C1FlexGrid
         Public Event RowColChange(sender As Object, e As EventArgs)
         Public Event BeforeRowColChange(sender As Object, e As RangeEventArgs)
         Public Event AfterRowColChange(sender As Object, e As RangeEventArgs)
-        Public Event SelChange(sender As Object, e As EventArgs)
-        Public Event BeforeEdit(sender As Object, e As RowColEventArgs)
         Public Event StartEdit(sender As Object, e As RowColEventArgs)
         Public Event SetupEditor(sender As Object, e As RowColEventArgs)
         Public Event ValidateEdit(sender As Object, e As ValidateEditEventArgs)
         Public Event AfterEdit(sender As Object, e As RowColEventArgs)
         Public Event KeyDownEdit(sender As Object, e As KeyEditEventArgs)
         Public Event KeyUpEdit(sender As Object, e As KeyEditEventArgs)
-        Public Event BeforeSort(sender As Object, e As SortColEventArgs)
         Public Event AfterSort(sender As Object, e As SortColEventArgs)
         Public Event BeforeFilter(sender As Object, e As CancelEventArgs)
         Public Event AfterFilter(sender As Object, e As EventArgs)
@@ -172,7 +169,7 @@ Namespace C1.Win.C1FlexGrid
                 Return _row
             End Get
             Set(value As Integer)
-                [Select](value, If(_col < 0, Cols.Fixed, _col))
+                GoToCell(value, If(_col < 0, Cols.Fixed, _col))
             End Set
         End Property
 
@@ -181,7 +178,7 @@ Namespace C1.Win.C1FlexGrid
                 Return _col
             End Get
             Set(value As Integer)
-                [Select](_row, value)
+                GoToCell(_row, value)
             End Set
         End Property
 
@@ -195,17 +192,7 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        Public Property ColSel As Integer
-            Get
-                Return _colSel
-            End Get
-            Set(value As Integer)
-                _colSel = value
-                Invalidate()
-            End Set
-        End Property
-
-        Public ReadOnly Property Selection As CellRange
+        Private ReadOnly Property Selection As CellRange
             Get
                 Return New CellRange With {.r1 = _row, .c1 = _col, .r2 = _rowSel, .c2 = _colSel}
             End Get
@@ -224,7 +211,7 @@ Namespace C1.Win.C1FlexGrid
         End Property
 
         ''' <summary>Makes a cell current, raising BeforeRowColChange (which may cancel), RowColChange and AfterRowColChange.</summary>
-        Public Overloads Sub [Select](row As Integer, col As Integer)
+        Private Sub GoToCell(row As Integer, col As Integer)
             If row >= Rows.Count Then row = Rows.Count - 1
             If col >= Cols.Count Then col = Cols.Count - 1
             If row = _row AndAlso col = _col AndAlso _rowSel = row AndAlso _colSel = col Then Return
@@ -244,7 +231,6 @@ Namespace C1.Win.C1FlexGrid
                 RaiseEvent RowColChange(Me, EventArgs.Empty)
                 RaiseEvent AfterRowColChange(Me, New RangeEventArgs(oldRange, newRange))
             End If
-            RaiseEvent SelChange(Me, EventArgs.Empty)
         End Sub
 
         ''' <summary>The first scrollable row shown at the top; setting it scrolls there.</summary>
@@ -267,7 +253,7 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        Public ReadOnly Property BottomRow As Integer
+        Private ReadOnly Property BottomRow As Integer
             Get
                 Dim tops = RowTops(), r = TopRow
                 Do While r < Rows.Count - 1 AndAlso tops(r + 1) + Rows(r + 1).HeightDisplay <= ViewHeight()
@@ -297,11 +283,17 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
+        ''' <summary>A cell's value; a bound row asks GetUnboundValue for the cells of columns that have no data field.</summary>
         Public Function GetData(row As Integer, col As Integer) As Object
             Dim r = Rows(row), c = Cols(col)
             If r.Bound IsNot Nothing AndAlso c.Field IsNot Nothing Then Return r.Bound.Row(c.Field)
             Dim v As Object = Nothing
             If Not r.Values.TryGetValue(c, v) AndAlso row = 0 AndAlso Rows.Fixed > 0 Then v = c.CaptionText
+            If r.Bound IsNot Nothing Then
+                Dim e As New UnboundValueEventArgs(row, col, v)
+                RaiseEvent GetUnboundValue(Me, e)
+                v = e.Value
+            End If
             Return v
         End Function
 
@@ -323,6 +315,7 @@ Namespace C1.Win.C1FlexGrid
                     End Try
                 End If
                 r.Values(c) = value
+                If r.Bound IsNot Nothing Then RaiseEvent SetUnboundValue(Me, New UnboundValueEventArgs(row, col, value))
             End If
             Invalidate()
             Return True
@@ -366,7 +359,7 @@ Namespace C1.Win.C1FlexGrid
             Invalidate()
         End Sub
 
-        Public Function GetCellImage(row As Integer, col As Integer) As Image
+        Private Function GetCellImage(row As Integer, col As Integer) As Image
             Dim r = Rows(row)
             Dim img As Image = Nothing
             If r.Images IsNot Nothing Then r.Images.TryGetValue(Cols(col), img)
@@ -501,8 +494,7 @@ Namespace C1.Win.C1FlexGrid
         ''' <summary>Sorts the scrollable rows by a column (a bound grid sorts its data view).</summary>
         Public Overloads Sub Sort(order As SortFlags, col As Integer)
             If _editor IsNot Nothing Then FinishEditing()
-            Dim e As New SortColEventArgs(col, order)
-            RaiseEvent BeforeSort(Me, e)
+            Dim e As New SortColEventArgs
             Dim descending = (order And SortFlags.Descending) <> 0
             Dim c = Cols(col)
             If _view IsNot Nothing AndAlso c.Field IsNot Nothing Then
@@ -571,14 +563,12 @@ Namespace C1.Win.C1FlexGrid
 #End Region
 
 #Region "Editing"
-        ''' <summary>Opens the TextBox editor on a cell, raising BeforeEdit, StartEdit and SetupEditor.</summary>
+        ''' <summary>Opens the TextBox editor on a cell (whatever AllowEditing says), raising StartEdit and SetupEditor.</summary>
         Public Function StartEditing(row As Integer, col As Integer) As Boolean
             If row < Rows.Fixed OrElse col < Cols.Fixed OrElse row >= Rows.Count OrElse col >= Cols.Count Then Return False
             If _editor IsNot Nothing AndAlso Not FinishEditing() Then Return False
-            If row <> _row OrElse col <> _col Then [Select](row, col)
+            If row <> _row OrElse col <> _col Then GoToCell(row, col)
             Dim e As New RowColEventArgs(row, col)
-            RaiseEvent BeforeEdit(Me, e)
-            If e.Cancel Then Return False
             RaiseEvent StartEdit(Me, e)
             If e.Cancel Then Return False
             Dim style = CellStyle.Compose(GetDisplayStyle(row, col), Styles.Editor)
@@ -586,7 +576,7 @@ Namespace C1.Win.C1FlexGrid
                 .BackColor = style.BackColor, .ForeColor = style.ForeColor, .Text = GetDataDisplay(row, col)}
             _editRow = row : _editCol = col
             AddHandler _editor.KeyDown, AddressOf EditorKeyDown
-            AddHandler _editor.KeyUp, Sub(s, k) RaiseEvent KeyUpEdit(Me, New KeyEditEventArgs(_editRow, _editCol, k.KeyData))
+            AddHandler _editor.KeyUp, Sub(s, k) RaiseEvent KeyUpEdit(Me, New KeyEditEventArgs(k.KeyData))
             AddHandler _editor.Leave, Sub() If _editor IsNot Nothing Then FinishEditing()
             ShowCell(row, col)
             _editor.Bounds = Rectangle.Inflate(CellBounds(row, col), -1, -1)
@@ -643,7 +633,7 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         Private Sub EditorKeyDown(sender As Object, k As KeyEventArgs)
-            Dim e As New KeyEditEventArgs(_editRow, _editCol, k.KeyData)
+            Dim e As New KeyEditEventArgs(k.KeyData)
             RaiseEvent KeyDownEdit(Me, e)
             If e.Handled Then k.Handled = True : Return
             Select Case k.KeyCode
@@ -770,7 +760,7 @@ Namespace C1.Win.C1FlexGrid
                 Next
                 Rows(r).Selected = True
             End If
-            [Select](r, c)
+            GoToCell(r, c)
         End Sub
 
         ''' <summary>The cell under a point of the control, or -1 row/column where there is none.</summary>
@@ -857,7 +847,7 @@ Namespace C1.Win.C1FlexGrid
                         _rowSel = h.Row : _colSel = c
                         Invalidate()
                     Else
-                        [Select](h.Row, c)
+                        GoToCell(h.Row, c)
                     End If
                 End If
             End If
@@ -1026,7 +1016,7 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         ''' <summary>Scrolls so that a cell is in view.</summary>
-        Public Sub ShowCell(row As Integer, col As Integer)
+        Private Sub ShowCell(row As Integer, col As Integer)
             UpdateScrollBars()
             If row >= Rows.Fixed AndAlso row < Rows.Count AndAlso _vBar.Visible Then
                 Dim top = RowTop(row), h = Rows(row).HeightDisplay, view = ViewHeight() - FixedHeight()
@@ -1130,9 +1120,8 @@ Namespace C1.Win.C1FlexGrid
             Dim text = GetDataDisplay(r, c)
             Dim image = GetCellImage(r, c)
             If DrawMode = DrawModeEnum.OwnerDraw Then
-                Dim e As New OwnerDrawCellEventArgs(g, r, c, style, bounds, text, image)
+                Dim e As New OwnerDrawCellEventArgs(r, c, style, text, image)
                 RaiseEvent OwnerDrawCell(Me, e)
-                If e.Handled Then Return
                 style = If(e.Style, style) : text = e.Text : image = e.Image
             End If
             Using b As New SolidBrush(style.BackColor)
