@@ -447,6 +447,7 @@ Namespace C1.Win.C1FlexGrid
             Normal.Border.Color = SystemColors.ControlDark
         End Sub
 
+        ''' <summary>A new style based on Normal, or the one of that name if there is one.</summary>
         Public Function Add(name As String) As CellStyle
             If Contains(name) Then Return Item(name)
             Dim s As New CellStyle(name, Normal, _grid)
@@ -460,9 +461,7 @@ Namespace C1.Win.C1FlexGrid
 
         Default Public ReadOnly Property Item(name As String) As CellStyle
             Get
-                Dim s = _styles.Find(Function(x) String.Equals(x.Name, name, StringComparison.OrdinalIgnoreCase))
-                If s Is Nothing Then Throw New ArgumentException("Style not found: " & name)
-                Return s
+                Return _styles.Find(Function(x) String.Equals(x.Name, name, StringComparison.OrdinalIgnoreCase))
             End Get
         End Property
 
@@ -1026,9 +1025,7 @@ Namespace C1.Win.C1FlexGrid
 
             Default Public ReadOnly Property Item(name As String) As Column
                 Get
-                    Dim c = Find(name)
-                    If c Is Nothing Then Throw New ArgumentException("Column not found: " & name)
-                    Return c
+                    Return Find(name)
                 End Get
             End Property
 
