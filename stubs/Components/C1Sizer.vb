@@ -49,25 +49,35 @@ Namespace C1.Win.C1Sizer
                 Dim f = entry.Split(":"c)
                 Dim pct As Double
                 If f(0).Trim() <> "" AndAlso Double.TryParse(f(0), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, pct) Then
-                    bands.Add(New Band(Me) With {.Percent = pct, .IsFixed = f.Length > 1 AndAlso f(1).Trim().Equals("True", StringComparison.OrdinalIgnoreCase)})
+                    bands.Add(New Band(Me) With {.Percent = pct})
                 End If
             Next
         End Sub
 
-        ' The pixel offsets of each band along one side of the panel.
-        Private Function Offsets(bands As List(Of Band), total As Integer) As Integer()
-            Dim pos(bands.Count) As Integer
-            Dim used = 0
+        ' The pixel size of each band along one side: a band set in pixels keeps them, the others
+        ' share what is left after the splitters in proportion to their percentages.
+        Private Function Sizes(bands As List(Of Band), total As Integer) As Integer()
+            Dim px(bands.Count - 1) As Integer
+            Dim rest = total - SplitterWidth * (bands.Count + 1)
+            Dim pct = 0.0
             For Each b In bands
-                used += b.Pixels(total)
+                If b.FixedPixels >= 0 Then rest -= b.FixedPixels Else pct += b.Percent
             Next
-            Dim gap = If(bands.Count > 0, Math.Max(0, total - used) \ (bands.Count + 1), 0)
-            Dim x = gap
+            rest = Math.Max(0, rest)
             For i = 0 To bands.Count - 1
-                pos(i) = x
-                x += bands(i).Pixels(total) + gap
+                px(i) = If(bands(i).FixedPixels >= 0, bands(i).FixedPixels, If(pct > 0, CInt(Math.Round(rest * bands(i).Percent / pct)), 0))
             Next
-            pos(bands.Count) = x
+            Return px
+        End Function
+
+        ' The pixel offset of each band along one side of the panel.
+        Private Function Offsets(px() As Integer) As Integer()
+            Dim pos(px.Length - 1) As Integer
+            Dim x = SplitterWidth
+            For i = 0 To px.Length - 1
+                pos(i) = x
+                x += px(i) + SplitterWidth
+            Next
             Return pos
         End Function
 
@@ -78,11 +88,10 @@ Namespace C1.Win.C1Sizer
         End Function
 
         ' The band that a coordinate falls in (the nearest one where it falls in a gap).
-        Private Shared Function BandAt(pos() As Integer, bands As List(Of Band), total As Integer, v As Integer) As Integer
+        Private Shared Function BandAt(pos() As Integer, px() As Integer, v As Integer) As Integer
             Dim best = 0, bestDist = Integer.MaxValue
-            For i = 0 To bands.Count - 1
-                Dim a = pos(i), b = pos(i) + bands(i).Pixels(total)
-                Dim d = If(v < a, a - v, If(v > b, v - b, 0))
+            For i = 0 To pos.Length - 1
+                Dim d = If(v < pos(i), pos(i) - v, If(v > pos(i) + px(i), v - pos(i) - px(i), 0))
                 If d < bestDist Then best = i : bestDist = d
             Next
             Return best
@@ -92,9 +101,10 @@ Namespace C1.Win.C1Sizer
         Private Sub Assign(c As Control)
             If _grid.Rows.Count = 0 OrElse _grid.Columns.Count = 0 OrElse c.Dock <> DockStyle.None Then Return
             Dim a = Area()
-            Dim rp = Offsets(_grid.Rows, a.Height), cp = Offsets(_grid.Columns, a.Width)
-            Dim r1 = BandAt(rp, _grid.Rows, a.Height, c.Top - a.Top), r2 = BandAt(rp, _grid.Rows, a.Height, c.Bottom - a.Top - 1)
-            Dim c1 = BandAt(cp, _grid.Columns, a.Width, c.Left - a.Left), c2 = BandAt(cp, _grid.Columns, a.Width, c.Right - a.Left - 1)
+            Dim rs = Sizes(_grid.Rows, a.Height), cs = Sizes(_grid.Columns, a.Width)
+            Dim rp = Offsets(rs), cp = Offsets(cs)
+            Dim r1 = BandAt(rp, rs, c.Top - a.Top), r2 = BandAt(rp, rs, c.Bottom - a.Top - 1)
+            Dim c1 = BandAt(cp, cs, c.Left - a.Left), c2 = BandAt(cp, cs, c.Right - a.Left - 1)
             _spans(c) = New Rectangle(c1, r1, Math.Max(0, c2 - c1), Math.Max(0, r2 - r1))
         End Sub
 
@@ -112,14 +122,15 @@ Namespace C1.Win.C1Sizer
             MyBase.OnLayout(e)
             If _initializing OrElse _placing OrElse _grid.Rows.Count = 0 OrElse _grid.Columns.Count = 0 Then Return
             Dim a = Area()
-            Dim rp = Offsets(_grid.Rows, a.Height), cp = Offsets(_grid.Columns, a.Width)
+            Dim rs = Sizes(_grid.Rows, a.Height), cs = Sizes(_grid.Columns, a.Width)
+            Dim rp = Offsets(rs), cp = Offsets(cs)
             _placing = True
             Try
                 For Each c As Control In Controls
                     If Not _spans.ContainsKey(c) Then Continue For
                     Dim s = _spans(c)
                     Dim x = a.Left + cp(s.Left), y = a.Top + rp(s.Top)
-                    c.SetBounds(x, y, cp(s.Right) + _grid.Columns(s.Right).Pixels(a.Width) + a.Left - x, rp(s.Bottom) + _grid.Rows(s.Bottom).Pixels(a.Height) + a.Top - y)
+                    c.SetBounds(x, y, cp(s.Right) + cs(s.Right) + a.Left - x, rp(s.Bottom) + rs(s.Bottom) + a.Top - y)
                 Next
             Finally
                 _placing = False
@@ -162,39 +173,24 @@ Namespace C1.Win.C1Sizer
             Public ReadOnly Property Columns As New List(Of Band)
         End Class
 
-        ''' <summary>A row or column of the grid: a share of the panel in percent.</summary>
+        ''' <summary>A row or column of the grid: a share of the panel in percent, or a size in pixels once one is set.</summary>
         Public Class Band
             Private ReadOnly _owner As C1Sizer
             Friend Percent As Double
-            Friend IsFixed As Boolean
+            Friend FixedPixels As Integer = -1
             Friend Sub New(owner As C1Sizer)
                 _owner = owner
             End Sub
 
-            Friend Function Pixels(total As Integer) As Integer
-                Return CInt(Math.Round(Percent * total / 100))
-            End Function
-
-            Private Function Total() As Integer
-                Dim a = _owner.Area()
-                Return If(_owner.Grid.Rows.Contains(Me), a.Height, a.Width)
-            End Function
-
-            ''' <summary>The band's size in pixels; setting it gives the other bands the rest, in their proportions.</summary>
             Public Property Size As Integer
                 Get
-                    Return Pixels(Total())
+                    Dim a = _owner.Area()
+                    Dim rows = _owner.Grid.Rows.Contains(Me)
+                    Dim bands = If(rows, _owner.Grid.Rows, _owner.Grid.Columns)
+                    Return _owner.Sizes(bands, If(rows, a.Height, a.Width))(bands.IndexOf(Me))
                 End Get
                 Set(value As Integer)
-                    Dim t = Math.Max(1, Total())
-                    Dim bands = If(_owner.Grid.Rows.Contains(Me), _owner.Grid.Rows, _owner.Grid.Columns)
-                    Dim sum = bands.Sum(Function(b) b.Percent)
-                    Dim newPct = Math.Min(sum, value * 100.0 / t)
-                    Dim others = sum - Percent
-                    For Each b In bands
-                        If b IsNot Me AndAlso others > 0 Then b.Percent *= (sum - newPct) / others
-                    Next
-                    Percent = newPct
+                    FixedPixels = Math.Max(0, value)
                     _owner.PerformLayout()
                 End Set
             End Property
