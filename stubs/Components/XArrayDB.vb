@@ -134,8 +134,8 @@ Namespace XArrayDBObject
             Next
         End Sub
 
-        ' Compares two cells as the type says: strings by text, integers and dates by value; the
-        ' default compares numbers as numbers and anything else as text.
+        ' Compares two cells as the type says: strings by their characters, integers and dates by
+        ' value; by default two numbers (or a number and a numeric text) as numbers, else as text.
         Private Shared Function CompareValues(a As Object, b As Object, type As XTYPE) As Integer
             Dim sa = If(a Is Nothing OrElse IsDBNull(a), "", a.ToString())
             Dim sb = If(b Is Nothing OrElse IsDBNull(b), "", b.ToString())
@@ -146,9 +146,13 @@ Namespace XArrayDBObject
                     Return AsDate(a, sa).CompareTo(AsDate(b, sb))
                 Case XTYPE.XTYPE_DEFAULT
                     Dim da, db As Double
-                    If Double.TryParse(sa, NumberStyles.Float, CultureInfo.CurrentCulture, da) AndAlso Double.TryParse(sb, NumberStyles.Float, CultureInfo.CurrentCulture, db) Then Return da.CompareTo(db)
+                    If (IsNumber(a) OrElse IsNumber(b)) AndAlso Double.TryParse(sa, NumberStyles.Float, CultureInfo.CurrentCulture, da) AndAlso Double.TryParse(sb, NumberStyles.Float, CultureInfo.CurrentCulture, db) Then Return da.CompareTo(db)
             End Select
-            Return String.Compare(sa, sb, StringComparison.CurrentCulture)
+            Return String.CompareOrdinal(sa, sb)
+        End Function
+
+        Private Shared Function IsNumber(v As Object) As Boolean
+            Return TypeOf v Is Integer OrElse TypeOf v Is Long OrElse TypeOf v Is Short OrElse TypeOf v Is Double OrElse TypeOf v Is Single OrElse TypeOf v Is Decimal OrElse TypeOf v Is Byte
         End Function
 
         Private Shared Function AsDate(v As Object, s As String) As Date
