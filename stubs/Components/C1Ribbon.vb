@@ -1,6 +1,6 @@
 ' Stand-in for ComponentOne's C1.Win.C1Ribbon: the ribbon form base class, its visual styles and the
 ' status bar. A C1RibbonForm is a plain Form here; VisualStyleHolder only records the style that was
-' asked for. C1StatusBar is a StatusStrip.
+' asked for, and BackgroundColor is the form's BackColor. C1StatusBar is a StatusStrip.
 Imports System.ComponentModel
 Namespace C1.Win.C1Ribbon
 
@@ -20,6 +20,16 @@ Namespace C1.Win.C1Ribbon
         Inherits Form
 
         Public Property VisualStyleHolder As VisualStyle
+
+        ''' <summary>The colour behind the form's controls: its BackColor.</summary>
+        Public Property BackgroundColor As Color
+            Get
+                Return BackColor
+            End Get
+            Set(value As Color)
+                BackColor = value
+            End Set
+        End Property
 
     End Class
 
