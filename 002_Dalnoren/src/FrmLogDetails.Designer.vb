@@ -1677,6 +1677,7 @@ Partial Class FrmLogDetails
         '
         'FrmData
         '
+        Me.FrmData.Controls.Add(Me.frmQuery)
         Me.FrmData.Controls.Add(Me.Label38)
         Me.FrmData.Controls.Add(Me.chkSubModel)
         Me.FrmData.Controls.Add(Me.chkModel)
@@ -1725,7 +1726,6 @@ Partial Class FrmLogDetails
         'frmVrm
         '
         Me.frmVrm.Controls.Add(Me.chkVRM15)
-        Me.frmVrm.Controls.Add(Me.frmQuery)
         Me.frmVrm.Controls.Add(Me.Label28)
         Me.frmVrm.Controls.Add(Me.Label27)
         Me.frmVrm.Controls.Add(Me.chkVRM14)
@@ -2384,7 +2384,7 @@ Partial Class FrmLogDetails
         'frmPword
         '
         Me.frmPword.Controls.Add(Me.fraSharedNote)
-        Me.frmPword.Controls.Add(Me.frmVrm)
+        Me.FrmData.Controls.Add(Me.frmVrm)
         Me.frmPword.Controls.Add(Me.cmdOk)
         Me.frmPword.Controls.Add(Me.cmdCancel)
         Me.frmPword.Controls.Add(Me.txtPword)

@@ -1,0 +1,148 @@
+Imports System.Reflection
+Imports System.Xml
+Imports Dalnoren
+
+''' <summary>
+''' FrmLogDetails as its callers open it, signed in as demo (account DEMO01): the catalogue query of
+''' the exhaust screens (frmNewExhaustVer2), the lost sale of frmConfig and the VRM query that
+''' frmExhaust's query button opens, each filled in, sent to the stand-in catalogue server and read
+''' back from it; a required entry left empty gets the form's own message and sends nothing.
+''' </summary>
+<Collection("CatalogueServer")>
+Public Class FrmLogDetailsTests
+    Implements IDisposable
+    Private ReadOnly Boxes As New List(Of String)
+    Private ReadOnly Watch As New Timer With {.Interval = 100}
+
+    Public Sub New(ByVal server As CatalogueServerFixture)
+        Dim work As String = IO.Path.Combine(IO.Path.GetTempPath(), "autocat-log-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(IO.Path.Combine(work, "C:", "garrevex"))
+        Environment.CurrentDirectory = work
+        Globals.StartUp()
+        Globals.Path = "C:\garrevex\"
+        My.Settings("CatalogueServer") = server.Url
+        Globals.MainUrl = Globals.ServerUrl("https://www.partscatalogue.example/ACWeb/acweb.asmx/")
+        Globals.UserName = "demo"
+        Globals.Password = "demo123"
+        Globals.SYBEMEXCode = "DEMO01"
+        Globals.PCname = "TESTPC1"
+        ' Message boxes are answered as a user closes them; their caption and text are kept.
+        AddHandler Watch.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                       If f.GetType.Name = "MessageBoxForm" Then
+                                           Boxes.Add(f.Text & ": " & String.Join(" ", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
+                                           f.DialogResult = DialogResult.OK
+                                           f.Close()
+                                       End If
+                                   Next
+                               End Sub
+        Watch.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Watch.Dispose()
+    End Sub
+
+    ''' <summary>The form with the properties its caller sets, shown and its customer details filled in.</summary>
+    Private Function Open(ByVal screen As Integer?, ByVal regN As String, ByVal dataDetails As String) As FrmLogDetails
+        Dim frm As New FrmLogDetails
+        If screen.HasValue Then frm.xWhichScreen = screen.Value
+        If regN IsNot Nothing Then frm.xRegN = regN
+        frm.xUseVrm = False
+        frm.xDataDetails = dataDetails
+        frm.xVehDetails = "FORD^FOCUS^ZETEC^1.6^2008"
+        frm.Show()
+        Application.DoEvents()
+        frm.txtCConn.Text = "Jo Bloggs"
+        frm.txtCCno.Text = "01234 567890"
+        Return frm
+    End Function
+
+    ''' <summary>GetCustDatQ lines of the account (V=0 open data queries, V=2 open VRM queries).</summary>
+    Private Function ServerLines(ByVal v As Integer) As List(Of String)
+        Dim doc As New XmlDocument
+        Globals.GetRemoteXML(Globals.MainUrl & "GetCustDatQ?UserName=demo&Password=" & Enc.Encr("demo123", False) & "&MAMc=DEMO01&V=" & v, doc)
+        Return doc.GetElementsByTagName("AC").Cast(Of XmlNode).Select(Function(n) n.InnerText).ToList
+    End Function
+
+    <Fact>
+    Public Sub ExhaustQueryReachesTheServer()
+        ' frmNewExhaustVer2.cmdFback: the part line and the vehicle.
+        Using frm = Open(3, Nothing, "FORD, FOCUS^^Rear silencer^EXH123*FORD^FOCUS^ZETEC^1.6^2008*EXHS-EX*EXH123*Rear silencer")
+            Assert.Equal("Catalogue Data Query", frm.Text)
+            frm.cmdNext.PerformClick()
+            Assert.True(frm.frmQuery.Visible)
+            frm.cmbQuery.SelectedItem = "Incorrect Part number"
+            Assert.True(frm.cmbSupplier.Items.Count > 0)
+            frm.cmbSupplier.SelectedIndex = 0
+            frm.txtDataLog.Text = "Wrong silencer listed"
+            frm.cmdSend.PerformClick()
+            Application.DoEvents()
+            Assert.Contains(Boxes, Function(b) b.Contains("Your data query will be dealt with"))
+            Assert.Contains(ServerLines(0), Function(l) l.Contains("Incorrect Part number: Wrong silencer listed") AndAlso l.Contains(CStr(frm.cmbSupplier.Text)))
+            ' The contact details are kept for the next query.
+            Assert.Equal("Jo Bloggs^01234 567890^^", File.ReadAllLines(IO.Path.Combine("C:", "garrevex", "cdTESTPC1"))(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LostSaleFromConfigReachesTheServer()
+        ' frmConfig.cmdLostSale: the part's fields, the vehicle and its product group.
+        Using frm = Open(5, Nothing, "FORD FOCUS ZETEC 1.6^2005-2011^Front brake pads^P24061^BREMBO^45.00*FORD^FOCUS^ZETEC^1.6^2008*PADS")
+            Assert.Equal("Lost Sale", frm.Text)
+            frm.cmdNext.PerformClick()
+            frm.cmbQuery.SelectedItem = "Lost Sale"
+            Assert.True(frm.cmbLSR.Visible)
+            frm.cmbSupplier.SelectedIndex = 0
+            frm.cmbLSR.SelectedItem = "Price"
+            frm.txtDataLog.Text = "Customer bought elsewhere"
+            frm.cmdSend.PerformClick()
+            Application.DoEvents()
+            Assert.Contains(Boxes, Function(b) b.Contains("Lost Sale Updated."))
+            Assert.Contains(ServerLines(0), Function(l) l.Contains("Lost Sale: Customer bought elsewhere"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExhaustVrmQueryReachesTheServer()
+        ' frmExhaust.cmdFback sets no screen, so the form opens as the VRM query of the registration.
+        Using frm = Open(Nothing, "AB12CDE", "FORD, FOCUS^^^**AB12CDE**")
+            Assert.Equal("Log VRM Detail", frm.Text)
+            frm.cmdNext.PerformClick()
+            Assert.True(frm.frmVrm.Visible)
+            frm.chkVRM12.Checked = True
+            frm.txtVrmcom.Text = "Colour is blue"
+            frm.cmdSend.PerformClick()
+            Application.DoEvents()
+            Assert.Contains(Boxes, Function(b) b.Contains("Your VRM query will be dealt with"))
+            Assert.Contains(ServerLines(2), Function(l) l.StartsWith("AB12CDE^") AndAlso l.Contains("Colour is blue"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RequiredEntriesGetTheirMessageAndSendNothing()
+        Dim before As Integer = ServerLines(0).Count
+        Using frm = Open(3, Nothing, "FORD, FOCUS^^Rear silencer^EXH123*FORD^FOCUS^ZETEC^1.6^2008*EXHS-EX*EXH123*Rear silencer")
+            frm.txtCConn.Text = String.Empty
+            frm.cmdNext.PerformClick()
+            Assert.Contains(Boxes, Function(b) b.Contains("Please enter a valid contact name."))
+            Assert.False(frm.frmQuery.Visible)
+            frm.txtCConn.Text = "Jo Bloggs"
+            frm.txtCemail.Text = "jo@example.com"
+            frm.cmdNext.PerformClick()
+            Assert.Contains(Boxes, Function(b) b.Contains("Please confirm your e-mail address."))
+            frm.txtCustc.Text = "jo@example.com"
+            frm.cmdNext.PerformClick()
+            ' No supplier chosen.
+            frm.cmbQuery.SelectedItem = "Lost Sale"
+            frm.cmdSend.PerformClick()
+            Assert.Contains(Boxes, Function(b) b.Contains("Please select the Supplier you want to send this data query to"))
+            ' A part not on file needs the query text.
+            frm.cmbSupplier.SelectedIndex = 0
+            frm.cmbLSR.SelectedItem = "Not On File"
+            frm.cmdSend.PerformClick()
+            Assert.Contains(Boxes, Function(b) b.Contains("Please enter valid Query text to continue."))
+        End Using
+        Assert.Equal(before, ServerLines(0).Count)
+    End Sub
+End Class
