@@ -184,10 +184,10 @@ skipAll:
     Public Function PostWS(ByVal Envelope As String, ByVal Headers(,) As String, ByVal URL As String, Optional ByVal Method As String = "POST", Optional ByRef strResponse As String = "", Optional ByRef statusCode As String = Nothing, Optional ByRef statusDescription As String = Nothing) As Boolean
 
         Try
-            Dim _request As HttpWebRequest = WebRequest.Create(URL)
+            Dim _request As HttpWebRequest = WebRequest.Create(ServerUrl(URL))
 
             ' Headers must have at least four rows in the order SendMailAttach builds them.
-            _request.Host = Headers(0, 1)
+            If My.Settings.CatalogueServer = String.Empty Then _request.Host = Headers(0, 1)
             _request.ContentType = Headers(1, 1)
             ' Uses the byte count, not Len, so that multi-byte characters match what the default
             ' UTF-8 StreamWriter writes.

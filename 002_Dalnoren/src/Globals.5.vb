@@ -417,7 +417,7 @@ Partial Module Globals
                 ' Kept so the primary server can be restored later.
                 OrigMainUrl = MainUrl
                 TryBU = True
-                MainUrl = BackupURL
+                MainUrl = ServerUrl(BackupURL)
                 ' For example ".../acweb.asmx/" becomes ".../images/".
                 PicUrl = Replace$(MainUrl, "acweb.asmx/", "images/")
                 RunBackupURL = True                                         ' Switch to the backupURL

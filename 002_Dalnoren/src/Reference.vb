@@ -26,13 +26,9 @@ Namespace Dalnoren
         
         Private PartsPostOperationCompleted As System.Threading.SendOrPostCallback
         
-        ''' <summary>
-        ''' The endpoint is fixed here. Set Url on the instance before calling any operation to
-        ''' reach a different server.
-        ''' </summary>
         Public Sub New()
             MyBase.New
-            Me.Url = "http://parts-server.example:80/TEST/SYBEMEXCat"
+            Me.Url = My.MySettings.Default.Autocat_FPSWebRefRev3_SYBEMEXCatService
         End Sub
         
         Public Event PartLookupMsgCompleted As PartLookupMsgCompletedEventHandler

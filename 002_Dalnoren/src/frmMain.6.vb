@@ -476,12 +476,12 @@ Partial Public Class frmMain
         lstSelSmod.Text = ""
         lstSelEng.Text = ""
         lstSelYear.Text = ""
-        VrmUrlini = "https://vrm.vehicledata.example/vrmlookup/vrmlookup.asmx/Find?"
-        MainUrl = "https://www.partscatalogue.example/ACWeb/acweb.asmx/"
-        PicUrl = "https://www.partscatalogue.example/ACWeb/images/"
-        PDFUrl = "https://www.partscatalogue.example/ACWeb/PDF/"
-        MiscUrl = "https://www.partscatalogue.example/acwebv8misc/acwebv8misc.asmx/"
-        MainV8Url = "https://www.partscatalogue.example/acv8/"
+        VrmUrlini = ServerUrl("https://vrm.vehicledata.example/vrmlookup/vrmlookup.asmx/Find?")
+        MainUrl = ServerUrl("https://www.partscatalogue.example/ACWeb/acweb.asmx/")
+        PicUrl = ServerUrl("https://www.partscatalogue.example/ACWeb/images/")
+        PDFUrl = ServerUrl("https://www.partscatalogue.example/ACWeb/PDF/")
+        MiscUrl = ServerUrl("https://www.partscatalogue.example/acwebv8misc/acwebv8misc.asmx/")
+        MainV8Url = ServerUrl("https://www.partscatalogue.example/acv8/")
     End Sub
     ''' <summary>
     ''' lstMulti stays disabled while the sub-group list is rebound. It is re-enabled on every exit,

@@ -85,7 +85,7 @@ Namespace Dalnoren.ACV8BP
             MyBase.New
             ' The address comes from application settings. The check on the next line parses it
             ' with System.Uri, so a relative or malformed address throws here, in the constructor.
-            Me.Url = My.MySettings.Default.Dalnoren_ACV8BP_SYBEMEXCatalogue
+            Me.Url = My.MySettings.Default.Autocat_ACV8BP_SYBEMEXCatalogue
             ' Only a localhost address on port 1024 or above starts out using the current Windows
             ' credentials. The flag stays False so the Url setter may withdraw them if the address
             ' later moves off localhost.

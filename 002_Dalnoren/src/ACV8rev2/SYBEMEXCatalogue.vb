@@ -79,7 +79,7 @@ Namespace Dalnoren.ACV8rev2
             MyBase.New
             ' The address is read from application settings once, here. Changing the setting later
             ' does not move instances that already exist.
-            Me.Url = My.MySettings.Default.Dalnoren_ACV8rev2_SYBEMEXCatalogue
+            Me.Url = My.MySettings.Default.Autocat_ACV8rev2_SYBEMEXCatalogue
             ' A local address starts with Windows credentials on but not marked explicit. If this
             ' instance is later pointed at a remote URL, they are turned off again.
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then

@@ -85,7 +85,7 @@ Namespace Dalnoren.ACV8rev3
             MyBase.New
             ' The setting is copied once. Changing My.Settings afterwards does not move a proxy
             ' that already exists.
-            Me.Url = Global.My.MySettings.Default.Dalnoren_ACV8rev3_SYBEMEXCatalogue
+            Me.Url = Global.My.MySettings.Default.Autocat_ACV8rev3_SYBEMEXCatalogue
             ' Nothing gives False. A string that is not an absolute URI makes New Uri throw
             ' UriFormatException, so a bad setting makes the constructor fail.
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then

@@ -81,10 +81,7 @@ Namespace Dalnoren.ACV8rev4
         
         Public Sub New()
             MyBase.New
-            ' The two literals join into one address. The line break inside the string adds
-            ' nothing to it.
-            Me.Url = "https://www.partscatalogue.example/acv8rev4/GetPartsDataMMI/GetPartsDataMMI.asm"& _ 
-                "x"
+            Me.Url = My.MySettings.Default.Autocat_ACV8rev4_SYBEMEXCatalogue
             ' Default credentials are turned on automatically only for a local address. For any
             ' other address they keep the base-class default, and the flag is set so later address
             ' changes do not touch them.

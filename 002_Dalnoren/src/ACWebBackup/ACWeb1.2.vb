@@ -4,6 +4,7 @@ Option Explicit On
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
+Imports Dalnoren.ACWepSuppAll
 
 Namespace Dalnoren.ACWebBackup
     

@@ -7,6 +7,7 @@ Imports System.Data
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
+Imports Dalnoren.ACWepSuppAll
 
 Namespace Dalnoren.ACWebBackup
     

@@ -64,7 +64,7 @@ Namespace Dalnoren.ACWebSuppV8
             MyBase.New
             ' The endpoint comes from application settings, so it can be changed per install
             ' without rebuilding.
-            Me.Url = Global.My.MySettings.Default.Dalnoren_ACWebSuppV8_SYBEMEXCatalogue
+            Me.Url = Global.My.MySettings.Default.Autocat_ACWebSuppV8_SYBEMEXCatalogue
             ' A localhost endpoint on a port of 1024 or above gets the current Windows credentials
             ' automatically. The flag stays False so a later switch to a remote URL can undo this.
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then

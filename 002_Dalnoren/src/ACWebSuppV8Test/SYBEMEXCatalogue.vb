@@ -63,7 +63,7 @@ Namespace Dalnoren.ACWebSuppV8Test
             MyBase.New
             ' The address is read from the application setting once, at construction. Changing the
             ' setting afterwards does not move an existing instance.
-            Me.Url = My.MySettings.Default.Dalnoren_ACWebSuppV8Test_SYBEMEXCatalogue
+            Me.Url = My.MySettings.Default.Autocat_ACWebSuppV8Test_SYBEMEXCatalogue
             ' The Url assignment above runs the shadowed setter while MyBase.Url is still unset,
             ' so that setter changes no credentials and the decision is made here instead. A local
             ' starting address gets the process's Windows credentials. They are marked as

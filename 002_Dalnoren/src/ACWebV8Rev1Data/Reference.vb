@@ -2,6 +2,7 @@ Imports System.ComponentModel
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
+Imports Dalnoren.ACV8BP
 
 Namespace Dalnoren.ACWebV8Rev1Data
     
@@ -72,7 +73,7 @@ Namespace Dalnoren.ACWebV8Rev1Data
         '''<remarks/>
         Public Sub New()
             MyBase.New
-            Me.Url = My.MySettings.Default.Dalnoren_ACWebV8Rev1Data_SYBEMEXCatalogue
+            Me.Url = My.MySettings.Default.Autocat_ACWebV8Rev1Data_SYBEMEXCatalogue
             ' The starting Url comes from application settings. Only a localhost service on a port
             ' of 1024 or above gets default credentials turned on here.
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then

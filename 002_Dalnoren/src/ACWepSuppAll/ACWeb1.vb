@@ -269,7 +269,7 @@ Namespace Dalnoren.ACWepSuppAll
             MyBase.New
             ' This assignment goes through the shadowed Url setter below. While this flag is still
             ' False, that setter's local-to-remote check runs here as well.
-            Me.Url = My.MySettings.Default.Dalnoren_ACWepSuppAll_ACWeb1
+            Me.Url = My.MySettings.Default.Autocat_ACWepSuppAll_ACWeb1
             ' Windows credentials are sent only when the settings point at a local service
             ' address. A remote address starts with the base class default.
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then

@@ -8,6 +8,7 @@ Imports System.Diagnostics
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
+Imports Dalnoren.ACWepSuppAll
 
 Namespace Dalnoren.ACwebPrimaryAll
     

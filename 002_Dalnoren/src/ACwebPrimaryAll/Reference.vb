@@ -7,6 +7,7 @@ Imports System.Diagnostics
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
+Imports Dalnoren.ACWepSuppAll
 
 Namespace Dalnoren.ACwebPrimaryAll
     
@@ -278,7 +279,7 @@ Namespace Dalnoren.ACwebPrimaryAll
             ' The endpoint comes from the application settings entry. Assigning Me.Url runs the
             ' shadowed setter below. At this point the explicit flag still has its default of
             ' False.
-            Me.Url = My.MySettings.Default.Dalnoren_ACwebPrimaryAll_ACWeb1
+            Me.Url = My.MySettings.Default.Autocat_ACwebPrimaryAll_ACWeb1
             ' Local file-system endpoints get default credentials automatically. Any other address
             ' leaves the credentials as the base class set them.
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then

@@ -5,6 +5,7 @@ Imports System.ComponentModel
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
+Imports Dalnoren.ACV8BP
 
 Namespace Dalnoren.ACwebv8Data
     
@@ -76,7 +77,7 @@ Namespace Dalnoren.ACwebv8Data
             ' Assigning through Me.Url runs the shadowing setter. MyBase.Url is still Nothing at
             ' this point, so the credential check inside the setter finds no local URL and only
             ' the address is stored.
-            Me.Url = My.MySettings.Default.Dalnoren_ACwebv8Data_SYBEMEXCatalogue
+            Me.Url = My.MySettings.Default.Autocat_ACwebv8Data_SYBEMEXCatalogue
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 ' For a local URL, the current Windows user's credentials are sent with each
                 ' request without the caller asking.

@@ -2,6 +2,7 @@ Imports System.ComponentModel
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
+Imports Dalnoren.ACV8BP
 
 Namespace Dalnoren.AcwebBackupV8
     
@@ -64,7 +65,7 @@ Namespace Dalnoren.AcwebBackupV8
             ' Assigning through Me.Url runs the shadowed setter. At this point MyBase.Url is still
             ' Nothing, which the local check treats as not local, so the credential reset in the
             ' setter cannot fire here.
-            Me.Url = My.MySettings.Default.Dalnoren_AcwebBackupV8_SYBEMEXCatalogue
+            Me.Url = My.MySettings.Default.Autocat_AcwebBackupV8_SYBEMEXCatalogue
             ' A localhost URL with a port of 1024 or higher gets the current Windows credentials
             ' at once. The flag stays false so that a later switch to a remote URL can take them
             ' away again. Any other URL marks the flag as set, so the Url setter never touches

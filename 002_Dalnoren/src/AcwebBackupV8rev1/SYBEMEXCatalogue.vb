@@ -2,6 +2,7 @@ Imports System.ComponentModel
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
+Imports Dalnoren.ACV8BP
 
 Namespace Dalnoren.AcwebBackupV8rev1
     
@@ -71,7 +72,7 @@ Namespace Dalnoren.AcwebBackupV8rev1
             ' The endpoint comes from the application settings, so every new instance starts at
             ' the same address until Url is changed. The assignment goes through the shadowing Url
             ' setter.
-            Me.Url = My.MySettings.Default.Dalnoren_AcwebBackupV8rev1_SYBEMEXCatalogue
+            Me.Url = My.MySettings.Default.Autocat_AcwebBackupV8rev1_SYBEMEXCatalogue
             ' Default credentials are turned on only for a local endpoint, and the choice is left
             ' unpinned so a later move away from localhost can turn them off again. For any other
             ' endpoint the flag is pinned at once, so the Url setter never changes credentials for

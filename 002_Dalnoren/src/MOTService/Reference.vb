@@ -22,7 +22,7 @@ Namespace Dalnoren.MOTService
             MyBase.New
             ' The endpoint comes from application settings and can be changed through Url
             ' afterwards.
-            Me.Url = My.MySettings.Default.Dalnoren_MOTService_MotHistoryService
+            Me.Url = My.MySettings.Default.Autocat_MOTService_MotHistoryService
             ' A localhost address on port 1024 or above counts as a local dev server. Credentials
             ' are enabled for it but flagged as not explicit, so a later Url change may undo them.
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then

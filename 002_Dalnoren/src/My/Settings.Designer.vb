@@ -189,6 +189,60 @@ Namespace My
                 Return CType(Me("Autocat_ACWebSuppV8Test_SYBEMEXCatalogue"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.partsdata.example/ACV8BP/GetPartsDataMMI/GetPartsDataMMI.asmx")>  _
+        Public ReadOnly Property Autocat_ACV8BP_SYBEMEXCatalogue() As String
+            Get
+                Return CType(Me("Autocat_ACV8BP_SYBEMEXCatalogue"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://ac2.partsdata.example/V8BackupTest/GetPartsDataMMI/GetPartsDataMMI.asmx")>  _
+        Public ReadOnly Property Autocat_V8BackupTest_SYBEMEXCatalogue() As String
+            Get
+                Return CType(Me("Autocat_V8BackupTest_SYBEMEXCatalogue"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.partscatalogue.example/acv8rev4/GetPartsDataMMI/GetPartsDataMMI.asmx")>  _
+        Public ReadOnly Property Autocat_ACV8rev4_SYBEMEXCatalogue() As String
+            Get
+                Return CType(Me("Autocat_ACV8rev4_SYBEMEXCatalogue"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://parts-server.example:80/TEST/SYBEMEXCat")>  _
+        Public ReadOnly Property Autocat_FPSWebRefRev3_SYBEMEXCatService() As String
+            Get
+                Return CType(Me("Autocat_FPSWebRefRev3_SYBEMEXCatService"),String)
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' Scheme, host and port of the catalogue server (such as http://127.0.0.1:8765). When set, every
+        ''' address that GetRemoteXML, DownloadFile and PostWS call, and the base addresses, go there with
+        ''' their own path and query. Empty keeps the addresses as the code names them.
+        ''' </summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public ReadOnly Property CatalogueServer() As String
+            Get
+                Return CType(Me("CatalogueServer"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -91,7 +91,7 @@ Namespace Dalnoren.V8BackupTest
             ' The endpoint comes from application settings, so it can be changed without touching
             ' this class. A setting that is not an absolute URI makes the local check below throw
             ' UriFormatException, and the constructor fails.
-            Me.Url = My.MySettings.Default.Dalnoren_V8BackupTest_SYBEMEXCatalogue
+            Me.Url = My.MySettings.Default.Autocat_V8BackupTest_SYBEMEXCatalogue
             ' Only a localhost address on port 1024 or above sends the current Windows identity
             ' automatically. Any other address leaves credentials at the base default.
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then

@@ -2,6 +2,7 @@ Imports System.ComponentModel
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
+Imports Dalnoren.ACV8BP
 
 Namespace Dalnoren.V8WebRefTest
     
@@ -82,7 +83,7 @@ Namespace Dalnoren.V8WebRefTest
             ' The address comes from application settings and is checked at once. A relative or
             ' malformed value makes the Uri constructor in IsLocalFileSystemWebService throw here,
             ' so the proxy cannot be created.
-            Me.Url = My.MySettings.Default.Dalnoren_V8WebRefTest_SYBEMEXCatalogue
+            Me.Url = My.MySettings.Default.Autocat_V8WebRefTest_SYBEMEXCatalogue
             ' A localhost address on port 1024 or above makes the proxy send the current Windows
             ' identity without being asked. The flag is left False to mark this as automatic, so
             ' the Url setter may undo it when the address moves to another host.
