@@ -96,6 +96,7 @@ Namespace Dalnoren.ACWebBackup
             Me.GetSuppPrefAsync(SubGrp, CustCode, Nothing)
         End Sub
         
+        
         Public Overloads Sub GetSuppPrefAsync(ByVal SubGrp As String, ByVal CustCode As String, ByVal userState As Object)
             If (Me.GetSuppPrefOperationCompleted Is Nothing) Then
                 Me.GetSuppPrefOperationCompleted = AddressOf Me.OnGetSuppPrefOperationCompleted
@@ -181,38 +182,18 @@ Namespace Dalnoren.ACWebBackup
     Public Delegate Sub PartsPostCompletedEventHandler(ByVal sender As Object, ByVal e As PartsPostCompletedEventArgs)
 
     Public Class PartLookupCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of String)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String)
-            End Get
-        End Property
     End Class
 
     Public Class PartsPostCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of String)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String)
-            End Get
-        End Property
     End Class
 End Namespace

@@ -135,1370 +135,610 @@ Namespace Dalnoren.ACWepSuppAll
     Public Delegate Sub zFTSRepairTimeTypesCompletedEventHandler(ByVal sender As Object, ByVal e As zFTSRepairTimeTypesCompletedEventArgs)
 
     Public Class ACDelPGUserCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class ACGetPGUserCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of PGType())
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As PGType()
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),PGType())
-            End Get
-        End Property
     End Class
 
     Public Class ACGetSPrefCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of String()())
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As String()()
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String()())
-            End Get
-        End Property
     End Class
 
     Public Class ACGetSuppPrefCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of String()())
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As String()()
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String()())
-            End Get
-        End Property
     End Class
 
     Public Class ACUpPGUserCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class AddNewUserCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class AUCDCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class CheckVersionCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class CheckVersionEPSCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class CreateNoteCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class CreateNotePRTCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class CreateQueryCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class CWREPCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class DelNoteCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class ECPFileHandlingCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of String)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String)
-            End Get
-        End Property
     End Class
 
     Public Class GetActNoteCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetAllPGCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of PGType())
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As PGType()
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),PGType())
-            End Get
-        End Property
     End Class
 
     Public Class GetAllPGECPCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of PGType())
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As PGType()
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),PGType())
-            End Get
-        End Property
     End Class
 
     Public Class GetAllSuppCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetAllVehiclesCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Xml.XmlNode)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Xml.XmlNode
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Xml.XmlNode)
-            End Get
-        End Property
     End Class
 
     Public Class GetAllVehicles2CompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Xml.XmlNode)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Xml.XmlNode
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Xml.XmlNode)
-            End Get
-        End Property
     End Class
 
     Public Class GetAllVehiclesNEWCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Xml.XmlNode)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Xml.XmlNode
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Xml.XmlNode)
-            End Get
-        End Property
     End Class
 
     Public Class GetAuditLogCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetBuyCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetBuyNewCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetCrefCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetCustDatQCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetDataCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetDataNewCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetDataSubGrpCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetDatQCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetExDetsCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetExhaustCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetGroupsCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Xml.XmlNode)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Xml.XmlNode
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Xml.XmlNode)
-            End Get
-        End Property
     End Class
 
     Public Class GetHOCodeCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetLoginDECCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetNewCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetNoteCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetPartsDataCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetPartsData3CompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetPartsData4CompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class LoadParamCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of String)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String)
-            End Get
-        End Property
     End Class
 
     Public Class LoadParamsCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class PrefReportCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class PrefUnusedCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class SaveParamCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class SendEMailCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of String)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String)
-            End Get
-        End Property
     End Class
 
     Public Class SendEMailATCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of String)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String)
-            End Get
-        End Property
     End Class
 
     Public Class UpACParamsCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpdateDataErrorsCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpdateNoteCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpdatePrefsCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpdatePrefsNewCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpdateSuppWebCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpdateVrmErrorsCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpLogCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UPmscCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UPmsgCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class UPPWCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UPQueryCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpSINFCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpTmCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpVrmCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpVRMerrCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UPvrmQCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UseUniPartCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class VersionCheckCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of VerInfo)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As VerInfo
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),VerInfo)
-            End Get
-        End Property
     End Class
 
     Public Class WebGetEngCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class WebGetMfgCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class WebGetModelCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class WebGetSInfoCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class WebGetSubModelCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class XGETMGCCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class XGETTCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class XGGetGRPCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of String()())
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As String()()
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String()())
-            End Get
-        End Property
     End Class
 
     Public Class XGGetSGMCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 End Namespace

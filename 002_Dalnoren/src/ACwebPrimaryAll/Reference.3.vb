@@ -155,650 +155,290 @@ Namespace Dalnoren.ACwebPrimaryAll
     Public Delegate Sub VersionCheckCompletedEventHandler(ByVal sender As Object, ByVal e As VersionCheckCompletedEventArgs)
 
     Public Class ACDelPGUserCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class ACGetPGUserCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of PGType())
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As PGType()
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),PGType())
-            End Get
-        End Property
     End Class
 
     Public Class ACUpPGUserCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class AddNewUserCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class AUCDCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class CheckVersionCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class CheckVersionEPSCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class CreateNoteCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class CreateNotePRTCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class CreateQueryCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class DelNoteCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class GetAllPGCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of PGType())
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As PGType()
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),PGType())
-            End Get
-        End Property
     End Class
 
     Public Class GetAllPGECPCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of PGType())
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As PGType()
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),PGType())
-            End Get
-        End Property
     End Class
 
     Public Class GetPartsDataLCOMPv7CompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetPartsDataLMultiPGwebCOMPV7CompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class PartLookupCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of String)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String)
-            End Get
-        End Property
     End Class
 
     Public Class PartsPostCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of String)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String)
-            End Get
-        End Property
     End Class
 
     Public Class SaveParamCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpACParamsCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpdateDataErrorsCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpdateNoteCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpdatePrefsCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpdatePrefsNewCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpdateSuppWebCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpdateVrmErrorsCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpLogCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UPmscCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UPPWCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UPQueryCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpSINFCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpTmCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpVrmCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UpVRMerrCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class UPvrmQCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of DalnoRenResponse)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As DalnoRenResponse
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),DalnoRenResponse)
-            End Get
-        End Property
     End Class
 
     Public Class VehicleProductLookupCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class VersionCheckCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of VerInfo)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As VerInfo
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),VerInfo)
-            End Get
-        End Property
     End Class
 End Namespace

@@ -8,38 +8,18 @@ Namespace Dalnoren.AcwebBackupV8
     Public Delegate Sub GetPartsDataLV8KeyVer51CompletedEventHandler(ByVal sender As Object, ByVal e As GetPartsDataLV8KeyVer51CompletedEventArgs)
 
     Public Class GetPartsDataLV8KeyVer4CompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 
     Public Class GetPartsDataLV8KeyVer51CompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
+        Inherits WebServiceCompletedEventArgs(Of System.Data.DataSet)
         
         Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+            MyBase.New(results, exception, cancelled, userState)
         End Sub
-        
-        Public ReadOnly Property Result() As System.Data.DataSet
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),System.Data.DataSet)
-            End Get
-        End Property
     End Class
 End Namespace
