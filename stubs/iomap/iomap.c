@@ -42,8 +42,29 @@ static int windowsish(const char *p) {
     return strchr(p, '\\') || strstr(p, "C:/") || strstr(p, "c:/");
 }
 
+/* Mono drops the drive letter of a program that it starts ("C:\\x\\y.cmd" becomes "/x/y.cmd").
+ * Such a rooted path that is not there is read below the working folder's C:/ instead. */
+static const char *undrive(const char *p, char *buf) {
+    if (!p || p[0] != '/' || real_exists(p)) return p;
+    char first[PATH_MAX];
+    const char *end = strchr(p + 1, '/');
+    size_t n = end ? (size_t)(end - p - 1) : strlen(p + 1);
+    if (n == 0 || n >= sizeof first) return p;
+    memcpy(first, p + 1, n); first[n] = 0;
+    DIR *d = real_open_dir("C:");
+    if (!d) return p;
+    struct dirent *e; int found = 0;
+    while ((e = readdir(d))) if (strcasecmp(e->d_name, first) == 0) { found = 1; break; }
+    closedir(d);
+    if (!found) return p;
+    snprintf(buf, PATH_MAX, "C:%s", p);
+    return buf;
+}
+
 /* Writes the mapped path into buf and returns it, or returns p when p is not Windows-ish. */
 static const char *map(const char *p, char *buf) {
+    static __thread char rooted[PATH_MAX];
+    if (p && !windowsish(p)) p = undrive(p, rooted);
     if (!p || !windowsish(p)) return p;
     size_t n = 0;
     for (const char *s = p; *s && n < PATH_MAX - 1; s++) {
@@ -134,5 +155,11 @@ TWO(symlink)
         char b[PATH_MAX];                                  \
         return real_##name(map(path, b), flags, mode);     \
     }
+int execve(const char *path, char *const argv[], char *const envp[]) {
+    REAL(execve);
+    char b[PATH_MAX];
+    return real_execve(map(path, b), argv, envp);
+}
+
 OPEN(open)
 OPEN(open64)
