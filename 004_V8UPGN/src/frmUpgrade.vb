@@ -4,7 +4,7 @@ Imports System.Runtime.InteropServices
 Public Class frmUpgrade
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Dim shObj = Activator.CreateInstance(Type.GetTypeFromProgID("Shell.Application"))
+    Dim shObj = CreateObject("Shell.Application")
 
     Private Sub frmUpgrade_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim Acatini As String = "C:\garrevex\"
@@ -79,7 +79,7 @@ Public Class frmUpgrade
             'Delete old exe
             Dim oldFiles As [String]() = IO.Directory.GetFiles(Acatini, "oldacat*.exe", IO.SearchOption.TopDirectoryOnly)
             For Each file As [String] In oldFiles
-                If file <> Acatini & "oldacat.exe" And file <> Acatini & "oldacatv8.exe" Then
+                If IO.Path.GetFileName(file) <> "oldacat.exe" And IO.Path.GetFileName(file) <> "oldacatv8.exe" Then
                     Try
                         IO.File.Delete(file)
                         ListBox1.Items.Add("Delete - " & file)
