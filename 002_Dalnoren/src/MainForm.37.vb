@@ -12,11 +12,6 @@ Namespace Dalnoren
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Combined with the reflected method name, this prefix identifies the failing handler in every
-    ''' E7000 report.
-    ''' </summary>
-    Private Const ModuleName$ = "MainForm.vb/"
 
 #Region "Handles"
 

@@ -12,7 +12,6 @@ Imports System.Reflection
 Namespace Dalnoren
 Partial Public Class frmExhaust
     Inherits C1RibbonForm
-    Private ModuleName$
     Private ZoomCnt%
 
     Private Sub FrmExhaust_Load(sender As Object, e As EventArgs) Handles MyBase.Load
