@@ -14,8 +14,6 @@ Public Class SYBEMEXCombo
     Private _LocalVisible As Boolean = MyBase.Visible
     Private _LocalEnabled As Boolean = MyBase.Enabled
 
-    Private Declare Function GetDC Lib "user32" (ByVal hwnd As Integer) As Integer
-    Private Declare Function ReleaseDC Lib "user32" (ByVal hwnd As Integer, ByVal hDC As Integer) As Integer
 
     ''' <summary>
     ''' "¨" marks that no baseline text is saved. DoneCheck is False until a baseline matching Text
@@ -194,13 +192,10 @@ Public Class SYBEMEXCombo
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub PaintControlBorder()
-        Dim hDC As IntPtr = IntPtr.Zero
-        hDC = GetDC(CType(Me.Handle, IntPtr))
-        Using g As System.Drawing.Graphics = Graphics.FromHdc(hDC)
+        Using g As System.Drawing.Graphics = Graphics.FromHwnd(Me.Handle)
             Using p As System.Drawing.Pen = New Pen(SystemColors.ControlDark, 1.0F)
                 g.DrawRectangle(p, bnds)
             End Using
-            ReleaseDC(CType(Me.Handle, IntPtr), hDC)
         End Using
     End Sub
 
