@@ -7,7 +7,7 @@ Namespace Dalnoren
 Public Module Enc
     Private Const ModuleName As String = "Enc.vb/"
 
-    Public Function Decr(ByVal EncStr As String, ByVal Confile As Boolean) As String
+    Public Function Decr(ByVal EncStr As String, Optional ByVal Confile As Boolean = False) As String
         Decr = String.Empty
         Try
             If EncStr.Trim = String.Empty Then Exit Try
@@ -137,7 +137,7 @@ L1100:
         End Try
     End Sub
 
-    Public Function Encr(ByVal EncStr As String, ByVal Confile As Boolean) As String
+    Public Function Encr(ByVal EncStr As String, Optional ByVal Confile As Boolean = False) As String
         Encr = String.Empty
         Try
             Dim StrLen As Integer = Len(EncStr), I As Integer, Char1 As Integer, Char2 As Integer, Char3 As Integer

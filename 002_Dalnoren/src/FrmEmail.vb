@@ -473,7 +473,7 @@ Public Class frmEmail
             If SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPL" Then
                 SendMailAttach("EPS Image <br><br> Email from : " & txtFrom.Text & "<br><br>Email text : " & txtAddText.Text & _
                                         "<br><br>" & EmailDets, txtSendTo.Text, "EPS Image", ImageUsing & "^images@catalogue.example")
-            ElseIf Left(SYBEMEXCode, 5) = "UPART" Then
+            ElseIf Strings.Left(SYBEMEXCode, 5) = "UPART" Then
                 'sending a Prileria image.
                 If field(ImageUsing, "/", 2) = "PDF" Then
                     EmailDets = EmailDets & "<br><br><b>Please save all files to your machine then double click the index.html file to view the technical bulletin<b>" & _

@@ -36,7 +36,7 @@ Partial Public Class FrmLogDetails
                     Label38.Visible = True
                     Label39.Visible = True
                 End If
-                If Left(SYBEMEXCode, 4) = "APLL" Then
+                If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                     cmbQuery.Items.Add("Price")
                     frmFback.Visible = False
                 End If

@@ -78,7 +78,7 @@ Partial Public Class FrmSecUpdate
                                 ' Records starting with "*" and supplier codes (field 1) already
                                 ' taken are skipped, so each supplier appears in the grid once.
                                 If InStr(APMatchAll, field(wrkg, "~", 1), CompareMethod.Text) = 0 _
-                                And Left(wrkg, 1) <> "*" Then
+                                And Strings.Left(wrkg, 1) <> "*" Then
                                     APMatchAll &= field(wrkg, "~", 1) & ","
                                     APMatch &= field(wrkg, "~", 1) & ","
                                     ' Field 16 goes into the quoted list once, for the single
@@ -154,8 +154,8 @@ Partial Public Class FrmSecUpdate
                 If Trim(APMatchQte) <> String.Empty Then
                     ' The list is built with a trailing comma; for example, 'A','B', becomes
                     ' 'A','B' before it is sent.
-                    If Right(Trim(APMatchQte), 1) = "," Then
-                        APMatchQte = Left(APMatchQte, Len(APMatchQte) - 1)
+                    If Strings.Right(Trim(APMatchQte), 1) = "," Then
+                        APMatchQte = Strings.Left(APMatchQte, Len(APMatchQte) - 1)
                     End If
                     WriteAClog("PSUPP=" & APMatchQte)
                     ACLink.APQuitCat("PSUPP=" & APMatchQte)

@@ -81,7 +81,7 @@ Public Class FrmSecUpdateRpt
                                 myArrayStr = TrimField(myCost, "^")
                                 ' Records starting with "*" are skipped, and a supplier already in
                                 ' myCostA gets no second row.
-                                If InStr(myCostA, field(myArrayStr, "~", 1)) = 0 And Not Left(myArrayStr, 1) = "*" Then
+                                If InStr(myCostA, field(myArrayStr, "~", 1)) = 0 And Not Strings.Left(myArrayStr, 1) = "*" Then
                                     myCostA = myCostA & field(myArrayStr, "~", 1) & ","
                                     myList = myList & field(myArrayStr, "~", 1) & ","
                                     If Trim(field(myArrayStr, "~", 16)) <> String.Empty Then
@@ -156,7 +156,7 @@ Public Class FrmSecUpdateRpt
                     Dim myVrm As String = String.Empty
                     Dim myPrtC As String = String.Empty
                     ' Drops the trailing comma left by the collecting loop.
-                    If Right(Trim(myStockA), 1) = "," Then myStockA = Left(myStockA, Len(myStockA) - 1)
+                    If Strings.Right(Trim(myStockA), 1) = "," Then myStockA = Strings.Left(myStockA, Len(myStockA) - 1)
 
                     WriteAClog("PSUPP=" & myStockA)
                     ACLink.APQuitCat("PSUPP=" & myStockA)
@@ -1120,10 +1120,10 @@ Public Class FrmSecUpdateRpt
                 ' which is written to the V8 file.
                 If cmdV7List.Text = "V7 List/3" Then
                     myFileName = Application.StartupPath & "\LatestDataSectionsV8.txt"
-                    If Left(SYBEMEXCode, 5) = "DORRADEX" Then myFileName = "H:\aconline\LastestDataSections.txt"
+                    If Strings.Left(SYBEMEXCode, 5) = "DORRADEX" Then myFileName = "H:\aconline\LastestDataSections.txt"
                 Else
                     myFileName = Application.StartupPath & "\LatestDataSectionsV7.txt"
-                    If Left(SYBEMEXCode, 5) = "DORRADEX" Then myFileName = "H:\aconline\V7LatestDataSections.txt"
+                    If Strings.Left(SYBEMEXCode, 5) = "DORRADEX" Then myFileName = "H:\aconline\V7LatestDataSections.txt"
                 End If
                 'Export data as text 
                 Dim objWriter As New System.IO.StreamWriter(myFileName)

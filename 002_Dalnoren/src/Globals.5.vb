@@ -393,7 +393,7 @@ Partial Module Globals
             If Not TryBU And Trim$(BackupURL) <> "" Then
 
                 Dim frm As frmWhatsNew
-                frm = FindForm("frmWhatsNew")
+                frm = FindFormByName("frmWhatsNew")
                 If Not frm Is Nothing Then
                     frm.lblCustAc2.Text = "Primary Server - Connection Failed"
                     ' DoingEvents stays True while DoEvents runs, so handlers fired during it can
@@ -444,7 +444,7 @@ Partial Module Globals
         Try
 
             Dim frm As MainForm
-            frm = FindForm("MainForm")
+            frm = FindFormByName("MainForm")
             If Not frm Is Nothing Then
                 ' Callers must clear cmbYear before calling, or nothing is reloaded.
                 If frm.cmbYear.Items.Count > 0 Then Exit Sub   'this is to stop the changed event running its code loads of times in succession
@@ -558,7 +558,7 @@ Partial Module Globals
             Dim frm As MainForm
             Dim i As Integer
             Dim stf As Boolean
-            frm = FindForm("MainForm")
+            frm = FindFormByName("MainForm")
 
             If Not frm Is Nothing Then
 

@@ -267,5 +267,41 @@ Partial Public Module Globals
     Public Zoom As Integer
     Public Zoom2 As Integer
 
+    Public IsTreeView As Boolean
+    Public NonePreff1Suppliers As New List(Of String)
+    Public NonePreff1SuppliersDone As New List(Of String)
+    Public ProductTreeIndex As Integer
+    Public SYBEMEXKey As String
+    Public VRMEngCode As String
+
+    ''' <summary>
+    ''' Columns of the sales-system (AP) grid, by position.
+    ''' </summary>
+    Public Enum APartsCols
+        Part
+        Description
+        Qty
+        Free
+        SellPrice
+        TradePrice
+        CostPrice
+        Minimum
+        Maximum
+        OrderQty
+        FreeField
+        ProductInfo
+        Complete
+    End Enum
+
+    Public Enum ExhaustCols
+        PartNum = 0
+        Supplier = 1
+        ECPPart = 9
+    End Enum
+
+    Public Enum WhCol
+        PrtNum = 0
+    End Enum
+
 End Module
 End Namespace

@@ -32,6 +32,13 @@ Partial Public Module Globals
     End Sub
 
     ''' <summary>
+    ''' Text with each word capitalised: "FORD FOCUS" gives "Ford Focus".
+    ''' </summary>
+    Public Function Capitalise(ByVal Words As String) As String
+        Return Capitalise(Words.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries))
+    End Function
+
+    ''' <summary>
     ''' True while a form of this Name is open.
     ''' </summary>
     Public Function FormActive(ByVal FormName As String) As Boolean

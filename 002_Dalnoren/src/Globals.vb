@@ -38,7 +38,7 @@ Partial Public Module Globals
         End Try
     End Function
 
-    Public Function GetRow(ByRef Grid As SYBEMEXFlexGrid) As Integer
+    <System.Runtime.CompilerServices.Extension()> Public Function GetRow(ByRef Grid As SYBEMEXFlexGrid) As Integer
         Try
             ' Returns -1 when there are only fixed rows and -2 on error. Otherwise it gives the
             ' current row's DataIndex rather than its display position.

@@ -6,13 +6,13 @@ Namespace Dalnoren
 ''' </summary>
 Public Class HostedControl
     Private ReadOnly _grid As C1.Win.C1FlexGrid.C1FlexGridBase
-    Private ReadOnly _control As Control
+    Public ReadOnly _ctl As Control
     Private ReadOnly _row As C1.Win.C1FlexGrid.Row
     Private ReadOnly _col As C1.Win.C1FlexGrid.Column
 
     Public Sub New(ByVal grid As C1.Win.C1FlexGrid.C1FlexGridBase, ByVal hosted As Control, ByVal row As Integer, ByVal col As Integer)
         _grid = grid
-        _control = hosted
+        _ctl = hosted
         _row = grid.Rows(row)
         _col = grid.Cols(col)
         If hosted.Parent IsNot grid Then grid.Controls.Add(hosted)
@@ -23,16 +23,16 @@ Public Class HostedControl
         Dim c As Integer = _col.Index
         ' A row or column that was removed, or is hidden, hides the control.
         If r < 0 OrElse c < 0 OrElse Not _row.Visible OrElse Not _col.Visible Then
-            _control.Visible = False
+            _ctl.Visible = False
             Return
         End If
         Dim rc As Rectangle = _grid.GetCellRect(r, c, False)
         ' A cell scrolled out of view hides the control.
         If rc.Width <= 0 OrElse rc.Height <= 0 OrElse Not _grid.ClientRectangle.IntersectsWith(rc) Then
-            _control.Visible = False
+            _ctl.Visible = False
         Else
-            _control.Bounds = rc
-            _control.Visible = True
+            _ctl.Bounds = rc
+            _ctl.Visible = True
         End If
     End Sub
 End Class

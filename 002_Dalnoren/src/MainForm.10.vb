@@ -431,7 +431,7 @@ Partial Public Class MainForm
                 Next
                 ' The cart grid is shown only with ApartLink and only for codes other than APLL;
                 ' the APLL block below also hides it.
-                If Left(SYBEMEXCode, 4) <> "APLL" Then
+                If Strings.Left(SYBEMEXCode, 4) <> "APLL" Then
                     If ApartLink Then
                         tdbCart.Visible = True
                         tdbCart.Left = 505
@@ -526,7 +526,7 @@ Partial Public Class MainForm
                 ' Placed here because all cmdPOS tops are final by now.
                 cmdShowAll.Top = cmdPOS1.Top
 
-                If Left(SYBEMEXCode, 4) = "APLL" Then
+                If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                     cmdFback.Visible = True
                     cmdFback.Visible = True
                     cmdFback.Height = cmdGen.Height
@@ -582,7 +582,7 @@ Partial Public Class MainForm
                     GrdPrtInfo.Width = TwipIt(11200)
                     GrdPrtInfo.Height = TwipIt(1500)
                 End If
-                If Left(SYBEMEXCode, 5) = "UPART" Then
+                If Strings.Left(SYBEMEXCode, 5) = "UPART" Then
                     lstMulti.Height = 130
                     imgUPART.Left = lstMulti.Left + 2
                     imgUPART.Top = 150

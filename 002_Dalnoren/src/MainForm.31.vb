@@ -109,7 +109,7 @@ Partial Public Class MainForm
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then Cbo.ForeColor = Color.White
             ' In UPART own-data mode the list keeps its width. Only the colour change above
             ' applies.
-            If Left(SYBEMEXCode, 5) = "UPART" And RunPrileriaOwnData Then Exit Sub
+            If Strings.Left(SYBEMEXCode, 5) = "UPART" And RunPrileriaOwnData Then Exit Sub
             ' An empty list is never resized.
             If Cbo.Items.Count = 0 Then Exit Sub
             Label2.Text = String.Empty
@@ -188,7 +188,7 @@ Partial Public Class MainForm
 
         Try
             Dim Ix As Integer = Int(Val(Mid(sender.Name, 10)))
-            If Left(SYBEMEXCode, 5) = "UPART" And RunPrileriaOwnData Then Exit Sub
+            If Strings.Left(SYBEMEXCode, 5) = "UPART" And RunPrileriaOwnData Then Exit Sub
             ' A list left open is shrunk before focus moves on.
             If cmbFilter(Ix).DroppedDown Then cmbFilter_DropDownClosed(cmbFilter(Ix), New EventArgs)
             cmbFilter(Ix).BackColor = Tab_Off

@@ -281,7 +281,7 @@ Partial Public Class MainForm
 			lblTotRec.Text = "Total parts found = " & ResGrd.UpperBound(1)
 			' Sorting is skipped when SYBEMEXCode begins with APLL, which leaves rows in source
 			' order.
-			If Left(SYBEMEXCode, 4) <> "APLL" Then
+			If Strings.Left(SYBEMEXCode, 4) <> "APLL" Then
 				If RunLarge Then
 					ResGrd.QuickSort(ResGrd.LowerBound(1), ResGrd.UpperBound(1), _
 												GidResPart + 6, SortOrder.XORDER_ASCEND, _

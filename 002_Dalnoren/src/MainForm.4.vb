@@ -243,7 +243,7 @@ L0:
                                         ' oncontextmenu returns false, which blocks the browser's
                                         ' right-click menu.
                                         If ImageProp = 0 Then
-                                            fsImgCache.WriteLine("<body oncontextmenu=" & Chr$(34) & "return false" & Chr$(34) & ">")
+                                            fsImgCache.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & ">")
                                         End If
 
 
@@ -252,13 +252,13 @@ L0:
                                         ' fixed small-image host.
                                         If Strings.Left(SYBEMEXCode, 5) = "UPART" And RunPrileriaOwnData = True Then
                                             If InStr(xImgComp, "/") <> 0 Then
-                                                fsImgCache.WriteLine("    <img src=" & Chr$(34) & PicUrl & xImgComp & Chr$(34) & " hspace = " & Chr$(34) & "0" & Chr$(34) & Chr$(34) & "></font></tr></td>")
+                                                fsImgCache.WriteLine("    <img src=" & Chr(34) & PicUrl & xImgComp & Chr(34) & " hspace = " & Chr(34) & "0" & Chr(34) & Chr(34) & "></font></tr></td>")
                                             Else
-                                                fsImgCache.WriteLine("    <img src=" & Chr$(34) & "http://parts-images.example/catalogue/partimages/small/" & xImgComp & Chr$(34) & " hspace = " & Chr$(34) & "0" & Chr$(34) & Chr$(34) & "></font></tr></td>")
+                                                fsImgCache.WriteLine("    <img src=" & Chr(34) & "http://parts-images.example/catalogue/partimages/small/" & xImgComp & Chr(34) & " hspace = " & Chr(34) & "0" & Chr(34) & Chr(34) & "></font></tr></td>")
 
                                             End If
                                         Else
-                                            fsImgCache.WriteLine("    <img src=" & Chr$(34) & PicUrl & xImgComp & Chr$(34) & " hspace = " & Chr$(34) & "0" & Chr$(34) & Chr$(34) & "></font></tr></td>")
+                                            fsImgCache.WriteLine("    <img src=" & Chr(34) & PicUrl & xImgComp & Chr(34) & " hspace = " & Chr(34) & "0" & Chr(34) & Chr(34) & "></font></tr></td>")
                                         End If
 
 
@@ -279,9 +279,9 @@ L0:
                                     If UCase$(xSec) <> "EURO CAR PARTS" Or UCase$(Strings.Left(xSec, 4)) <> "VALLERO " Then
                                         fsImgCache = OpenWriter(Path & "ecpvlg.html", False)
                                         If ImageProp = 0 Then
-                                            fsImgCache.WriteLine("<body oncontextmenu=" & Chr$(34) & "return false" & Chr$(34) & ">")
+                                            fsImgCache.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & ">")
                                         End If
-                                        fsImgCache.WriteLine("    <img src=" & Chr$(34) & PicUrl & "large/" & xImgComp & Chr$(34) & " hspace = " & Chr$(34) & "0" & Chr$(34) & Chr$(34) & "></font></tr></td>")
+                                        fsImgCache.WriteLine("    <img src=" & Chr(34) & PicUrl & "large/" & xImgComp & Chr(34) & " hspace = " & Chr(34) & "0" & Chr(34) & Chr(34) & "></font></tr></td>")
 
                                         If ImageProp = 0 Then
                                             fsImgCache.WriteLine("</body>")
@@ -868,7 +868,7 @@ L4:
                 OpenForm.Owner = Me
                 OpenForm.Show()
             Else
-                OpenForm = Globals.FindForm("frmNotes")
+                OpenForm = Globals.FindFormByName("frmNotes")
                 If OpenForm Is Nothing = False Then OpenForm.Close()
             End If
             WriteAClog("TDBPARTS - " & " technotes")

@@ -200,7 +200,7 @@ Namespace Dalnoren
                     frNotes.Owner = Me
                     frNotes.Show()
                 Else
-                    frNotes = Globals.FindForm("frmNotes")
+                    frNotes = Globals.FindFormByName("frmNotes")
                     If frNotes IsNot Nothing Then frNotes.Close()
                 End If
                 If Not frNotes Is Nothing Then
@@ -483,7 +483,7 @@ UpdateCodes:
                             cmdDisplay.Enabled = True
                             Exit Sub
                         End If
-                        frBuyGuide = Globals.FindForm("frmBuyersGuide")
+                        frBuyGuide = Globals.FindFormByName("frmBuyersGuide")
                         ' An open Cross Reference buyers guide also blocks the include while an
                         ' estimate for a named vehicle is in progress.
                         If Not frBuyGuide Is Nothing AndAlso frBuyGuide.Visible = True AndAlso frBuyGuide.Text = "Cross Reference" Then
@@ -516,7 +516,7 @@ UpdateCodes:
 
             EstRow = 4
             If SYBEMEXCode <> "EPS" Then
-                frBuyGuide = Globals.FindForm("frmBuyersGuide")
+                frBuyGuide = Globals.FindFormByName("frmBuyersGuide")
 
                 If frBuyGuide Is Nothing OrElse frBuyGuide.Visible = False Then
                     If UseRes Then
@@ -533,7 +533,7 @@ UpdateCodes:
                             Exit Sub
                         End If
                     Else
-                        frBuyGuide = Globals.FindForm("frmBuyersGuide")
+                        frBuyGuide = Globals.FindFormByName("frmBuyersGuide")
                         If frBuyGuide Is Nothing OrElse frBuyGuide.Visible = False Then
                             If FiltArray Then
                                 If TmpGrd.UpperBound(1) < 1 Then
@@ -744,7 +744,7 @@ UpdateCodes:
                 EstParts(ffi, 11) = ApartGrd(GetRow(tdbAPartInfo), GetAPartGridCol(8))
                 EstParts(ffi, 12) = ApartGrd(GetRow(tdbAPartInfo), GetAPartGridCol(12))
 
-                frBuyGuide = Globals.FindForm("frmBuyersGuide")
+                frBuyGuide = Globals.FindFormByName("frmBuyersGuide")
                 If Not frBuyGuide Is Nothing AndAlso frBuyGuide.Visible = True Then
                     ' Setting "xref" makes the vehicle-change check above skip cross-reference
                     ' estimates.

@@ -202,20 +202,20 @@ Partial Public Class MainForm
             ' Each consumables rule opens frmCons and returns at once, so the subgroup list and
             ' lstMulti are left exactly as they were.
             If Strings.Left(SYBEMEXCode, 4) = "APLL" And lstPrgGrp.Text = "Consumables" Then
-                Dim rFrm As New autoCat.frmCons
+                Dim rFrm As New frmCons
                 rFrm.Show()
                 Exit Sub
             End If
 
             If UseArnC And lstPrgGrp.Text = "Consumables" Then
-                Dim rFrm As New autoCat.frmCons
+                Dim rFrm As New frmCons
                 rFrm.Show()
                 Exit Sub
             End If
 
             'Group Table
             If SYBEMEXCode = "GTBL" And lstPrgGrp.Text = "Accesories & Consumables" Then
-                Dim rFrm As New autoCat.frmCons
+                Dim rFrm As New frmCons
                 rFrm.Show()
                 Exit Sub
             End If
@@ -225,7 +225,7 @@ Partial Public Class MainForm
             If File.Exists(Path & "localcons.txt") Then
                 If lstPrgGrp.SelectedIndex <> -1 AndAlso
                        lstPrgGrp.Items.Item(lstPrgGrp.SelectedIndex) = "Consumables" Then
-                    Dim rFrm As New autoCat.frmCons
+                    Dim rFrm As New frmCons
                     rFrm.Show()
                     Exit Sub
                 End If

@@ -434,7 +434,7 @@ Partial Public Class MainForm
             End If
 
             ' An open frmShowDistinct is reused; only a new instance gets _MainForm assigned here.
-            Dim xShowDistinct As frmShowDistinct = CType(Globals.FindForm("frmShowDistinct"), frmShowDistinct)
+            Dim xShowDistinct As frmShowDistinct = CType(Globals.FindFormByName("frmShowDistinct"), frmShowDistinct)
             If xShowDistinct Is Nothing Then
                 xShowDistinct = New frmShowDistinct
                 xShowDistinct._MainForm = Me

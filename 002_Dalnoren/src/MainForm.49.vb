@@ -244,7 +244,7 @@ Partial Public Class MainForm
 	End Sub
 	Private Sub mnuParam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuParam.Click
 		Try
-			Dim FSet As New frmSetup
+			Dim FSet As New frmParamMaintenance
 
 			' display password control and wait for result
 			DisplayPasswordFrame()

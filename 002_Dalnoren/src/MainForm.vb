@@ -11,6 +11,11 @@ Partial Public Class MainForm
 	''' the strip.
 	''' </summary>
 	Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+	' Used by the VALLERO and DORRADEX account views but not laid out on this form.
+	Friend WithEvents lblVALLEROCust As New System.Windows.Forms.Label
+	Friend WithEvents lblVALLEROCar As New System.Windows.Forms.Label
+	Friend WithEvents imgDORRADEX As New System.Windows.Forms.PictureBox
+	Friend WithEvents mnuVALLEROResponse As New System.Windows.Forms.ToolStripMenuItem
 	Friend WithEvents ToolStripSeparator0 As System.Windows.Forms.ToolStripSeparator
 	Friend WithEvents cmdQuit As System.Windows.Forms.ToolStripButton
 	Friend WithEvents tsscmdQuit As System.Windows.Forms.ToolStripSeparator

@@ -89,7 +89,7 @@ Partial Public Class frmBuyersGuide
                     End If
                 ElseIf SYBEMEXCode = "APLL" Or SYBEMEXCode = "APLL01" Then
                     XmlUrl = MainUrl & "GetBuyNew?Prt=" + txtBuyPrt.Text & "&Up=7"
-                ElseIf RunPrileriaOwnData And Left(SYBEMEXCode, 5) = "UPART" Then 'run own data not autocat web 
+                ElseIf RunPrileriaOwnData And Strings.Left(SYBEMEXCode, 5) = "UPART" Then 'run own data not autocat web 
                     ' The Pos column is hidden only for the own-data source.
                     tdbBuyG.Cols(11).Visible = False
                     XmlUrl = UPMSURL & "GetBuyNew?Prt=" + txtBuyPrt.Text & "&Up=0"
@@ -144,7 +144,7 @@ Partial Public Class frmBuyersGuide
                         For i = 0 To xnodes.Count - 1
                             ' The skipped row does not add to xCount, so the count still matches
                             ' the rows appended.
-                            If Left(SYBEMEXCode, 5) = "UPART" Then
+                            If Strings.Left(SYBEMEXCode, 5) = "UPART" Then
                                 If UCase(Field(xnodes.Item(i).InnerText, "^", 5)) = "GT EXHAUSTS" Then
                                     Continue For
                                 End If
@@ -314,7 +314,7 @@ Partial Public Class frmBuyersGuide
         'press enter on double click if left as part not found for new product
         Try
             ' For UPART with own data, a double click does nothing.
-            If Left(SYBEMEXCode, 5) = "UPART" And RunPrileriaOwnData Then Exit Sub
+            If Strings.Left(SYBEMEXCode, 5) = "UPART" And RunPrileriaOwnData Then Exit Sub
             tdbBuyG_PostEvent(2)
         Catch ex As Exception
             E7000(ModuleName & System.Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)

@@ -23,7 +23,7 @@ Partial Public Class frmBuyersXref
             End If
             Dim aErr As DialogResult
             ' EPS, FPST and UPART always show the printer dialog, even when ApartLink is set.
-            If SYBEMEXCode = "EPS" Or Left(SYBEMEXCode, 4) = "FPST" Or Left(SYBEMEXCode, 5) = "UPART" Then
+            If SYBEMEXCode = "EPS" Or Strings.Left(SYBEMEXCode, 4) = "FPST" Or Strings.Left(SYBEMEXCode, 5) = "UPART" Then
                 aErr = Prnter.ShowPrinter
             ElseIf ApartLink Then
                 ' This branch leaves aErr at its default, which is not Cancel, so printing goes
@@ -41,7 +41,7 @@ Partial Public Class frmBuyersXref
             Prnter.FontSize = 12
             If SYBEMEXCode = "EPS" Then
                 PriceType = "EPS "
-            ElseIf Left(SYBEMEXCode, 5) = "UPART" Then
+            ElseIf Strings.Left(SYBEMEXCode, 5) = "UPART" Then
                 PriceType = "UNICAT "
             Else
                 If rbBuyers.Checked = True Then
@@ -58,21 +58,21 @@ Partial Public Class frmBuyersXref
             If rbBuyers.Checked = True Then
                 ' Left(text & Space(n), n) pads or truncates each field to exactly n characters;
                 ' "Ford" becomes "Ford" followed by 11 spaces.
-                Prnter.Print(Left("Make" & Space(15), 15) & Left("Model" & Space(40), 40) _
-                & Left("Reg Years" & Space(20), 20) & Left("Fitment" & Space(30), 30) & Left("Supplier" & Space(20), 20))
+                Prnter.Print(Strings.Left("Make" & Space(15), 15) & Strings.Left("Model" & Space(40), 40) _
+                & Strings.Left("Reg Years" & Space(20), 20) & Strings.Left("Fitment" & Space(30), 30) & Strings.Left("Supplier" & Space(20), 20))
             Else
-                Prnter.Print(Left("Supplier Name" & Space(20), 20) & Left("Cross Reference" & Space(20), 20) _
-                            & Left("Cross Ref Supp Name" & Space(30), 30) & Left("Product" & Space(30), 30))
+                Prnter.Print(Strings.Left("Supplier Name" & Space(20), 20) & Strings.Left("Cross Reference" & Space(20), 20) _
+                            & Strings.Left("Cross Ref Supp Name" & Space(30), 30) & Strings.Left("Product" & Space(30), 30))
             End If
             Prnter.FontBold = False
             ' The loop starts at 1 to skip the header row.
             For i As Integer = 1 To flxGrid.Rows.Count - 1
                 If rbBuyers.Checked = True Then
-                    Prnter.Print(Left(flxGrid.Rows(i)(1) & Space(15), 15) & Left(flxGrid.Rows(i)(2) & Space(40), 40) _
-                    & Left(flxGrid.Rows(i)(3) & Space(15), 15) & Left(flxGrid.Rows(i)(4) & Space(30), 30) & Left(flxGrid.Rows(i)(5) & Space(20), 20))
+                    Prnter.Print(Strings.Left(flxGrid.Rows(i)(1) & Space(15), 15) & Strings.Left(flxGrid.Rows(i)(2) & Space(40), 40) _
+                    & Strings.Left(flxGrid.Rows(i)(3) & Space(15), 15) & Strings.Left(flxGrid.Rows(i)(4) & Space(30), 30) & Strings.Left(flxGrid.Rows(i)(5) & Space(20), 20))
                 Else
-                    Prnter.Print(Left(flxGrid.Rows(i)(1) & Space(20), 20) & Left(flxGrid.Rows(i)(2) & Space(20), 20) _
-                            & Left(flxGrid.Rows(i)(3) & Space(30), 30) & Left(flxGrid.Rows(i)(4) & Space(30), 30))
+                    Prnter.Print(Strings.Left(flxGrid.Rows(i)(1) & Space(20), 20) & Strings.Left(flxGrid.Rows(i)(2) & Space(20), 20) _
+                            & Strings.Left(flxGrid.Rows(i)(3) & Space(30), 30) & Strings.Left(flxGrid.Rows(i)(4) & Space(30), 30))
                 End If
             Next i
 
@@ -94,7 +94,7 @@ Partial Public Class frmBuyersXref
                 ArnCInclude()
             ElseIf UseQuickCo Then
                 QuickCoInclude()
-            ElseIf Left(SYBEMEXCode, 4) = "FPST" Then
+            ElseIf Strings.Left(SYBEMEXCode, 4) = "FPST" Then
                 FPSIncude()
             Else
                 APInclude()
@@ -275,7 +275,7 @@ Partial Public Class frmBuyersXref
                 Dim str4, ClmNbr As String
                 Dim SaleStatus As DialogResult
                 Dim prodDesc As String
-                prodDesc = Trim(Left(flxAutoPartDets.Rows(idx)("Description"), 20))
+                prodDesc = Trim(Strings.Left(flxAutoPartDets.Rows(idx)("Description"), 20))
                 If CurVRM <> "" Then
                     ' XrefPrompt 0 asks first; any other value records the history without asking.
                     If XrefPrompt = 0 Then

@@ -25,7 +25,7 @@ Partial Public Class frmBuyersXref
                 WriteAClog("GetVELDATIXPrices - 1")
                 ' Part is sent as "xref (prefix)". rc is the call's result code and ADPResp holds
                 ' the reply text that is read when rc is 0.
-                rc = ADPNew("<ENQUIRY><SYSID>" & FPSunameV8 & "</SYSID>" & _
+                rc = ADP("<ENQUIRY><SYSID>" & FPSunameV8 & "</SYSID>" & _
                                     "<PWD>" & FPSpwdV8 & "</PWD>" & _
                                     "<PCID>" & Pcn & "</PCID>" & _
                                     "<PART>" & xref & " (" & prefix & ")</PART>" & _

@@ -4,7 +4,6 @@ Option Explicit On
 
 Imports Microsoft.Win32.Registry
 Imports System.Xml
-Imports System.String
 Imports System.Math
 Imports System.IO
 Imports C1.Win.C1Ribbon

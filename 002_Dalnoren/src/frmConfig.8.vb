@@ -52,7 +52,7 @@ Partial Public Class frmConfig
 
             ' A non-blank OtherSg forces the alternative-supplier layout even when SOther is
             ' False.
-            If SOther = True Or Trim(OtherSg) <> Empty Then
+            If SOther = True Or Trim(OtherSg) <> String.Empty Then
                 frmGroup.Visible = False
 
                 Me.Text = "Alternative Suppliers"
@@ -191,7 +191,7 @@ Partial Public Class frmConfig
                 GetRemoteXML(XmlUrl, ObjXml, tmpXml, 0)
                 ' A parse error is recorded in VRMErr, and any "AC" elements that were read are
                 ' still used and cached.
-                If tmpXml <> Empty Then VRMErr = "Parse error = " & tmpXml
+                If tmpXml <> String.Empty Then VRMErr = "Parse error = " & tmpXml
                 Majorversion = -1
 
                 List = ObjXml.GetElementsByTagName("AC")
@@ -388,7 +388,7 @@ Partial Public Class frmConfig
         Try
             For I = 0 To PrsGAr.UpperBound(1)
                 ' Blank sub-group names are skipped, and InList keeps each name once.
-                If Not Trim(PrsGAr(I, 2)) = Empty Then
+                If Not Trim(PrsGAr(I, 2)) = String.Empty Then
                     If Not InList(lstNewPgrp, PrsGAr(I, 2)) Then
                         lstNewPgrp.Items.Add(PrsGAr(I, 2))
                     End If
@@ -489,11 +489,11 @@ Partial Public Class frmConfig
                 ObjXml = New XmlDocument()
 
                 GetRemoteXML(XmlUrl, ObjXml, tmpXml, 0)
-                If tmpXml <> Empty Then VRMErr = "Parse error = " & tmpXml
+                If tmpXml <> String.Empty Then VRMErr = "Parse error = " & tmpXml
 
                 'Check we have some form of XML being returned (May Not Have Sections)
                 If Not ObjXml.ChildNodes(1).ChildNodes.Count = 0 Then
-                    If tmpXml <> Empty Then MsgBox(tmpXml, MsgBoxStyle.Exclamation)
+                    If tmpXml <> String.Empty Then MsgBox(tmpXml, MsgBoxStyle.Exclamation)
                     List = ObjXml.ChildNodes(1).ChildNodes
 
                     II = -1

@@ -158,7 +158,7 @@ Partial Public Class frmCons
             ' The message is "0@part number~1~Consumables". The part number is field 2 of the
             ' selected product and the count is always 1. For "Brake cleaner<spaces>^BC500^..." it
             ' sends "0@BC500~1~Consumables".
-            If Left$(SYBEMEXCode, 4) = "APLL" Then
+            If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                 '- An option still needs adding on the card form
                 ACLink.APPassPart("0@" & Trim$(field(lstProd.Text, "^", 2)) & "~" & "1" & "~Consumables")
             End If
@@ -408,7 +408,7 @@ Partial Public Class frmCons
             TextFile.WriteLine("<center>")
             ' The picture path is HTML-encoded, so a quote or "&" in FileNm cannot end the src
             ' attribute early.
-            TextFile.WriteLine("    <img src=" & Chr$(34) & System.Net.WebUtility.HtmlEncode(PicUrl & "gtbl/cons/" & FileNm & ".jpg") & Chr$(34) & ">")
+            TextFile.WriteLine("    <img src=" & Chr(34) & System.Net.WebUtility.HtmlEncode(PicUrl & "gtbl/cons/" & FileNm & ".jpg") & Chr(34) & ">")
             TextFile.WriteLine("</center>")
             CloseWriter(TextFile, True)
 
@@ -476,8 +476,8 @@ Partial Public Class frmCons
             ' GetCons("Products") builds them.
             lblECPnumber.Text = field(lstProd.Text, "^", 2)
             lblSupp.Text = field(lstProd.Text, "^", 3)
-            If Left(SYBEMEXCode, 4) = "APLL" Then txtInfo.Text = field(lstProd.Text, "^", 4)
-            If Left(SYBEMEXCode, 4) = "APLL" Then
+            If Strings.Left(SYBEMEXCode, 4) = "APLL" Then txtInfo.Text = field(lstProd.Text, "^", 4)
+            If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                 lblECPnumber1.Text = "Part Number = " & field(lstProd.Text, "^", 2)
             End If
             ' GetPriceECP fills rows only for EPS and ECPL. A blank part number skips the request.
@@ -578,7 +578,7 @@ Partial Public Class frmCons
             lblSupp.Text = String.Empty
 
             ' The Part Number caption is reset only for APLL and robincons.
-            If Left$(SYBEMEXCode, 4) = "APLL" Or File.Exists(Path & "robincons.txt") Then
+            If Strings.Left(SYBEMEXCode, 4) = "APLL" Or File.Exists(Path & "robincons.txt") Then
                 lblECPnumber1.Text = "Part Number = "
             End If
 
@@ -738,9 +738,9 @@ Partial Public Class frmCons
                                     lblECPnumber1.Top = lblECPnumber.Top + 3
 
                                     TextFile = OpenWriter(Path & "constmp" & PCname & ".html", False)
-                                    TextFile.WriteLine("<body oncontextmenu=" & Chr$(34) & "return false" & Chr$(34) & "  " & ">")
+                                    TextFile.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & "  " & ">")
                                     TextFile.WriteLine("<center>")
-                                    TextFile.WriteLine("    <img src=" & Chr$(34) & System.Net.WebUtility.HtmlEncode(GTCons(SGLInt, 13)) & Chr$(34) & Chr$(34) & Chr$(34) & "Width = 100% Height = 100%" & ">" & "</font></tr></td>")
+                                    TextFile.WriteLine("    <img src=" & Chr(34) & System.Net.WebUtility.HtmlEncode(GTCons(SGLInt, 13)) & Chr(34) & Chr(34) & Chr(34) & "Width = 100% Height = 100%" & ">" & "</font></tr></td>")
                                     TextFile.WriteLine("</center>")
                                     TextFile.WriteLine("</body>")
                                     CloseWriter(TextFile, True)
@@ -846,7 +846,7 @@ Partial Public Class frmCons
 
 
             If SYBEMEXCode = "GTBL" Then
-                If Left$(SYBEMEXCode, 4) = "GTBL" Then
+                If Strings.Left(SYBEMEXCode, 4) = "GTBL" Then
                     ' A fresh cache is read from gtc.dl and gtcl.dl only while GTCons is empty.
                     ' Load empties it, so the first call after the form opens reads the files.
                     If MChk = True And GTCons.UpperBound(1) < 0 Then
@@ -990,7 +990,7 @@ Partial Public Class frmCons
                         For SGLInt = 0 To GTConsLIST.UpperBound(1)
                             ' A GTConsLIST row belongs when the first three characters of its code
                             ' equal that value. "A12" picks up both "A12-7" and "A12X".
-                            zxf = Left(GTConsLIST(SGLInt, 0), 3)
+                            zxf = Strings.Left(GTConsLIST(SGLInt, 0), 3)
                             If zxf = Lstprd Then
                                 If InList(lstCons, GTConsLIST(SGLInt, 2) & Space(100) & "^" & GTConsLIST(SGLInt, 0), False) = False Then lstCons.Items.Add(GTConsLIST(SGLInt, 2) & Space(100) & "^" & GTConsLIST(SGLInt, 0))
                             End If
@@ -1069,7 +1069,7 @@ Partial Public Class frmCons
                     SYBEMEXCode & "&V=95"
             End If
             If Wh = "Prodline" Then
-                If Left$(SYBEMEXCode, 4) = "APLL" Then
+                If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                     XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & _
                              "&Password=" & Enc.Encr(Password, False) & "&MAMc=" & _
                             (lstSubGroup.Text) & "&V=137"
@@ -1081,7 +1081,7 @@ Partial Public Class frmCons
                 End If
                 ' Codes other than APLL, EPS, ECPL and GTBL send their own code and the sub group,
                 ' joined by "^".
-                If Left$(SYBEMEXCode, 4) <> "APLL" And SYBEMEXCode <> "EPS" And SYBEMEXCode <> "ECPL" And SYBEMEXCode <> "GTBL" Then
+                If Strings.Left(SYBEMEXCode, 4) <> "APLL" And SYBEMEXCode <> "EPS" And SYBEMEXCode <> "ECPL" And SYBEMEXCode <> "GTBL" Then
                     XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & _
                     "&Password=" & Enc.Encr(Password, False) & "&MAMc=" & _
                     SYBEMEXCode & "^" & lstSubGroup.Text & "&V=185"
@@ -1096,12 +1096,12 @@ Partial Public Class frmCons
                    "&Password=" & Enc.Encr(Password, False) & "&MAMc=" & _
                   (lstSubGroup.Text) & "^" & Replace(Replace(lstProdLine.Text, " ", "%20"), "&", "%26") & "&V=97"
                 End If
-                If Left$(SYBEMEXCode, 4) = "APLL" Then
+                If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                     XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & _
                    "&Password=" & Enc.Encr(Password, False) & "&MAMc=" & _
                   (lstSubGroup.Text) & "^" & Replace(Replace(lstProdLine.Text, " ", "%20"), "&", "%26") & "&V=138"
                 End If
-                If Left$(SYBEMEXCode, 4) <> "APLL" And SYBEMEXCode <> "EPS" And SYBEMEXCode <> "ECPL" Then
+                If Strings.Left(SYBEMEXCode, 4) <> "APLL" And SYBEMEXCode <> "EPS" And SYBEMEXCode <> "ECPL" Then
                     XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & _
                    "&Password=" & Enc.Encr(Password, False) & "&MAMc=" & _
                   SYBEMEXCode & "^" & lstSubGroup.Text & "^" & Replace(Replace(lstProdLine.Text, " ", "%20"), "&", "%26") & "&V=186"
@@ -1178,7 +1178,7 @@ Partial Public Class frmCons
 
             If EcpQuery.Trim <> String.Empty Then
 
-                EcpQuery = Left$(EcpQuery, Len(EcpQuery) - 1)
+                EcpQuery = Strings.Left(EcpQuery, Len(EcpQuery) - 1)
                 '- So we strip off the , at the end or for the one part version just ignore as it will be okay anyway
 
                 XmlUrl = MainUrl & "CWREP?UserName=" & UserName & _
@@ -1306,7 +1306,7 @@ Partial Public Class frmCons
             XmlMess = String.Empty
 
             ' Search runs only for APLL codes.
-            If Left$(SYBEMEXCode, 4) <> "APLL" Then Exit Sub
+            If Strings.Left(SYBEMEXCode, 4) <> "APLL" Then Exit Sub
             frmGrpS.Visible = True
             lstSg.Items.Clear()
 
@@ -1401,7 +1401,7 @@ Partial Public Class frmCons
 
             ' The layout blocks run in order, and later ones override earlier ones. The
             ' robincons.txt block runs last.
-            If Left$(SYBEMEXCode, 4) = "APLL" Then
+            If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                 Me.Width = TwipIt(15575)
                 tdbAPartInfo.Visible = False
 
@@ -1524,7 +1524,7 @@ Partial Public Class frmCons
                 txtInfo.Width = WebBrowser1.Width - TwipIt(90)
                 txtInfo.Top = TwipIt(6060)
                 lblProducts.Left = lstProd.Left
-                If Left$(SYBEMEXCode, 4) <> "APLL" Then
+                If Strings.Left(SYBEMEXCode, 4) <> "APLL" Then
                     tdbAPartInfo.Visible = True
                 End If
                 lstSubGroup.Height = TwipIt(6600)
@@ -1548,14 +1548,14 @@ Partial Public Class frmCons
             Dim APigV As String
 
             ' The APLL picture is named after the part number in field 2 of the selected product.
-            If Left$(SYBEMEXCode, 4) = "APLL" Then
+            If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                 WebBrowser1.Navigate("about:blank")
                 lblPrt.Text = field(lstProd.Items.Item(lstProd.SelectedIndex), "^", 2)
 
                 TextFile = OpenWriter(Path & Pcn & "c.html", False)
 
                 TextFile.WriteLine("<center>")
-                TextFile.WriteLine("    <img src=" & Chr$(34) & System.Net.WebUtility.HtmlEncode(PicUrl & "page/apcons/" & lblPrt.Text & ".jpg") & Chr$(34) & ">")
+                TextFile.WriteLine("    <img src=" & Chr(34) & System.Net.WebUtility.HtmlEncode(PicUrl & "page/apcons/" & lblPrt.Text & ".jpg") & Chr(34) & ">")
                 TextFile.WriteLine("</center>")
                 CloseWriter(TextFile, True)
 
@@ -1597,8 +1597,8 @@ Partial Public Class frmCons
 
                     TextFile.WriteLine("<center>")
                     ' With ImageProp 0, the page body disables the context menu.
-                    If ImageProp = 0 Then TextFile.WriteLine("<body oncontextmenu=" & Chr$(34) & "return false" & Chr$(34) & ">")
-                    TextFile.WriteLine("    <img src=" & Chr$(34) & Path & APigV & Chr$(34) & " hspace = " & Chr$(34) & "0" & Chr$(34) & Chr$(34) & ">" & "</font></tr></td>")
+                    If ImageProp = 0 Then TextFile.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & ">")
+                    TextFile.WriteLine("    <img src=" & Chr(34) & Path & APigV & Chr(34) & " hspace = " & Chr(34) & "0" & Chr(34) & Chr(34) & ">" & "</font></tr></td>")
                     TextFile.WriteLine("</center>")
                     If ImageProp = 0 Then TextFile.WriteLine("</body>")
                     CloseWriter(TextFile, True)
@@ -1606,15 +1606,15 @@ Partial Public Class frmCons
                     TextFile = OpenWriter(Path & "ecpvc.html", False)
 
                     TextFile.WriteLine("<center>")
-                    If ImageProp = 0 Then TextFile.WriteLine("<body oncontextmenu=" & Chr$(34) & "return false" & Chr$(34) & " leftmargin=0 topmargin=0 bottommargin=0 rightmargon=0 " & ">")
-                    TextFile.WriteLine("    <img src=" & Chr$(34) & System.Net.WebUtility.HtmlEncode(PicUrl & "ecp/" & APigV) & Chr$(34) & " alt=" & Chr$(34) & System.Net.WebUtility.HtmlEncode(CStr(ApartGrd(APRow, 0))) & Chr$(34) & " hspace = " & Chr$(34) & "0" & Chr$(34) & Chr$(34) & ">" & "</font></tr></td>")
+                    If ImageProp = 0 Then TextFile.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & " leftmargin=0 topmargin=0 bottommargin=0 rightmargon=0 " & ">")
+                    TextFile.WriteLine("    <img src=" & Chr(34) & System.Net.WebUtility.HtmlEncode(PicUrl & "ecp/" & APigV) & Chr(34) & " alt=" & Chr(34) & System.Net.WebUtility.HtmlEncode(CStr(ApartGrd(APRow, 0))) & Chr(34) & " hspace = " & Chr(34) & "0" & Chr(34) & Chr(34) & ">" & "</font></tr></td>")
                     TextFile.WriteLine("</center>")
                     If ImageProp = 0 Then TextFile.WriteLine("</body>")
                     CloseWriter(TextFile, True)
                     TextFile = OpenWriter(Path & "ecpvlgc.html", False)
-                    If ImageProp = 0 Then TextFile.WriteLine("<body oncontextmenu=" & Chr$(34) & "return false" & Chr$(34) & "  " & ">")
+                    If ImageProp = 0 Then TextFile.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & "  " & ">")
                     TextFile.WriteLine("<center>")
-                    TextFile.WriteLine("    <img src=" & Chr$(34) & System.Net.WebUtility.HtmlEncode(PicUrl & "ecp/large/" & APigV) & Chr$(34) & " alt=" & Chr$(34) & System.Net.WebUtility.HtmlEncode(CStr(ApartGrd(APRow, 0))) & Chr$(34) & " align=" & Chr$(34) & "middle" & Chr$(34) & Chr$(34) & ">" & "</font></tr></td>")
+                    TextFile.WriteLine("    <img src=" & Chr(34) & System.Net.WebUtility.HtmlEncode(PicUrl & "ecp/large/" & APigV) & Chr(34) & " alt=" & Chr(34) & System.Net.WebUtility.HtmlEncode(CStr(ApartGrd(APRow, 0))) & Chr(34) & " align=" & Chr(34) & "middle" & Chr(34) & Chr(34) & ">" & "</font></tr></td>")
                     TextFile.WriteLine("</center>")
                     If ImageProp = 0 Then TextFile.WriteLine("</body>")
                     CloseWriter(TextFile, True)

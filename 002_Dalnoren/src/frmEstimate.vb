@@ -533,7 +533,7 @@ Public Class frmEstimate
 
             If SYBEMEXCode = "EPS" Then Call WriteECPlog("ADP PartsPost Start")
 
-            rc = ADPNew(DMSMsg, 2)
+            rc = ADP(DMSMsg, 2)
 
             If SYBEMEXCode = "EPS" Then Call WriteECPlog("ADP PartsPost Finished")
 

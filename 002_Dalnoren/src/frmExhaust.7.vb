@@ -254,7 +254,7 @@ Partial Public Class frmExhaust
 
                 ' The preferred supplier is sent inside the part text, e.g. part ABC1 and supplier
                 ' XY send "ABC1 (XY)".
-                rc = ADPNew("<ENQUIRY>" & "<SYSID>" & FPSunameV8 & "</SYSID>" & "<PWD>" & FPSpwdV8 & "</PWD>" & "<PCID>" & PCname & "</PCID>" & "<PART>" & CatPart & " " & "(" & PrefSupp & ")" & "</PART>" & "</ENQUIRY>", 1)
+                rc = ADP("<ENQUIRY>" & "<SYSID>" & FPSunameV8 & "</SYSID>" & "<PWD>" & FPSpwdV8 & "</PWD>" & "<PCID>" & PCname & "</PCID>" & "<PART>" & CatPart & " " & "(" & PrefSupp & ")" & "</PART>" & "</ENQUIRY>", 1)
                 If rc = 0 Then
 
                     KObjXml = New System.Xml.XmlDocument

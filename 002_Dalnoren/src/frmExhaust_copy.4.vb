@@ -51,7 +51,7 @@ Partial Public Class frmExhaust_copy
             End If
 
 
-            If Left(Globals.SYBEMEXCode, 5) = "UPART" And Globals.RunPrileriaOwnData Then
+            If Strings.Left(Globals.SYBEMEXCode, 5) = "UPART" And Globals.RunPrileriaOwnData Then
                 GetExSec()
                 Globals.Sec = "UXX"
                 If InStr(CurImg, "/") <> 0 Then
@@ -77,7 +77,7 @@ Partial Public Class frmExhaust_copy
                 End If
             End If
 
-            If Globals.Sec = "EFZ" And UCase(Right(txtExhaust.Text, 1)) = "A" Then
+            If Globals.Sec = "EFZ" And UCase(Strings.Right(txtExhaust.Text, 1)) = "A" Then
                 CurImg = Replace(UCase(CurImg), "A.GIF", ".GIF")
             End If
 
@@ -87,8 +87,8 @@ Partial Public Class frmExhaust_copy
                     If Globals.ImageProp = 0 Then
                         SBl.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & ">")
                     End If
-                    SBl.WriteLine("    <img src=" & Chr(34) & Globals.PicUrl & "wap" & "/" & Left(CurImg, 2) & "/" & CurImg & Chr(34) & "></font></tr></td>")
-                    Globals.ImageUsing = "wap" & "/" & Left(CurImg, 2) & "/" & CurImg
+                    SBl.WriteLine("    <img src=" & Chr(34) & Globals.PicUrl & "wap" & "/" & Strings.Left(CurImg, 2) & "/" & CurImg & Chr(34) & "></font></tr></td>")
+                    Globals.ImageUsing = "wap" & "/" & Strings.Left(CurImg, 2) & "/" & CurImg
                     If Globals.ImageProp = 0 Then
                         SBl.WriteLine("</body>")
                     End If
@@ -96,7 +96,7 @@ Partial Public Class frmExhaust_copy
                     If Globals.ImageProp = 0 Then
                         SBl.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & ">")
                     End If
-                    If Left(Globals.SYBEMEXCode, 5) = "UPART" And Globals.RunPrileriaOwnData Then
+                    If Strings.Left(Globals.SYBEMEXCode, 5) = "UPART" And Globals.RunPrileriaOwnData Then
                         SBl.WriteLine("    <img src=" & Chr(34) & "http://partimages.example/partimages/large/" & CurImg & Chr(34) & "></font></tr></td>")
                     Else
                         SBl.WriteLine("    <img src=" & Chr(34) & Globals.PicUrl & Replace(Globals.Sec, "OGF", "TIO") & "/" & CurImg & Chr(34) & "></font></tr></td>")
@@ -257,7 +257,7 @@ Partial Public Class frmExhaust_copy
                 End If
             End If
             If cmdComp.Text = "Comp/3" Then
-                If Left(Globals.SYBEMEXCode, 5) = "UPART" Then
+                If Strings.Left(Globals.SYBEMEXCode, 5) = "UPART" Then
                     cmdExhaust.Left = 764
                     cmdExhaust.Height = cmdUse.Height
                     cmdExhaust.Top = cmdUse.Top
@@ -273,7 +273,7 @@ Partial Public Class frmExhaust_copy
                     If Globals.ImageProp = 0 Then
                         SBl.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & ">")
                     End If
-                    SBl.WriteLine("    <img src=" & Chr(34) & Globals.PicUrl & "wap" & "/" & Left(CurImg, 2) & "/" & CurImg & Chr(34) & "></font></tr></td>")
+                    SBl.WriteLine("    <img src=" & Chr(34) & Globals.PicUrl & "wap" & "/" & Strings.Left(CurImg, 2) & "/" & CurImg & Chr(34) & "></font></tr></td>")
                     If Globals.ImageProp = 0 Then
                         SBl.WriteLine("</body>")
                     End If
@@ -315,7 +315,7 @@ Partial Public Class frmExhaust_copy
                     If Globals.ImageProp = 0 Then
                         SBl.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & ">")
                     End If
-                    SBl.WriteLine("    <img src=" & Chr(34) & Globals.PicUrl & "wap" & "/" & Left(CurImg, 2) & "/" & CurImg & Chr(34) & "></font></tr></td>")
+                    SBl.WriteLine("    <img src=" & Chr(34) & Globals.PicUrl & "wap" & "/" & Strings.Left(CurImg, 2) & "/" & CurImg & Chr(34) & "></font></tr></td>")
                     If Globals.ImageProp = 0 Then
                         SBl.WriteLine("</body>")
                     End If
@@ -331,7 +331,7 @@ Partial Public Class frmExhaust_copy
                 Globals.CloseWriter(SBl, True)
                 Application.DoEvents()
                 WebBrowser1.Navigate(Globals.Path & Globals.Pcn & "v.html")
-                If Globals.UseAPGrid = True AndAlso Left(Globals.SYBEMEXCode, 4) <> "APLL" Then tdbAPartInfo.Visible = True
+                If Globals.UseAPGrid = True AndAlso Strings.Left(Globals.SYBEMEXCode, 4) <> "APLL" Then tdbAPartInfo.Visible = True
                 txtExhaust.Visible = True
 
                 tdbAPartInfo.Visible = True

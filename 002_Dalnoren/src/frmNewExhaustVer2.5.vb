@@ -112,8 +112,8 @@ Partial Public Class frmNewExhaustVer2
                 End If
                 ' The path takes the first two characters of the file name, so part "AB123" gives
                 ' wap/AB/AB123.rle.
-                Wr.WriteLine("    <img src=" & Chr(34) & PicUrl & "wap" & "/" & Left(CurImg, 2) & "/" & CurImg & Chr(34) & "></font></tr></td>")
-                ImageUsing = "wap" & "/" & Left(CurImg, 2) & "/" & CurImg
+                Wr.WriteLine("    <img src=" & Chr(34) & PicUrl & "wap" & "/" & Strings.Left(CurImg, 2) & "/" & CurImg & Chr(34) & "></font></tr></td>")
+                ImageUsing = "wap" & "/" & Strings.Left(CurImg, 2) & "/" & CurImg
                 If ImageProp = 0 Then
                     Wr.WriteLine("</body>")
                 End If

@@ -1,7 +1,7 @@
 Option Compare Text
 
 Namespace Dalnoren
-Partial Public Class frmSetup
+Partial Public Class frmParamMaintenance
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
 

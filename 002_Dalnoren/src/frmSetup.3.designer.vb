@@ -1,5 +1,5 @@
 Namespace Dalnoren
-Partial Class frmSetup
+Partial Class frmParamMaintenance
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     Friend WithEvents txtECPID As System.Windows.Forms.TextBox

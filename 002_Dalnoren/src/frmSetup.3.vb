@@ -6,7 +6,7 @@ Imports C1.Win.C1FlexGrid
 Imports System.IO
 
 Namespace Dalnoren
-Partial Public Class frmSetup
+Partial Public Class frmParamMaintenance
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     Private Sub cmdSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Data.SqlClient
 Imports C1.Win.C1Input
 Namespace Dalnoren
-Partial Public Class frmSetup
+Partial Public Class frmParamMaintenance
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     Private Sub cmdTrace_Click(ByVal sender As Object, ByVal e As System.EventArgs)

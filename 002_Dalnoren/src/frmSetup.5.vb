@@ -3,7 +3,7 @@ Option Compare Text
 Imports Autocat.Globals
 
 Namespace Dalnoren
-Partial Public Class frmSetup
+Partial Public Class frmParamMaintenance
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
 #Region "On Enter and Leave "

@@ -20,7 +20,7 @@ Imports System.Data.DataView
 Imports System.Linq
 Imports System.ComponentModel
 Namespace Dalnoren
-Partial Public Class frmSetup
+Partial Public Class frmParamMaintenance
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
 #Region " Windows Form Designer generated code "

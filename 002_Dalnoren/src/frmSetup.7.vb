@@ -4,7 +4,7 @@ Imports System.IO
 Imports System.Xml
 
 Namespace Dalnoren
-Partial Public Class frmSetup
+Partial Public Class frmParamMaintenance
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     Friend WithEvents fraVALLERO As System.Windows.Forms.GroupBox
@@ -59,12 +59,12 @@ Partial Public Class frmSetup
             strURL = [Field](strURL, "//", 2)
             strURL = "https://" & [Field](strURL, "/", 2) & "/acweb/"
 
-            strXML = "<?xml version=" & Chr$(34) & "1.0" & Chr$(34) & " encoding=" & Chr$(34) & "utf-8" & Chr$(34) & "?>" & vbNewLine
-            strXML &= "<soap:Envelope xmlns:xsi=" & Chr$(34) & "http://www.w3.org/2001/XMLSchema-instance" & Chr$(34) & vbNewLine
-            strXML &= "xmlns:xsd =" & Chr$(34) & "http://www.w3.org/2001/XMLSchema" & Chr$(34) & vbNewLine
-            strXML &= "xmlns:soap=" & Chr$(34) & "http://schemas.xmlsoap.org/soap/envelope/" & Chr$(34) & ">" & vbNewLine
+            strXML = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "utf-8" & Chr(34) & "?>" & vbNewLine
+            strXML &= "<soap:Envelope xmlns:xsi=" & Chr(34) & "http://www.w3.org/2001/XMLSchema-instance" & Chr(34) & vbNewLine
+            strXML &= "xmlns:xsd =" & Chr(34) & "http://www.w3.org/2001/XMLSchema" & Chr(34) & vbNewLine
+            strXML &= "xmlns:soap=" & Chr(34) & "http://schemas.xmlsoap.org/soap/envelope/" & Chr(34) & ">" & vbNewLine
             strXML &= "  <soap:Body>" & vbNewLine
-            strXML &= "    <UpdateSuppWeb xmlns=" & Chr$(34) & "https://www.partsservice.example/services/ACWeb/" & Chr$(34) & ">" & vbNewLine
+            strXML &= "    <UpdateSuppWeb xmlns=" & Chr(34) & "https://www.partsservice.example/services/ACWeb/" & Chr(34) & ">" & vbNewLine
             strXML &= "      <prfs>" & vbNewLine
             strXML &= "          <CustomerID>" & SYBEMEXCode & "</CustomerID>" & vbNewLine
             strXML &= "          <emails>" & vbNewLine
@@ -226,10 +226,10 @@ Partial Public Class frmSetup
                 DoingEvents = False
 
                 'Update Supplier Notes SERVICE
-                strXML = "<?xml version=" & Chr$(34) & "1.0" & Chr$(34) & " encoding=" & Chr$(34) & "utf-8" & Chr$(34) & "?>" & vbNewLine
-                strXML &= "<soap:Envelope xmlns:xsi=" & Chr$(34) & "http://www.w3.org/2001/XMLSchema-instance" & Chr$(34) & " xmlns:xsd=" & Chr$(34) & "http://www.w3.org/2001/XMLSchema" & Chr$(34) & " xmlns:soap=" & Chr$(34) & "http://schemas.xmlsoap.org/soap/envelope/" & Chr$(34) & ">" & vbNewLine
+                strXML = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "utf-8" & Chr(34) & "?>" & vbNewLine
+                strXML &= "<soap:Envelope xmlns:xsi=" & Chr(34) & "http://www.w3.org/2001/XMLSchema-instance" & Chr(34) & " xmlns:xsd=" & Chr(34) & "http://www.w3.org/2001/XMLSchema" & Chr(34) & " xmlns:soap=" & Chr(34) & "http://schemas.xmlsoap.org/soap/envelope/" & Chr(34) & ">" & vbNewLine
                 strXML &= "  <soap:Body>" & vbNewLine
-                strXML &= "    <UpSINF xmlns=" & Chr$(34) & "https://www.partsservice.example/services/ACWeb/" & Chr$(34) & ">" & vbNewLine
+                strXML &= "    <UpSINF xmlns=" & Chr(34) & "https://www.partsservice.example/services/ACWeb/" & Chr(34) & ">" & vbNewLine
                 strXML &= "      <prfs>" & vbNewLine
                 strXML &= "       <notes>" & vbNewLine
                 For i As Integer = 0 To SinfARu.UpperBound(1)

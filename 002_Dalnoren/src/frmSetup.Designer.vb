@@ -1,5 +1,5 @@
 Namespace Dalnoren
-Partial Class frmSetup
+Partial Class frmParamMaintenance
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -7,7 +7,7 @@ Partial Class frmSetup
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSetup))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmParamMaintenance))
         Me.fraBlank = New System.Windows.Forms.Panel()
         Me.Label11 = New System.Windows.Forms.Label()
         Me.Label12 = New System.Windows.Forms.Label()

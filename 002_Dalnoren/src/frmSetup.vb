@@ -1,6 +1,6 @@
 Namespace Dalnoren
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Public Class frmSetup
+Partial Public Class frmParamMaintenance
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     'Required by the Windows Form Designer

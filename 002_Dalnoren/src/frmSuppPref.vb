@@ -577,8 +577,8 @@ Public Class frmSuppPref
                             ' A Pref such as "2c" is split into level and letter, so Prefix/Suffix
                             ' "AB" goes out as SPref 2 and PS "AB|c". Only the first and last
                             ' characters are used, so "12b" is sent as level 1 with letter "b".
-                            I = Left(flxSuppPref.Rows(rw).Item(4), 1)
-                            Suff = flxSuppPref.Rows(rw).Item(5) & "|" & Right(flxSuppPref.Rows(rw).Item(4), 1)
+                            I = Strings.Left(flxSuppPref.Rows(rw).Item(4), 1)
+                            Suff = flxSuppPref.Rows(rw).Item(5) & "|" & Strings.Right(flxSuppPref.Rows(rw).Item(4), 1)
                             If I = "1" And Not DoneNotice And OkToChange And flxSuppPref.Rows(rw).Item(3).ToString.ToUpper.Contains("FPS") Then
                                 MsgBox("Please note you have the parameter ""Set all FPS data sections to Preference level 2"".  Should you want to change FPS section preferences then please un-set the FPS parameter.")
                                 DoneNotice = True
@@ -978,7 +978,7 @@ Public Class frmSuppPref
                             heads = "Section" & vbTab & "Section Desc" & vbTab & "Pref" & vbTab & "Supplier"
                         End If
                         path1 = Application.StartupPath & "\supppreff.txt"
-                        If Left(SYBEMEXCode, 5) = "DORRADEX" Then path1 = "H:\aconline\buyersguide.txt"
+                        If Strings.Left(SYBEMEXCode, 5) = "DORRADEX" Then path1 = "H:\aconline\buyersguide.txt"
                     Else
                         MsgBox("Nothing to export.")
                         Exit Sub
@@ -995,7 +995,7 @@ Public Class frmSuppPref
                             heads = "Section" & vbTab & "Section Desc" & vbTab & "Subgroup" & vbTab & "Pref" & vbTab & "Supplier"
                         End If
                         path1 = Application.StartupPath & "\supppreff.txt"
-                        If Left(SYBEMEXCode, 5) = "DORRADEX" Then path1 = "H:\aconline\buyersguide.txt"
+                        If Strings.Left(SYBEMEXCode, 5) = "DORRADEX" Then path1 = "H:\aconline\buyersguide.txt"
                     Else
                         MsgBox("Nothing to export.")
                         Exit Sub
@@ -1011,7 +1011,7 @@ Public Class frmSuppPref
                     heads = "Section" & vbTab & "Section Desc" & vbTab & "Subgroup" & vbTab & "Pref" & vbTab & "Supplier"
                 End If
                 path1 = Application.StartupPath & "\supppreffall.txt"
-                If Left(SYBEMEXCode, 5) = "DORRADEX" Then path1 = "H:\aconline\buyersguideall.txt"
+                If Strings.Left(SYBEMEXCode, 5) = "DORRADEX" Then path1 = "H:\aconline\buyersguideall.txt"
             End If
 
 

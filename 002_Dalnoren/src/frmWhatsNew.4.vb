@@ -112,7 +112,7 @@ Partial Public Class frmWhatsNew
 
                     lblCatType.Visible = False
 
-                    If Left(SYBEMEXCode, 5) = "UPART" Then
+                    If Strings.Left(SYBEMEXCode, 5) = "UPART" Then
                         imgUpart.Visible = True
                         imgUpart.Top = TwipIt(5)
                         imgUpart.Left = 0
@@ -349,8 +349,8 @@ Partial Public Class frmWhatsNew
                     moXmlNodes = NodeString.GetElementsByTagName("AC")
 
                     For SParts = 0 To moXmlNodes.Count - 1
-                        If Not lstSupp.Items.Contains(Left(Field(moXmlNodes(SParts).InnerText, "^", 1) & Space(30), 30) & Field(moXmlNodes(SParts).InnerText, "^", 3) & Space(200) & "^" & Field(moXmlNodes(SParts).InnerText, "^", 2)) Then
-                            lstSupp.Items.Add(Left(Field(moXmlNodes(SParts).InnerText, "^", 1) & Space(30), 30) & Field(moXmlNodes(SParts).InnerText, "^", 3) & Space(200) & "^" & Field(moXmlNodes(SParts).InnerText, "^", 2))
+                        If Not lstSupp.Items.Contains(Strings.Left(Field(moXmlNodes(SParts).InnerText, "^", 1) & Space(30), 30) & Field(moXmlNodes(SParts).InnerText, "^", 3) & Space(200) & "^" & Field(moXmlNodes(SParts).InnerText, "^", 2)) Then
+                            lstSupp.Items.Add(Strings.Left(Field(moXmlNodes(SParts).InnerText, "^", 1) & Space(30), 30) & Field(moXmlNodes(SParts).InnerText, "^", 3) & Space(200) & "^" & Field(moXmlNodes(SParts).InnerText, "^", 2))
                         End If
                     Next SParts
                     moXmlNodes = Nothing
@@ -440,7 +440,7 @@ Partial Public Class frmWhatsNew
 
                 Case 14 'SERVER  Stats
                     imgAutocat.Visible = True
-                    If Left(UserName, 5) = "UPART" Then
+                    If Strings.Left(UserName, 5) = "UPART" Then
                         Me.BackColor = Color.White
                         imgAutocat.Visible = False
                         imgUpart.Visible = True

@@ -68,6 +68,8 @@ Partial Public Class frmWhatsNew
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents chkEvans As System.Windows.Forms.CheckBox
+    ' Used by the VALLERO account view but not laid out on this form.
+    Friend WithEvents imgVallero As New System.Windows.Forms.PictureBox
     Friend WithEvents lblServer0 As System.Windows.Forms.Label
     Friend WithEvents lblCustAc0 As System.Windows.Forms.Label
     Friend WithEvents lblVrm0 As System.Windows.Forms.Label

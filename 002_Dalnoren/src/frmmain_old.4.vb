@@ -64,7 +64,7 @@ Partial Public Class frmmain_old
             If PrtGrd(r, 4) = "OZA660-EE7" Then
                 Beep()
             End If
-            If SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPL" Or SYBEMEXCode = "EPCLPL" Or SYBEMEXCode = "APLL" Or Left(SYBEMEXCode, 5) = "UPART" Then
+            If SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPL" Or SYBEMEXCode = "EPCLPL" Or SYBEMEXCode = "APLL" Or Strings.Left(SYBEMEXCode, 5) = "UPART" Then
                 EngText = String.Empty
             End If
 
@@ -108,15 +108,15 @@ Partial Public Class frmmain_old
                 If field_max(EngCodeT, "/") = 2 Then
                     ' With two "/" separators, only the first two characters after each one are
                     ' kept, so "XX/J54E/F3PEA" gives "J5-F3".
-                    EngCode1 = Left(field(EngCodeT, "/", 2), 2)
-                    EngCode2 = Left(field(EngCodeT, "/", 3), 2)
+                    EngCode1 = Strings.Left(field(EngCodeT, "/", 2), 2)
+                    EngCode2 = Strings.Left(field(EngCodeT, "/", 3), 2)
                     EngCodeT = EngCode1 & "-" & EngCode2
                     EngCode1 = String.Empty : EngCode2 = String.Empty
 
                 ElseIf field_max(EngCodeT, "/") = 1 Then
                     ' With one "/", "J54E/J12PQ" gives "J1", the first two characters after the
                     ' slash.
-                    EngCodeT = Left(field(EngCodeT, "/", 2), 2)
+                    EngCodeT = Strings.Left(field(EngCodeT, "/", 2), 2)
 
                 Else
                     EngCodeT = PrtGrd(r, 2)
@@ -150,9 +150,9 @@ Partial Public Class frmmain_old
                     ' A 4-character EngC is used as it is. Otherwise the code is the first three
                     ' characters of the engine number, dropping the third if it is a digit:
                     ' "CAY123" gives "CAY" and "AB1234" gives "AB".
-                    EngineCode1 = Left(VrmC.EngineNo, 3)
+                    EngineCode1 = Strings.Left(VrmC.EngineNo, 3)
                     'GENERAL PURPOSE TO STRIP THE ENGineCode from the ENGINENO DEPENDING ON FORMATTING
-                    If IsNumeric(Right(EngineCode1, 1)) Then EngineCode1 = Left(EngineCode1, 2)
+                    If IsNumeric(Strings.Right(EngineCode1, 1)) Then EngineCode1 = Strings.Left(EngineCode1, 2)
                 End If
             Else
                 EngineCode1 = String.Empty
@@ -165,7 +165,7 @@ Partial Public Class frmmain_old
                 EngineCode2 = String.Empty
                 ' The make is searched for inside "MERCEDES BENZ". The first six characters of the
                 ' engine number become the secondary code used by the later checks.
-                EngineCode2 = Left(VrmC.EngineNo, 6)
+                EngineCode2 = Strings.Left(VrmC.EngineNo, 6)
             End If
 
             'Try Replace Make & Spaces
@@ -213,7 +213,7 @@ Partial Public Class frmmain_old
                 ' Uses the part before the first "/". If that is empty, it falls back to the first
                 ' four characters of the engine number.
                 If InStr(EngineCode1, "/", CompareMethod.Text) > 0 Then EngineCode1 = field(VrmC.EngC, "/", 1)
-                If Trim(EngineCode1) = String.Empty Then EngineCode1 = Trim(Left(VrmC.EngineNo, 4))
+                If Trim(EngineCode1) = String.Empty Then EngineCode1 = Trim(Strings.Left(VrmC.EngineNo, 4))
                 IsVinCheck = False
             End If
 
@@ -243,7 +243,7 @@ Partial Public Class frmmain_old
                 EngineCode1 = Trim(VrmC.EngC)
                 If Trim(EngineCode1) = String.Empty Then
                     ' Fallback is the first five characters of the engine number.
-                    EngineCode1 = Left(VrmC.EngineNo, 5)
+                    EngineCode1 = Strings.Left(VrmC.EngineNo, 5)
                 End If
                 IsVinCheck = False
             End If
@@ -276,7 +276,7 @@ Partial Public Class frmmain_old
             If UCase(ddCarList.Value) = "HONDA" Then
                 ' EngC wins when present. Otherwise the first five characters of the engine number
                 ' are used, so "EW2J5720818" gives "EW2J5".
-                EngineCode1 = Trim(Left(VrmC.EngineNo, 5))
+                EngineCode1 = Trim(Strings.Left(VrmC.EngineNo, 5))
                 If Trim(VrmC.EngC) <> String.Empty Then EngineCode1 = Trim(VrmC.EngC)
             End If
 
@@ -468,7 +468,7 @@ Partial Public Class frmmain_old
 
                         End If
 
-                        If Left(SYBEMEXCode, 4) = "APLL" Then
+                        If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                             If RecMatchedExact Then
                                 'ACTUALLY PREVIOUS CHECK (RECMATCHEDEXACT) INVALIDATES THE EngText ADDITIONS, AND ALSO IT ISN'T STOPPED BY "EXIT FOR" (in error OR STOP removing extra)
                                 'THIS CHECK ('APLL' ONLY) DOUBLE CHECKS THAT THERE ISN'T AN ADDITIONAL EngText (BEFORE THE COMMA) WHICH IS PROBABLY NOT DESIRABLE.
@@ -617,7 +617,7 @@ Partial Public Class frmmain_old
                 Next
 
 
-                If Left(SYBEMEXCode, 4) = "APLL" Then
+                If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                     ' For AP-ADL and APC-ADL rows, a cell containing "*" whose length equals the
                     ' code counts as a match. Column c is not rewritten here; the key is written
                     ' after the loop.
@@ -692,7 +692,7 @@ Partial Public Class frmmain_old
             End If
 
             'IDENT SMALL DIAMOND
-            If Left(SYBEMEXCode, 4) = "APLL" Then
+            If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                 RecIsIDENT = False
                 If Trim(DecVin) <> String.Empty Then
                     If InStr(UCase(PrtGrd(r, 1)), DecVin, CompareMethod.Text) > 0 Then
