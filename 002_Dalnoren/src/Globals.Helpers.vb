@@ -2,6 +2,7 @@ Option Compare Text
 
 Imports System.IO
 Imports System.Text
+Imports System.Data
 
 Namespace Dalnoren
 Partial Public Module Globals
@@ -152,6 +153,82 @@ Partial Public Module Globals
         Cust1 = ACLink.Cust1
         Cust2 = ACLink.Cust2
     End Sub
+#End Region
+
+#Region " Local catalogue database (offline mode)"
+    ''' <summary>
+    ''' The local SQL Server catalogue that OpenDBLocal names (AcdataCon's data source, catalogue,
+    ''' user and password).
+    ''' </summary>
+    Private Function LocalConnection() As SqlClient.SqlConnection
+        If AcdataCon Is Nothing Then OpenDBLocal()
+        Dim b As New SqlClient.SqlConnectionStringBuilder
+        b.DataSource = CStr(AcdataCon.Properties("Data Source").Value)
+        b.InitialCatalog = CStr(AcdataCon.Properties("Initial Catalog").Value)
+        b.UserID = CStr(AcdataCon.Properties("User ID").Value)
+        b.Password = CStr(AcdataCon.Properties("Password").Value)
+        Return New SqlClient.SqlConnection(b.ConnectionString)
+    End Function
+
+    ''' <summary>
+    ''' The rows that a query of the local catalogue returns.
+    ''' </summary>
+    Public Function SelectSQLDataRows(ByVal Sql As String) As DataTable
+        Dim table As New DataTable
+        Try
+            Using con As SqlClient.SqlConnection = LocalConnection(), da As New SqlClient.SqlDataAdapter(Sql, con)
+                da.Fill(table)
+            End Using
+        Catch ex As Exception
+            E7000(ModuleName & Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
+        End Try
+        Return table
+    End Function
+
+    ''' <summary>
+    ''' A query of the local catalogue as text: each field ends with "~" and each row with "#";
+    ''' empty when it returns nothing or fails.
+    ''' </summary>
+    Public Function GetLocalData(ByVal Sql As String) As String
+        Dim sb As New StringBuilder
+        For Each row As DataRow In SelectSQLDataRows(Sql).Rows
+            For Each value As Object In row.ItemArray
+                sb.Append(Convert.ToString(value)).Append("~"c)
+            Next
+            sb.Append("#"c)
+        Next
+        Return sb.ToString
+    End Function
+#End Region
+
+    ''' <summary>
+    ''' False when a search text holds characters that a data filter cannot take (quotes,
+    ''' brackets, wildcards).
+    ''' </summary>
+    Public Function CheckForInvalidCharacters(ByVal SearchText As String) As Boolean
+        Return SearchText.IndexOfAny("'[]*%#".ToCharArray) < 0
+    End Function
+
+#Region " Shortcut buttons (settings 296 and 297)"
+    Public SubProduct As String
+    Public CustomerShortcutsList As New List(Of CustomerShortcuts)
+    Public DefaultShortcutsList As New List(Of DefaultShortcuts)
+
+    Public Class CustomerShortcuts
+        Public Property ShortcutName As String
+        Public Property ShortcutIcon As String
+        Public Property ProductCodes As String
+        Public Property SybemexCode As String
+        Public Property Order As Integer
+        Public Property IsCustom As Boolean
+    End Class
+
+    Public Class DefaultShortcuts
+        Public Property ShortcutName As String
+        Public Property ShortcutIcon As String
+        Public Property IsDefault As Boolean
+        Public Property ProductCodes As String
+    End Class
 #End Region
 
 End Module

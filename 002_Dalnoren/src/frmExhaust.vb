@@ -66,6 +66,13 @@ Partial Public Class frmExhaust
     Private Esupp1 As XArrayDB = xArrayCOM.newXArrayDB
     Private Esupp2 As XArrayDB = xArrayCOM.newXArrayDB
     Private ModuleName As String = "frmExhaust/"
+    ''' <summary>
+    ''' Columns of ApartGrd (the sales-system prices) that the grid's drawing and editing read.
+    ''' </summary>
+    Public Enum APartCols
+        InStock = 4
+        Primary = 12
+    End Enum
     Private dt As String
     Private doDrag As Boolean
     Private doPost As Boolean
