@@ -46,6 +46,7 @@ Partial Public Module Globals
     Public Sub StartUp()
         xArrayCOM = New XA.clXA
         KeyboardState.WatchKeys()
+        CreateWebServices()
     End Sub
 
     ''' <summary>
@@ -189,9 +190,10 @@ Partial Public Module Globals
 
     ''' <summary>
     ''' Signs in to the SYBEMEX servers with the user name and password from conf.dat and this PC's
-    ''' name. True when the server knows them, with SYBEMEXCode, ClientName and ClientPW from its
-    ''' reply; False with LoginERR empty when it refuses them, or holding the error when it cannot
-    ''' be reached.
+    ''' name. True when the server knows them: its reply row (table AC) names the account
+    ''' (SybemexCode), the customer (CustName) and the account's settings, one column each, which
+    ''' set the Globals of the same name. False with LoginERR empty when it refuses them, or
+    ''' holding the error when it cannot be reached.
     ''' </summary>
     Public Function GetLoginDetails() As Boolean
         Dim doc As New XmlDocument
@@ -203,11 +205,30 @@ Partial Public Module Globals
         End If
         Dim rows As XmlNodeList = doc.GetElementsByTagName("AC")
         If rows.Count = 0 Then Return False
-        SYBEMEXCode = field(rows(0).InnerText, "^", 1)
-        ClientName = field(rows(0).InnerText, "^", 2)
-        ClientPW = UCase(field(rows(0).InnerText, "^", 3))
+        For Each col As XmlNode In rows(0).ChildNodes
+            Select Case col.Name
+                Case "UserName", "PCName"
+                Case "CustName" : ClientName = col.InnerText
+                Case "ClientPW" : ClientPW = UCase(col.InnerText)
+                Case Else : SetSetting(col.Name, col.InnerText)
+            End Select
+        Next
         Return True
     End Function
+
+    ''' <summary>
+    ''' Sets the Globals value of this name (any case) from text; a name that is not one, or text
+    ''' that does not fit its type, is left alone.
+    ''' </summary>
+    Private Sub SetSetting(ByVal Name As String, ByVal Value As String)
+        Dim f As Reflection.FieldInfo = GetType(Globals).GetField(Name, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.IgnoreCase)
+        If f Is Nothing OrElse f.IsLiteral Then Exit Sub
+        Try
+            f.SetValue(Nothing, CTypeDynamic(Value, f.FieldType))
+        Catch ex As Exception
+            WriteAClog("Setting " & Name & " - " & ex.Message)
+        End Try
+    End Sub
 #End Region
 
 End Module
