@@ -260,7 +260,7 @@ Partial Module Globals
     ''' missing, empty or zero-numbered field gives an empty string. Option Compare Text makes the
     ''' delimiter search case-insensitive.
     ''' </summary>
-    Public Function field(ByVal InN As String, ByVal FIELD_DEL As String, ByVal field_cnt As Integer) As String
+    <System.Runtime.CompilerServices.Extension()> Public Function field(ByVal InN As String, ByVal FIELD_DEL As String, ByVal field_cnt As Integer) As String
         Dim i As Integer
         Dim startpos As Integer
         Dim flenx As Integer

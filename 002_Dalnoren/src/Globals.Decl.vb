@@ -116,7 +116,7 @@ Partial Public Module Globals
     Public lstWSItems As New List(Of String)
     Public MAMcode As String
     Public man As Boolean
-    Public ManufList As XArrayDBObject.XArrayDB = New XArrayDBObject.XArrayDB
+    Public ManufList As New List(Of String)
     Public MasterProdList As DataSet
     Public MatchFields As String
     Public MinMax As Boolean
@@ -150,7 +150,6 @@ Partial Public Module Globals
     Public PriceFileArr As XArrayDBObject.XArrayDB = New XArrayDBObject.XArrayDB
     Public PriceFilePrices As XArrayDBObject.XArrayDB = New XArrayDBObject.XArrayDB
     Public PrileriaPrefs As XArrayDBObject.XArrayDB = New XArrayDBObject.XArrayDB
-    Public PrinerexAr As XArrayDBObject.XArrayDB = New XArrayDBObject.XArrayDB
     Public PrnArray As XArrayDBObject.XArrayDB = New XArrayDBObject.XArrayDB
     Public PrnVRM As Boolean
     Public ProdCodesDt As DataTable
@@ -234,11 +233,9 @@ Partial Public Module Globals
     Public UseIndVal As Integer
     Public UseONEnq As String
     Public UsePriceFA As Boolean
-    Public UsePrineRex As Boolean
     Public UseQuickCo As Boolean
     Public UseRes As Boolean
     Public UseResGrd As Boolean
-    Public UseSyvoFen As Boolean
     Public UseUniData As String
     Public UsingDev As Boolean
     Public VALLEROArray As XArrayDBObject.XArrayDB = New XArrayDBObject.XArrayDB
@@ -273,6 +270,53 @@ Partial Public Module Globals
     Public ProductTreeIndex As Integer
     Public SYBEMEXKey As String
     Public VRMEngCode As String
+
+    Public CarWebKey As String
+    Public MOTHistory As Integer
+    Public ShowStock As Integer
+    Public TreeViewDefault As Integer
+    Public VRMAcc As VRMAccountType
+
+    ''' <summary>
+    ''' The kind of VRM look-up account (the sign-in's VRMAcc setting).
+    ''' </summary>
+    Public Enum VRMAccountType
+        UK
+        Dual
+        HP
+        Irish
+    End Enum
+
+    ''' <summary>
+    ''' The price and stock files of the sales system go by two names each: PrineRex is the arc.dl
+    ''' (ArnC) file and its array, SyvoFen the qco.dl (QuickCo) file.
+    ''' </summary>
+    Public Property UsePrineRex As Boolean
+        Get
+            Return UseArnC
+        End Get
+        Set(ByVal value As Boolean)
+            UseArnC = value
+        End Set
+    End Property
+
+    Public Property UseSyvoFen As Boolean
+        Get
+            Return UseQuickCo
+        End Get
+        Set(ByVal value As Boolean)
+            UseQuickCo = value
+        End Set
+    End Property
+
+    Public Property PrinerexAr As XArrayDBObject.XArrayDB
+        Get
+            Return ArncAr
+        End Get
+        Set(ByVal value As XArrayDBObject.XArrayDB)
+            ArncAr = value
+        End Set
+    End Property
 
     ''' <summary>
     ''' Columns of the sales-system (AP) grid, by position.

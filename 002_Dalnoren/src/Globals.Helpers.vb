@@ -171,10 +171,10 @@ Partial Public Module Globals
     End Function
 
     ''' <summary>
-    ''' The rows that a query of the local catalogue returns.
+    ''' The rows that a query of the local catalogue returns (table 0).
     ''' </summary>
-    Public Function SelectSQLDataRows(ByVal Sql As String) As DataTable
-        Dim table As New DataTable
+    Public Function SelectSQLDataRows(ByVal Sql As String) As DataSet
+        Dim table As New DataSet
         Try
             Using con As SqlClient.SqlConnection = LocalConnection(), da As New SqlClient.SqlDataAdapter(Sql, con)
                 da.Fill(table)
@@ -182,6 +182,7 @@ Partial Public Module Globals
         Catch ex As Exception
             E7000(ModuleName & Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
         End Try
+        If table.Tables.Count = 0 Then table.Tables.Add()
         Return table
     End Function
 
@@ -191,7 +192,7 @@ Partial Public Module Globals
     ''' </summary>
     Public Function GetLocalData(ByVal Sql As String) As String
         Dim sb As New StringBuilder
-        For Each row As DataRow In SelectSQLDataRows(Sql).Rows
+        For Each row As DataRow In SelectSQLDataRows(Sql).Tables(0).Rows
             For Each value As Object In row.ItemArray
                 sb.Append(Convert.ToString(value)).Append("~"c)
             Next

@@ -224,7 +224,7 @@ Partial Public Module Globals
         Dim f As Reflection.FieldInfo = GetType(Globals).GetField(Name, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.IgnoreCase)
         If f Is Nothing OrElse f.IsLiteral Then Exit Sub
         Try
-            f.SetValue(Nothing, CTypeDynamic(Value, f.FieldType))
+            f.SetValue(Nothing, If(f.FieldType.IsEnum, [Enum].Parse(f.FieldType, Value, True), CTypeDynamic(Value, f.FieldType)))
         Catch ex As Exception
             WriteAClog("Setting " & Name & " - " & ex.Message)
         End Try

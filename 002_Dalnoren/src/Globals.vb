@@ -303,7 +303,7 @@ Partial Public Module Globals
             grid.EndUpdate()
         End Try
     End Sub
-    Public Function field_max(ByRef InN As String, ByRef field_del As String) As Integer
+    <System.Runtime.CompilerServices.Extension()> Public Function field_max(ByRef InN As String, ByRef field_del As String) As Integer
         field_max = 0
         Try
             Dim n1, n2 As Integer
