@@ -96,10 +96,10 @@ namespace bellaRix
 							{
 								break;
 							}
-							// Count was 1, so the list is now empty. The connection point's
-							// runtime callable wrapper is released, and both fields are cleared so
-							// the next add starts again from Init.
-							Marshal.ReleaseComObject(m_ConnectionPoint);
+							// Count was 1, so the list is now empty. A COM connection point's
+							// runtime callable wrapper is released (a managed one has none), and
+							// both fields are cleared so the next add starts again from Init.
+							if (Marshal.IsComObject(m_ConnectionPoint)) Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 							break;
@@ -148,7 +148,7 @@ namespace bellaRix
 							{
 								break;
 							}
-							Marshal.ReleaseComObject(m_ConnectionPoint);
+							if (Marshal.IsComObject(m_ConnectionPoint)) Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 							break;
@@ -197,7 +197,7 @@ namespace bellaRix
 							{
 								break;
 							}
-							Marshal.ReleaseComObject(m_ConnectionPoint);
+							if (Marshal.IsComObject(m_ConnectionPoint)) Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 							break;
@@ -246,7 +246,7 @@ namespace bellaRix
 							{
 								break;
 							}
-							Marshal.ReleaseComObject(m_ConnectionPoint);
+							if (Marshal.IsComObject(m_ConnectionPoint)) Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 							break;
@@ -295,7 +295,7 @@ namespace bellaRix
 							{
 								break;
 							}
-							Marshal.ReleaseComObject(m_ConnectionPoint);
+							if (Marshal.IsComObject(m_ConnectionPoint)) Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 							break;
@@ -344,7 +344,7 @@ namespace bellaRix
 							{
 								break;
 							}
-							Marshal.ReleaseComObject(m_ConnectionPoint);
+							if (Marshal.IsComObject(m_ConnectionPoint)) Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 							break;
@@ -393,7 +393,7 @@ namespace bellaRix
 							{
 								break;
 							}
-							Marshal.ReleaseComObject(m_ConnectionPoint);
+							if (Marshal.IsComObject(m_ConnectionPoint)) Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 							break;
@@ -442,7 +442,7 @@ namespace bellaRix
 							{
 								break;
 							}
-							Marshal.ReleaseComObject(m_ConnectionPoint);
+							if (Marshal.IsComObject(m_ConnectionPoint)) Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 							break;
@@ -491,7 +491,7 @@ namespace bellaRix
 							{
 								break;
 							}
-							Marshal.ReleaseComObject(m_ConnectionPoint);
+							if (Marshal.IsComObject(m_ConnectionPoint)) Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 							break;
@@ -540,7 +540,7 @@ namespace bellaRix
 							{
 								break;
 							}
-							Marshal.ReleaseComObject(m_ConnectionPoint);
+							if (Marshal.IsComObject(m_ConnectionPoint)) Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 							break;
@@ -589,7 +589,7 @@ namespace bellaRix
 							{
 								break;
 							}
-							Marshal.ReleaseComObject(m_ConnectionPoint);
+							if (Marshal.IsComObject(m_ConnectionPoint)) Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 							break;
@@ -638,7 +638,7 @@ namespace bellaRix
 							{
 								break;
 							}
-							Marshal.ReleaseComObject(m_ConnectionPoint);
+							if (Marshal.IsComObject(m_ConnectionPoint)) Marshal.ReleaseComObject(m_ConnectionPoint);
 							m_ConnectionPoint = null;
 							m_aEventSinkHelpers = null;
 							break;
