@@ -8,15 +8,14 @@ namespace CatenaryPlot
         private static string appName = "AutoCat";
         private static string version = "0.1.5";
         /// <summary>
-        /// Built with backslash separators under the roaming application data folder, so the paths
-        /// assume Windows.
+        /// Under the roaming application data folder.
         /// </summary>
-        private static string basePath = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\\Velrorix\\AutoCat";
+        private static string basePath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Velrorix", "AutoCat");
         /// <summary>
         /// Static initializers run in the order they are written, so basePath must stay above the
         /// paths built from it.
         /// </summary>
-        private static string configPath = basePath + "\\Config.json";
+        private static string configPath = Path.Combine(basePath, "Config.json");
         private static string qtzlogoPath = basePath + "\\qtzlogo_T.png";
         private static string autocatlogoPath = basePath + "\\autocatlogo_T.png";
         private static int tcptimeout = 30;

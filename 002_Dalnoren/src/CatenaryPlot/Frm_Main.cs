@@ -1317,7 +1317,7 @@ namespace CatenaryPlot
                 var (x_hipap, y_hipap) = XYRelativoParaUTM(
                        x_gps, y_gps, // Ponto de referência no UTM
                        tcp_HIPAP.lasthipap_data.x, tcp_HIPAP.lasthipap_data.y, // Ponto dx e dy no sistema relativo
-                       tcp_GYRO.lastgyro_data.true_radheading); // Ângulo em graus
+                       tcp_GYRO.lastgyro_data.true_radheading * 180.0 / Math.PI); // Ângulo em graus
 
                 // Receber variáveis globais para indicadores CATENARY e ELEVATION
                 // Determinando o X e Y da catenária

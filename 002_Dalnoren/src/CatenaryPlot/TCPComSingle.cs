@@ -8,8 +8,8 @@ namespace CatenaryPlot
 {
     /// <summary>
     /// One TCP connection to one instrument. Set ip, portno, conname, header and instrumenttype
-    /// before StartInputCon. Frm_CommLog with a TextBox named txtbx_commlog must be open, because
-    /// every logging path looks it up and dereferences it.
+    /// before StartInputCon. Frm_CommLog must be open, because every logging path looks it up and
+    /// adds its lines there.
     /// </summary>
     public class TCPcomSingle
     {
@@ -64,7 +64,7 @@ namespace CatenaryPlot
         //Métodos
         public bool StartInputCon()
         {
-            TextBox txtbxoutput = Application.OpenForms["Frm_CommLog"].Controls["txtbx_commlog"] as TextBox;
+            Frm_CommLog txtbxoutput = Application.OpenForms["Frm_CommLog"] as Frm_CommLog;
             try
             {
                 // The constructor connects synchronously, so this blocks until the host answers or
@@ -76,21 +76,21 @@ namespace CatenaryPlot
             catch (ArgumentNullException e)
             {
 
-                txtbxoutput.AppendText("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + e.Message + _newline);
+                txtbxoutput.AddLog("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + e.Message);
 
                 return false;
             }
             catch (SocketException)
             {
 
-                txtbxoutput.AppendText("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + "Please check the " + _conname + "connection." + _newline);
+                txtbxoutput.AddLog("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + "Please check the " + _conname + "connection.");
 
                 return false;
             }
             catch (FormatException)
             {
 
-                txtbxoutput.AppendText("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + "Invalid TPC port format. Please verify the " + _conname + " port number." + _newline);
+                txtbxoutput.AddLog("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + "Invalid TPC port format. Please verify the " + _conname + " port number.");
                 return false;
             }
             _connected = true;
@@ -125,7 +125,7 @@ namespace CatenaryPlot
             string[] _telegramparser;
 
 
-            TextBox txtbxoutput = Application.OpenForms["Frm_CommLog"].Controls["txtbx_commlog"] as TextBox;
+            Frm_CommLog txtbxoutput = Application.OpenForms["Frm_CommLog"] as Frm_CommLog;
 
 
             if (_connected && _networkstream.CanRead)
@@ -214,8 +214,8 @@ namespace CatenaryPlot
                         int timeout = timeoutcheck();
                         if(timeout == -1)
                         {
-                            txtbxoutput.AppendText("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + conname + " communication error. Please, check the input signal and restart the connection." + _newline);
-                            txtbxoutput.AppendText(e.Message + e.StackTrace + _newline );
+                            txtbxoutput.AddLog("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + conname + " communication error. Please, check the input signal and restart the connection.");
+                            txtbxoutput.AddLog(e.Message + e.StackTrace);
                         }
 
                         return timeout;
@@ -226,7 +226,7 @@ namespace CatenaryPlot
                     int timeout = timeoutcheck();
                     if (timeout == -1)
                     {
-                        txtbxoutput.AppendText("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + _conname + " Signal lost. Please check the connection and restart the connection." + _newline);
+                        txtbxoutput.AddLog("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + _conname + " Signal lost. Please check the connection and restart the connection.");
                     }
 
 
@@ -236,7 +236,7 @@ namespace CatenaryPlot
             int timeout2 = timeoutcheck();
             if (timeout2 == -1)
             {
-                txtbxoutput.AppendText("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + _conname + " connection lost. Please restart this process. "+ _newline);
+                txtbxoutput.AddLog("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + _conname + " connection lost. Please restart this process. ");
             }
 
             return timeout2;
@@ -251,7 +251,7 @@ namespace CatenaryPlot
         {
             this._timeoutcount++;
 
-            TextBox txtbxoutput = Application.OpenForms["Frm_CommLog"].Controls["txtbx_commlog"] as TextBox;
+            Frm_CommLog txtbxoutput = Application.OpenForms["Frm_CommLog"] as Frm_CommLog;
 
             if (_timeoutcount >= _maxtimeoutcount)
             {
@@ -272,7 +272,7 @@ namespace CatenaryPlot
                 }
                 catch
                 {
-                    txtbxoutput.AppendText("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + conname + " Reconnection failed." + _newline);
+                    txtbxoutput.AddLog("[" + DateTime.Now.ToString("HH:mm:ss") + "] " + conname + " Reconnection failed.");
                     return -1;
                 }
             }
