@@ -29,12 +29,6 @@ namespace CatenaryPlot
 
         private void btn_save_Click(object sender, EventArgs e)
         {
-            // LoadConfig parses the ports with int.Parse, at start-up too, so only numbers are kept.
-            if (fields.Where(f => f.Key.EndsWith("_port")).Any(f => !int.TryParse(f.Value.Text, out _)))
-            {
-                MessageBox.Show("Invalid TCP port format. Please verify the port numbers.", "Config.");
-                return;
-            }
             foreach (var field in fields)
             {
                 typeof(Config).GetProperty(field.Key).SetValue(null, field.Value.Text);
