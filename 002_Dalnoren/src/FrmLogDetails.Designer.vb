@@ -1678,6 +1678,7 @@ Partial Class FrmLogDetails
         'FrmData
         '
         Me.FrmData.Controls.Add(Me.frmQuery)
+        Me.FrmData.Controls.Add(Me.frmVrm)
         Me.FrmData.Controls.Add(Me.Label38)
         Me.FrmData.Controls.Add(Me.chkSubModel)
         Me.FrmData.Controls.Add(Me.chkModel)
@@ -2384,7 +2385,6 @@ Partial Class FrmLogDetails
         'frmPword
         '
         Me.frmPword.Controls.Add(Me.fraSharedNote)
-        Me.FrmData.Controls.Add(Me.frmVrm)
         Me.frmPword.Controls.Add(Me.cmdOk)
         Me.frmPword.Controls.Add(Me.cmdCancel)
         Me.frmPword.Controls.Add(Me.txtPword)
