@@ -13,11 +13,12 @@ Public Class FrmLogDetailsTests
     Implements IDisposable
     Private ReadOnly Boxes As New List(Of String)
     Private ReadOnly Watch As New Timer With {.Interval = 100}
+    Private ReadOnly Work As String = IO.Path.Combine(IO.Path.GetTempPath(), "autocat-log-" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly Before As String = Environment.CurrentDirectory
 
     Public Sub New(ByVal server As CatalogueServerFixture)
-        Dim work As String = IO.Path.Combine(IO.Path.GetTempPath(), "autocat-log-" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(IO.Path.Combine(work, "C:", "garrevex"))
-        Environment.CurrentDirectory = work
+        Directory.CreateDirectory(IO.Path.Combine(Work, "C:", "garrevex"))
+        Environment.CurrentDirectory = Work
         Globals.StartUp()
         Globals.Path = "C:\garrevex\"
         My.Settings("CatalogueServer") = server.Url
@@ -41,6 +42,8 @@ Public Class FrmLogDetailsTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Watch.Dispose()
+        Environment.CurrentDirectory = Before
+        Directory.Delete(Work, True)
     End Sub
 
     ''' <summary>The form with the properties its caller sets, shown and its customer details filled in.</summary>
