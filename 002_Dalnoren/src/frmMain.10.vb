@@ -37,7 +37,7 @@ Partial Public Class frmMain
             If PrtGrd(PartLine, 4) = "OZA660-EE7" Then
 
             End If
-            If SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPL" Or SYBEMEXCode = "EPCLPL" Or SYBEMEXCode = "APLL" Or Left(SYBEMEXCode, 5) = "UPART" Then
+            If SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPL" Or SYBEMEXCode = "EPCLPL" Or SYBEMEXCode = "APLL" Or Strings.Left(SYBEMEXCode, 5) = "UPART" Then
                 VINDecodeStr = String.Empty
             End If
             If SYBEMEXCode = "APLL" Then
@@ -64,13 +64,13 @@ Partial Public Class frmMain
                 ' becomes the first two characters of its second part. EngCd only goes into the
                 ' Col record and is not used for matching.
                 If Field_Max(EngCd, "/") = 2 Then
-                    PrtDiamFirst = Left(Field(EngCd, "/", 2), 2)
-                    PrtDiamSec = Left(Field(EngCd, "/", 3), 2)
+                    PrtDiamFirst = Strings.Left(Field(EngCd, "/", 2), 2)
+                    PrtDiamSec = Strings.Left(Field(EngCd, "/", 3), 2)
                     EngCd = PrtDiamFirst & "-" & PrtDiamSec
                     PrtDiamFirst = String.Empty
                     PrtDiamSec = String.Empty
                 ElseIf Field_Max(EngCd, "/") = 1 Then
-                    EngCd = Left(Field(EngCd, "/", 2), 2)
+                    EngCd = Strings.Left(Field(EngCd, "/", 2), 2)
                 Else
                     EngCd = CStr(PrtGrd(PartLine, 2))
                 End If
@@ -94,9 +94,9 @@ Partial Public Class frmMain
                 If Len(VrmC.EngC) = 4 Then 'as per engine code database
                     EngineCode = VrmC.EngC
                 Else
-                    EngineCode = Left(VrmC.EngineNo, 3)
-                    If IsNumeric(Right(EngineCode, 1)) = True Then
-                        EngineCode = Left(EngineCode, 2)
+                    EngineCode = Strings.Left(VrmC.EngineNo, 3)
+                    If IsNumeric(Strings.Right(EngineCode, 1)) = True Then
+                        EngineCode = Strings.Left(EngineCode, 2)
                     End If
                 End If
             Else
@@ -106,7 +106,7 @@ Partial Public Class frmMain
             End If
             If InStr("MERCEDES BENZ", UCase(Me.ddCarList.Value)) <> 0 Then
                 EngineNoStr = String.Empty
-                EngineNoStr = Left(VrmC.EngineNo, 6)
+                EngineNoStr = Strings.Left(VrmC.EngineNo, 6)
             End If
             ' Strips the make name from the chosen code so it compares against catalogue cells
             ' without it. The make blocks below may overwrite EngineCode entirely.
@@ -156,7 +156,7 @@ Partial Public Class frmMain
                     EngineCode = Field(VrmC.EngC, "/", 1)
                 End If
                 If Trim(EngineCode) = String.Empty Then
-                    EngineCode = Trim(Left(VrmC.EngineNo, 4))
+                    EngineCode = Trim(Strings.Left(VrmC.EngineNo, 4))
                 End If
                 Vin = False
             End If
@@ -176,7 +176,7 @@ Partial Public Class frmMain
                 EngineCode = String.Empty
                 EngineCode = Trim(VrmC.EngC)
                 If Trim(EngineCode) = String.Empty Then
-                    EngineCode = Left(VrmC.EngineNo, 5)
+                    EngineCode = Strings.Left(VrmC.EngineNo, 5)
                 End If
                 Vin = False
             End If
@@ -200,7 +200,7 @@ Partial Public Class frmMain
             If UCase(Me.ddCarList.Value) = "HONDA" Then
                 ' EngC wins; the first five characters of the engine number are used only when
                 ' EngC is blank.
-                EngineCode = Trim(Left(VrmC.EngineNo, 5))
+                EngineCode = Trim(Strings.Left(VrmC.EngineNo, 5))
                 If Trim(VrmC.EngC) <> String.Empty Then
                     EngineCode = Trim(VrmC.EngC)
                 End If
@@ -357,7 +357,7 @@ Partial Public Class frmMain
                         End If
                     End If
 
-                    If Left(SYBEMEXCode, 4) = "APLL" Then
+                    If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                         ' For APLL, a match from the checks above is withdrawn unless a
                         ' space-separated token, or one half of a comma pair in it, equals the
                         ' engine code.
@@ -486,7 +486,7 @@ Partial Public Class frmMain
                         End If
                     End If
                 Next
-                If Left(SYBEMEXCode, 4) = "APLL" Then
+                If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                     ' For these two column-7 values, a cell containing '*' counts as a match when
                     ' it is as long as the engine code. Only column 52 is set here; the record is
                     ' rebuilt after the scan.
@@ -567,7 +567,7 @@ Partial Public Class frmMain
                     End If
                 End If
             End If
-            If Left(SYBEMEXCode, 4) = "APLL" Then
+            If Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                 'Vauxall Check
                 FoundIdent = False
                 If Trim(DecVin) <> String.Empty Then

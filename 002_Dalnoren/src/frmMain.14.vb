@@ -36,7 +36,7 @@ Partial Public Class frmMain
         flxAutoPartDets.Rows.Count = flxAutoPartDets.Rows.Fixed
 
         If Trim(UCaseSYBEMEXCode) <> String.Empty Then
-            i = PrinerexAr.Find(0, 0, UCaseSYBEMEXCode, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
+            i = ArncAr.Find(0, 0, UCaseSYBEMEXCode, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
             While i >= 0
 
                 MyStr = String.Empty
@@ -68,7 +68,7 @@ Partial Public Class frmMain
                             fld = "Sunderland"
                     End Select
 
-                    MyStr = MyStr & fld & "=" & PrinerexAr(i, f) & "^"
+                    MyStr = MyStr & fld & "=" & ArncAr(i, f) & "^"
                 Next
 
                 For f = 1 To field_max(MyStr, "^") + 1
@@ -78,34 +78,34 @@ Partial Public Class frmMain
                     AndAlso Trim(field(field(MyStr, "^", Val(f)), "=", 2)) <> String.Empty Then
                         ApartGrd.AppendRows(1)
                         lRow = ApartGrd.UpperBound(1)
-                        ApartGrd(lRow, GetAPartGridCol(1)) = PrinerexAr(i, 0)
-                        ApartGrd(lRow, GetAPartGridCol(2)) = PrinerexAr(i, 1)
-                        ApartGrd(lRow, GetAPartGridCol(3)) = PrinerexAr(i, 2)
-                        ApartGrd(lRow, GetAPartGridCol(4)) = PrinerexAr(i, 3)
-                        ApartGrd(lRow, GetAPartGridCol(5)) = PrinerexAr(i, 4)
-                        ApartGrd(lRow, GetAPartGridCol(6)) = PrinerexAr(i, 5)
-                        ApartGrd(lRow, GetAPartGridCol(8)) = PrinerexAr(i, 6)
-                        ApartGrd(lRow, GetAPartGridCol(9)) = PrinerexAr(i, 7)
+                        ApartGrd(lRow, GetAPartGridCol(1)) = ArncAr(i, 0)
+                        ApartGrd(lRow, GetAPartGridCol(2)) = ArncAr(i, 1)
+                        ApartGrd(lRow, GetAPartGridCol(3)) = ArncAr(i, 2)
+                        ApartGrd(lRow, GetAPartGridCol(4)) = ArncAr(i, 3)
+                        ApartGrd(lRow, GetAPartGridCol(5)) = ArncAr(i, 4)
+                        ApartGrd(lRow, GetAPartGridCol(6)) = ArncAr(i, 5)
+                        ApartGrd(lRow, GetAPartGridCol(8)) = ArncAr(i, 6)
+                        ApartGrd(lRow, GetAPartGridCol(9)) = ArncAr(i, 7)
                         ApartGrd(lRow, GetAPartGridCol(11)) = field(field(MyStr, "^", Val(f)), "=", 1)
                         ApartGrd(lRow, GetAPartGridCol(10)) = field(field(MyStr, "^", Val(f)), "=", 2)
                         ' Column 0 is written only when source column 18 has text.
-                        If Trim(PrinerexAr(i, 18)) <> String.Empty Then
-                            ApartGrd(lRow, GetAPartGridCol(0)) = PrinerexAr(i, 18)
+                        If Trim(ArncAr(i, 18)) <> String.Empty Then
+                            ApartGrd(lRow, GetAPartGridCol(0)) = ArncAr(i, 18)
                         End If
                         ' For this branch the value at grid column 4 comes from source column 5,
                         ' and grid column 6 becomes twice array column 3, so 12.5 gives "25.00".
-                        If SyvofenEvansBranch Then
-                            ApartGrd(lRow, GetAPartGridCol(4)) = PrinerexAr(i, 5)
+                        If SyvofenVelvotoBranch Then
+                            ApartGrd(lRow, GetAPartGridCol(4)) = ArncAr(i, 5)
                             ApartGrd(lRow, GetAPartGridCol(6)) = Format((Val(ApartGrd(lRow, 3)) * 2), "0.00", False)
                         End If
                     End If
                 Next
 
                 ' Ends the loop rather than starting Find at or past the upper bound.
-                If i + 1 >= PrinerexAr.UpperBound(1) Then
+                If i + 1 >= ArncAr.UpperBound(1) Then
                     i = -1
                 Else
-                    i = PrinerexAr.Find(i + 1, 0, UCaseSYBEMEXCode, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
+                    i = ArncAr.Find(i + 1, 0, UCaseSYBEMEXCode, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
                 End If
 
                 ' On this machine only the first matching row is processed and its last row gets
@@ -138,9 +138,9 @@ Partial Public Class frmMain
             Call WriteAClog("GetACPart - Start")
 
             ' Option Compare Text makes the code comparisons below case-insensitive. FPS codes are
-            ' handled before the empty-grid check, and UsePrineRex takes precedence over
-            ' UseSyvoFen.
-            If ApartLink Or UsePrineRex Or UseSyvoFen Then
+            ' handled before the empty-grid check, and UseArnC takes precedence over
+            ' UseQuickCo.
+            If ApartLink Or UseArnC Or UseQuickCo Then
                 If FPSStockCodes.Contains(SYBEMEXCode) Then
                     Call GetFPSAPPrices()
                     Exit Sub
@@ -150,10 +150,10 @@ Partial Public Class frmMain
                 Else
                     If Me.flxCatParts.Rows.Count <= 1 Or Me.flxCatParts.DataSource Is Nothing Then Exit Sub
 
-                    If UsePrineRex Then
-                        Call GetPrinerexPart()
+                    If UseArnC Then
+                        Call GetArncPart()
                         Exit Sub
-                    ElseIf UseSyvoFen Then
+                    ElseIf UseQuickCo Then
                         Call GetSyvoFenPart()
                         Exit Sub
                     ElseIf Microsoft.VisualBasic.Left(SYBEMEXCode, 4) = "FPST" Then

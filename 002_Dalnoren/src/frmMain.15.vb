@@ -38,7 +38,7 @@ Partial Public Class frmMain
             ' PicUrl has "images" replaced by "PDF", ignoring case. The note name loses everything
             ' from its last dot, so the value must have an extension. For example, "abc.pdf" gives
             ' ".../abc/index.html".
-            PDFImgUrl = Replace(PicUrl, "images", "PDF", 1, -1, vbText) & myRow("Xinfo" & NoteXpos).ToString.Remove(myRow("Xinfo" & NoteXpos).ToString.LastIndexOf(".")) & "/index.html"
+            PDFImgUrl = Replace(PicUrl, "images", "PDF", 1, -1, vbTextCompare) & myRow("Xinfo" & NoteXpos).ToString.Remove(myRow("Xinfo" & NoteXpos).ToString.LastIndexOf(".")) & "/index.html"
             frmWhatsNew.xWhichScreen = 3
             frmWhatsNew.xNoteUrl = PDFImgUrl
             frmWhatsNew.ShowDialog()
@@ -298,10 +298,10 @@ Partial Public Class frmMain
                     ElseIf Year < .lstSelYear.Items.Item(.lstSelYear.Items.Count - 1) AndAlso
                        ACDATASET.Tables("VRM").Rows.Count > 0 AndAlso
                         (ACDATASET.Tables("VRM").Rows(17)(0) <> "" And
-                        Len(ACDATASET.Tables("VRM").Rows(17)(0))) AndAlso Right(ACDATASET.Tables("VRM").Rows(17)(0), 4) = .lstSelYear.Items.Item(.lstSelYear.Items.Count - 1) Then
+                        Len(ACDATASET.Tables("VRM").Rows(17)(0))) AndAlso Strings.Right(ACDATASET.Tables("VRM").Rows(17)(0), 4) = .lstSelYear.Items.Item(.lstSelYear.Items.Count - 1) Then
                         ' Used when the year falls before the last listed year and the last four
                         ' characters of VRM row 17 equal that listed year.
-                        .lstSelYear.Text = Right(ACDATASET.Tables("VRM").Rows(17)(0), 4)
+                        .lstSelYear.Text = Strings.Right(ACDATASET.Tables("VRM").Rows(17)(0), 4)
 
                     ElseIf Trim(Year) = "" Then
                         MsgBox("Please select a valid Year for this vehicle, VRM Year Of Manufacture is blank.", MsgBoxStyle.Information)

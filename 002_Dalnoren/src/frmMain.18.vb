@@ -102,6 +102,7 @@ Partial Public Class frmMain
         ' runs only when it is not blank.
         If Not Trim(field(cmbVrm.Text, "-", 1)) = "" Then
             WriteAClog("CheckRedDates - Start")
+            CheckRedDates()
             WriteAClog("CheckRedDates - End")
         End If
     End Sub

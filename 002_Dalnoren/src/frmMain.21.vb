@@ -59,7 +59,7 @@ Partial Public Class frmMain
                     If futBack = 6 Then ' Yes
                         MsgBox("Autocat " & AutocatVer & " update required. Please click ok to update now.", MsgBoxStyle.Exclamation)
                         '16/12/2010
-                        DownUPG(True)
+                        DownloadUpdateProgram()
                         '16/12/2010 End
                         Stage = "5"
                         'file open for writing

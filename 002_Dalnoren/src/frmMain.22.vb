@@ -37,14 +37,14 @@ Partial Public Class frmMain
     End Function
 
     Private Sub btnInclude_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInclude.Click
-        ' Only the first matching mode runs: PrineRex, then SyvoFen, then an "FPST" code prefix,
+        ' Only the first matching mode runs: ArnC, then QuickCo, then an "FPST" code prefix,
         ' else the standard include.
-        If UsePrineRex Then
-            PrineRexInclude()
+        If UseArnC Then
+            ArnCInclude()
             Exit Sub
         End If
-        If UseSyvoFen Then
-            SyvoFenInclude()
+        If UseQuickCo Then
+            QuickCoInclude()
             Exit Sub
         End If
         If Strings.Left(SYBEMEXCode, 4) = "FPST" Then

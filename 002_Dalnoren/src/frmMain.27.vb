@@ -141,7 +141,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub frmMain_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmMain_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Every key press counts as activity.
         LastUsed = Now()
         System.Windows.Forms.SendKeys.Flush()

@@ -487,7 +487,7 @@ ContLi:
                 ' AEGG accounts are treated as if arc.dl were present.
                 If UseArnC = True Or (Microsoft.VisualBasic.Left(SYBEMEXCode, 4) = "AEGG") Then
                     UseArnC = True
-                    LoadCyviNix(True)
+                    LoadElrotraC(True)
                 End If
                 If UsePriceFA = True Then
                     LoadPriceFile()
@@ -500,7 +500,7 @@ ContLi:
                     Else
 
                         UseQuickCo = True
-                        LoadQuickco(True)
+                        LoadSyvofen(True)
                     End If
                 End If
                 GetFPSStockCodes()

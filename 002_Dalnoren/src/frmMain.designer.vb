@@ -563,7 +563,7 @@ Partial Class frmMain
         Me.ddCarList.BorderColor = System.Drawing.Color.FromArgb(CType(CType(164, Byte), Integer), CType(CType(164, Byte), Integer), CType(CType(164, Byte), Integer))
         Me.ddCarList.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ddCarList.DisabledForeColor = System.Drawing.Color.White
-        Me.ddCarList.DropDownFormClassName = "Autocat.CarList"
+        Me.ddCarList.DropDownFormClassName = "Dalnoren.CarList"
         Me.ddCarList.Location = New System.Drawing.Point(1, 33)
         Me.ddCarList.Name = "ddCarList"
         Me.ddCarList.Size = New System.Drawing.Size(139, 19)
@@ -1453,7 +1453,7 @@ Partial Class frmMain
         Me.ddlProdGrp.BorderColor = System.Drawing.Color.FromArgb(CType(CType(164, Byte), Integer), CType(CType(164, Byte), Integer), CType(CType(164, Byte), Integer))
         Me.ddlProdGrp.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ddlProdGrp.DisabledForeColor = System.Drawing.Color.White
-        Me.ddlProdGrp.DropDownFormClassName = "Autocat.DropDown.PartsList"
+        Me.ddlProdGrp.DropDownFormClassName = "Dalnoren.DropDown.PartsList"
         Me.ddlProdGrp.Location = New System.Drawing.Point(205, 4)
         Me.ddlProdGrp.Name = "ddlProdGrp"
         Me.ddlProdGrp.Size = New System.Drawing.Size(250, 20)

@@ -82,8 +82,8 @@ Public Class frmTiles
         C1TileControl1.Groups(0).Tiles(12).BackColor = RandomColour(12)
         ' Index 14 gets no colour here, so it keeps its designer back colour.
         C1TileControl1.Groups(0).Tiles(13).BackColor = RandomColour(13)
-        ' This gives a caption of "Dalnoren", a space, then DalnorenVer.
-        Me.C1TileControl1.Text = Me.C1TileControl1.Text & " " & DalnorenVer
+        ' This gives a caption of "Dalnoren", a space, then AutocatVer.
+        Me.C1TileControl1.Text = Me.C1TileControl1.Text & " " & AutocatVer
     End Sub
 
     Private Sub C1TileControl1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles C1TileControl1.Paint
