@@ -220,23 +220,49 @@ Partial Public Class frmMain
 
             Dim CatParts As DataTable = ACDATASET.Tables("CatParts")
             If OtherSec = "" Then CatParts.Rows.Clear()
-            If ds.Tables.Count > 0 Then
-                For Each r As DataRow In ds.Tables(0).Rows
+            ' Each AC line is "^"-joined: 0 model details, 1 years, 2 part number, 3 position, 4 image,
+            ' 5 section, 6 sub product, 7 supplier, 8 description, 9 cc, 10 cylinders, 11 cam,
+            ' 12 valves, 13 transmission, 14-33 the supplier information fields, 34 price, 35 fuel
+            ' code, 36 body code, 37 note, 38 product code, 39 engine code, 40 BHP, 41 V7 key, 42 V8
+            ' key, 43 the account's preference for the supplier (1 first).
+            If ds.Tables.Contains("AC") Then
+                For Each r As DataRow In ds.Tables("AC").Rows
+                    Dim f() As String = (r(0) & "").Split("^"c)
+                    If f.Length < 43 Then Continue For
                     Dim nr As DataRow = CatParts.NewRow
-                    For Each c As DataColumn In ds.Tables(0).Columns
-                        If CatParts.Columns.Contains(c.ColumnName) AndAlso Not IsDBNull(r(c)) Then nr(c.ColumnName) = r(c)
+                    nr("Model Details") = f(0)
+                    nr("Years") = f(1)
+                    nr("Part Number") = f(2)
+                    nr("Pos") = f(3)
+                    nr("ImgPath") = f(4)
+                    nr("Sec") = f(5)
+                    nr("Supplier") = f(7)
+                    nr("Description") = f(8)
+                    nr("CC") = f(9)
+                    nr("Cyl") = f(10)
+                    nr("Cam") = f(11)
+                    nr("Valve") = f(12)
+                    nr("Trans") = f(13)
+                    For x As Integer = 1 To 20
+                        nr("xinfo" & x) = f(x + 13)
                     Next
+                    nr("FT") = GetFuelTypeDesc(f(35))
+                    nr("Body") = GetBodyStyleDesc(f(36))
+                    nr("Note") = If(f(37) <> "", "1", "")
+                    nr("ProdCode") = f(38)
+                    nr("EngCode") = f(39)
+                    nr("BHP") = f(40)
+                    nr("SYBEMEXKey") = f(41)
+                    nr("SYBEMEXKeyV8") = f(42)
+                    ' The preference orders the lines: 1.5 for the first choice, 2.5 for the next.
+                    Dim Pref As Integer = If(f.Length > 43 AndAlso Val(f(43)) > 0, CInt(Val(f(43))), 1)
+                    nr("PrefOrder") = CStr(Pref)
+                    nr("Sort") = Pref + 0.5
+                    ' A line carrying the registration's own V8 key is an exact match.
+                    nr("v7") = If(SYBEMEXKeyV8 <> "" AndAlso f(42) = SYBEMEXKeyV8, "A", "B")
                     CatParts.Rows.Add(nr)
                 Next
-                ' Suppliers left out by the preferences: "order^supplier^section", fetched through
-                ' OtherSec when the brand filter picks them.
-                If ds.Tables.Contains("NonPref") Then
-                    For Each r As DataRow In ds.Tables("NonPref").Rows
-                        If Not NonePreff1Suppliers.Contains(r(0) & "") Then NonePreff1Suppliers.Add(r(0) & "")
-                    Next
-                End If
             End If
-
             ' Ad hoc columns take the supplier-information field under the chosen header.
             Dim AdHoc() As DataRow = ACDATASET.Tables("AdHocCols").Select()
             For i As Integer = 0 To Math.Min(AdHoc.Length, 5) - 1
