@@ -98,7 +98,7 @@ Partial Public Class frmMain
         If IO.File.Exists(Application.StartupPath & "\V8UPGN.zip") Then IO.File.Delete(Application.StartupPath & "\V8UPGN.zip")
 
         Dim reqlist As WebClient = New WebClient
-        reqlist.DownloadFile(vrUrl, Application.StartupPath & "\V8UPGN.zip")
+        reqlist.DownloadFile(ServerUrl(vrUrl), Application.StartupPath & "\V8UPGN.zip")
         Unzip()
         IO.File.Delete(Application.StartupPath & "\V8UPGN.zip")
     End Sub

@@ -448,7 +448,7 @@ Partial Public Class frmMain
         Try
             ' The address to probe comes from query 282. If that lookup fails, the outer Catch
             ' swallows it and nothing is reported.
-            Dim tReq As WebRequest = WebRequest.Create(ACwebPrimaryAllServices.GetCustDatQ(UserName, Enc.Encr(Password, False), "", 282).Tables(0).Rows(0).Item(0))
+            Dim tReq As WebRequest = WebRequest.Create(ServerUrl(ACwebPrimaryAllServices.GetCustDatQ(UserName, Enc.Encr(Password, False), "", 282).Tables(0).Rows(0).Item(0)))
 
             Try
                 ' This is a five-second limit. Any failure of the request, including a timeout,

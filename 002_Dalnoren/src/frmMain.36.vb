@@ -35,8 +35,6 @@ Partial Public Class frmMain
     Private VrmResetVal As String = String.Empty
     Private _Panel2DoingLayout As Boolean
     Private _Panel10DoingLayout As Boolean
-    ''' <summary>Entries "address    (SUPPLIER)" that frmWebSites lists.</summary>
-    Friend lstWSItems As New List(Of String)
     ''' <summary>The compare-lookup mode that keeps the tick boxes off.</summary>
     Private Const emVRMLookup_NONE As Integer = 0
     Friend WithEvents cmdVELDATIX As System.Windows.Forms.Button

@@ -10,7 +10,7 @@ Partial Public Class frmMain
         ' back.
         If OrigMainUrl = "" Then OrigMainUrl = MainUrl
         If BackupURL <> "" Then
-            ACwebPrimaryAllServices.Url = BackupURL.TrimEnd("/"c)
+            ACwebPrimaryAllServices.Url = ServerUrl(BackupURL.TrimEnd("/"c))
             PicUrl = Replace(BackupURL, "acweb.asmx/", "images/")
         End If
         LastPriCheck = Format(Now, "HH:mm:ss", False)

@@ -2,19 +2,34 @@ Option Compare Text
 Namespace Dalnoren
 Public Class frmWebSites
     ''' <summary>
-    ''' Lists the supplier web sites that frmMain.btnWebSites gathers in lstWSItems, each read
-    ''' "address    (SUPPLIER)"; a double-click or Enter opens the address.
+    ''' Lists the supplier web sites gathered in lstWSItems, each read "address    (SUPPLIER)". A
+    ''' double-click or Enter opens the address; MainForm, which opens the list to pick from, reads
+    ''' the choice from lstWSItem instead.
     ''' </summary>
+    Private PickOnly As Boolean
+
+    Friend WriteOnly Property _MainForm As MainForm
+        Set(value As MainForm)
+            PickOnly = value IsNot Nothing
+        End Set
+    End Property
+
     Private Sub frmWebSites_Load(sender As Object, e As EventArgs) Handles Me.Load
         lstWS.Items.Clear()
-        For Each item As String In frmMain.lstWSItems
+        lstWSItem = String.Empty
+        For Each item As String In lstWSItems
             lstWS.Items.Add(item)
         Next
     End Sub
 
     Private Sub OpenSite()
         If lstWS.SelectedIndex < 0 Then Exit Sub
-        frmWebBrowser.Url = Trim(field(CStr(lstWS.SelectedItem), "(", 1))
+        lstWSItem = CStr(lstWS.SelectedItem)
+        If PickOnly Then
+            Me.Close()
+            Exit Sub
+        End If
+        frmWebBrowser.Url = Trim(field(lstWSItem, "(", 1))
         frmWebBrowser.ShowDialog()
     End Sub
 
