@@ -191,13 +191,9 @@ Namespace C1.Win.C1FlexGrid
 
     Public Class KeyEditEventArgs
         Inherits KeyEventArgs
-        Public Sub New(row As Integer, col As Integer, keyData As Keys)
+        Public Sub New(keyData As Keys)
             MyBase.New(keyData)
-            Me.Row = row
-            Me.Col = col
         End Sub
-        Public ReadOnly Property Row As Integer
-        Public ReadOnly Property Col As Integer
     End Class
 
     Public Class RangeEventArgs
@@ -213,12 +209,6 @@ Namespace C1.Win.C1FlexGrid
 
     Public Class SortColEventArgs
         Inherits EventArgs
-        Public Sub New(col As Integer, order As SortFlags)
-            Me.Col = col
-            Me.Order = order
-        End Sub
-        Public ReadOnly Property Col As Integer
-        Public ReadOnly Property Order As SortFlags
     End Class
 
     Public Class UnboundValueEventArgs
@@ -235,48 +225,33 @@ Namespace C1.Win.C1FlexGrid
 
     Public Class OwnerDrawCellEventArgs
         Inherits EventArgs
-        Public Sub New(g As Graphics, row As Integer, col As Integer, style As CellStyle, bounds As Rectangle, text As String, image As Image)
-            Me.Graphics = g
+        Public Sub New(row As Integer, col As Integer, style As CellStyle, text As String, image As Image)
             Me.Row = row
             Me.Col = col
             Me.Style = style
-            Me.Bounds = bounds
             Me.Text = text
             Me.Image = image
         End Sub
-        Public ReadOnly Property Graphics As Graphics
         Public ReadOnly Property Row As Integer
         Public ReadOnly Property Col As Integer
-        Public ReadOnly Property Bounds As Rectangle
         Public Property Style As CellStyle
         Public Property Text As String
         Public Property Image As Image
-        Public Property Handled As Boolean
     End Class
 
     Public Structure CellRange
         Public r1 As Integer
         Public c1 As Integer
-        Public r2 As Integer
-        Public c2 As Integer
+        Friend r2 As Integer
+        Friend c2 As Integer
         Public ReadOnly Property TopRow As Integer
             Get
                 Return Math.Min(r1, r2)
             End Get
         End Property
-        Public ReadOnly Property BottomRow As Integer
-            Get
-                Return Math.Max(r1, r2)
-            End Get
-        End Property
         Public ReadOnly Property LeftCol As Integer
             Get
                 Return Math.Min(c1, c2)
-            End Get
-        End Property
-        Public ReadOnly Property RightCol As Integer
-            Get
-                Return Math.Max(c1, c2)
             End Get
         End Property
     End Structure
@@ -472,6 +447,7 @@ Namespace C1.Win.C1FlexGrid
             Normal.Border.Color = SystemColors.ControlDark
         End Sub
 
+        ''' <summary>A new style based on Normal, or the one of that name if there is one.</summary>
         Public Function Add(name As String) As CellStyle
             If Contains(name) Then Return Item(name)
             Dim s As New CellStyle(name, Normal, _grid)
@@ -485,9 +461,7 @@ Namespace C1.Win.C1FlexGrid
 
         Default Public ReadOnly Property Item(name As String) As CellStyle
             Get
-                Dim s = _styles.Find(Function(x) String.Equals(x.Name, name, StringComparison.OrdinalIgnoreCase))
-                If s Is Nothing Then Throw New ArgumentException("Style not found: " & name)
-                Return s
+                Return _styles.Find(Function(x) String.Equals(x.Name, name, StringComparison.OrdinalIgnoreCase))
             End Get
         End Property
 
@@ -699,10 +673,7 @@ Namespace C1.Win.C1FlexGrid
 
         Public Property Caption As String
             Get
-                If Grid.Rows.Fixed > 0 AndAlso Grid.Rows.Count > 0 Then
-                    Dim v = Grid.Rows(0).Values
-                    Return If(v.ContainsKey(Me), Convert.ToString(v(Me)), "")
-                End If
+                If Grid.Rows.Fixed > 0 AndAlso Grid.Rows.Count > 0 Then Return Convert.ToString(Grid.GetData(0, _index))
                 Return _caption
             End Get
             Set(value As String)
@@ -710,6 +681,12 @@ Namespace C1.Win.C1FlexGrid
                 If Grid.Rows.Fixed > 0 AndAlso Grid.Rows.Count > 0 Then Grid.Rows(0).Values(Me) = value
                 Grid.Invalidate()
             End Set
+        End Property
+
+        Friend ReadOnly Property CaptionText As String
+            Get
+                Return _caption
+            End Get
         End Property
 
         Public Property Width As Integer
@@ -932,18 +909,6 @@ Namespace C1.Win.C1FlexGrid
                 End Get
             End Property
 
-            Public Function Add() As Row
-                Count += 1
-                Return List(List.Count - 1)
-            End Function
-
-            Public Function Insert(index As Integer) As Row
-                Dim r As New Row(_grid)
-                List.Insert(index, r)
-                _grid.RowsChanged()
-                Return r
-            End Function
-
             Public Sub Remove(index As Integer)
                 RemoveRange(index, 1)
             End Sub
@@ -952,10 +917,6 @@ Namespace C1.Win.C1FlexGrid
                 List.RemoveRange(index, count)
                 _grid.RowsChanged()
             End Sub
-
-            Public Function IndexOf(row As Row) As Integer
-                Return List.IndexOf(row)
-            End Function
 
             ''' <summary>The rows that are selected: marked ones, and outside ListBox mode the current row range.</summary>
             Public ReadOnly Property Selected As SelectedRowCollection
@@ -1064,9 +1025,7 @@ Namespace C1.Win.C1FlexGrid
 
             Default Public ReadOnly Property Item(name As String) As Column
                 Get
-                    Dim c = Find(name)
-                    If c Is Nothing Then Throw New ArgumentException("Column not found: " & name)
-                    Return c
+                    Return Find(name)
                 End Get
             End Property
 
