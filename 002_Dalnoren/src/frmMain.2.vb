@@ -19,11 +19,10 @@ Partial Public Class frmMain
 
     Private searchEvent As Boolean = False
     ''' <summary>
-    ''' Late-bound Shell COM object created when the form is constructed. If the ProgID is not
-    ''' registered, GetTypeFromProgID returns Nothing and CreateInstance throws, so the form cannot
-    ''' be built.
+    ''' Late-bound Shell object (the zip folder that Unzip copies from), created when the form is
+    ''' constructed.
     ''' </summary>
-    Private shObj = Activator.CreateInstance(Type.GetTypeFromProgID("Shell.Application"))
+    Private shObj = CreateObject("Shell.Application")
     Dim showExtraCol1 As Boolean = False
     Dim showExtraCol2 As Boolean = False
     Private _hash As New Hashtable()
