@@ -267,6 +267,19 @@ Partial Public Class frmMain
         ResizePartImg()
     End Sub
 
+    ''' <summary>
+    ''' The size at which a w x h picture fits the browserWidth x browserHeight area of the
+    ''' browser with its proportions kept; a size that cannot be scaled (0 x 0) comes back as it is.
+    ''' </summary>
+    Private Function CalculateDisplaySize(ByVal browserWidth As Integer, ByVal browserHeight As Integer, ByVal w As Integer, ByVal h As Integer) As Integer()
+        Try
+            Dim scale As Double = Math.Min(browserWidth / w, browserHeight / h)
+            Return New Integer() {CInt(Math.Floor(w * scale)), CInt(Math.Floor(h * scale))}
+        Catch ex As Exception
+            Return New Integer() {w, h}
+        End Try
+    End Function
+
     Private Sub flxCatParts_OwnerDrawCell(sender As Object, e As OwnerDrawCellEventArgs) Handles flxCatParts.OwnerDrawCell
         ' The selected line is framed, as in the supplier-part grid.
         If e.Row = flxCatParts.Row Then
