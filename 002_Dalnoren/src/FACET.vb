@@ -62,7 +62,7 @@ Public Class FACET
                 ' A section missing from SuppInfo is added and looked up again. If it is still
                 ' missing, the row adds nothing.
                 If xPos < 0 Then
-                    AddSectionToList(rw("Sec"))
+                    AddDataHeader(rw("Sec"))
                     xPos = SuppInfo.Find(0, 0, rw("Sec"), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT)
                 End If
 

@@ -15,6 +15,13 @@ Partial Public Module Globals
     Public ACwebV8DataRev1 As ACV8rev4.SYBEMEXCatalogue
     Public FPSAllServicesRev3 As SYBEMEXCatService
 
+    ' The base addresses that ClearfrmMain sets beside MainUrl and PicUrl: the VRM look-up, the
+    ' bulletins, the misc service (versions) and the V8 downloads.
+    Public VrmUrlini As String
+    Public PDFUrl As String
+    Public MiscUrl As String
+    Public MainV8Url As String
+
     ''' <summary>
     ''' Creates the web service proxies that the program calls through. Each takes its address from
     ''' its own setting in Autocat.exe.config.

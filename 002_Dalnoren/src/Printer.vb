@@ -177,7 +177,7 @@ Public Class Printer
         End Try
     End Function
 
-    Public Sub Print(ByVal PrintLine As String, Optional ByVal isImage As Boolean = False, Optional ByVal X As Single = 0, Optional ByVal Y As Single = 0)
+    Public Sub Print(Optional ByVal PrintLine As String = "", Optional ByVal isImage As Boolean = False, Optional ByVal X As Single = 0, Optional ByVal Y As Single = 0)
         Try
             'Define the structure of the current line
             LinesCount += 1

@@ -91,9 +91,9 @@ Partial Public Class frmBuyersXref
             ' Commits any quantity still being edited so the include reads the typed value.
             flxAutoPartDets.FinishEditing()
             If UseArnC Then
-                ArnCInclude()
+                PrineRexInclude()
             ElseIf UseQuickCo Then
-                QuickCoInclude()
+                SyvoFenInclude()
             ElseIf Strings.Left(SYBEMEXCode, 4) = "FPST" Then
                 FPSIncude()
             Else
@@ -460,7 +460,7 @@ Partial Public Class frmBuyersXref
                 If UseArnC Then
                     GetArncPart()
                 ElseIf UseQuickCo Then
-                    Call GetQuickCoPart()
+                    Call GetSyvoFenPart()
                 ElseIf ApartLink Then
                     GetAPPart()
                 End If

@@ -336,7 +336,7 @@ Partial Public Class frmParamMaintenance
                 Case "FRASUPPFIELD"
                     UpdateSupplierInformation()
                 Case "FRAECP"
-                    UpdateECP()
+                    UpdateVALLERO()
                 Case "FRAFPS"
                     UpdateFPSParameter()
                 Case "FRAWEB"

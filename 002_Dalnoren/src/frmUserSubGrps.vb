@@ -39,7 +39,7 @@ Public Class frmUserSubGrps
         Dim Prod As String = SubProdDt.Rows(0)("Product Group")
         ' A sub group listed more than once in AllSG appears only once here, carrying the code of
         ' its first entry.
-        For i2 = 0 To AllSG.GetUpperBound(1) - 1
+        For i2 = 0 To AllSG.UpperBound(1) - 1
             allSGsRow = allSGsdt.Select("[Sub Group] = '" & Trim(AllSG(i2, 0)) & "'").FirstOrDefault
             If allSGsRow Is Nothing Then
                 allSGsRow = allSGsdt.NewRow

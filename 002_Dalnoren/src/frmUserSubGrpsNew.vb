@@ -36,7 +36,7 @@ Public Class frmUserSubGrpsNew
                 Dim oRow As DataRow
                 Dim oDv As DataView
 
-                For p As Integer = 0 To AllSG.GetUpperBound(1) - 1
+                For p As Integer = 0 To AllSG.UpperBound(1) - 1
                     ' Sub-groups already assigned to the product are left out, so each one appears
                     ' in only one grid.
                     oRow = oDT.Select("[SubProduct] = '" & Trim(AllSG(p, 0)) & "'").FirstOrDefault

@@ -36,7 +36,7 @@ Partial Public Class frmWhatsNew
             End If
 
             If e.KeyCode = Keys.F10 Then Me.cmdClearLV.Visible = True
-            If e.KeyCode = Keys.F11 Then DownLoadLatest()
+            If e.KeyCode = Keys.F11 Then DownlMMI(True)
 
             If e.KeyCode = Keys.F3 And Me.cmdPrev.Enabled And Me.cmdPrev.Visible = True Then cmdPrev_Click(cmdPrev, New System.EventArgs)
             If e.KeyCode = Keys.F4 And Me.cmdNext.Enabled And Me.cmdNext.Visible = True Then cmdNext_Click(cmdNext, New System.EventArgs)

@@ -974,6 +974,12 @@ Namespace C1.Win.C1FlexGrid
             Return New Rectangle(cb.X, rb.Y, cb.Width, rb.Height)
         End Function
 
+        ''' <summary>A cell's rectangle in client coordinates, after scrolling; show scrolls it into view first.</summary>
+        Public Function GetCellRect(row As Integer, col As Integer, show As Boolean) As Rectangle
+            If show Then ShowCell(row, col)
+            Return CellBounds(row, col)
+        End Function
+
         Private Function ViewWidth() As Integer
             Return ClientSize.Width - If(_vBar.Visible, _vBar.Width, 0)
         End Function

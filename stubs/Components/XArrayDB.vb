@@ -35,15 +35,15 @@ Namespace XArrayDBObject
         End Function
 
         ''' <summary>Sets new bounds; values whose indexes lie inside both the old and new bounds stay.</summary>
-        Public Sub [ReDim](lb1 As Integer, ub1 As Integer, lb2 As Integer, ub2 As Integer)
-            Dim data(Math.Max(0, ub1 - lb1 + 1) - 1, Math.Max(0, ub2 - lb2 + 1) - 1) As Object
-            For r = Math.Max(lb1, _lb1) To Math.Min(ub1, _ub1)
-                For c = Math.Max(lb2, _lb2) To Math.Min(ub2, _ub2)
-                    data(r - lb1, c - lb2) = _data(r - _lb1, c - _lb2)
+        Public Sub [ReDim](LBound1 As Integer, UBound1 As Integer, LBound2 As Integer, UBound2 As Integer)
+            Dim data(Math.Max(0, UBound1 - LBound1 + 1) - 1, Math.Max(0, UBound2 - LBound2 + 1) - 1) As Object
+            For r = Math.Max(LBound1, _lb1) To Math.Min(UBound1, _ub1)
+                For c = Math.Max(LBound2, _lb2) To Math.Min(UBound2, _ub2)
+                    data(r - LBound1, c - LBound2) = _data(r - _lb1, c - _lb2)
                 Next
             Next
             _data = data
-            _lb1 = lb1 : _ub1 = ub1 : _lb2 = lb2 : _ub2 = ub2
+            _lb1 = LBound1 : _ub1 = UBound1 : _lb2 = LBound2 : _ub2 = UBound2
         End Sub
 
         ''' <summary>Empties every cell; the bounds stay.</summary>
