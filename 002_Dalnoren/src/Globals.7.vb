@@ -403,7 +403,7 @@ Partial Public Module Globals
     Public Function UrlImageToImage(ByVal URL As String, ByVal WidthDimension As Integer, ByVal HeightDimension As Integer) As Image
         Dim Img As Image = Nothing
         Try
-            Dim req As System.Net.HttpWebRequest = DirectCast(System.Net.HttpWebRequest.Create(URL), HttpWebRequest)
+            Dim req As System.Net.HttpWebRequest = DirectCast(System.Net.HttpWebRequest.Create(ServerUrl(URL)), HttpWebRequest)
             Dim res As System.Net.HttpWebResponse = DirectCast(req.GetResponse(), HttpWebResponse)
             Img = Image.FromStream(res.GetResponseStream())
             res.Close()

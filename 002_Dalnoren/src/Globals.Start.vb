@@ -40,10 +40,13 @@ Partial Public Module Globals
     End Enum
 
     ''' <summary>
-    ''' What the program does before its main window is made: the XArrayDB factory that the forms'
-    ''' fields use, the key watcher behind KeyboardState, and the web-service proxies.
+    ''' What the program does before its main window is made: the program folder (Path) and the
+    ''' encoding of its files, the XArrayDB factory that the forms' fields use, the key watcher
+    ''' behind KeyboardState, and the web-service proxies.
     ''' </summary>
     Public Sub StartUp()
+        Path = "C:\garrevex\"
+        DefaultEncoding = Encoding.Default
         xArrayCOM = New XA.clXA
         KeyboardState.WatchKeys()
         CreateWebServices()

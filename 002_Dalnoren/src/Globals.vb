@@ -38,7 +38,7 @@ Partial Public Module Globals
         End Try
     End Function
 
-    <System.Runtime.CompilerServices.Extension()> Public Function GetRow(ByRef Grid As SYBEMEXFlexGrid) As Integer
+    <System.Runtime.CompilerServices.Extension()> Public Function GetRow(ByRef Grid As C1.Win.C1FlexGrid.C1FlexGrid) As Integer
         Try
             ' Returns -1 when there are only fixed rows and -2 on error. Otherwise it gives the
             ' current row's DataIndex rather than its display position.
@@ -51,7 +51,7 @@ Partial Public Module Globals
             Return -2
         End Try
     End Function
-    Public Sub SetRow(ByRef Grid As SYBEMEXFlexGrid, ByVal RowIndex As Integer, Optional SetTopRow As Boolean = False, Optional ByVal HasFilters As Boolean = False)
+    Public Sub SetRow(ByRef Grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal RowIndex As Integer, Optional SetTopRow As Boolean = False, Optional ByVal HasFilters As Boolean = False)
         Try
             ' RowIndex counts from the first data row, e.g. with one fixed row, 0 selects grid row
             ' 1; indexes past the data rows are ignored.
@@ -71,7 +71,7 @@ Partial Public Module Globals
             E7000(ModuleName & Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
-    Public Sub ClearRows(ByRef Grid As SYBEMEXFlexGrid)
+    Public Sub ClearRows(ByRef Grid As C1.Win.C1FlexGrid.C1FlexGrid)
         Try
             ' Fixed header rows are kept; only data rows are removed.
             Grid.Rows.RemoveRange(Grid.Rows.Fixed, Grid.Rows.Count - Grid.Rows.Fixed)
@@ -179,7 +179,7 @@ Partial Public Module Globals
         End Try
     End Function
 
-    Public Sub SetToolTip(ByRef grid As SYBEMEXFlexGrid, ByRef ToolTipT As ToolTip)
+    Public Sub SetToolTip(ByRef grid As C1.Win.C1FlexGrid.C1FlexGrid, ByRef ToolTipT As ToolTip)
         Dim ToolTipOld As String
         Try
             Dim y As Integer = grid.MouseRow
@@ -201,7 +201,7 @@ Partial Public Module Globals
         End Try
     End Sub
 
-    Public Sub SetToolTipCopied(ByRef grid As SYBEMEXFlexGrid, ByRef ToolTipT As ToolTip)
+    Public Sub SetToolTipCopied(ByRef grid As C1.Win.C1FlexGrid.C1FlexGrid, ByRef ToolTipT As ToolTip)
         Try
             Dim y As Integer = grid.MouseRow
             Dim x As Integer = grid.MouseCol
@@ -228,7 +228,7 @@ Partial Public Module Globals
         End Try
     End Sub
 
-    Public Sub UpdateTdbGrid(ByRef grid As SYBEMEXFlexGrid, ByRef strArray(,) As String)
+    Public Sub UpdateTdbGrid(ByRef grid As C1.Win.C1FlexGrid.C1FlexGrid, ByRef strArray(,) As String)
         Dim ri As Integer
         Try
             ' strArray is indexed (column, row). Columns are capped at the grid's count and filled
@@ -254,7 +254,7 @@ Partial Public Module Globals
     End Sub
 
 
-    Public Sub UpdateTdbGrid(ByRef grid As SYBEMEXFlexGrid, ByRef strArray As XArrayDBObject.XArrayDB)
+    Public Sub UpdateTdbGrid(ByRef grid As C1.Win.C1FlexGrid.C1FlexGrid, ByRef strArray As XArrayDBObject.XArrayDB)
         Dim ri, cj As Integer
         Try
             ' XArrayDB is indexed (row, column); its columns start at LowerBound(2) but go to grid
@@ -279,7 +279,7 @@ Partial Public Module Globals
             grid.EndUpdate()
         End Try
     End Sub
-    Public Sub UpdateTdbGridDataTable(ByRef grid As SYBEMEXFlexGrid, ByRef strArray As System.Data.DataTable)
+    Public Sub UpdateTdbGridDataTable(ByRef grid As C1.Win.C1FlexGrid.C1FlexGrid, ByRef strArray As System.Data.DataTable)
         Dim ri, cj As Integer
         Try
             Dim Cols As Integer = Math.Min(grid.Cols.Count, strArray.Columns.Count)

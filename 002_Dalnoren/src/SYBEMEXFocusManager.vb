@@ -479,8 +479,8 @@ Public Class SYBEMEXFocusManager
     ''' Reads the control's private Events list by reflection, removes any Leave/Enter/Mouse
     ''' handlers already attached, then attaches this manager's handler followed by the removed
     ''' ones. The manager's handler therefore runs first. eventName must match a private static
-    ''' field "Event" &amp; eventName on Control with exact casing, because GetField is called
-    ''' without IgnoreCase; otherwise GetValue is called on Nothing and throws.
+    ''' key field of that event on Control ("Event" &amp; eventName, or eventName &amp; "Event" under
+    ''' Mono) with exact casing; otherwise GetValue is called on Nothing and throws.
     ''' </summary>
     Private Sub GetSYBEMEXEventsInOrder(ByVal target As Windows.Forms.Control, ByVal eventName As String)
         Dim _list As ComponentModel.EventHandlerList
@@ -488,7 +488,8 @@ Public Class SYBEMEXFocusManager
         Dim _handler As EventHandler = Nothing
         Dim _mouseHandler As Windows.Forms.MouseEventHandler = Nothing
         Dim type As Type = GetType(Windows.Forms.Control)
-        _key = type.GetField("Event" & eventName, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+        ' .NET Framework names the key field "Event" & eventName, Mono eventName & "Event".
+        _key = If(type.GetField("Event" & eventName, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic), type.GetField(eventName & "Event", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)).GetValue(Nothing)
         _list = CType(type.GetProperty("Events", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(target, Nothing), System.ComponentModel.EventHandlerList)
         If eventName.ToUpper = "MOUSEUP" Or eventName.ToUpper = "MOUSEDOWN" Then
             _mouseHandler = CType(_list(_key), System.Windows.Forms.MouseEventHandler)

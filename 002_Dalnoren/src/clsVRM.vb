@@ -635,7 +635,7 @@ Public Class clsVRM
             Headers(2, 1) = post_data.Length
             Headers(3, 0) = "SOAPAction"
             Headers(3, 1) = "https://www.vehicleservices.example/services/ACWeb/SendEMail"
-            Http = WebRequest.Create("https://www.vehicleservices.example/ACWeb/acweb.asmx")
+            Http = WebRequest.Create(ServerUrl("https://www.vehicleservices.example/ACWeb/acweb.asmx"))
             For x = 0 To UBound(Headers)
                 Http.Headers.Add(Headers(x, 0), Headers(x, 1))
             Next

@@ -419,7 +419,7 @@ Partial Public Class frmBuyersXref
                         StrBuilder = New StringBuilder
                         ' Downloads run synchronously on the UI thread every time the pointer
                         ' enters the cell. Any failure is swallowed and no tooltip is shown.
-                        ImageData = WebClient.DownloadData(FullImgPath)
+                        ImageData = WebClient.DownloadData(ServerUrl(FullImgPath))
                         mstream = New MemoryStream(ImageData)
                         partImage = Image.FromStream(mstream)
                         ' A new tooltip is built on every entry and disposed in MouseLeaveCell.
@@ -435,7 +435,7 @@ Partial Public Class frmBuyersXref
                         StrBuilder.Append("<html><body><table><tr>")
                         Dim i As Integer = 1
                         For Each Img As String In ImgArr
-                            ImageData = WebClient.DownloadData(Img)
+                            ImageData = WebClient.DownloadData(ServerUrl(Img))
                             mstream = New MemoryStream(ImageData)
                             partImage = Image.FromStream(mstream)
                             Dim imgname As String = "TempImg" & i

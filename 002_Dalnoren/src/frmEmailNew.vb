@@ -123,12 +123,12 @@ Public Class frmEmailNew
                 IO.Directory.CreateDirectory(Application.StartupPath & "\temp")
             End If
             WriteAClog("SendEmail - 3")
-            proxyobj.DownloadFile(attURL, Application.StartupPath & "\temp\temp1")
+            proxyobj.DownloadFile(ServerUrl(attURL), Application.StartupPath & "\temp\temp1")
             WriteAClog("SendEmail - 4")
 
             If ImgPath.ToLower.Contains("pdf") = False Then
                 ' PDF bulletins are sent as links, so only pictures are downloaded and embedded.
-                proxyobj.DownloadFile(ImgPath, Application.StartupPath & "\temp\temp2")
+                proxyobj.DownloadFile(ServerUrl(ImgPath), Application.StartupPath & "\temp\temp2")
             End If
             proxyobj.Dispose()
             WriteAClog("SendEmail - 5")

@@ -97,7 +97,7 @@ Public Class frmShortcutsSetup
                 Dim sUrl As String = "https://images.example/" & drwIcons.Item(0)
 
                 Dim cli As New CustomWebClient
-                Dim img As Bitmap = Image.FromStream(New IO.MemoryStream(cli.DownloadData(sUrl)))
+                Dim img As Bitmap = Image.FromStream(New IO.MemoryStream(cli.DownloadData(ServerUrl(sUrl))))
 
                 'LVL 1
                 Dim pbxIcons As New Button
@@ -176,7 +176,7 @@ Public Class frmShortcutsSetup
                         If Shortcut.ShortcutIcon <> String.Empty Then
                             Dim sUrl As String = "https://images.example/" & Shortcut.ShortcutIcon
                             Dim cli As New CustomWebClient
-                            Dim img As Bitmap = Image.FromStream(New IO.MemoryStream(cli.DownloadData(sUrl)))
+                            Dim img As Bitmap = Image.FromStream(New IO.MemoryStream(cli.DownloadData(ServerUrl(sUrl))))
                             btn.Image = img
                             btn.ImageAlign = ContentAlignment.TopCenter
                         End If
@@ -232,7 +232,7 @@ Public Class frmShortcutsSetup
                         If Shortcut.ShortcutIcon <> String.Empty Then
                             Dim sUrl As String = "https://images.example/" & Shortcut.ShortcutIcon
                             Dim cli As New CustomWebClient
-                            Dim img As Bitmap = Image.FromStream(New IO.MemoryStream(cli.DownloadData(sUrl)))
+                            Dim img As Bitmap = Image.FromStream(New IO.MemoryStream(cli.DownloadData(ServerUrl(sUrl))))
                             btn.Image = img
                             btn.ImageAlign = ContentAlignment.TopCenter
                         End If
@@ -300,7 +300,7 @@ Public Class frmShortcutsSetup
                         If Shortcut.ShortcutIcon <> String.Empty Then
                             Dim sUrl As String = "https://images.example/" & Shortcut.ShortcutIcon
                             Dim cli As New CustomWebClient
-                            Dim img As Bitmap = Image.FromStream(New IO.MemoryStream(cli.DownloadData(sUrl)))
+                            Dim img As Bitmap = Image.FromStream(New IO.MemoryStream(cli.DownloadData(ServerUrl(sUrl))))
                             btn.Image = img
                             btn.ImageAlign = ContentAlignment.TopCenter
                         End If

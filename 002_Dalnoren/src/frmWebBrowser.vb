@@ -42,7 +42,7 @@ Public Class frmWebBrowser
             End If
 
             ' New Uri throws on an address that is still malformed after prefixing.
-            WebBrowser1.Navigate(New System.Uri(Url))
+            WebBrowser1.Navigate(New System.Uri(ServerUrl(Url)))
         End If
     End Sub
     Private Sub cmdQuit_Click(sender As System.Object, e As System.EventArgs) Handles cmdQuit.Click
@@ -55,7 +55,7 @@ Public Class frmWebBrowser
         WebBrowser1.GoForward()
     End Sub
     Private Sub cmdHome_Click(sender As System.Object, e As System.EventArgs) Handles cmdHome.Click
-        WebBrowser1.Navigate(New System.Uri(Url))
+        WebBrowser1.Navigate(New System.Uri(ServerUrl(Url)))
     End Sub
     Private Sub frmWebBrowser_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Me.Dispose()

@@ -33,6 +33,13 @@ Namespace C1.Win.C1Input
     ''' <summary>A text box whose Value is its text.</summary>
     Public Class C1TextBox
         Inherits TextBox
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Public Property Value As Object
             Get
