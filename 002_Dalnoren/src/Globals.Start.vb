@@ -48,6 +48,10 @@ Partial Public Module Globals
         Path = "C:\garrevex\"
         DefaultEncoding = Encoding.Default
         xArrayCOM = New XA.clXA
+        ' The tables that LoadWebS and LoadSuppInfo refill in place.
+        WebSadd = xArrayCOM.newXArrayDB
+        SupAdv = xArrayCOM.newXArrayDB
+        SinfARu = xArrayCOM.newXArrayDB
         KeyboardState.WatchKeys()
         CreateWebServices()
     End Sub
