@@ -21,6 +21,7 @@ Public Class CatalogueServerFixture
     Public ReadOnly Property Url As String
 
     Public Sub New()
+        ProgramSettings.Load()
         Url = ConfiguredUrl().TrimEnd("/"c)
         Dim info As New ProcessStartInfo("mono", """" & ServerExe() & """ " & New Uri(Url).Port & " --parent=" & Process.GetCurrentProcess().Id) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}

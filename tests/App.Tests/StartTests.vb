@@ -66,4 +66,13 @@ Public Class StartTests
         Assert.Contains(boxes, Function(b) b.Contains("Unable to verify Username and Password"))
         Assert.True(main.IsDisposed)
     End Sub
+
+    <Fact>
+    Public Sub ServerStoppedSaysUnableToConnectAndCloses()
+        Dim main As frmMain = Nothing
+        Dim boxes As List(Of String) = Nothing
+        ProgramSettings.WithoutServer(Sub() boxes = StartAs("demo", "demo123", main))
+        Assert.Contains(boxes, Function(b) b.Contains("Unable to connect to SYBEMEX Servers"))
+        Assert.True(main.IsDisposed)
+    End Sub
 End Class

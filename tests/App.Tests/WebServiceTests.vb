@@ -16,22 +16,6 @@ Public Class WebServiceTests
     Private ReadOnly Password As String = Enc.Encr("demo123", False)
 
     Public Sub New(ByVal server As CatalogueServerFixture)
-        ProgramSettings.Load()
-    End Sub
-
-    ''' <summary>Runs action with the CatalogueServer setting pointing at a port where nothing listens.</summary>
-    Private Shared Sub WithoutServer(ByVal action As Action)
-        Dim settings = CType(GetType(Globals).Assembly.GetType("My.MySettings").GetProperty("Default").GetValue(Nothing), ApplicationSettingsBase)
-        Dim configured As Object = settings("CatalogueServer")
-        Dim free As New TcpListener(IPAddress.Loopback, 0)
-        free.Start()
-        settings("CatalogueServer") = "http://127.0.0.1:" & CType(free.LocalEndpoint, IPEndPoint).Port
-        free.Stop()
-        Try
-            action()
-        Finally
-            settings("CatalogueServer") = configured
-        End Try
     End Sub
 
     <Fact>
@@ -124,5 +108,20 @@ Friend Module ProgramSettings
         For Each setting As SettingElement In CType(ConfigurationManager.GetSection("applicationSettings/My.MySettings"), ClientSettingsSection).Settings
             settings(setting.Name) = setting.Value.ValueXml.InnerText
         Next
+    End Sub
+
+    ''' <summary>Runs action with the CatalogueServer setting pointing at a port where nothing listens.</summary>
+    Public Sub WithoutServer(ByVal action As Action)
+        Dim settings = CType(GetType(Globals).Assembly.GetType("My.MySettings").GetProperty("Default").GetValue(Nothing), ApplicationSettingsBase)
+        Dim configured As Object = settings("CatalogueServer")
+        Dim free As New TcpListener(IPAddress.Loopback, 0)
+        free.Start()
+        settings("CatalogueServer") = "http://127.0.0.1:" & CType(free.LocalEndpoint, IPEndPoint).Port
+        free.Stop()
+        Try
+            action()
+        Finally
+            settings("CatalogueServer") = configured
+        End Try
     End Sub
 End Module
