@@ -9,10 +9,19 @@ Public Class FrmMainOldTests
     <Fact>
     Public Sub CreatesAndLoadsWithoutError()
         Globals.StartUp()
+        ' The program's error handler (E7000) reports every caught error on the error output.
+        Dim errors As New StringWriter
+        Dim original As TextWriter = Console.Error
+        Console.SetError(errors)
         Using frm As New frmmain_old
-            frm.Show()
-            Application.DoEvents()
+            Try
+                frm.Show()
+                Application.DoEvents()
+            Finally
+                Console.SetError(original)
+            End Try
             Assert.True(frm.Visible)
+            Assert.DoesNotContain("E7000", errors.ToString)
             ' lstSubGrp's double-click adds its sub-group to the multi-product list, lstMulti's removes it.
             frm.lstSubGrp.Items.Add("Front Pads")
             frm.lstSubGrp.SelectedIndex = 0
