@@ -204,6 +204,8 @@ skipAll:
             'GET RESPONSE
             Dim _response As HttpWebResponse = _request.GetResponse
             strResponse = New StreamReader(_response.GetResponseStream).ReadToEnd
+            ' Closing hands the connection back; Mono keeps it busy until then.
+            _response.Close()
 
             'Check if receiving status reference
             If statusCode IsNot Nothing Then statusCode = _response.StatusCode
