@@ -53,9 +53,11 @@ Public Class StartTests
         Assert.False(main.IsDisposed)
         Assert.Equal("DEMO01", Globals.SYBEMEXCode)
         Assert.Contains("(DEMO01)", main.Text)
-        ' The account's settings and the product groups came from the server.
+        ' The account's settings, its product groups and the makes came from the server.
         Assert.Equal("SETUP1", Globals.ClientPW)
         Assert.True(Globals.MasterProdList.Tables(0).Rows.Count > 0)
+        Assert.Contains("Brake Pads", Globals.PrgAr.Select(Function(g) g.Split("^"c)(0)))
+        Assert.Contains("FORD", Globals.ManufList, StringComparer.OrdinalIgnoreCase)
         main.Dispose()
     End Sub
 
