@@ -58,6 +58,8 @@ Public Class StartTests
         Assert.True(Globals.MasterProdList.Tables(0).Rows.Count > 0)
         Assert.Contains("Brake Pads", Globals.PrgAr.Select(Function(g) g.Split("^"c)(0)))
         Assert.Contains("FORD", Globals.ManufList, StringComparer.OrdinalIgnoreCase)
+        ' The supplier preferences, found by "section^sub-product": Textar's front pads second.
+        Assert.Equal("2", Globals.PrefAr2(Globals.PrefAr2.Find(0, 4, "BRP2^PADS-BR"), 1))
         main.Dispose()
     End Sub
 
