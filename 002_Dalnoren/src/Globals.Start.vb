@@ -40,11 +40,18 @@ Partial Public Module Globals
     End Enum
 
     ''' <summary>
-    ''' What the program does before its main window is made: the XArrayDB factory that the forms'
-    ''' fields use, the key watcher behind KeyboardState, and the web-service proxies.
+    ''' What the program does before its main window is made: the program folder (Path) and the
+    ''' encoding of its files, the XArrayDB factory that the forms' fields use, the key watcher
+    ''' behind KeyboardState, and the web-service proxies.
     ''' </summary>
     Public Sub StartUp()
+        Path = "C:\garrevex\"
+        DefaultEncoding = Encoding.Default
         xArrayCOM = New XA.clXA
+        ' The tables that LoadWebS and LoadSuppInfo refill in place.
+        WebSadd = xArrayCOM.newXArrayDB
+        SupAdv = xArrayCOM.newXArrayDB
+        SinfARu = xArrayCOM.newXArrayDB
         KeyboardState.WatchKeys()
         CreateWebServices()
     End Sub

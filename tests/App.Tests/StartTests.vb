@@ -53,9 +53,13 @@ Public Class StartTests
         Assert.False(main.IsDisposed)
         Assert.Equal("DEMO01", Globals.SYBEMEXCode)
         Assert.Contains("(DEMO01)", main.Text)
-        ' The account's settings and the product groups came from the server.
+        ' The account's settings, its product groups and the makes came from the server.
         Assert.Equal("SETUP1", Globals.ClientPW)
         Assert.True(Globals.MasterProdList.Tables(0).Rows.Count > 0)
+        Assert.Contains("Brake Pads", Globals.PrgAr.Select(Function(g) g.Split("^"c)(0)))
+        Assert.Contains("FORD", Globals.ManufList, StringComparer.OrdinalIgnoreCase)
+        ' The supplier preferences, found by "section^sub-product": Textar's front pads second.
+        Assert.Equal("2", Globals.PrefAr2(Globals.PrefAr2.Find(0, 4, "BRP2^PADS-BR"), 1))
         main.Dispose()
     End Sub
 
@@ -64,6 +68,15 @@ Public Class StartTests
         Dim main As frmMain = Nothing
         Dim boxes = StartAs("demo", "wrong", main)
         Assert.Contains(boxes, Function(b) b.Contains("Unable to verify Username and Password"))
+        Assert.True(main.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub ServerStoppedSaysUnableToConnectAndCloses()
+        Dim main As frmMain = Nothing
+        Dim boxes As List(Of String) = Nothing
+        ProgramSettings.WithoutServer(Sub() boxes = StartAs("demo", "demo123", main))
+        Assert.Contains(boxes, Function(b) b.Contains("Unable to connect to SYBEMEX Servers"))
         Assert.True(main.IsDisposed)
     End Sub
 End Class
