@@ -663,7 +663,8 @@ Namespace C1.Win.C1FlexGrid
             Me.Grid = grid
         End Sub
 
-        Public Property Name As String
+        ' An unnamed column (the fixed one of a bound grid) has the empty name.
+        Public Property Name As String = ""
 
         Public ReadOnly Property Index As Integer
             Get

@@ -31,6 +31,15 @@ Namespace C1.Win.C1Ribbon
             End Set
         End Property
 
+        ''' <summary>
+        ''' A shown modal form that disposes itself is closed first: Mono leaves the windows that the
+        ''' dialog disabled disabled when it is only disposed, where .NET enables them again.
+        ''' </summary>
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso Modal AndAlso Visible Then Close()
+            MyBase.Dispose(disposing)
+        End Sub
+
     End Class
 
     Public Class C1StatusBar
