@@ -23,7 +23,8 @@ namespace CatalogueServer
             return c.Data.Rows("queries", "SybemexCode", Code(c)).Where(q => S(q, "Kind") == kind && (S(q, "Status") == "Completed") == completed);
         }
 
-        // 0/1: the account's open/answered data queries: date^subject^PC^supplier^response^response date^text.
+        // 0/1: the account's open/answered data queries as the report screens read them:
+        // date^query^PC^response^response date^vehicle^supplier^PC (Logged By joins the last two).
         public static Reply V0(Call c) { return DataQueries(c, false); }
         public static Reply V1(Call c) { return DataQueries(c, true); }
         // 84/85: the same for one branch (MAMc = code^branch = PC).
@@ -34,7 +35,7 @@ namespace CatalogueServer
         {
             string branch = c.Field("MAMc", 2);
             return Reply.Of(Reply.Lines(Queries(c, "DATA", completed).Where(q => branch == "" || branch == "(All)" || Store.Same(q["PCName"], branch))
-                .Select(q => string.Join("^", S(q, "Date"), S(q, "Subject") + ": " + S(q, "Text"), S(q, "PCName"), S(q, "Supplier"), S(q, "Response"), S(q, "ResponseDate"), S(q, "Text")))));
+                .Select(q => string.Join("^", S(q, "Date"), S(q, "Subject") + ": " + S(q, "Text"), S(q, "PCName"), S(q, "Response"), S(q, "ResponseDate"), S(q, "Vehicle"), S(q, "Supplier"), S(q, "PCName")))));
         }
 
         // 2/3: the open/answered registration queries: VRM^date^query^response date^response.

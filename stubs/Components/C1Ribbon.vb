@@ -31,14 +31,38 @@ Namespace C1.Win.C1Ribbon
             End Set
         End Property
 
+        Private DisposeWhenClosed As Boolean
+
         ''' <summary>
-        ''' A shown modal form that disposes itself is closed first: Mono leaves the windows that the
-        ''' dialog disabled disabled when it is only disposed, where .NET enables them again.
+        ''' A shown modal form that disposes itself is closed, and disposed once its ShowDialog returns:
+        ''' Mono leaves the windows that the dialog disabled disabled, or never ends the dialog, when
+        ''' the form is disposed inside its own modal loop, where .NET ends the loop and enables them.
         ''' </summary>
         Protected Overrides Sub Dispose(disposing As Boolean)
-            If disposing AndAlso Modal AndAlso Visible Then Close()
+            If disposing AndAlso Modal AndAlso Visible Then
+                If Not DisposeWhenClosed Then
+                    DisposeWhenClosed = True
+                    Close()
+                End If
+                Return
+            End If
             MyBase.Dispose(disposing)
         End Sub
+
+        Public Shadows Function ShowDialog() As DialogResult
+            Return ShowDialog(Nothing)
+        End Function
+
+        Public Shadows Function ShowDialog(owner As IWin32Window) As DialogResult
+            Try
+                Return MyBase.ShowDialog(owner)
+            Finally
+                If DisposeWhenClosed Then
+                    DisposeWhenClosed = False
+                    Dispose()
+                End If
+            End Try
+        End Function
 
     End Class
 
