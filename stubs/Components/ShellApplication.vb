@@ -38,9 +38,16 @@ Public Class ShellFolder
                 Using input = entry.Open(), output = File.Create(target)
                     input.CopyTo(output)
                 End Using
+                ' A program unpacked here can be started, as any file can on Windows (Mono starts
+                ' only files with the execute permission).
+                If Path.DirectorySeparatorChar = "/"c AndAlso Path.GetExtension(target).Equals(".exe", StringComparison.OrdinalIgnoreCase) Then chmod(target, &O755)
             Next
         End Using
     End Sub
+
+    <DllImport("libc")>
+    Private Shared Function chmod(path As String, mode As Integer) As Integer
+    End Function
 
 End Class
 

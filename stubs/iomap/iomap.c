@@ -155,10 +155,26 @@ TWO(symlink)
         char b[PATH_MAX];                                  \
         return real_##name(map(path, b), flags, mode);     \
     }
+/* The arguments that name a file by its Windows path are mapped too: Mono starts a program such as
+ * "C:\\garrevex\\V8UPGN.exe" as "mono <that path>", and only a real path gives the started program
+ * its own folder as its base, where the libraries beside it are found. */
 int execve(const char *path, char *const argv[], char *const envp[]) {
     REAL(execve);
     char b[PATH_MAX];
-    return real_execve(map(path, b), argv, envp);
+    int n = 0;
+    while (argv && argv[n]) n++;
+    char **args = malloc((n + 1) * sizeof *args);
+    char (*bufs)[PATH_MAX] = malloc((n + 1) * sizeof *bufs);
+    if (!args || !bufs) return real_execve(map(path, b), argv, envp);
+    for (int i = 0; i < n; i++) {
+        const char *m = i > 0 ? map(argv[i], bufs[i]) : argv[i];
+        args[i] = (char *)(m != argv[i] && real_exists(m) ? m : argv[i]);
+    }
+    args[n] = 0;
+    int r = real_execve(map(path, b), args, envp);
+    free(args);
+    free(bufs);
+    return r;
 }
 
 OPEN(open)
