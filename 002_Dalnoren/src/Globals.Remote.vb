@@ -42,11 +42,14 @@ Partial Public Module Globals
 
     ''' <summary>
     ''' The address with its scheme, host and port swapped for the CatalogueServer setting, when that
-    ''' is set; path and query stay.
+    ''' is set; path and query stay. An address on this machine already (one that a server's reply
+    ''' names, such as its backup server) is kept.
     ''' </summary>
     Public Function ServerUrl(ByVal Url As String) As String
         Dim server As String = My.Settings.CatalogueServer
         If server = String.Empty OrElse Url Is Nothing OrElse Url.IndexOf("://") < 0 Then Return Url
+        Dim given As Uri = Nothing
+        If Uri.TryCreate(Url, UriKind.Absolute, given) AndAlso given.IsLoopback Then Return Url
         Dim pathStart As Integer = Url.IndexOf("/"c, Url.IndexOf("://") + 3)
         Return server.TrimEnd("/"c) & If(pathStart < 0, "/", Url.Substring(pathStart))
     End Function

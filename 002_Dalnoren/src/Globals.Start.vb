@@ -200,16 +200,22 @@ Partial Public Module Globals
     ''' name. True when the server knows them: its reply row (table AC) names the account
     ''' (SybemexCode), the customer (CustName) and the account's settings, one column each, which
     ''' set the Globals of the same name. False with LoginERR empty when it refuses them, or
-    ''' holding the error when it cannot be reached.
+    ''' holding the error when it cannot be reached. When the primary server does not answer, the
+    ''' backup server saved at the last quit (bckurl.dl) is tried once, and the program runs on it.
     ''' </summary>
     Public Function GetLoginDetails() As Boolean
         Dim doc As New XmlDocument
-        LoginERR = String.Empty
-        XmlUrl = MainUrl & "GetLoginDEC?UName=" & UserName & "^" & Pcn & "&pword=" & Enc.Encr(Password, False)
-        If Not GetRemoteXML(XmlUrl, doc, LoginERR, 0) Then
+        Dim TryBU As Boolean = False
+        Do
+            LoginERR = String.Empty
+            XmlUrl = MainUrl & "GetLoginDEC?UName=" & UserName & "^" & Pcn & "&pword=" & Enc.Encr(Password, False)
+            If GetRemoteXML(XmlUrl, doc, LoginERR, 0) Then Exit Do
             If LoginERR = String.Empty Then LoginERR = "No reply from " & MainUrl
-            Return False
-        End If
+            If TryBU OrElse Not File.Exists(Path & "bckurl.dl") Then Return False
+            BackupURL = Trim(File.ReadAllLines(Path & "bckurl.dl").FirstOrDefault)
+            If BackupURL = String.Empty Then Return False
+            errConnect(TryBU)
+        Loop
         Dim rows As XmlNodeList = doc.GetElementsByTagName("AC")
         If rows.Count = 0 Then Return False
         For Each col As XmlNode In rows(0).ChildNodes

@@ -16,6 +16,9 @@ namespace CatalogueServer
         public bool Soap;
         public string Ns = "http://tempuri.org/";
         public string BaseUrl;
+        // Where the backup server's addresses point: this server unless --backup names another.
+        public static string BackupBase;
+        public string BackupUrl { get { return BackupBase ?? BaseUrl; } }
         public Store Data;
         public XmlElement Body;
         readonly Dictionary<string, string> values = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);

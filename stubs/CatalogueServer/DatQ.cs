@@ -160,7 +160,7 @@ namespace CatalogueServer
         {
             DataRow p = c.Data.Row("params", "KeyCode", "BackupURL");
             DataRow v = c.Data.Row("params", "KeyCode", "BackupURLVersion");
-            return Reply.Of(Reply.Lines(new[] { c.BaseUrl + S(p, "Value") }), Reply.Lines(new[] { S(v, "Value") }));
+            return Reply.Of(Reply.Lines(new[] { c.BackupUrl + S(p, "Value") }), Reply.Lines(new[] { S(v, "Value") }));
         }
 
         // 114: MAMc = user^PC: the sign-out.

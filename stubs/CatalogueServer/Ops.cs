@@ -95,7 +95,7 @@ namespace CatalogueServer
                     DataRow a = Account(c, (string)user["SybemexCode"]);
                     // Addresses kept as paths are on this server.
                     foreach (DataColumn col in accounts.Columns)
-                        row[col.ColumnName] = S(a, col.ColumnName).StartsWith("/") ? c.BaseUrl + a[col] : a[col];
+                        row[col.ColumnName] = S(a, col.ColumnName).StartsWith("/") ? (col.ColumnName == "BackupURL" ? c.BackupUrl : c.BaseUrl) + a[col] : a[col];
                     row["UserName"] = user["UserName"];
                     row["PCName"] = pc;
                     c.Data.Remove(c.Data.Rows("logins", "UserName", name).Where(r => Store.Same(r["PCName"], pc)));

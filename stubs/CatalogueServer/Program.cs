@@ -21,6 +21,9 @@ namespace CatalogueServer
             // --parent=<pid>: stop when that process ends (the tests' fixture passes its own).
             string parent = args.FirstOrDefault(a => a.StartsWith("--parent="));
             if (parent != null) Watch(int.Parse(parent.Substring(9)));
+            // --backup=<port>: the backup server that this one names (another instance on that port).
+            string backup = args.FirstOrDefault(a => a.StartsWith("--backup="));
+            if (backup != null) Call.BackupBase = "http://127.0.0.1:" + int.Parse(backup.Substring(9));
             args = args.Where(a => !a.StartsWith("--")).ToArray();
             int port = int.Parse(args.Length > 0 ? args[0] : ConfigurationManager.AppSettings["Port"] ?? "8765");
             string folder = args.Length > 1 ? args[1] : Path.Combine(AppDomain.CurrentDomain.BaseDirectory,
