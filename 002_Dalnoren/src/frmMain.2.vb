@@ -65,6 +65,11 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Each browser opens a blank page at once: under Mono a browser that has not shown a page
+        ' yet loses its engine when another form's browser closes, and then fails on its first use.
+        For Each b As WebBrowser In {WebBrowser1, WebBrowser2, webPartPic}
+            b.Navigate("about:blank")
+        Next
     End Sub
 
     'Form overrides dispose to clean up the component list.

@@ -48,12 +48,16 @@ Partial Public Class frmMain
             Exit Sub
         End If
         If LastPriCheck = "" Then LastPriCheck = Format(Now, "HH:mm:ss", False)
-        If DateDiff(DateInterval.Minute, CDate(LastPriCheck), Now) < CheckPriInterval Then Exit Sub
+        ' LastPriCheck holds the time of day alone, so the minutes since are counted across midnight.
+        Dim since As Double = (Now.TimeOfDay - CDate(LastPriCheck).TimeOfDay).TotalMinutes
+        If since < 0 Then since += 24 * 60
+        If since < CheckPriInterval Then Exit Sub
         LastPriCheck = Format(Now, "HH:mm:ss", False)
         Dim ErrStr As String = String.Empty
         If GetRemoteXML(OrigMainUrl & "GetCustDatQ?UserName=" & UserName & "&Password=" & Enc.Encr(Password, False) & "&MAMc=" & SYBEMEXCode & "&V=113", Nothing, ErrStr, 10) Then
             Timer4.Stop()
             MainUrl = OrigMainUrl
+            ACwebPrimaryAllServices.Url = My.Settings.Autocat_ACwebPrimaryAll_ACWeb1
             PicUrl = Replace(MainUrl, "acweb.asmx/", "images/")
             RunBackupURL = False
             RunBackupVRMURL = False
