@@ -18,8 +18,9 @@ Public Class frmPDFImg
             txtResponse.Text = "Image"
         End If
 
-        ' The response is set before closing so the caller can read it.
-        Me.Close()
+        ' The response is set before closing so the caller can read it; OK tells the caller to
+        ' act on it (a dialog that is only closed answers Cancel).
+        Me.DialogResult = DialogResult.OK
     End Sub
 End Class
 End Namespace

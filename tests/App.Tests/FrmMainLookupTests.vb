@@ -1,0 +1,261 @@
+Imports System.Reflection
+Imports Dalnoren
+
+''' <summary>
+''' frmMain as the program opens it, signed in to the stand-in catalogue server, for the tests of the
+''' main window: a working folder with C:/garrevex/conf.dat, the message boxes answered and recorded,
+''' and the modal screens that a click opens handed to the test while they show.
+''' </summary>
+Friend Module MainWindow
+    Friend ReadOnly Boxes As New List(Of String)
+    ''' <summary>How the next boxes are answered, in turn; Yes (or OK) once it is empty.</summary>
+    Friend ReadOnly Answers As New Queue(Of DialogResult)
+    Private ReadOnly Shown As New List(Of Func(Of Form, Boolean))
+    Private Failure As Exception
+    Private Watch As Timer
+
+    ''' <summary>
+    ''' Opens the main window signed in as demo, in a new working folder whose C:/garrevex holds
+    ''' conf.dat and the files given (name below C:/garrevex, text).
+    ''' </summary>
+    Friend Function Start(Optional ByVal files As IDictionary(Of String, String) = Nothing) As frmMain
+        Dim work As String = IO.Path.Combine(IO.Path.GetTempPath(), "autocat-main-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(IO.Path.Combine(work, "C:", "garrevex"))
+        For Each f In If(files, New Dictionary(Of String, String))
+            Dim target = IO.Path.Combine(work, "C:", "garrevex", f.Key)
+            Directory.CreateDirectory(IO.Path.GetDirectoryName(target))
+            File.WriteAllText(target, f.Value)
+        Next
+        Dim lines() As String = {"UserName=demo", "Password=demo123", "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\"}
+        File.WriteAllLines(IO.Path.Combine(work, "C:", "garrevex", "conf.dat"), Array.ConvertAll(lines, Function(l) Enc.Encr(l, True)))
+        Environment.CurrentDirectory = work
+        Globals.Branch = String.Empty
+        Globals.StartUp()
+        Boxes.Clear()
+        Answers.Clear()
+        Shown.Clear()
+        Failure = Nothing
+        ' A new timer each time: the tests may run on another thread, whose messages it needs.
+        If Watch IsNot Nothing Then Watch.Dispose()
+        Watch = New Timer With {.Interval = 100}
+        AddHandler Watch.Tick, AddressOf Watch_Tick
+        Watch.Start()
+        Dim main As New frmMain
+        main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' The next form of type T that shows is handed to act, after the tick that saw it (so that a
+    ''' box the act opens is answered too), and then closed; what act throws is kept for Check.
+    ''' </summary>
+    Friend Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
+        Shown.Add(Function(f As Form)
+                      If TypeOf f IsNot T OrElse Not f.Visible Then Return False
+                      f.BeginInvoke(Sub()
+                                        Try
+                                            act(CType(f, T))
+                                        Catch ex As Exception
+                                            Failure = ex
+                                        End Try
+                                        If Not f.IsDisposed Then f.Close()
+                                    End Sub)
+                      Return True
+                  End Function)
+    End Sub
+
+    ''' <summary>Rethrows what a WhenShown act threw.</summary>
+    Friend Sub Check()
+        Dim ex = Failure
+        Failure = Nothing
+        If ex IsNot Nothing Then Throw New Exception(ex.Message, ex)
+    End Sub
+
+    Private Sub Watch_Tick(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If f.GetType.Name = "MessageBoxForm" Then
+                Boxes.Add(f.Text & ": " & String.Join(" ", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
+                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue, DialogResult.Yes)
+                f.Close()
+            Else
+                For Each w In Shown.ToList
+                    If w(f) Then Shown.Remove(w)
+                Next
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs the message loop until cond holds, five seconds at most.</summary>
+    Friend Sub WaitFor(ByVal cond As Func(Of Boolean))
+        Dim until As Date = Date.Now.AddSeconds(5)
+        Do Until cond() OrElse Date.Now > until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>Raises a control's event as the user's action would (OnKeyDown, OnDoubleClick...).</summary>
+    Friend Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
+        c.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType}, Nothing).Invoke(c, {e})
+        Application.DoEvents()
+    End Sub
+
+    Friend Sub LookUp(ByVal main As frmMain, ByVal reg As String)
+        main.cmbVrm.Text = reg
+        Raise(main.cmbVrm, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    ''' <summary>Picks the product group and its first sub group into the multi-product list.</summary>
+    Friend Sub PickProduct(ByVal main As frmMain, ByVal group As String)
+        main.lstPrgGrp.Text = group
+        main.lstSubGrp.SelectedIndex = 0
+        Raise(main.lstSubGrp, "OnDoubleClick", EventArgs.Empty)
+    End Sub
+End Module
+
+<Collection("CatalogueServer")>
+Public Class FrmMainLookupTests
+    Public Sub New(ByVal server As CatalogueServerFixture)
+    End Sub
+
+    <Fact>
+    Public Sub RegistrationLookupFillsTheVehicleAndItsHistory()
+        Dim main = Start()
+        LookUp(main, "AB12CDE")
+        Assert.Equal("FORD", main.ddCarList.Text)
+        Assert.Equal("FOCUS", main.lstSelMod.Text)
+        Assert.Contains(main.ACDATASET.Tables("VRM").Rows.Cast(Of DataRow), Function(r) r("l1") = "WF0AXXGCDA8U12345")
+        Assert.Contains(main.ACDATASET.Tables("VRMHistory").Rows.Cast(Of DataRow), Function(r) r("VRM") = "AB12CDE")
+        ' The context menu's Copy puts the VIN on the clipboard.
+        main.cmdCopyVin.GetType.GetMethod("PerformClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.cmdCopyVin, Nothing)
+        Assert.Equal("WF0AXXGCDA8U12345", Clipboard.GetText)
+        ' The VIN button that the lookup puts on the vehicle grid opens the VIN details.
+        main.grdVRMnew.Controls.Cast(Of Control).SelectMany(Function(p) p.Controls.OfType(Of Button)).First.PerformClick()
+        Dim vin = Application.OpenForms.OfType(Of frmVin).Single
+        vin.Dispose()
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub MakeAndModelFromTheCarListShowTheParts()
+        Dim main = Start()
+        main.ddCarList.OpenDropDown()
+        Dim cars = Application.OpenForms.OfType(Of CarList).Single
+        cars.lstMake.Text = "FORD"
+        cars.lstModal.Text = "FOCUS"
+        cars.lstSubMod.SelectedIndex = 0
+        cars.lstEng.SelectedIndex = 0
+        cars.lstYear.SelectedIndex = 0
+        Raise(cars.lstYear, "OnClick", EventArgs.Empty)
+        Assert.False(cars.Visible)
+        Assert.Equal("FORD", main.ddCarList.Text)
+        Assert.Equal("FOCUS", main.lstSelMod.Text)
+        Assert.NotEqual("", main.lstSelYear.Text)
+        PickProduct(main, "Brake Pads")
+        main.btnNext.PerformClick()
+        Assert.True(main.flxCatParts.Rows.Count > 1)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ProductSearchAddsTheSubGroupToTheList()
+        Dim main = Start()
+        main.txtVehProdSearch.Text = "pads"
+        Raise(main.txtVehProdSearch, "OnKeyUp", New KeyEventArgs(Keys.S))
+        main.lstSearch.SelectedItem = main.lstSearch.Items.Cast(Of String).First(Function(i) i.StartsWith("Brake Pads · "))
+        Raise(main.lstSearch, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal(1, main.lstMulti.Items.Count)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PartsCompareAndFullImageOpenForTheParts()
+        Dim main = Start()
+        LookUp(main, "AB12CDE")
+        PickProduct(main, "Brake Pads")
+        main.btnNext.PerformClick()
+        Dim compared As Integer = -1, image As String = Nothing
+        WhenShown(Of frmPartsCompare)(Sub(c) compared = c.flxPartsList.Rows.Count - c.flxPartsList.Rows.Fixed)
+        Raise(main, "OnKeyDown", New KeyEventArgs(Keys.F6))
+        Check()
+        Assert.True(compared > 0)
+        ' A click on a part's picture symbol shows its picture in full.
+        Dim grid = main.flxCatParts
+        Dim part = grid.Rows.Cast(Of C1.Win.C1FlexGrid.Row).First(Function(r) r.Index > 0 AndAlso CStr(r("ImgPath")) <> "")
+        Dim icon = grid.GetCellRect(part.Index, grid.Cols("Icon").Index, False)
+        WhenShown(Of frmPDFImg)(Sub(p) p.btnOk.PerformClick())
+        WhenShown(Of frmImage)(Sub(i) image = i.Label1.Text)
+        Raise(grid, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, icon.X + icon.Width \ 2, icon.Y + icon.Height \ 2, 0))
+        Check()
+        Assert.Equal(CStr(part("Part Number")), image)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub UnknownRegistrationGivesTheServersMessage()
+        Dim main = Start()
+        LookUp(main, "ZZ99ZZZ")
+        Assert.NotEmpty(Boxes)
+        Assert.Equal(0, main.ACDATASET.Tables("VRM").Rows.Count)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub DisplayShowsThePartsAndBackReturns()
+        Dim main = Start()
+        LookUp(main, "AB12CDE")
+        PickProduct(main, "Brake Pads")
+        main.btnNext.PerformClick()
+        Assert.True(main.pnlCatParts.Visible)
+        Assert.True(main.flxCatParts.Rows.Count > 1)
+        Assert.Contains("BREMBO", CType(main.flxCatParts.Cols("Supplier").Filter, BrandFilterV2).FilterValues)
+        main.Button2.PerformClick()
+        Assert.False(main.pnlCatParts.Visible)
+        ' Clear List (F6) empties the multi-product list; Clear All (F4) the vehicle too.
+        main.btnClear.PerformClick()
+        Assert.Equal(0, main.lstMulti.Items.Count)
+        main.btnCancel.PerformClick()
+        Assert.Equal("", main.ddCarList.Text)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub TreeViewSwitchShowsTheProductTree()
+        Dim main = Start()
+        main.btnListSwitch.PerformClick()
+        Assert.True(Globals.IsTreeView)
+        Assert.True(main.lstNewProds.Visible)
+        Assert.True(main.lstNewProds.Items.Count > 0)
+        Assert.True(main.tvSubGrp.Nodes.Count > 0)
+        main.btnListSwitch.PerformClick()
+        Assert.False(Globals.IsTreeView)
+        Assert.True(main.lstPrgGrp.Visible)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ShortcutButtonShowsItsParts()
+        Dim main = Start()
+        LookUp(main, "AB12CDE")
+        Dim pads = main.tlpShortcuts.Controls.Cast(Of Control).First(Function(c) c.Text = "Pads")
+        CType(pads, Button).PerformClick()
+        Assert.True(main.pnlCatParts.Visible)
+        Assert.True(main.flxCatParts.Rows.Count > 1)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub CrossReferenceOpensForThePart()
+        Dim main = Start()
+        LookUp(main, "AB12CDE")
+        PickProduct(main, "Brake Pads")
+        main.btnNext.PerformClick()
+        main.btnXRef.PerformClick()
+        Dim xref = Application.OpenForms.OfType(Of frmBuyersXref).FirstOrDefault
+        Assert.NotNull(xref)
+        Assert.Equal(main.flxCatParts.Rows(main.flxCatParts.Row)("Part Number"), xref.PartNumber)
+        xref.Dispose()
+        main.Dispose()
+    End Sub
+End Class
