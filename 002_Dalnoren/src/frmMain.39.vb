@@ -111,6 +111,12 @@ Partial Public Class frmMain
                 AddShortcut("Water Pumps", "Water Pumps", AddressOf btnWtrPumps_Click)
                 AddShortcut("CV Joints", "CV Joints", AddressOf btnCVJoints_Click)
             End If
+            ' The buttons share the row in equal columns.
+            tlpShortcuts.ColumnStyles.Clear()
+            tlpShortcuts.ColumnCount = tlpShortcuts.Controls.Count
+            For i As Integer = 1 To tlpShortcuts.ColumnCount
+                tlpShortcuts.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100.0F / tlpShortcuts.ColumnCount))
+            Next
         Catch ex As Exception
             WriteAClog("SetupPreview - " & ex.Message)
         End Try

@@ -87,11 +87,12 @@ Namespace C1.Win.C1Sizer
             Return New Rectangle(r.X + t.Left, r.Y + t.Top, Math.Max(0, r.Width - t.Horizontal), Math.Max(0, r.Height - t.Vertical))
         End Function
 
-        ' The band that a coordinate falls in (the nearest one where it falls in a gap).
-        Private Shared Function BandAt(pos() As Integer, px() As Integer, v As Integer) As Integer
+        ' The band whose start (or, with ends, whose end) lies nearest to a coordinate: a child's
+        ' edges sit on band edges in the design, give or take a splitter or a margin.
+        Private Shared Function NearestBand(pos() As Integer, px() As Integer, v As Integer, ends As Boolean) As Integer
             Dim best = 0, bestDist = Integer.MaxValue
             For i = 0 To pos.Length - 1
-                Dim d = If(v < pos(i), pos(i) - v, If(v > pos(i) + px(i), v - pos(i) - px(i), 0))
+                Dim d = Math.Abs(If(ends, pos(i) + px(i), pos(i)) - v)
                 If d < bestDist Then best = i : bestDist = d
             Next
             Return best
@@ -103,8 +104,8 @@ Namespace C1.Win.C1Sizer
             Dim a = Area()
             Dim rs = Sizes(_grid.Rows, a.Height), cs = Sizes(_grid.Columns, a.Width)
             Dim rp = Offsets(rs), cp = Offsets(cs)
-            Dim r1 = BandAt(rp, rs, c.Top - a.Top), r2 = BandAt(rp, rs, c.Bottom - a.Top - 1)
-            Dim c1 = BandAt(cp, cs, c.Left - a.Left), c2 = BandAt(cp, cs, c.Right - a.Left - 1)
+            Dim r1 = NearestBand(rp, rs, c.Top - a.Top, False), r2 = NearestBand(rp, rs, c.Bottom - a.Top, True)
+            Dim c1 = NearestBand(cp, cs, c.Left - a.Left, False), c2 = NearestBand(cp, cs, c.Right - a.Left, True)
             _spans(c) = New Rectangle(c1, r1, Math.Max(0, c2 - c1), Math.Max(0, r2 - r1))
         End Sub
 

@@ -65,6 +65,12 @@ Friend Module MainWindow
                   End Function)
     End Sub
 
+    ''' <summary>Stops answering boxes, so that the tests that come next see their own.</summary>
+    Friend Sub [Stop]()
+        If Watch IsNot Nothing Then Watch.Dispose()
+        Watch = Nothing
+    End Sub
+
     ''' <summary>Rethrows what a WhenShown act threw.</summary>
     Friend Sub Check()
         Dim ex = Failure
@@ -116,7 +122,13 @@ End Module
 
 <Collection("CatalogueServer")>
 Public Class FrmMainLookupTests
+    Implements IDisposable
+
     Public Sub New(ByVal server As CatalogueServerFixture)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        MainWindow.Stop()
     End Sub
 
     <Fact>
