@@ -92,12 +92,21 @@ Partial Public Module Globals
             Using client As New WebClient
                 client.DownloadFile(ServerUrl(Url), FileName)
             End Using
+            ' A downloaded program can be started, as on Windows (Mono starts only files with the
+            ' execute permission).
+            If IO.Path.DirectorySeparatorChar = "/"c AndAlso FileName.EndsWith(".exe", StringComparison.OrdinalIgnoreCase) Then chmod(FileName, &O755)
             Return True
         Catch ex As Exception
             If File.Exists(FileName) Then File.Delete(FileName)
             If Not Quiet Then Throw
             Return False
         End Try
+    End Function
+
+    ' The C library's chmod as Mono itself reaches it, so that the Windows path is read as its
+    ' other file calls read it.
+    <Runtime.InteropServices.DllImport("__Internal")>
+    Private Function chmod(ByVal path As String, ByVal mode As Integer) As Integer
     End Function
 
 End Module
