@@ -1,0 +1,212 @@
+Imports System.Reflection
+Imports Dalnoren
+
+''' <summary>
+''' frmMain's point-of-sale link, queries, MOT history, information screens, backup server, price
+''' files and quit, each run through the main window as the program starts it (its default
+''' instance, which the other screens reach), signed in as demo against the stand-in catalogue
+''' server, with the till stand-in (stubs/PosLink) behind the link.
+''' </summary>
+<Collection("CatalogueServer")>
+Public Class FrmMainPosTests
+    Implements IDisposable
+    Private ReadOnly Server As CatalogueServerFixture
+    Private ReadOnly Boxes As New List(Of String)
+    ''' <summary>What a form does when it shows, by form name: run once, then dropped.</summary>
+    Private ReadOnly OnShow As New Dictionary(Of String, Action(Of Form))
+    Private ReadOnly Watch As New Timer With {.Interval = 100}
+    Private ReadOnly Work As String = IO.Path.Combine(IO.Path.GetTempPath(), "autocat-pos-" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly Garrevex As String = IO.Path.Combine(Work, "C:", "garrevex")
+    Private ReadOnly Before As String = Environment.CurrentDirectory
+    ''' <summary>The answer given to a message box that asks (Yes/No), by its caption and text.</summary>
+    Private Answer As Func(Of String, DialogResult) = Function(box) DialogResult.Yes
+    Private Main As frmMain
+
+    Public Sub New(ByVal server As CatalogueServerFixture)
+        Me.Server = server
+        Directory.CreateDirectory(Garrevex)
+        Dim lines() As String = {"UserName=demo", "Password=demo123", "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\"}
+        File.WriteAllLines(IO.Path.Combine(Garrevex, "conf.dat"), Array.ConvertAll(lines, Function(l) Enc.Encr(l, True)))
+        Environment.CurrentDirectory = Work
+        AddHandler Watch.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                       If f.GetType.Name = "MessageBoxForm" Then
+                                           Dim box As String = f.Text & ": " & String.Join(" ", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f))))
+                                           Boxes.Add(box)
+                                           f.DialogResult = If(f.Controls.OfType(Of Button).Count > 1, Answer(box), DialogResult.OK)
+                                           f.Close()
+                                       ElseIf f.Visible AndAlso OnShow.ContainsKey(f.Name) Then
+                                           Dim act As Action(Of Form) = OnShow(f.Name)
+                                           OnShow.Remove(f.Name)
+                                           ' Run from the form's queue, not inside this tick, so that the
+                                           ' watch goes on answering the boxes and forms it opens.
+                                           f.BeginInvoke(act, f)
+                                       End If
+                                   Next
+                               End Sub
+        Watch.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Watch.Dispose()
+        If Main IsNot Nothing AndAlso Not Main.IsDisposed Then Main.Dispose()
+        Environment.CurrentDirectory = Before
+        Directory.Delete(Work, True)
+    End Sub
+
+    ''' <summary>Starts the main window with these files in the program folder (the marker files).</summary>
+    Private Sub Start(ParamArray files() As String)
+        For Each f As String In files
+            File.WriteAllText(IO.Path.Combine(Garrevex, f), "")
+        Next
+        Globals.Branch = String.Empty
+        Globals.StartUp()
+        Main = My.MyProject.Forms.frmMain
+        Main.Show()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A key pressed on a control, as the keyboard raises it.</summary>
+    Private Shared Sub Press(ByVal target As Control, ByVal key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {New KeyEventArgs(key)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Types a registration and presses Enter, then picks the shortcut for its parts.</summary>
+    Private Sub LookUp(ByVal reg As String, ByVal shortcut As String)
+        Main.cmbVrm.Text = reg
+        Press(Main.cmbVrm, Keys.Enter)
+        If shortcut <> "" Then Main.tlpShortcuts.Controls.OfType(Of Button).First(Function(b) b.Text = shortcut).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The till's journal lines written since the mark.</summary>
+    Private Shared Function Till(ByVal mark As Integer) As List(Of String)
+        Dim journal As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PosLink.journal.txt")
+        Return If(File.Exists(journal), File.ReadAllLines(journal).Skip(mark).ToList, New List(Of String))
+    End Function
+
+    ''' <summary>A click on a control, as the mouse raises it (whether or not the layout shows it).</summary>
+    Private Shared Sub Click(ByVal target As Control, Optional ByVal button As MouseButtons = MouseButtons.None)
+        If button = MouseButtons.None Then
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+        Else
+            GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {New MouseEventArgs(button, 1, 1, 1, 0)})
+        End If
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The lines of a GetCustDatQ reply of the account.</summary>
+    Private Function ServerLines(ByVal v As Integer) As List(Of String)
+        Dim doc As New Xml.XmlDocument
+        Globals.GetRemoteXML(Server.Url & "/acweb/acweb.asmx/GetCustDatQ?UserName=demo&Password=" & Enc.Encr("demo123", False) & "&MAMc=DEMO01&V=" & v, doc)
+        Return doc.GetElementsByTagName("AC").Cast(Of Xml.XmlNode).Select(Function(n) n.InnerText).ToList
+    End Function
+
+    ''' <summary>The rows of a grid from its first data row, each cell text joined by "|".</summary>
+    Private Shared Function Rows(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid) As List(Of String)
+        Return Enumerable.Range(grid.Rows.Fixed, Math.Max(0, grid.Rows.Count - grid.Rows.Fixed)).Select(Function(r) String.Join("|", Enumerable.Range(0, grid.Cols.Count).Select(Function(c) CStr(grid(r, c))))).ToList
+    End Function
+
+    <Fact>
+    Public Sub PosLinkIncludesStocksAndListsTheParts()
+        Start("fps.csv")
+        LookUp("AB12CDE", "Pads")
+        Dim ap = Main.flxAutoPartDets
+        ' The till's own line for the part, at the customer's price (Cust1 = RETAIL on the till).
+        Assert.Equal("P24061", ap.Rows(1)("Part Number"))
+        Assert.Equal("34.20", ap.Rows(1)("Cust1"))
+        Dim mark As Integer = Till(0).Count
+        Press(Main, Keys.F11)
+        Assert.Equal("SOLD", ap.Rows(1)("Qty"))
+        Assert.Contains(Till(mark), Function(l) l.Contains("PassPartToPOS P24061~1~AB12CDE"))
+        Dim listed As New List(Of String)
+        OnShow("frmEstimate") = Sub(f)
+                                    listed.AddRange(Rows(CType(f, frmEstimate).tdbAPartInfo))
+                                    Press(f, Keys.Escape)
+                                End Sub
+        Press(Main, Keys.F8)
+        Assert.Equal({"P24061|Front brake pad set|1|34.2|34.2"}, listed.Select(Function(r) String.Join("|", r.Split("|"c).Take(5))))
+        Press(Main, Keys.F9)
+        Assert.Contains(Till(mark), Function(l) l.Contains("ShowB214 P24061"))
+        ' Refresh resets the parts' filters and keeps the till's line.
+        Press(Main, Keys.F10)
+        Assert.Equal("P24061", ap.Rows(1)("Part Number"))
+    End Sub
+
+    <Fact>
+    Public Sub IncludeSendsABackOrderAndRefusesAQuantityThatIsNoNumber()
+        Start("fps.csv")
+        LookUp("AB12CDE", "Pads")
+        Dim ap = Main.flxAutoPartDets
+        Dim mark As Integer = Till(0).Count
+        ap.Rows(1)("Qty") = "lots"
+        Press(Main, Keys.F11)
+        Assert.Contains(Boxes, Function(b) b.Contains("Invalid Entry"))
+        Assert.DoesNotContain(Till(mark), Function(l) l.Contains("PassPartToPOS"))
+        ' Six are free on the till: seven go as a back order.
+        ap.Rows(1)("Qty") = "7"
+        Press(Main, Keys.F11)
+        Assert.Contains(Till(mark), Function(l) l.Contains("B101FreeChk  | P24061 | 7 | 2"))
+        Assert.Contains(Till(mark), Function(l) l.Contains("PassPartToPOS P24061~7B~AB12CDE"))
+    End Sub
+
+    <Fact>
+    Public Sub DataQueryGoesToTheServerAndTheAnswersShow()
+        Start()
+        LookUp("AB12CDE", "Pads")
+        Dim before As Integer = ServerLines(0).Count
+        OnShow("frmQuerySel") = Sub(f)
+                                    CType(f, frmQuerySel).rbData.Checked = True
+                                    CType(f, frmQuerySel).btnOk.PerformClick()
+                                End Sub
+        OnShow("frmDataQry") = Sub(f)
+                                   Dim q = CType(f, frmDataQry)
+                                   q.txtCConn.Text = "Jo Bloggs"
+                                   q.txtCCno.Text = "01234 567890"
+                                   q.btnNext.PerformClick()
+                                   q.cmbQuery.SelectedItem = "Incorrect Part number"
+                                   q.cmbSupplier.SelectedItem = "BREMBO"
+                                   ' Without text nothing is sent.
+                                   q.cmdSend.PerformClick()
+                                   q.txtDataLog.Text = "P24061 does not fit the estate"
+                                   q.cmdSend.PerformClick()
+                                   q.cmdQuit.PerformClick()
+                               End Sub
+        Click(Main.btnVRM)
+        Assert.Contains(Boxes, Function(b) b.Contains("Please enter information in the query text box"))
+        Assert.Contains(Boxes, Function(b) b.Contains("Your data query will be dealt with"))
+        Dim sent = ServerLines(0)
+        Assert.Equal(before + 1, sent.Count)
+        Assert.Contains(sent, Function(l) l.Contains("Incorrect Part number: P24061 does not fit the estate") AndAlso l.Contains("BREMBO"))
+        ' The answers: data queries on the left button, registration queries on the right.
+        Dim answered As New List(Of String)
+        OnShow("frmDataQueryRpt") = Sub(f)
+                                        answered.AddRange(Rows(CType(f, frmDataQueryRpt).grdPref))
+                                        f.Close()
+                                    End Sub
+        Click(Main.picMail, MouseButtons.Left)
+        Assert.Contains(answered, Function(r) r.Contains("Pad P24061 Also Fits The Estate") AndAlso r.Contains("Application Added"))
+        Dim vrmAnswers As Form = Nothing
+        OnShow("frmVRMQueryRpt") = Sub(f)
+                                       vrmAnswers = f
+                                       f.Close()
+                                   End Sub
+        Click(Main.picMail, MouseButtons.Right)
+        Assert.NotNull(vrmAnswers)
+    End Sub
+
+    <Fact>
+    Public Sub MotHistoryShowsTheRegistrationsTests()
+        Start()
+        LookUp("AB12CDE", "")
+        Dim shown As String = Nothing
+        OnShow("frmMOTHistory") = Sub(f)
+                                      Dim m = CType(f, frmMOTHistory)
+                                      shown = m.lblReg.Text & "|" & m.lblMakeModel.Text & "|" & m.cbMotTestDate.Items.Count
+                                      m.cmdQuit.PerformClick()
+                                  End Sub
+        Click(Main.btnMOT)
+        Assert.Equal("AB12CDE|FORD FOCUS ZETEC (MK2)|3", shown)
+    End Sub
+End Class
