@@ -59,6 +59,11 @@ Public Class FrmMainPosTests
         For Each f As String In files
             File.WriteAllText(IO.Path.Combine(Garrevex, f), "")
         Next
+        ' A new program starts with none of these set.
+        Globals.UseArnC = False
+        Globals.UseQuickCo = False
+        Globals.UsePriceFA = False
+        Globals.RunBackupURL = False
         Globals.Branch = String.Empty
         Globals.StartUp()
         Main = My.MyProject.Forms.frmMain
@@ -208,5 +213,136 @@ Public Class FrmMainPosTests
                                   End Sub
         Click(Main.btnMOT)
         Assert.Equal("AB12CDE|FORD FOCUS ZETEC (MK2)|3", shown)
+    End Sub
+
+    <Fact>
+    Public Sub InformationScreensOpenFromTheMainWindow()
+        Start()
+        LookUp("AB12CDE", "Pads")
+        Dim shown As New List(Of String)
+        OnShow("frmWhatsNew") = Sub(f)
+                                    shown.Add(CType(f, frmWhatsNew).lblCustAc1.Text)
+                                    f.Close()
+                                End Sub
+        Press(Main, Keys.F12)
+        ' The supplier web sites of the parts on the screen.
+        Click(Main.btnWebSites)
+        Dim sites As frmWebSites = Application.OpenForms.OfType(Of frmWebSites).Single
+        Assert.Contains(sites.lstWS.Items.Cast(Of String), Function(i) i.Contains("https://www.brembo.example") AndAlso i.Contains("(BREMBO)"))
+        sites.Close()
+        ' The quick guide and the news line open in the browser window.
+        OnShow("frmWebBrowser") = Sub(f)
+                                      shown.Add(CType(f, frmWebBrowser).Url)
+                                      f.Close()
+                                  End Sub
+        Click(Main.btnQuickGuide)
+        Assert.True(Main.lblRSS.Text.Contains("Spark plug applications for 2024 models added") OrElse Main.lblRSS.Text.Contains("Catalogue servers down"), Main.lblRSS.Text)
+        OnShow("frmWebBrowser") = Sub(f)
+                                      shown.Add(CType(f, frmWebBrowser).Url)
+                                      f.Close()
+                                  End Sub
+        Click(Main.lblRSS)
+        ' What was bought before for the vehicle's mark series.
+        OnShow("frmHistory") = Sub(f)
+                                   shown.Add(f.Text)
+                                   f.Close()
+                               End Sub
+        Click(Main.FlashyButton1)
+        Assert.Equal("DEMO01", shown(0))
+        Assert.EndsWith("v91walkthrough/index91.html", shown(1))
+        Assert.EndsWith("v9rss/index.html", shown(2))
+        Assert.Equal("History - Mk2", shown(3))
+    End Sub
+
+    <Fact>
+    Public Sub StartsOnTheBackupServerAndReturnsToThePrimary()
+        ' The primary (the CatalogueServer setting) is an address where nothing answers yet; the
+        ' backup that the last quit saved is the test server.
+        Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        free.Start()
+        Dim port As Integer = CType(free.LocalEndpoint, Net.IPEndPoint).Port
+        free.Stop()
+        File.WriteAllText(IO.Path.Combine(Garrevex, "bckurl.dl"), Server.Url & "/ACWebBackup/acweb.asmx/")
+        Dim configured As Object = My.Settings("CatalogueServer")
+        Dim primary As Process = Nothing
+        My.Settings("CatalogueServer") = "http://127.0.0.1:" & port
+        Try
+            Start()
+            Assert.True(Globals.RunBackupURL)
+            Assert.Contains("USING BACKUP SERVER", Main.Text)
+            Assert.False(Main.btnTiles.Enabled OrElse Main.btnVRM.Enabled OrElse Main.picMail.Enabled)
+            Assert.True(Main.Timer4.Enabled)
+            ' The check finds the primary still down and stays on the backup.
+            Globals.CheckPriInterval = 0
+            Dim tick As MethodInfo = GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance)
+            tick.Invoke(Main.Timer4, {EventArgs.Empty})
+            Assert.True(Globals.RunBackupURL)
+            ' The primary answers again.
+            Dim folder As String = IO.Path.GetDirectoryName(New Uri(GetType(FrmMainPosTests).Assembly.CodeBase).LocalPath)
+            primary = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(folder, "CatalogueServer.exe") & """ " & port & " --parent=" & Process.GetCurrentProcess.Id) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim until As Date = Now.AddSeconds(30)
+            Do Until Globals.GetRemoteXML("http://127.0.0.1:" & port & "/acweb/acweb.asmx/GetRSSFeeds?UserName=demo&PassWord=x") OrElse Now > until
+                Threading.Thread.Sleep(200)
+            Loop
+            tick.Invoke(Main.Timer4, {EventArgs.Empty})
+            Assert.False(Globals.RunBackupURL)
+            Assert.DoesNotContain("BACKUP", Main.Text)
+            Assert.True(Main.btnTiles.Enabled AndAlso Main.btnVRM.Enabled AndAlso Main.picMail.Enabled)
+        Finally
+            If primary IsNot Nothing Then
+                primary.Kill()
+                primary.WaitForExit()
+            End If
+            My.Settings("CatalogueServer") = configured
+            Globals.RunBackupURL = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ArnCStockFileIsDownloadedUnpackedAndShown()
+        ' An ArnC account's stock file (arc.dl) from an earlier day: a new one is downloaded at the
+        ' start and upfile.exe unpacks it beside the program.
+        Dim arc As String = IO.Path.Combine(Garrevex, "arc.dl")
+        File.WriteAllText(arc, "P24061^33.00^1^Brembo front pad set^24.00^BREMBO^Glasgow^A12" & vbCrLf)
+        Start()
+        Assert.True(Globals.UseArnC)
+        Dim until As Date = Now.AddSeconds(30)
+        Do Until File.ReadAllText(arc).Contains("Dundee") OrElse Now > until
+            Threading.Thread.Sleep(200)
+        Loop
+        Assert.Contains("P24058^29.90^4^Brembo rear pad set", File.ReadAllText(arc))
+        LookUp("AB12CDE", "Pads")
+        Dim line As String = Rows(Main.flxAutoPartDets)(0)
+        Assert.StartsWith("|P24061|Brembo front pad set|", line)
+        Assert.Contains("|Glasgow|A12|", line)
+    End Sub
+
+    <Fact>
+    Public Sub PriceFileGivesThePricesOfThePartsShown()
+        File.WriteAllText(IO.Path.Combine(Garrevex, "sapf.dl"), "")
+        Directory.CreateDirectory(IO.Path.Combine(Garrevex, "pricefiles"))
+        File.WriteAllText(IO.Path.Combine(Garrevex, "pricefiles", "brembo.dl"), "P24061^Brembo front pad set^30.00^22.50^5" & vbCrLf)
+        Start()
+        LookUp("AB12CDE", "Pads")
+        Assert.StartsWith("P24061|Brembo front pad set|22.50|30.00|5", Rows(Main.flxAutoPartDets)(0))
+    End Sub
+
+    <Fact>
+    Public Sub QuitAsksSavesTheWindowAndOffersTheUpdate()
+        Start()
+        Dim ini As String = IO.Path.Combine(Application.StartupPath, "DataFiles", Globals.Pcn & ".ini")
+        If File.Exists(ini) Then File.Delete(ini)
+        ' No keeps the window open.
+        Answer = Function(box) DialogResult.No
+        Press(Main, Keys.Escape)
+        Assert.Contains(Boxes, Function(b) b.Contains("Are you sure you want to quit Autocat"))
+        Assert.True(Main.Visible)
+        ' Yes quits: the window's place is kept for the next start, and the newer version that the
+        ' server offers is asked about (and declined here).
+        Answer = Function(box) If(box.Contains("Download the latest"), DialogResult.No, DialogResult.Yes)
+        Press(Main, Keys.Escape)
+        Assert.False(Main.Visible)
+        Assert.Contains("[ScreenDetails]", File.ReadAllText(ini))
+        Assert.Contains(Boxes, Function(b) b.Contains("Do you want to Download the latest version"))
     End Sub
 End Class
