@@ -345,4 +345,17 @@ Public Class FrmMainPosTests
         Assert.Contains("[ScreenDetails]", File.ReadAllText(ini))
         Assert.Contains(Boxes, Function(b) b.Contains("Do you want to Download the latest version"))
     End Sub
+
+    <Fact>
+    Public Sub ReturnToPosAndFpsHandTheVehicleAndPartToTheTill()
+        ' The account's parameters (params.txt) have the vehicle passed to the till.
+        File.WriteAllLines(IO.Path.Combine(Garrevex, "params.txt"), {Enc.Encr("QJI=True", True)})
+        Start("fps.csv")
+        LookUp("AB12CDE", "Pads")
+        Dim mark As Integer = Till(0).Count
+        Click(Main.btnPOS)
+        Assert.Contains(Till(mark), Function(l) l.Contains("PassVehicle ") AndAlso l.Contains("~FORD~FOCUS~"))
+        Click(Main.cmdFPS)
+        Assert.Contains(Till(mark), Function(l) l.Contains("PassPartToPOS P24061~1~Brembo front pad set~"))
+    End Sub
 End Class
