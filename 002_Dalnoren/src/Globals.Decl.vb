@@ -114,7 +114,12 @@ Partial Public Module Globals
     Public lstSubProd As New List(Of String)
     Public lstWSItem As String
     Public lstWSItems As New List(Of String)
-    Public MAMcode As String
+    ''' <summary>The account code under its other name (the VRM query and catalogue note screens read it).</summary>
+    Public ReadOnly Property MAMcode As String
+        Get
+            Return SYBEMEXCode
+        End Get
+    End Property
     Public man As Boolean
     Public ManufList As New List(Of String)
     Public MasterProdList As DataSet

@@ -358,4 +358,33 @@ Public Class FrmMainPosTests
         Click(Main.cmdFPS)
         Assert.Contains(Till(mark), Function(l) l.Contains("PassPartToPOS P24061~1~Brembo front pad set~"))
     End Sub
+
+    <Fact>
+    Public Sub VrmQueryGoesToTheServerUnderTheAccount()
+        Start()
+        LookUp("AB12CDE", "")
+        Dim before As Integer = ServerLines(2).Count
+        OnShow("frmQuerySel") = Sub(f)
+                                    CType(f, frmQuerySel).rbVRM.Checked = True
+                                    CType(f, frmQuerySel).btnOk.PerformClick()
+                                End Sub
+        Dim account As String = Nothing
+        OnShow("frmVRMQry") = Sub(f)
+                                  Dim q = CType(f, frmVRMQry)
+                                  account = q.lblCustId.Text
+                                  q.txtCConn.Text = "Jo Bloggs"
+                                  q.txtCCno.Text = "01234 567890"
+                                  q.btnNext.PerformClick()
+                                  q.chkVRM3.Checked = True
+                                  q.txtDataLog.Text = "Engine size shows 1.6, the car is a 1.8"
+                                  q.cmdSend.PerformClick()
+                                  q.cmdQuit.PerformClick()
+                              End Sub
+        Click(Main.btnVRM)
+        Assert.Equal("DEMO01", account)
+        Assert.Contains(Boxes, Function(b) b.Contains("Your VRM query will be dealt with"))
+        Dim sent = ServerLines(2)
+        Assert.Equal(before + 1, sent.Count)
+        Assert.Contains(sent, Function(l) l.StartsWith("AB12CDE^") AndAlso l.Contains("Engine size shows 1.6, the car is a 1.8"))
+    End Sub
 End Class
