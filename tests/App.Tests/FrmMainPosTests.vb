@@ -387,4 +387,32 @@ Public Class FrmMainPosTests
         Assert.Equal(before + 1, sent.Count)
         Assert.Contains(sent, Function(l) l.StartsWith("AB12CDE^") AndAlso l.Contains("Engine size shows 1.6, the car is a 1.8"))
     End Sub
+
+    <Fact>
+    Public Sub IncludedListIsPostedAsAnEmailOrder()
+        ' An ArnC account with today's stock file: its included list is posted as an e-mailed order.
+        File.WriteAllText(IO.Path.Combine(Garrevex, "arc.dl"), "P24061^34.20^6^Brembo front pad set^25.65^BREMBO^Glasgow^A12" & vbCrLf)
+        File.WriteAllText(IO.Path.Combine(Garrevex, "ARCLL.dl"), "")
+        Start()
+        LookUp("AB12CDE", "Pads")
+        Press(Main, Keys.F11)
+        Assert.Equal(1, Main.ACDATASET.Tables("Included").Rows.Count)
+        OnShow("frmEstimate") = Sub(f)
+                                    CType(f, frmEstimate).cmdECPPost.PerformClick()
+                                    Press(f, Keys.Escape)
+                                End Sub
+        OnShow("frmEmail") = Sub(f)
+                                 Dim m = CType(f, frmEmail)
+                                 m.txtFrom.Text = "counter@demo.example"
+                                 m.cmbTo.SelectedIndex = 0
+                                 m.txtOrder.Text = "SO1234"
+                                 m.txtBranch.Text = "Glasgow"
+                                 m.txtReqd.Text = "Tomorrow"
+                                 m.cmdSend.PerformClick()
+                                 m.cmdClose.PerformClick()
+                             End Sub
+        Press(Main, Keys.F8)
+        Assert.Contains(Boxes, Function(b) b.Contains("The email has been sent."))
+        Assert.Equal(0, Main.ACDATASET.Tables("Included").Rows.Count)
+    End Sub
 End Class
