@@ -24,7 +24,7 @@ Partial Public Class frmParamMaintenance
     End Property
     Private Sub frmSetup_Load(
     ByVal sender As Object,
-    ByVal e As System.EventArgs)
+    ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
             If ScrT = True Then
@@ -193,7 +193,7 @@ Partial Public Class frmParamMaintenance
     ''' Function keys act by clicking the toolbar buttons, and most depend on activeFrame. F6 does
     ''' not suppress the key press. F9 is swallowed only with Shift held.
     ''' </summary>
-    Private Sub frmSetup_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmSetup_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Escape Then
             e.SuppressKeyPress = True
@@ -284,7 +284,7 @@ Partial Public Class frmParamMaintenance
     ''' Only the parameters panel closes the form; every other panel is just hidden. An activeFrame
     ''' value not listed here does nothing.
     ''' </summary>
-    Private Sub cmdQuit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdQuit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdQuit.Click
 
         Try
 

@@ -51,7 +51,7 @@ Partial Public Class frmParamMaintenance
             E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
         End Try
     End Sub
-    Private Sub frame_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles fraTrace.VisibleChanged, fraVeh.VisibleChanged, fraWeb.VisibleChanged
+    Private Sub frame_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles fraTrace.VisibleChanged, fraVeh.VisibleChanged, fraWeb.VisibleChanged, fraParams.VisibleChanged, fraCtrMsg.VisibleChanged, fraSuppField.VisibleChanged, fraECP.VisibleChanged, fraFPS.VisibleChanged, fraLoadPrices.VisibleChanged, fraBlank.VisibleChanged
         Try
             ToggleFrame(sender)
         Catch ex As Exception

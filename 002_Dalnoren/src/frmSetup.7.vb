@@ -356,10 +356,10 @@ Partial Public Class frmParamMaintenance
             fraCtrMsg.Width = fraParams.Width
             fraCtrMsg.Top = fraParams.Top
             fraCtrMsg.Left = fraParams.Left
-            fraVALLERO.Height = fraParams.Height
-            fraVALLERO.Width = fraParams.Width
-            fraVALLERO.Top = fraParams.Top
-            fraVALLERO.Left = fraParams.Left
+            fraECP.Height = fraParams.Height
+            fraECP.Width = fraParams.Width
+            fraECP.Top = fraParams.Top
+            fraECP.Left = fraParams.Left
             fraFPS.Height = fraParams.Height
             fraFPS.Width = fraParams.Width
             fraFPS.Top = fraParams.Top
@@ -396,7 +396,7 @@ Partial Public Class frmParamMaintenance
 #Region "CX events"
 
 #Region "Control events"
-    Private Sub frmSetup_FormClosed(sender As Object, e As FormClosedEventArgs)
+    Private Sub frmSetup_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 

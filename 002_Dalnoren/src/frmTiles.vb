@@ -224,6 +224,7 @@ Public Class frmTiles
                 Dim frm As New frmSuppPref
                 frm.ShowDialog()
             Case "Params"
+                frmParamMaintenance.xScr = True
                 frmParamMaintenance.ShowDialog()
             Case "UserGrps"
                 frmUserGroupsNew.ShowDialog()
@@ -293,6 +294,13 @@ Public Class frmTiles
         Catch ex As Exception
             E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
         End Try
+    End Sub
+
+    Private Sub Tile6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tile6.Click
+        ' Training Videos: the program's walkthrough pages, as frmMain's quick guide opens them.
+        frmWebBrowser.Url = "https://www.parts-catalogue.example/acWeb/download/v91walkthrough/index91.html"
+        frmWebBrowser.SuppressBtn = True
+        frmWebBrowser.ShowDialog()
     End Sub
 
     Private Sub Tile1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tile1.Click
