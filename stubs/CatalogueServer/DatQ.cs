@@ -43,9 +43,16 @@ namespace CatalogueServer
                 .Select(p => new object[] { S(p, "ProdMainGrp"), S(p, "SubGrp"), S(p, "SubGrpCode"), S(p, "TierLevel"), S(p, "ProdCode"), S(p, "Product") })));
         }
 
-        // 273: the account's product groups for the search: Product^SubProduct^OtherProds^SubProdCode.
+        // 273: the account's product groups for the search: Product^SubProduct^OtherProds^SubProdCode;
+        // its own groups (ACUpPGUser) in their order where it has any, else the catalogue's. The
+        // program reads the line by "^", so a group's own list of products ("A^B^") goes as "A,B".
         public static Reply V273(Call c)
         {
+            var own = c.Data.Rows("usergroups", "SybemexCode", Code(c)).Where(g => S(g, "Product") != "")
+                .OrderBy(g => S(g, "Order"), StringComparer.Ordinal).ToList();
+            if (own.Count > 0)
+                return Reply.Of(Reply.Lines(own.Select(g =>
+                    S(g, "Product") + "^" + S(g, "SubProduct") + "^" + string.Join(",", S(g, "OtherProds").Split(new[] { '^' }, StringSplitOptions.RemoveEmptyEntries)) + "^" + S(g, "SubProdCode"))));
             return Reply.Of(Reply.Lines(Products(c, Code(c)).Select(p =>
                 S(p, "Product") + "^" + S(p, "SubProduct") + "^" + S(p, "Other") + "^" + S(p, "SubProdCode"))));
         }

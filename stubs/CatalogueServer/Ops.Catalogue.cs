@@ -191,7 +191,8 @@ namespace CatalogueServer
         public static Reply UpdatePrefs(Call c) { return UpdatePrefsNew(c); }
 
         // ACDelPGUser(SYBEMEXCode) clears the account's user groups; ACUpPGUser(prfs) sets them:
-        // each pg has a = ProdCode^Product, b = SubProdCode^SubProduct^OtherProds, mamcode.
+        // each pg has a = ProdCode^Product, b = SubProdCode^SubProduct^OtherProds, mamcode, and
+        // c its place in the list; GetCustDatQ 273 then reads them back.
         public static Reply ACDelPGUser(Call c)
         {
             c.Data.Remove(c.Data.Rows("usergroups", "SybemexCode", c["SYBEMEXCode"]));
@@ -203,8 +204,10 @@ namespace CatalogueServer
             foreach (XmlElement pg in Items(c.Element("prfs"), "pg"))
             {
                 string a = Sub(pg, "a"), b = Sub(pg, "b");
+                string[] s = b.Split('^');
                 c.Data.Add("usergroups", "SybemexCode", Sub(pg, "mamcode"), "ProdCode", a.Split('^')[0],
-                    "SubProdCode", b.Split('^')[0], "OtherProds", b.Split('^').Length > 2 ? b.Split('^')[2] : "", "Order", Sub(pg, "c"));
+                    "SubProdCode", s[0], "OtherProds", string.Join("^", s.Skip(2)), "Order", Sub(pg, "c"),
+                    "Product", a.Contains("^") ? a.Substring(a.IndexOf('^') + 1) : "", "SubProduct", s.Length > 1 ? s[1] : "");
             }
             return Reply.Done;
         }

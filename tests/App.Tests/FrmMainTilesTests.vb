@@ -146,4 +146,165 @@ Public Class FrmMainTilesTests
         Assert.Equal(tiles.Count, opened.Count)
         Assert.Equal("", String.Join(vbLf, opened))
     End Sub
+    ''' <summary>A step for Visual Basic's InputBox of that title: the answer typed, then OK.</summary>
+    Private Shared Function OnInput(ByVal title As String, ByVal answer As String) As [Step]
+        Return New [Step] With {.Ready = Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType Is GetType(Form) AndAlso f.Text = title AndAlso f.Visible),
+                                .Act = Sub()
+                                           Dim box As Form = Application.OpenForms.Cast(Of Form).Last(Function(f) f.GetType Is GetType(Form) AndAlso f.Text = title)
+                                           box.Controls.OfType(Of TextBox).First.Text = answer
+                                           box.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                       End Sub}
+    End Function
+
+    ''' <summary>The account's lines of a GetCustDatQ read (V=273: its product groups).</summary>
+    Private Shared Function ServerLines(ByVal v As Integer) As List(Of String)
+        Dim doc As New XmlDocument
+        Globals.GetRemoteXML(Globals.MainUrl & "GetCustDatQ?UserName=demo&Password=" & Enc.Encr("demo123", False) & "&MAMc=DEMO01&V=" & v, doc)
+        Return doc.GetElementsByTagName("AC").Cast(Of XmlNode).Select(Function(n) n.InnerText).ToList
+    End Function
+
+    ''' <summary>Opens the password-guarded tile's screen as the program does.</summary>
+    Private Shared Function Tile(ByVal pick As Func(Of frmTiles, Control)) As [Step]
+        Return OnForm(Of frmTiles)(Sub(f)
+                                       Press(pick(f))
+                                       f.txtPword.Text = "setup1"
+                                       f.cmdOK.PerformClick()
+                                   End Sub)
+    End Function
+
+    <Fact>
+    Public Sub UserGroupIsCreatedChangedAndDeletedOnTheServer()
+        Dim groups As New List(Of List(Of String))
+        Dim find As Func(Of frmUserGroupsNew, Integer) = Function(f) Enumerable.Range(1, f.flxProdGrps.Rows.Count - 1).First(Function(r) CStr(f.flxProdGrps(r, "Product")) = "Workshop Kit")
+        Run(Sub() Main.btnTiles.PerformClick(),
+            Tile(Function(t) t.Tile11),
+            OnForm(Of frmUserGroupsNew)(Sub(f) f.btnAddProdGrp.PerformClick()),
+            OnInput("Product Group", "Workshop Kit"),
+            OnForm(Of frmUserGroupsNew)(Sub(f)
+                                            f.flxProdGrps.Row = find(f)
+                                            f.btnAddSubGrp.PerformClick()
+                                        End Sub),
+            OnForm(Of frmUserSubGrpsNew)(Sub(f)
+                                             f.flxGridSubGrpLst.Row = Enumerable.Range(1, f.flxGridSubGrpLst.Rows.Count - 1).First(Function(r) CStr(f.flxGridSubGrpLst(r, "Sub Product")) = "Oil Filter")
+                                             f.btnAdd.PerformClick()
+                                             f.cmdQuit.PerformClick()
+                                         End Sub),
+            OnForm(Of frmUserGroupsNew)(Sub(f)
+                                            f.flxProdGrps.Row = find(f)
+                                            f.flxSubGrp.Row = 1
+                                            f.btnAddProdItem.PerformClick()
+                                        End Sub),
+            OnForm(Of frmUserGrpsProdsNew)(Sub(f)
+                                               f.flxProdItems.Row = 1
+                                               f.btnAdd.PerformClick()
+                                               f.cmdQuit.PerformClick()
+                                           End Sub),
+            OnForm(Of frmUserGroupsNew)(Sub(f)
+                                            f.cmdUpdate.PerformClick()
+                                            groups.Add(ServerLines(273))
+                                            ' Changed: moved to the top of the list.
+                                            f.flxProdGrps.Row = find(f)
+                                            Do While f.flxProdGrps.Row > 1
+                                                f.btnMoveUp.PerformClick()
+                                            Loop
+                                            f.cmdUpdate.PerformClick()
+                                            groups.Add(ServerLines(273))
+                                            ' Deleted: left unticked.
+                                            CType(f.flxProdGrps.Controls.OfType(Of CheckBox).First(Function(c) c.Name = "Workshop Kit"), CheckBox).Checked = False
+                                            f.cmdUpdate.PerformClick()
+                                            groups.Add(ServerLines(273))
+                                            f.cmdQuit.PerformClick()
+                                        End Sub),
+            OnForm(Of frmTiles)(Sub(f) Press(f.Tile4)))
+        Assert.Equal("", Errors())
+        Assert.Contains(Boxes, Function(b) b.Contains("User groups have been updated."))
+        Assert.Equal("Workshop Kit^Oil Filter^OILF^OILF-FL", groups(0).Last)
+        Assert.StartsWith("Workshop Kit^", groups(1).First)
+        Assert.DoesNotContain(groups(2), Function(l) l.StartsWith("Workshop Kit^"))
+        Assert.Contains(groups(2), Function(l) l.StartsWith("Brake Pads^"))
+    End Sub
+    <Fact>
+    Public Sub UserCatalogueLineIsSentListedAndDeleted()
+        Dim listed As New List(Of String)
+        Run(Sub() Main.btnTiles.PerformClick(),
+            Tile(Function(t) t.Tile12),
+            OnForm(Of frmUserCatDetails)(Sub(f)
+                                             f.lstMake.Text = "FORD"
+                                             f.lstMod.Text = "FOCUS"
+                                             f.lstSMod.Text = "ZETEC"
+                                             f.lstEng.SetItemChecked(f.lstEng.Items.IndexOf("1.6"), True)
+                                             f.lstPrgGrp.Text = "Brake Pads"
+                                             f.lstSubGrp.SelectedItem = "Front Brake Pads"
+                                             f.txtYear.Text = "2006"
+                                             f.txtEndYr.Text = "2010"
+                                             f.txtModDet.Text = "Hatchback"
+                                             f.txtPrt.Text = "up123"
+                                             f.txtSupp.Text = "Own Stock"
+                                             f.cmdSend.PerformClick()
+                                             f.cmdList.PerformClick()
+                                             f.cmdDisplay.PerformClick()
+                                             listed.Add(f.Label34.Text)
+                                             Dim row As Integer = Enumerable.Range(f.tdbList.Rows.Fixed, f.tdbList.Rows.Count - f.tdbList.Rows.Fixed).First(Function(r) CStr(f.tdbList(r, 9)) = "UP123")
+                                             listed.Add(String.Join("|", Enumerable.Range(1, 8).Select(Function(c) CStr(f.tdbList(row, c)))))
+                                             f.tdbList.Row = row
+                                             f.tdbList.Rows(row).Selected = True
+                                             Answer = DialogResult.Yes
+                                             f.cmdDel.PerformClick()
+                                             Answer = DialogResult.OK
+                                             listed.Add(f.Label34.Text)
+                                             f.cmdQuit.PerformClick()
+                                             f.cmdQuit.PerformClick()
+                                         End Sub),
+            OnForm(Of frmTiles)(Sub(f) Press(f.Tile4)))
+        Assert.Equal("", Errors())
+        Assert.Contains(Boxes, Function(b) b.Contains("User Application update complete."))
+        Assert.Equal("Applications Found : 1", listed(0))
+        Assert.Equal("Applications Found : 0", listed(2))
+    End Sub
+
+    <Fact>
+    Public Sub CatalogueNoteStatusIsChangedOnTheServer()
+        Dim status As New List(Of String)
+        Run(Sub() Main.btnTiles.PerformClick(),
+            Tile(Function(t) t.Tile10),
+            OnForm(Of frmCatNoteMtn)(Sub(f)
+                                         f.cmdDisplay.PerformClick()
+                                         status.Add(f.lblRecFnd.Text)
+                                         f.TdbNotes.Row = f.TdbNotes.Rows.Fixed
+                                         f.TdbNotes.Col = 7
+                                         f.TdbNotes.StartEditing()
+                                         f.TdbNotes.Editor.Text = "2"
+                                         f.TdbNotes.FinishEditing()
+                                         f.cmdUpdate.PerformClick()
+                                         f.cmdDisplay.PerformClick()
+                                         status.Add(CStr(f.TdbNotes(f.TdbNotes.Rows.Fixed, 7)) & "|" & CStr(f.TdbNotes(f.TdbNotes.Rows.Fixed, 12)))
+                                         f.cmdQuit.PerformClick()
+                                     End Sub),
+            OnForm(Of frmTiles)(Sub(f) Press(f.Tile4)))
+        Assert.Equal("", Errors())
+        Assert.Contains(Boxes, Function(b) b.Contains("Catalogue notes complete."))
+        Assert.Equal("Notes found : 1", status(0))
+        Assert.StartsWith("2|", status(1))
+    End Sub
+
+    <Fact>
+    Public Sub ShortcutsAreRestoredToTheDefaultsOnTheServer()
+        Dim saved As New List(Of String)
+        Run(Sub() Main.btnTiles.PerformClick(),
+            Tile(Function(t) t.Tile19),
+            OnForm(Of frmShortcutsSetup)(Sub(f)
+                                             saved.Add(String.Join("|", f.tlpPreview.Controls.OfType(Of Button).Select(Function(b) b.Text)))
+                                             Answer = DialogResult.Yes
+                                             f.btnDefault.PerformClick()
+                                             Answer = DialogResult.OK
+                                             f.chkUseCustom.Checked = True
+                                             f.btnUpdate.PerformClick()
+                                             saved.Add(String.Join("|", ServerLines(297)))
+                                             saved.Add(String.Join("|", ServerLines(294)))
+                                             f.cmdQuit.PerformClick()
+                                         End Sub),
+            OnForm(Of frmTiles)(Sub(f) Press(f.Tile4)))
+        Assert.Equal("", Errors())
+        Assert.Contains(Boxes, Function(b) b.Contains("Update Complete."))
+    End Sub
 End Class
