@@ -91,7 +91,10 @@ namespace CatalogueServer
                 DataRow row = c.Data.Row("notes", "Nid", Sub(n, "Nid"));
                 if (row == null) continue;
                 row["Status"] = Sub(n, "V");
-                if (Sub(n, "Com") != "") row["Note"] = Sub(n, "Com").Split('^')[0];
+                // Com = note^operator^invoice~years (a general note: GENERALNOTE~note^operator¥invoice~years).
+                string[] com = Sub(n, "Com").Replace("GENERALNOTE~", "").Split('~')[0].Split('^', '\u00a5');
+                if (com[0] != "") row["Note"] = com[0];
+                if (com.Length > 2) row["Invoice"] = com[2];
             }
             return Reply.Done;
         }
@@ -122,18 +125,26 @@ namespace CatalogueServer
                 Reply.Table(cols, notes.Where(n => Store.Same(n["SybemexCode"], "SYBEMEX")).Select(row)));
         }
 
-        // GetNote(Mc, V, St, Pg): the account's notes of one status, or all (St = -1).
+        // GetNote(Mc, V, St, Pg), catalogue note maintenance: St says which of the account's notes
+        // to list: 1 all, 2 of status V, 3 of status V in product group Pg, 4 in group Pg (its name,
+        // "&" sent as "_"), 5 and 6 the general notes (no vehicle), all or of status V. An AC row per
+        // note: Make^Model^SubModel^Part^Sec^Group^Date, years, engine, status, Note^Operator^Invoice,
+        // sub-product, Nid, operator; a general note's first column is
+        // Date^Status^Part^Operator^Note^Operator¥Invoice^Nid.
         public static Reply GetNote(Call c)
         {
-            return Reply.Of(Reply.Lines(c.Data.Rows("notes", "SybemexCode", c["Mc"])
-                .Where(n => c["St"] == "" || c["St"] == "-1" || S(n, "Status") == c["St"]).Where(n => c["Pg"] == "" || Store.Same(n["SubProdCode"], c["Pg"]))
-                .Select(NoteRecord)));
-        }
-
-        static string NoteRecord(DataRow n)
-        {
-            return string.Join("^", S(n, "Make"), S(n, "Model"), S(n, "SubModel"), S(n, "Note"), S(n, "Operator"), S(n, "Sec"), S(n, "Date"),
-                S(n, "Part"), S(n, "Year"), S(n, "Engine"), S(n, "Status"), S(n, "Nid"), S(n, "Shared"), S(n, "SubProdCode"));
+            string st = c["St"], group = c["Pg"].Replace('_', '&');
+            bool general = st == "5" || st == "6", byStatus = st == "2" || st == "3" || st == "6", byGroup = st == "3" || st == "4";
+            Func<DataRow, string> groupOf = n => S(c.Data.Row("products", "SubProdCode", S(n, "SubProdCode")), "Product");
+            var notes = c.Data.Rows("notes", "SybemexCode", c["Mc"]).Where(n => (S(n, "Make") == "") == general
+                && (!byStatus || S(n, "Status") == c["V"]) && (!byGroup || Store.Same(groupOf(n), group)));
+            if (general)
+                return Reply.Of(Reply.Table("Data", notes.Select(n => new object[] { string.Join("^", S(n, "Date"), S(n, "Status"), S(n, "Part"),
+                    S(n, "Operator"), S(n, "Note"), S(n, "Operator") + "\u00a5" + S(n, "Invoice"), S(n, "Nid")) })));
+            return Reply.Of(Reply.Table("Data,Years,Engine,Status,Com,SubProduct,Nid,Operator", notes.Select(n => new object[] {
+                string.Join("^", S(n, "Make"), S(n, "Model"), S(n, "SubModel"), S(n, "Part"), S(n, "Sec"), groupOf(n).Replace("&", "_"), S(n, "Date")),
+                S(n, "Year"), S(n, "Engine"), S(n, "Status"), S(n, "Note") + "^" + S(n, "Operator") + "^" + S(n, "Invoice"),
+                S(c.Data.Row("products", "SubProdCode", S(n, "SubProdCode")), "SubProduct"), S(n, "Nid"), S(n, "Operator") })));
         }
 
         // CreateQuery(UserName, Password, prfs = clsQuery): a data query or lost sale.
