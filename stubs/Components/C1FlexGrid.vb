@@ -565,6 +565,9 @@ Namespace C1.Win.C1FlexGrid
 #Region "Editing"
         ''' <summary>Opens the TextBox editor on a cell (whatever AllowEditing says), raising StartEdit and SetupEditor.</summary>
         Public Function StartEditing(row As Integer, col As Integer) As Boolean
+            ' An Enter handler that starts editing runs again while the editor takes the focus
+            ' (Mono enters the grid anew): that call keeps the editor being opened.
+            If _focusingEditor Then Return _editor IsNot Nothing
             If row < Rows.Fixed OrElse col < Cols.Fixed OrElse row >= Rows.Count OrElse col >= Cols.Count Then Return False
             If _editor IsNot Nothing AndAlso Not FinishEditing() Then Return False
             If row <> _row OrElse col <> _col Then GoToCell(row, col)
@@ -582,11 +585,18 @@ Namespace C1.Win.C1FlexGrid
             _editor.Bounds = Rectangle.Inflate(CellBounds(row, col), -1, -1)
             RaiseEvent SetupEditor(Me, e)
             If _editor Is Nothing Then Return False
-            Controls.Add(_editor)
-            _editor.Focus()
+            _focusingEditor = True
+            Try
+                Controls.Add(_editor)
+                _editor.Focus()
+            Finally
+                _focusingEditor = False
+            End Try
             _editor.SelectAll()
             Return True
         End Function
+
+        Private _focusingEditor As Boolean
 
         Public Function StartEditing() As Boolean
             Return StartEditing(_row, _col)
@@ -625,10 +635,13 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         Private Sub CloseEditor(ed As TextBox)
-            Dim hadFocus = ed.Focused
+            ' The grid takes the focus back before the editor goes: focus that moves from the removed
+            ' editor to the grid would enter the grid anew under Mono, raising its Enter (where a
+            ' handler that starts editing would recurse).
+            Dim host = TryCast(GetContainerControl(), ContainerControl)
+            If ed.Focused OrElse (host IsNot Nothing AndAlso host.ActiveControl Is ed) Then [Select]()
             Controls.Remove(ed)
             ed.Dispose()
-            If hadFocus Then Focus()
             Invalidate()
         End Sub
 

@@ -55,6 +55,11 @@ Public Class FrmMainTilesTests
         Return doc.GetElementsByTagName("AC").Cast(Of XmlNode).Select(Function(n) n.InnerText).ToList
     End Function
 
+    ''' <summary>The first data row whose cell in that column shows the text.</summary>
+    Private Shared Function RowOf(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal col As Integer, ByVal text As String) As Integer
+        Return Enumerable.Range(grid.Rows.Fixed, grid.Rows.Count - grid.Rows.Fixed).First(Function(r) CStr(grid(r, col)) = text)
+    End Function
+
     ''' <summary>What the program reported through E7000 (its error file).</summary>
     Private Shared Function Errors() As String
         Return String.Concat(Directory.GetFiles(IO.Path.Combine("C:", "garrevex"), "ACerr*").Select(Function(f) File.ReadAllText(f)))
@@ -102,6 +107,183 @@ Public Class FrmMainTilesTests
         Assert.True(refused)
         Assert.Equal(tiles.Select(Function(x) x.Item1 & ":" & x.Item2.Name), opened)
         Assert.True(main.Enabled)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub SupplierPreferenceIsChangedAndReadBackFromTheServer()
+        Dim main = Start()
+        Dim prefs As New List(Of String)
+        OnTile(Of frmSuppPref)(main, Function(t) t.Tile7,
+                               Sub(f)
+                                   f.lstProdGrp.Text = "Brake Pads"
+                                   f.lstSubGrp.Text = "Front Brake Pads"
+                                   f.btnDisplay.PerformClick()
+                                   Dim brembo As Integer = RowOf(f.flxSuppPref, 3, "Brembo")
+                                   prefs.Add(CStr(f.flxSuppPref(brembo, 4)))
+                                   f.flxSuppPref.Row = brembo
+                                   f.flxSuppPref.Col = 4
+                                   f.flxSuppPref.StartEditing()
+                                   f.flxSuppPref.Editor.Text = "3"
+                                   f.btnUpdate.PerformClick()
+                                   prefs.Add(CStr(f.flxSuppPref(RowOf(f.flxSuppPref, 3, "Brembo"), 4)))
+                               End Sub, "SETUP1")
+        Assert.Contains(Boxes, Function(b) b.Contains("Preference update complete."))
+        Assert.Equal({"1", "3"}, prefs)
+        ' The program's own preference list was reloaded from the server too.
+        Assert.Equal("3", Globals.PrefAr2(Globals.PrefAr2.Find(0, 4, "BRP1^PADS-BR"), 1))
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ParametersAreSavedToTheServer()
+        Dim main = Start()
+        Dim sent As String = Nothing
+        OnTile(Of frmParamMaintenance)(main, Function(t) t.Tile8,
+                                       Sub(f)
+                                           Assert.True(f.fraParams.Visible)
+                                           f.txtlVrm.Text = "5"
+                                           f.cmdUpdate.PerformClick()
+                                           f.chkShAll.Checked = Not f.chkShAll.Checked
+                                           f.txtlVrm.Text = "30"
+                                           sent = f.chkUpd.Checked & "^" & f.chkShAll.Checked & "^"
+                                           f.cmdUpdate.PerformClick()
+                                       End Sub, "SETUP1")
+        Assert.Contains(Boxes, Function(b) b.Contains("The minimum number is 10"))
+        Assert.Contains(Boxes, Function(b) b.Contains("Update Complete"))
+        Assert.Equal(30, Globals.LVRM)
+        ' The account's parameter list as the sign-in reads it back.
+        Dim doc As New XmlDocument
+        Globals.GetRemoteXML(Globals.MainUrl & "GetLoginDEC?UName=demo^" & Globals.Pcn & "&pword=" & Enc.Encr("demo123", False), doc)
+        Assert.StartsWith(sent, doc.GetElementsByTagName("Params")(0).InnerText)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ProductGroupMappingListsTheAccountsKeyCodes()
+        Dim main = Start()
+        Dim rows As New List(Of String)
+        OnTile(Of frmProductGroups)(main, Function(t) t.Tile18,
+                                    Sub(f) rows.AddRange(Enumerable.Range(1, f.flxProdGrps.Rows.Count - 1).Select(Function(r) CStr(f.flxProdGrps(r, "KeyCode")) & "^" & CStr(f.flxProdGrps(r, "Sub Product Desc")))))
+        Assert.Contains("BP^Front Brake Pads", rows)
+        Assert.Equal(ServerLines(279).Count, rows.Count)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub UserGroupIsCreatedChangedAndDeletedOnTheServer()
+        Dim main = Start()
+        Dim groups As New List(Of List(Of String))
+        Dim find As Func(Of frmUserGroupsNew, Integer) = Function(f) Enumerable.Range(1, f.flxProdGrps.Rows.Count - 1).First(Function(r) CStr(f.flxProdGrps(r, "Product")) = "Workshop Kit")
+        OnTile(Of frmUserGroupsNew)(main, Function(t) t.Tile11,
+            Sub(f)
+                AnswerInput(main, "Product Group", "Workshop Kit")
+                f.btnAddProdGrp.PerformClick()
+                f.flxProdGrps.Row = find(f)
+                WhenShown(Of frmUserSubGrpsNew)(Sub(s)
+                                                   s.flxGridSubGrpLst.Row = RowOf(s.flxGridSubGrpLst, s.flxGridSubGrpLst.Cols("Sub Product").Index, "Oil Filter")
+                                                   s.btnAdd.PerformClick()
+                                               End Sub)
+                f.btnAddSubGrp.PerformClick()
+                f.flxSubGrp.Row = 1
+                WhenShown(Of frmUserGrpsProdsNew)(Sub(p)
+                                                     p.flxProdItems.Row = 1
+                                                     p.btnAdd.PerformClick()
+                                                 End Sub)
+                f.btnAddProdItem.PerformClick()
+                f.cmdUpdate.PerformClick()
+                groups.Add(ServerLines(273))
+                ' Changed: moved to the top of the list.
+                f.flxProdGrps.Row = find(f)
+                Do While f.flxProdGrps.Row > 1
+                    f.btnMoveUp.PerformClick()
+                Loop
+                f.cmdUpdate.PerformClick()
+                groups.Add(ServerLines(273))
+                ' Deleted: left unticked.
+                f.flxProdGrps.Controls.OfType(Of CheckBox).First(Function(c) c.Name = "Workshop Kit").Checked = False
+                f.cmdUpdate.PerformClick()
+                groups.Add(ServerLines(273))
+            End Sub, "SETUP1")
+        Assert.Equal(3, Boxes.Where(Function(b) b.Contains("User groups have been updated.")).Count)
+        Assert.Equal("Workshop Kit^Oil Filter^OILF^OILF-FL", groups(0).Last)
+        Assert.StartsWith("Workshop Kit^", groups(1).First)
+        Assert.DoesNotContain(groups(2), Function(l) l.StartsWith("Workshop Kit^"))
+        Assert.Contains(groups(2), Function(l) l.StartsWith("Brake Pads^"))
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub UserCatalogueLineIsSentListedAndDeleted()
+        Dim main = Start()
+        Dim listed As New List(Of String)
+        OnTile(Of frmUserCatDetails)(main, Function(t) t.Tile12,
+            Sub(f)
+                f.lstMake.Text = "FORD"
+                f.lstMod.Text = "FOCUS"
+                f.lstSMod.Text = "ZETEC"
+                f.lstEng.SetItemChecked(f.lstEng.Items.IndexOf("1.6"), True)
+                f.lstPrgGrp.Text = "Brake Pads"
+                f.lstSubGrp.SelectedItem = "Front Brake Pads"
+                f.txtYear.Text = "2006"
+                f.txtEndYr.Text = "2010"
+                f.txtModDet.Text = "Hatchback"
+                f.txtPrt.Text = "up123"
+                f.txtSupp.Text = "Own Stock"
+                f.cmdSend.PerformClick()
+                f.cmdList.PerformClick()
+                f.cmdDisplay.PerformClick()
+                listed.Add(f.Label34.Text)
+                Dim row As Integer = RowOf(f.tdbList, 9, "UP123")
+                listed.Add(String.Join("|", Enumerable.Range(1, 8).Select(Function(c) CStr(f.tdbList(row, c)))))
+                f.tdbList.Row = row
+                f.tdbList.Rows(row).Selected = True
+                f.cmdDel.PerformClick()
+                listed.Add(f.Label34.Text)
+            End Sub, "SETUP1")
+        Assert.Contains(Boxes, Function(b) b.Contains("User Application update complete."))
+        Assert.Equal({"Applications Found : 1", "FORD|FOCUS|ZETEC|Hatchback||06-10|06-10|1.6", "Applications Found : 0"}, listed)
+        main.Dispose()
+    End Sub
+
+
+    <Fact>
+    Public Sub CatalogueNoteStatusIsChangedOnTheServer()
+        Dim main = Start()
+        Dim notes As New List(Of String)
+        OnTile(Of frmCatNoteMtn)(main, Function(t) t.Tile10,
+            Sub(f)
+                f.cmdDisplay.PerformClick()
+                notes.Add(f.lblRecFnd.Text & "|" & f.txtUComm.Text)
+                f.TdbNotes.Row = f.TdbNotes.Rows.Fixed
+                f.TdbNotes.Col = 7
+                f.TdbNotes.StartEditing()
+                f.TdbNotes.Editor.Text = "2"
+                f.TdbNotes.FinishEditing()
+                f.cmdUpdate.PerformClick()
+                f.cmdDisplay.PerformClick()
+                notes.Add(CStr(f.TdbNotes(f.TdbNotes.Rows.Fixed, 7)))
+            End Sub, "SETUP1")
+        Assert.Contains(Boxes, Function(b) b.Contains("Catalogue notes complete."))
+        Assert.Equal({"Notes found : 2|Check for ABS ring before fitting", "2"}, notes)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ShortcutsAreRestoredToTheDefaultsOnTheServer()
+        Dim main = Start()
+        Dim saved As New List(Of String)
+        OnTile(Of frmShortcutsSetup)(main, Function(t) t.Tile19,
+            Sub(f)
+                f.btnDefault.PerformClick()
+                f.chkUseCustom.Checked = True
+                f.btnUpdate.PerformClick()
+                saved.Add(String.Join("|", f.tlpPreview.Controls.OfType(Of Button).Select(Function(b) b.Text)))
+            End Sub, "SETUP1")
+        Assert.Contains(Boxes, Function(b) b.Contains("Update Complete."))
+        Assert.StartsWith("Discs|Pads|Filters", saved(0))
+        Assert.Equal(7, ServerLines(297).Count)
+        Assert.Equal({"True"}, ServerLines(294))
         main.Dispose()
     End Sub
 End Class
