@@ -187,10 +187,12 @@ namespace CatalogueServer
             {
                 DateTime d = DateTime.Parse(S(s, "Updated"), CultureInfo.InvariantCulture);
                 return (!hasFrom || d >= a) && (!hasTo || d <= b);
-            }).Select(s => string.Join("^", S(s, "Supplier"), S(s, "Description"), Date(S(s, "Updated")), S(s, "Sec"), S(s, "Sec")))));
+            }).Select(s => string.Join("^", S(s, "Supplier"), S(s, "Description"), Date(S(s, "Updated")), S(s, "Sec"), S(s, "Sec")))),
+                Reply.Table("sec", c.Data.Rows("sections", "Catalogue", "V8").Select(s => new object[] { S(s, "Sec") })));
         }
 
-        // GetSecInfo / GetSecInfoV8(UserName, Password, Sdte, Edte).
+        // GetSecInfo / GetSecInfoV8(UserName, Password, Sdte, Edte): the updated sections
+        // (supplier^description^date^Sec^Sec), and the V8 catalogue's sections (sec).
         public static Reply GetSecInfo(Call c) { return SectionUpdates(c, c["Sdte"], c["Edte"]); }
         public static Reply GetSecInfoV8(Call c) { return GetSecInfo(c); }
 

@@ -28,10 +28,18 @@ namespace CatalogueServer
                 {
                     if (line.Trim().Length == 0 || line.StartsWith("#")) continue;
                     string[] cells = line.Split('\t');
-                    t.Rows.Add(Enumerable.Range(0, t.Columns.Count).Select(i => (object)(i < cells.Length ? cells[i] : "")).ToArray());
+                    t.Rows.Add(Enumerable.Range(0, t.Columns.Count).Select(i => (object)(i < cells.Length ? Dated(cells[i]) : "")).ToArray());
                 }
                 tables[t.TableName] = t;
             }
+        }
+
+        // A cell "today-N" is the date N days before the server started (yyyy-MM-dd), so that rows
+        // such as a recently updated section stay recent.
+        static string Dated(string cell)
+        {
+            int days;
+            return cell.StartsWith("today-") && int.TryParse(cell.Substring(6), out days) ? DateTime.Today.AddDays(-days).ToString("yyyy-MM-dd") : cell;
         }
 
         public DataTable Table(string name) { return tables[name]; }

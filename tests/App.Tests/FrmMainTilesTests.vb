@@ -235,6 +235,9 @@ Public Class FrmMainTilesTests
                 f.cmdDisplay.PerformClick()
                 listed.Add(f.Label34.Text)
                 Dim row As Integer = RowOf(f.tdbList, 9, "UP123")
+                For Each r As C1.Win.C1FlexGrid.Row In f.tdbList.Rows
+                    r.Selected = False
+                Next
                 listed.Add(String.Join("|", Enumerable.Range(1, 8).Select(Function(c) CStr(f.tdbList(row, c)))))
                 f.tdbList.Row = row
                 f.tdbList.Rows(row).Selected = True
@@ -242,7 +245,7 @@ Public Class FrmMainTilesTests
                 listed.Add(f.Label34.Text)
             End Sub, "SETUP1")
         Assert.Contains(Boxes, Function(b) b.Contains("User Application update complete."))
-        Assert.Equal({"Applications Found : 1", "FORD|FOCUS|ZETEC|Hatchback||06-10|06-10|1.6", "Applications Found : 0"}, listed)
+        Assert.Equal({"Applications Found : 2", "FORD|FOCUS|ZETEC|Hatchback||06-10|06-10|1.6", "Applications Found : 1"}, listed)
         main.Dispose()
     End Sub
 
@@ -284,6 +287,42 @@ Public Class FrmMainTilesTests
         Assert.StartsWith("Discs|Pads|Filters", saved(0))
         Assert.Equal(7, ServerLines(297).Count)
         Assert.Equal({"True"}, ServerLines(294))
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ReportsAndPagesShowTheirContent()
+        Dim main = Start()
+        Directory.CreateDirectory(IO.Path.Combine("C:", "aconline"))
+        Dim seen As New List(Of String)
+        ' Latest section data: the sections updated in the last fortnight (Pagid's front pads).
+        OnTile(Of FrmSecUpdateRpt)(main, Function(t) t.Tile2, Sub(f) seen.Add(f.Label3.Text & "|" & CStr(f.grdPref(f.grdPref.Rows.Fixed, 1))))
+        ' The section update screen in mode 4 lists the account's own catalogue lines.
+        OnTile(Of FrmSecUpdate)(main, Function(t) t.Tile17,
+                                Sub(f)
+                                    f.cmdDisplay.PerformClick()
+                                    seen.Add(f.Text & "|" & Enumerable.Range(f.grdPref.Rows.Fixed, f.grdPref.Rows.Count - f.grdPref.Rows.Fixed).Count(Function(r) CStr(f.grdPref(r, 1)) = "FORD"))
+                                End Sub)
+        ' Performance analysis: the charts are filled and draw.
+        OnTile(Of frmPerformanceStats)(main, Function(t) t.Tile5,
+                                       Sub(f)
+                                           seen.Add(f.Chart2.Series(0).Name & "|" & f.Chart2.Series(0).ChartType.ToString)
+                                           Using bmp As New Drawing.Bitmap(f.Chart2.Width, f.Chart2.Height)
+                                               f.Chart2.DrawToBitmap(bmp, New Drawing.Rectangle(Drawing.Point.Empty, bmp.Size))
+                                           End Using
+                                       End Sub)
+        OnTile(Of frmWhatsNew)(main, Function(t) t.Tile9, Sub(f) seen.Add(f.Text & "|" & f.lblDisc.Text.Contains("liability")))
+        ' What's new, supplier review and training: the pages the browser shows.
+        For Each tile In New Func(Of frmTiles, Control)() {Function(t) t.Tile3, Function(t) t.Tile1, Function(t) t.Tile6}
+            OnTile(Of frmWebBrowser)(main, tile,
+                                     Sub(f)
+                                         WaitFor(Function() f.WebBrowser1.ReadyState = WebBrowserReadyState.Complete)
+                                         seen.Add(f.WebBrowser1.Document.Title)
+                                     End Sub)
+        Next
+        Assert.Equal({"Total sections : 1|Pagid Front Pads", "Lost Sale Report|1", "Default|Pie", "Autocat+ Disclaimer|True",
+                      "What's New in Version 9", "Supplier Review", "Training - Walkthrough"}, seen)
+        Assert.Equal("", Errors())
         main.Dispose()
     End Sub
 End Class
