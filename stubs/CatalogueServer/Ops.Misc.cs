@@ -70,11 +70,14 @@ namespace CatalogueServer
                 .Select(f => new object[] { S(f, "FilterHeader"), S(f, "FilterValue"), S(f, "ConsId"), S(f, "SortOrder") })));
         }
 
-        // GetConsumableButtons(Supplier): the supplier's tiers, one button each.
+        // GetConsumableButtons(Supplier): the supplier's tiers as the consumables screen reads them:
+        // a button per main tier (GroupTier), under it the main tier again (MainTier, Tier1) and the
+        // tier-1 choices it opens (Tier2), one row per main tier and tier 1.
         public static Reply GetConsumableButtons(Call c)
         {
             var seen = new HashSet<string>();
-            return Rows(Consumables(c, c["Supplier"]).Where(r => seen.Add(S(r, "GroupTier") + "|" + S(r, "MainTier") + "|" + S(r, "Tier1") + "|" + S(r, "Tier2"))), "GroupTier,MainTier,Tier1,Tier2");
+            return Reply.Of(Reply.Table("GroupTier,MainTier,Tier1,Tier2", Consumables(c, c["Supplier"]).Where(r => seen.Add(S(r, "MainTier") + "|" + S(r, "Tier1")))
+                .Select(r => new object[] { S(r, "MainTier"), S(r, "MainTier"), S(r, "MainTier"), S(r, "Tier1") })));
         }
 
         // SetConsumablesHistory(SYBEMEXCode, PCName, Supplier, MainTier, Tier1, Tier2): a tier viewed.

@@ -212,9 +212,11 @@ namespace Mono.WebKit
             {
                 if (kid.Type == NodeType.Text)
                 {
+                    int space = TextRenderer.MeasureText(box.G, "a a", font, Size.Empty, TextFormatFlags.NoPadding).Width - TextRenderer.MeasureText(box.G, "aa", font, Size.Empty, TextFormatFlags.NoPadding).Width;
                     foreach (string word in kid.Value.Split(new[] { ' ', '\t', '\r', '\n' }, StringSplitOptions.RemoveEmptyEntries))
                     {
-                        Rectangle at = box.Place(TextRenderer.MeasureText(box.G, word + " ", font, Size.Empty, TextFormatFlags.NoPadding));
+                        Size size = TextRenderer.MeasureText(box.G, word, font, Size.Empty, TextFormatFlags.NoPadding);
+                        Rectangle at = box.Place(new Size(size.Width + space, size.Height));
                         TextRenderer.DrawText(box.G, word, font, at.Location, link == null ? Color.Black : Color.Blue, TextFormatFlags.NoPadding);
                         if (link != null) links.Add(new KeyValuePair<Rectangle, string>(at, link));
                     }

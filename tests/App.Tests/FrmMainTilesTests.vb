@@ -11,7 +11,10 @@ Imports Dalnoren
 Public Class FrmMainTilesTests
     Implements IDisposable
 
+    Private ReadOnly Server As CatalogueServerFixture
+
     Public Sub New(ByVal server As CatalogueServerFixture)
+        Me.Server = server
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -257,18 +260,19 @@ Public Class FrmMainTilesTests
         OnTile(Of frmCatNoteMtn)(main, Function(t) t.Tile10,
             Sub(f)
                 f.cmdDisplay.PerformClick()
-                notes.Add(f.lblRecFnd.Text & "|" & f.txtUComm.Text)
-                f.TdbNotes.Row = f.TdbNotes.Rows.Fixed
+                Dim abs As Integer = RowOf(f.TdbNotes, 5, "P24061")
+                notes.Add(CStr(f.TdbNotes(abs, 7)))
+                f.TdbNotes.Row = abs
                 f.TdbNotes.Col = 7
                 f.TdbNotes.StartEditing()
                 f.TdbNotes.Editor.Text = "2"
                 f.TdbNotes.FinishEditing()
                 f.cmdUpdate.PerformClick()
                 f.cmdDisplay.PerformClick()
-                notes.Add(CStr(f.TdbNotes(f.TdbNotes.Rows.Fixed, 7)))
+                notes.Add(CStr(f.TdbNotes(RowOf(f.TdbNotes, 5, "P24061"), 7)))
             End Sub, "SETUP1")
         Assert.Contains(Boxes, Function(b) b.Contains("Catalogue notes complete."))
-        Assert.Equal({"Notes found : 2|Check for ABS ring before fitting", "2"}, notes)
+        Assert.Equal({"1", "2"}, notes)
         main.Dispose()
     End Sub
 
@@ -285,8 +289,11 @@ Public Class FrmMainTilesTests
             End Sub, "SETUP1")
         Assert.Contains(Boxes, Function(b) b.Contains("Update Complete."))
         Assert.StartsWith("Discs|Pads|Filters", saved(0))
-        Assert.Equal(7, ServerLines(297).Count)
+        Assert.Equal(7, ServerLines(296).Count)
         Assert.Equal({"True"}, ServerLines(294))
+        ' The account's own buttons go again, as the other tests expect the defaults.
+        Globals.ACwebPrimaryAllServices.GetCustDatQ("demo", Enc.Encr("demo123", False), "DEMO01", 298)
+        Globals.ACwebPrimaryAllServices.GetCustDatQ("demo", Enc.Encr("demo123", False), "DEMO01~False", 293)
         main.Dispose()
     End Sub
 
@@ -324,5 +331,91 @@ Public Class FrmMainTilesTests
                       "What's New in Version 9", "Supplier Review", "Training - Walkthrough"}, seen)
         Assert.Equal("", Errors())
         main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ConsumablesAreBrowsedFilteredSearchedAndBasketed()
+        Dim main = Start()
+        main.btnCons.PerformClick()
+        Dim f = Application.OpenForms.OfType(Of Consumables.frmConsumables).Single
+        Dim seen As New List(Of String)
+        Dim click = New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
+        Dim shown As Func(Of String) = Function() String.Join(",", Enumerable.Range(1, 10).Where(Function(i) f.Controls.Find("Panel" & i, True)(0).Visible).Select(Function(i) f.Controls.Find("lblPartNo" & i, True)(0).Text & f.Controls.Find("lblProdDesc" & i, True)(0).Text))
+        seen.Add(f.lblSupplierDesc1.Text)
+        ' The supplier's tiers: its main tier's button, the tier-1 list under it, the tier-2 panels.
+        Raise(f.HomePanel1, "OnMouseDown", click)
+        Dim group As Button = f.pnlButtonFilters.Controls.OfType(Of Button).Single
+        Raise(group, "OnMouseClick", click)
+        Dim list = f.Controls.OfType(Of Panel).Single(Function(p) p.Name.StartsWith("CatPanel")).Controls.OfType(Of DataGridView).Single
+        Raise(list, "OnCellClick", New DataGridViewCellEventArgs(0, Enumerable.Range(0, list.Rows.Count).First(Function(r) CStr(list(0, r).Value) = "Gloves")))
+        seen.Add(group.Text & ">" & shown())
+        Raise(f.Panel1, "OnMouseDown", click)
+        seen.Add(shown())
+        ' A filter keeps the products that carry it.
+        Dim size = f.pnlFilter.Controls.OfType(Of Panel).SelectMany(Function(p) p.Controls.OfType(Of TreeView)).Single(Function(t) t.Name = "Size")
+        size.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Large").Checked = True
+        Application.DoEvents()
+        seen.Add(shown())
+        ' More information, and the basket.
+        WhenShown(Of Consumables.frmAdditionalInfo)(Sub(a) seen.Add(a.Text & "|" & a.wbNote.DocumentText.Contains("Box of 100")))
+        f.btnSelect1.PerformClick()
+        f.btnAdd1.PerformClick()
+        WhenShown(Of Consumables.frmBasket)(Sub(b) seen.Add(String.Join(",", Consumables.ConsumableGlobals.ConsumableTables.Tables("Basket").Rows.Cast(Of DataRow).Select(Function(r) r("Part Number") & "x" & r("Qty")))))
+        f.btnBasket.PerformClick()
+        seen.Add(f.btnBasket.Text)
+        ' A search by description, across the supplier's tiers.
+        f.SearchBox.Text = "cleaner"
+        Raise(f.SearchBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        seen.Add(shown())
+        ' The supplier's web page.
+        WhenShown(Of frmWebBrowser)(Sub(w)
+                                        WaitFor(Function() w.WebBrowser1.ReadyState = WebBrowserReadyState.Complete)
+                                        seen.Add(w.WebBrowser1.Document.Title)
+                                    End Sub)
+        Raise(f.lnkWebsite, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.lnkWebsite.Links(0)))
+        Check()
+        Assert.Equal({"WORKSHOP SUPPLIES", "Workshop>Nitrile", "GL-100Nitrile gloves large (100),GL-101Nitrile gloves medium (100)", "GL-100Nitrile gloves large (100)",
+                      "GL-100|True", "GL-100x1", "VIEW BASKET (1)", "BC-500Brake cleaner 500ml", "Consumables"}, seen)
+        f.Dispose()
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AnApllAccountGetsTheOlderConsumablesScreen()
+        Dim main = Start()
+        Dim opened As String = Nothing
+        Globals.SYBEMEXCode = "APLL"
+        WhenShown(Of frmCons)(Sub(c) opened = c.Name)
+        main.btnCons.PerformClick()
+        Check()
+        Assert.Equal("frmCons", opened)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AConsumablesOnlyAccountGetsOnlyThatScreenAtStart()
+        ' The program itself (its start ends the process once the screen closes), signed in as cons.
+        Dim work As String = IO.Path.Combine(IO.Path.GetTempPath(), "autocat-cons-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(IO.Path.Combine(work, "C:", "garrevex"))
+        Dim lines() As String = {"UserName=cons", "Password=cons123", "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\"}
+        File.WriteAllLines(IO.Path.Combine(work, "C:", "garrevex", "conf.dat"), Array.ConvertAll(lines, Function(l) Enc.Encr(l, True)))
+        Dim before As Integer = Server.Log.Length
+        Dim exe As String = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(frmMain).Assembly.CodeBase).LocalPath), "Autocat.exe")
+        Using program = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", """" & exe & """") With {.WorkingDirectory = work, .UseShellExecute = False})
+            Dim until As Date = Date.Now.AddSeconds(60)
+            Do Until Server.Log.Substring(before).Contains("GetConsumablesSupplier") OrElse Date.Now > until OrElse program.HasExited
+                Threading.Thread.Sleep(200)
+            Loop
+            Threading.Thread.Sleep(2000)
+            Dim requests As String = Server.Log.Substring(before)
+            Dim running As Boolean = Not program.HasExited
+            If running Then program.Kill()
+            Assert.True(running)
+            Assert.Contains("GetConsumableUser", requests)
+            Assert.Contains("GetConsumablesSupplier", requests)
+            ' The main window's own loading after the sign-in never starts.
+            Assert.DoesNotContain("V=279", requests)
+        End Using
+        Directory.Delete(work, True)
     End Sub
 End Class

@@ -412,8 +412,8 @@ Partial Public Class frmConsumables
             Dim qty As TextBox = CType(FindControl(pnl, "txtQty" & ctrlNo), TextBox)
             pnlImage = pic.Image
             partNo = lbl.Text
-            ' The part number is matched against ProductDesc within the current tier selection.
-            pnlNotes = (From conItem In ConItems Where conItem.MainTier = _MainTier AndAlso conItem.Tier1 = _Tier1 AndAlso conItem.Tier2 = _Tier2 AndAlso conItem.ProductDesc = partNo Select conItem.Notes).FirstOrDefault
+            ' The part number is matched within the current tier selection.
+            pnlNotes = (From conItem In ConItems Where conItem.MainTier = _MainTier AndAlso conItem.Tier1 = _Tier1 AndAlso conItem.Tier2 = _Tier2 AndAlso conItem.PartNumber = partNo Select conItem.Notes).FirstOrDefault
             For Each Pric As APParts In _APPrices
                 If Pric.ConsumablePart = partNo Then
                     APParts = Pric.APPartsList
