@@ -334,6 +334,12 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 pane.YAxis.MajorGrid.IsVisible = area.AxisY.MajorGrid.Enabled
                 Dim items As New Dictionary(Of CurveItem, Tuple(Of Series, Integer))
                 Dim mine = Series.Where(Function(s) s.ChartArea = area.Name OrElse (s.ChartArea = "" AndAlso a = 0)).ToList
+                If mine.Count > 0 AndAlso mine.All(AddressOf IsPie) Then
+                    ' A pie has no axes.
+                    pane.XAxis.IsVisible = False
+                    pane.YAxis.IsVisible = False
+                    pane.Chart.Border.IsVisible = False
+                End If
                 For i As Integer = 0 To mine.Count - 1
                     Dim s As Series = mine(i)
                     Dim colour As Func(Of Integer, Color) = Function(j) If(s.Points(j).Color.IsEmpty, BrightPastel((If(IsPie(s), j, i)) Mod BrightPastel.Length), s.Points(j).Color)

@@ -37,7 +37,9 @@ namespace Mono.WebKit
         }
 
         #region Parsing and writing
-        static readonly Regex Token = new Regex("<!--(.*?)-->|<![^>]*>|<(/?)([a-zA-Z][a-zA-Z0-9]*)((?:[^>\"']|\"[^\"]*\"|'[^']*')*)>|[^<]+|<", RegexOptions.Singleline);
+        // A quote opens a quoted value only after "="; a stray quote is just a character, as
+        // browsers read <img src="a.png" hspace = "0"">.
+        static readonly Regex Token = new Regex("<!--(.*?)-->|<![^>]*>|<(/?)([a-zA-Z][a-zA-Z0-9]*)((?:[^>\"'=]|=\\s*\"[^\"]*\"|=\\s*'[^']*'|=|[\"'])*)>|[^<]+|<", RegexOptions.Singleline);
         static readonly Regex Attribute = new Regex("([^\\s=/>\"']+)(?:\\s*=\\s*(?:\"([^\"]*)\"|'([^']*)'|([^\\s>]+)))?");
         static readonly string[] Void = { "img", "br", "hr", "meta", "link", "input", "area", "base", "col", "param", "embed", "wbr" };
 

@@ -19,6 +19,12 @@ Public Class FrmMainTilesTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         MainWindow.Stop()
+        ' The working folder that Start made for the test.
+        Dim work As String = Environment.CurrentDirectory
+        If IO.Path.GetFileName(work).StartsWith("autocat-main-") Then
+            Environment.CurrentDirectory = IO.Path.GetTempPath()
+            Directory.Delete(work, True)
+        End If
     End Sub
 
     ''' <summary>
@@ -310,14 +316,23 @@ Public Class FrmMainTilesTests
                                     f.cmdDisplay.PerformClick()
                                     seen.Add(f.Text & "|" & Enumerable.Range(f.grdPref.Rows.Fixed, f.grdPref.Rows.Count - f.grdPref.Rows.Fixed).Count(Function(r) CStr(f.grdPref(r, 1)) = "FORD"))
                                 End Sub)
-        ' Performance analysis: the charts are filled and draw.
-        OnTile(Of frmPerformanceStats)(main, Function(t) t.Tile5,
-                                       Sub(f)
-                                           seen.Add(f.Chart2.Series(0).Name & "|" & f.Chart2.Series(0).ChartType.ToString)
-                                           Using bmp As New Drawing.Bitmap(f.Chart2.Width, f.Chart2.Height)
-                                               f.Chart2.DrawToBitmap(bmp, New Drawing.Rectangle(Drawing.Point.Empty, bmp.Size))
-                                           End Using
-                                       End Sub)
+        ' Performance analysis of this month's look-ups, on a UK PC (its months are read day first).
+        LookUp(main, "AB12CDE")
+        PickProduct(main, "Brake Pads")
+        main.btnNext.PerformClick()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            OnTile(Of frmPerformanceStats)(main, Function(t) t.Tile5,
+                                           Sub(f)
+                                               seen.Add(f.cmbMonth4.Text & "|" & String.Join(",", f.Chart4.Series(0).Points.Select(Function(p) p.AxisLabel)))
+                                               Using bmp As New Drawing.Bitmap(f.Chart4.Width, f.Chart4.Height)
+                                                   f.Chart4.DrawToBitmap(bmp, New Drawing.Rectangle(Drawing.Point.Empty, bmp.Size))
+                                               End Using
+                                           End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
         OnTile(Of frmWhatsNew)(main, Function(t) t.Tile9, Sub(f) seen.Add(f.Text & "|" & f.lblDisc.Text.Contains("liability")))
         ' What's new, supplier review and training: the pages the browser shows.
         For Each tile In New Func(Of frmTiles, Control)() {Function(t) t.Tile3, Function(t) t.Tile1, Function(t) t.Tile6}
@@ -327,7 +342,7 @@ Public Class FrmMainTilesTests
                                          seen.Add(f.WebBrowser1.Document.Title)
                                      End Sub)
         Next
-        Assert.Equal({"Total sections : 1|Pagid Front Pads", "Lost Sale Report|1", "Default|Pie", "Autocat+ Disclaimer|True",
+        Assert.Equal({"Total sections : 1|Pagid Front Pads", "Lost Sale Report|1", Date.Now.ToString("MMM yyyy", New Globalization.CultureInfo("en-GB")) & "|Brake Pads", "Autocat+ Disclaimer|True",
                       "What's New in Version 9", "Supplier Review", "Training - Walkthrough"}, seen)
         Assert.Equal("", Errors())
         main.Dispose()
