@@ -255,7 +255,7 @@ Public Class frmImage
         End Try
     End Sub
 
-    Private Sub cmdPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdPrint.Click
+    Friend Sub cmdPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdPrint.Click
         Dim CopyImageFile As String
         Try
             Dim Printou As New Printer

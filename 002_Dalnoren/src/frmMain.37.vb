@@ -263,8 +263,14 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
-        ' Enabled only for a part with an image, which webPartPic shows.
-        webPartPic.Print()
+        ' Enabled only for a part with a picture. The part prints as its picture screen prints it,
+        ' details and picture (a browser's own Print only throws under Mono).
+        With flxCatParts.Rows(flxCatParts.Row)
+            LoadLargeImg(False, "", False)
+            frmImage.Label1.Text = .Item("Part Number")
+            frmImage.Label2.Text = .Item("Model Details") & "^" & .Item("Years") & "^" & .Item("Description") & "^" & .Item("Part Number") & "^" & .Item("Supplier") & "^" & .Item("Pos")
+        End With
+        frmImage.cmdPrint_Click(btnPrint, e)
     End Sub
 
     Private Sub webPartPic_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles webPartPic.DocumentCompleted
