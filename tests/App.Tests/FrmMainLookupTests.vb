@@ -40,19 +40,26 @@ Friend Module MainWindow
         Watch = New Timer With {.Interval = 100}
         AddHandler Watch.Tick, AddressOf Watch_Tick
         Watch.Start()
-        Dim main As New frmMain
+        ' The program's own instance (My.Forms.frmMain), which the other screens read as frmMain.
+        Dim forms = GetType(frmMain).Assembly.GetType("My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim main = CType(forms.GetType.GetProperty("frmMain").GetValue(forms), frmMain)
         main.Show()
         Application.DoEvents()
         Return main
     End Function
 
     ''' <summary>
-    ''' The next form of type T that shows is handed to act, after the tick that saw it (so that a
-    ''' box the act opens is answered too), and then closed; what act throws is kept for Check.
+    ''' The next form of type T that shows (and is ready, when ready is given) is handed to act,
+    ''' after the tick that saw it (so that a box the act opens is answered too), and then closed;
+    ''' what act throws is kept for Check.
     ''' </summary>
-    Friend Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
+    Friend Sub WhenShown(Of T As Form)(ByVal act As Action(Of T), Optional ByVal ready As Func(Of T, Boolean) = Nothing)
+        Dim seen As Date = Date.MaxValue
         Shown.Add(Function(f As Form)
                       If TypeOf f IsNot T OrElse Not f.Visible Then Return False
+                      ' A screen that fills itself after it shows is given up to five seconds to be ready.
+                      If seen = Date.MaxValue Then seen = Date.Now
+                      If ready IsNot Nothing AndAlso Not ready(CType(f, T)) AndAlso Date.Now < seen.AddSeconds(5) Then Return False
                       f.BeginInvoke(Sub()
                                         Try
                                             act(CType(f, T))
@@ -254,6 +261,19 @@ Public Class FrmMainLookupTests
         CType(pads, Button).PerformClick()
         Assert.True(main.pnlCatParts.Visible)
         Assert.True(main.flxCatParts.Rows.Count > 1)
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ExhaustShowsTheSystemOfTheSilencer()
+        Dim main = Start()
+        LookUp(main, "AB12CDE")
+        CType(main.tlpShortcuts.Controls.Cast(Of Control).First(Function(c) c.Text = "Exhausts"), Button).PerformClick()
+        Dim parts As Integer = -1
+        WhenShown(Of frmExhaust)(Sub(x) parts = x.GrdExh.Rows.Count - x.GrdExh.Rows.Fixed, Function(x) x.GrdExh.Rows.Count > x.GrdExh.Rows.Fixed)
+        Raise(main, "OnKeyDown", New KeyEventArgs(Keys.F7))
+        Check()
+        Assert.True(parts > 0)
         main.Dispose()
     End Sub
 
