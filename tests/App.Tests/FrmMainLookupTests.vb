@@ -189,6 +189,23 @@ Public Class FrmMainLookupTests
     End Sub
 
     <Fact>
+    Public Sub PartsListDropDownShowsAnotherProduct()
+        Dim main = Start()
+        LookUp(main, "AB12CDE")
+        PickProduct(main, "Brake Pads")
+        main.btnNext.PerformClick()
+        main.ddlProdGrp.OpenDropDown()
+        Dim products = Application.OpenForms.OfType(Of Dalnoren.DropDown.PartsList).Single
+        Dim discs = products.PrtsCatList.TabPages.Cast(Of TabPage).First(Function(p) p.Text = "Brake Discs")
+        Dim list = CType(discs.Controls(0), ListBox)
+        list.SelectedIndex = 0
+        Raise(list, "OnClick", EventArgs.Empty)
+        Assert.StartsWith("Brake Discs · ", main.ddlProdGrp.Text)
+        Assert.Contains(main.flxCatParts.Rows.Cast(Of C1.Win.C1FlexGrid.Row).Skip(1), Function(r) CStr(r("Description")).ToLower.Contains("disc"))
+        main.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub PartsCompareAndFullImageOpenForTheParts()
         Dim main = Start()
         LookUp(main, "AB12CDE")

@@ -44,6 +44,10 @@ Public Class PartsList
             Dim newlst As New ListBox
             newlst.Name = "lst" + pagename
             newlst.Dock = DockStyle.Fill
+            ' The list is on its page, and the page on the tabs, before it gets its data: Mono binds a
+            ' list to its data only when it can already reach the form.
+            PrtsCatList.TabPages.Add(newpage)
+            newpage.Controls.Add(newlst)
             Dim s As StringBuilder = filter
             s.Append("PrdGrp = '")
             ' Single quotes are doubled inside the RowFilter literal. For example, O'Neil becomes
@@ -62,8 +66,6 @@ Public Class PartsList
 
             AddHandler newlst.Click, AddressOf ListBox_Click
             AddHandler newlst.KeyDown, AddressOf ListBox_KeyPress
-            newpage.Controls.Add(newlst)
-            PrtsCatList.TabPages.Add(newpage)
 
             If Replace(newpage.Text, "&&", "&", , , CompareMethod.Text) = Trim(field(SeletecedProduct, "·", 1)) Then
                 PrtsCatList.SelectedTab = newpage
