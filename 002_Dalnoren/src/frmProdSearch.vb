@@ -92,8 +92,8 @@ Public Class frmProdSearch
         Dim SProd As String
         Try
             If lstSearch.SelectedIndex > -1 Then
-                ' The number of "/" parts picks the action; any other count does nothing.
-                Dim Categories() As String = lstSearch.Items(lstSearch.SelectedIndex).ToString.Split("/")
+                ' The number of " · " parts picks the action; any other count does nothing.
+                Dim Categories() As String = lstSearch.Items(lstSearch.SelectedIndex).ToString.Split("·"c)
                 KeepRunning = True
 
                 Select Case Categories.Length
@@ -103,7 +103,7 @@ Public Class frmProdSearch
                         MMOC = Replace(Trim(field(field(CStr(lstSearch.Items(lstSearch.SelectedIndex)), vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab, 2), "^", 2)), vbTab, "")
                         SProd = Replace(Trim(field(field(CStr(lstSearch.Items(lstSearch.SelectedIndex)), vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab, 2), "^", 1)), vbTab, "")
                         frmMain.BuyXRefLookup(SProd, MMOC, False, "")
-                    Case 2 'A Pgrp/Sgrp was selected
+                    Case 2 'A Pgrp · Sgrp was selected
                         ' With the parts panel hidden, setting the list text selects the group;
                         ' otherwise its SProdCode is looked up.
                         If frmMain.pnlCatParts.Visible = False Then

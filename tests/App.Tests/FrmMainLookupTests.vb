@@ -189,6 +189,23 @@ Public Class FrmMainLookupTests
     End Sub
 
     <Fact>
+    Public Sub ProductSearchScreenShowsThePartsOfItsPick()
+        Dim main = Start()
+        LookUp(main, "AB12CDE")
+        PickProduct(main, "Brake Pads")
+        main.btnNext.PerformClick()
+        main.btnProdSearch.PerformClick()
+        Dim search = Application.OpenForms.OfType(Of frmProdSearch).Single
+        search.txtVehProdSearch.Text = "discs"
+        Raise(search.txtVehProdSearch, "OnKeyUp", New KeyEventArgs(Keys.S))
+        search.lstSearch.SelectedItem = search.lstSearch.Items.Cast(Of String).First(Function(i) i.StartsWith("Brake Discs · "))
+        Raise(search.lstSearch, "OnDoubleClick", EventArgs.Empty)
+        Assert.Contains(main.flxCatParts.Rows.Cast(Of C1.Win.C1FlexGrid.Row).Skip(1), Function(r) CStr(r("Description")).ToLower.Contains("disc"))
+        search.Dispose()
+        main.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub PartsListDropDownShowsAnotherProduct()
         Dim main = Start()
         LookUp(main, "AB12CDE")
