@@ -151,11 +151,15 @@ Partial Public Class frmMain
         Dim bckURL As Object
 
         If Not RunBackupURL Then
+            ' Without a stored version the backup address is asked for as an update.
             If System.IO.File.Exists(Path & "bckurlv.dl") Then
                 Dim bckURLv2 As Object
                 bckURLv2 = OpenReader(Path & "bckurlv.dl")
                 bckURL = bckURLv2.ReadLine
                 CloseReader(bckURLv2, 1)
+            Else
+                bckURL = "UPDATE"
+            End If
 
                 WriteAClog(" quit start   - " & Microsoft.VisualBasic.DateAndTime.Timer)
                 'Super-Quick Version
@@ -187,9 +191,6 @@ Partial Public Class frmMain
                     wrt.WriteLine(bckURLv)
                     CloseWriter(wrt, True)
                 End If
-            Else
-                bckURL = "UPDATE"
-            End If
         Else
             RemoveLogin()
         End If
