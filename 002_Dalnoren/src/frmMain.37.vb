@@ -41,6 +41,15 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    Private Sub Panel3_Paint(sender As Object, e As PaintEventArgs) Handles Panel3.Paint
+        ControlPaint.DrawBorder(e.Graphics, Panel3.ClientRectangle, Color.Gray, ButtonBorderStyle.Solid)
+    End Sub
+
+    ' The bar's browser shows once a page has loaded in it (the blank page New opens stays hidden).
+    Private Sub WebBrowser2_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser2.DocumentCompleted
+        If e.Url IsNot Nothing AndAlso e.Url.ToString <> "about:blank" Then WebBrowser2.Visible = True
+    End Sub
+
     Private Sub Timer4_Tick(sender As Object, e As EventArgs) Handles Timer4.Tick
         ' On the backup server the primary is tried again every CheckPriInterval minutes.
         If Not RunBackupURL Then
