@@ -41,6 +41,15 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    Private Sub Panel3_Paint(sender As Object, e As PaintEventArgs) Handles Panel3.Paint
+        ControlPaint.DrawBorder(e.Graphics, Panel3.ClientRectangle, Color.Gray, ButtonBorderStyle.Solid)
+    End Sub
+
+    ' The bar's browser shows once a page has loaded in it (the blank page New opens stays hidden).
+    Private Sub WebBrowser2_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser2.DocumentCompleted
+        If e.Url IsNot Nothing AndAlso e.Url.ToString <> "about:blank" Then WebBrowser2.Visible = True
+    End Sub
+
     Private Sub Timer4_Tick(sender As Object, e As EventArgs) Handles Timer4.Tick
         ' On the backup server the primary is tried again every CheckPriInterval minutes.
         If Not RunBackupURL Then
@@ -263,8 +272,14 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
-        ' Enabled only for a part with an image, which webPartPic shows.
-        webPartPic.Print()
+        ' Enabled only for a part with a picture. The part prints as its picture screen prints it,
+        ' details and picture (a browser's own Print only throws under Mono).
+        With flxCatParts.Rows(flxCatParts.Row)
+            LoadLargeImg(False, "", False)
+            frmImage.Label1.Text = .Item("Part Number")
+            frmImage.Label2.Text = .Item("Model Details") & "^" & .Item("Years") & "^" & .Item("Description") & "^" & .Item("Part Number") & "^" & .Item("Supplier") & "^" & .Item("Pos")
+        End With
+        frmImage.cmdPrint_Click(btnPrint, e)
     End Sub
 
     Private Sub webPartPic_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles webPartPic.DocumentCompleted

@@ -70,11 +70,14 @@ namespace CatalogueServer
                 .Select(f => new object[] { S(f, "FilterHeader"), S(f, "FilterValue"), S(f, "ConsId"), S(f, "SortOrder") })));
         }
 
-        // GetConsumableButtons(Supplier): the supplier's tiers, one button each.
+        // GetConsumableButtons(Supplier): the supplier's tiers as the consumables screen reads them:
+        // a button per main tier (GroupTier), under it the main tier again (MainTier, Tier1) and the
+        // tier-1 choices it opens (Tier2), one row per main tier and tier 1.
         public static Reply GetConsumableButtons(Call c)
         {
             var seen = new HashSet<string>();
-            return Rows(Consumables(c, c["Supplier"]).Where(r => seen.Add(S(r, "GroupTier") + "|" + S(r, "MainTier") + "|" + S(r, "Tier1") + "|" + S(r, "Tier2"))), "GroupTier,MainTier,Tier1,Tier2");
+            return Reply.Of(Reply.Table("GroupTier,MainTier,Tier1,Tier2", Consumables(c, c["Supplier"]).Where(r => seen.Add(S(r, "MainTier") + "|" + S(r, "Tier1")))
+                .Select(r => new object[] { S(r, "MainTier"), S(r, "MainTier"), S(r, "MainTier"), S(r, "Tier1") })));
         }
 
         // SetConsumablesHistory(SYBEMEXCode, PCName, Supplier, MainTier, Tier1, Tier2): a tier viewed.
@@ -187,10 +190,12 @@ namespace CatalogueServer
             {
                 DateTime d = DateTime.Parse(S(s, "Updated"), CultureInfo.InvariantCulture);
                 return (!hasFrom || d >= a) && (!hasTo || d <= b);
-            }).Select(s => string.Join("^", S(s, "Supplier"), S(s, "Description"), Date(S(s, "Updated")), S(s, "Sec"), S(s, "Sec")))));
+            }).Select(s => string.Join("^", S(s, "Supplier"), S(s, "Description"), Date(S(s, "Updated")), S(s, "Sec"), S(s, "Sec")))),
+                Reply.Table("sec", c.Data.Rows("sections", "Catalogue", "V8").Select(s => new object[] { S(s, "Sec") })));
         }
 
-        // GetSecInfo / GetSecInfoV8(UserName, Password, Sdte, Edte).
+        // GetSecInfo / GetSecInfoV8(UserName, Password, Sdte, Edte): the updated sections
+        // (supplier^description^date^Sec^Sec), and the V8 catalogue's sections (sec).
         public static Reply GetSecInfo(Call c) { return SectionUpdates(c, c["Sdte"], c["Edte"]); }
         public static Reply GetSecInfoV8(Call c) { return GetSecInfo(c); }
 
