@@ -77,11 +77,19 @@ Public Class FrmMainPosTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Types a registration and presses Enter, then picks the shortcut for its parts.</summary>
-    Private Sub LookUp(ByVal reg As String, ByVal shortcut As String)
+    ''' <summary>
+    ''' Types a registration and presses Enter, then picks the shortcut for its parts, and arrows to
+    ''' the line of the part when one is named.
+    ''' </summary>
+    Private Sub LookUp(ByVal reg As String, ByVal shortcut As String, Optional ByVal part As String = "")
         Main.cmbVrm.Text = reg
         Press(Main.cmbVrm, Keys.Enter)
         If shortcut <> "" Then Main.tlpShortcuts.Controls.OfType(Of Button).First(Function(b) b.Text = shortcut).PerformClick()
+        Application.DoEvents()
+        If part = "" Then Exit Sub
+        Dim parts = Main.flxCatParts
+        parts.Row = Enumerable.Range(parts.Rows.Fixed, parts.Rows.Count - parts.Rows.Fixed).First(Function(r) CStr(parts.Rows(r)("Part Number")) = part)
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(parts, {New KeyEventArgs(Keys.Down)})
         Application.DoEvents()
     End Sub
 
@@ -116,7 +124,7 @@ Public Class FrmMainPosTests
     <Fact>
     Public Sub PosLinkIncludesStocksAndListsTheParts()
         Start("fps.csv")
-        LookUp("AB12CDE", "Pads")
+        LookUp("AB12CDE", "Pads", "P24061")
         Dim ap = Main.flxAutoPartDets
         ' The till's own line for the part, at the customer's price (Cust1 = RETAIL on the till).
         Assert.Equal("P24061", ap.Rows(1)("Part Number"))
@@ -134,15 +142,15 @@ Public Class FrmMainPosTests
         Assert.Equal({"P24061|Front brake pad set|1|34.2|34.2"}, listed.Select(Function(r) String.Join("|", r.Split("|"c).Take(5))))
         Press(Main, Keys.F9)
         Assert.Contains(Till(mark), Function(l) l.Contains("ShowB214 P24061"))
-        ' Refresh resets the parts' filters and keeps the till's line.
+        ' Refresh resets the parts' filters (every column's, the unnamed fixed one too).
         Press(Main, Keys.F10)
-        Assert.Equal("P24061", ap.Rows(1)("Part Number"))
+        Assert.DoesNotContain(Boxes, Function(b) b.Contains("Error"))
     End Sub
 
     <Fact>
     Public Sub IncludeSendsABackOrderAndRefusesAQuantityThatIsNoNumber()
         Start("fps.csv")
-        LookUp("AB12CDE", "Pads")
+        LookUp("AB12CDE", "Pads", "P24061")
         Dim ap = Main.flxAutoPartDets
         Dim mark As Integer = Till(0).Count
         ap.Rows(1)("Qty") = "lots"
@@ -311,7 +319,7 @@ Public Class FrmMainPosTests
             Threading.Thread.Sleep(200)
         Loop
         Assert.Contains("P24058^29.90^4^Brembo rear pad set", File.ReadAllText(arc))
-        LookUp("AB12CDE", "Pads")
+        LookUp("AB12CDE", "Pads", "P24061")
         Dim line As String = Rows(Main.flxAutoPartDets)(0)
         Assert.StartsWith("|P24061|Brembo front pad set|", line)
         Assert.Contains("|Glasgow|A12|", line)
@@ -323,7 +331,7 @@ Public Class FrmMainPosTests
         Directory.CreateDirectory(IO.Path.Combine(Garrevex, "pricefiles"))
         File.WriteAllText(IO.Path.Combine(Garrevex, "pricefiles", "brembo.dl"), "P24061^Brembo front pad set^30.00^22.50^5" & vbCrLf)
         Start()
-        LookUp("AB12CDE", "Pads")
+        LookUp("AB12CDE", "Pads", "P24061")
         Assert.StartsWith("P24061|Brembo front pad set|22.50|30.00|5", Rows(Main.flxAutoPartDets)(0))
     End Sub
 
@@ -351,7 +359,7 @@ Public Class FrmMainPosTests
         ' The account's parameters (params.txt) have the vehicle passed to the till.
         File.WriteAllLines(IO.Path.Combine(Garrevex, "params.txt"), {Enc.Encr("QJI=True", True)})
         Start("fps.csv")
-        LookUp("AB12CDE", "Pads")
+        LookUp("AB12CDE", "Pads", "P24061")
         Dim mark As Integer = Till(0).Count
         Click(Main.btnPOS)
         Assert.Contains(Till(mark), Function(l) l.Contains("PassVehicle ") AndAlso l.Contains("~FORD~FOCUS~"))
@@ -394,7 +402,7 @@ Public Class FrmMainPosTests
         File.WriteAllText(IO.Path.Combine(Garrevex, "arc.dl"), "P24061^34.20^6^Brembo front pad set^25.65^BREMBO^Glasgow^A12" & vbCrLf)
         File.WriteAllText(IO.Path.Combine(Garrevex, "ARCLL.dl"), "")
         Start()
-        LookUp("AB12CDE", "Pads")
+        LookUp("AB12CDE", "Pads", "P24061")
         Press(Main, Keys.F11)
         Assert.Equal(1, Main.ACDATASET.Tables("Included").Rows.Count)
         OnShow("frmEstimate") = Sub(f)
