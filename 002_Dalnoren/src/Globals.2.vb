@@ -66,6 +66,9 @@ Partial Public Module Globals
                 DisInc = False
             End If
             If Webs = 2 Then SysVar = "Parts Post"
+            ' The part system (FPSAllServicesRev3) answers in ADPResp.
+            If Webs = 1 Then ResCode = FPSAllServicesRev3.PartLookup(XMlstr, ADPResp)
+            If Webs = 2 Then ResCode = FPSAllServicesRev3.PartsPost(XMlstr, ADPResp)
             Select Case ResCode
                 Case 100
                     MsgBox("Unspecified error          " & "Code - 100" & "  - (" & PCname & ")", MsgBoxStyle.Information, SysVar)

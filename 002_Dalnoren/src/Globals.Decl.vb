@@ -80,7 +80,8 @@ Partial Public Module Globals
     Public FoneVALLEROAllowed As Boolean
     Public FoneVRM As Boolean
     Public FordDates As XArrayDBObject.XArrayDB = New XArrayDBObject.XArrayDB
-    Public FPSIncluded As DataTable
+    ''' <summary>The FPS parts included for posting (frmEstimate); the VELDATIX includes add to it too.</summary>
+    Public FPSIncluded As DataTable = FPSIncludedTable()
     Public FPSOn As String
     Public FPSpwd As String
     Public FPSpwdV8 As String
@@ -248,7 +249,7 @@ Partial Public Module Globals
     Public VectraType As String
     Public VehMdAr As XArrayDBObject.XArrayDB = New XArrayDBObject.XArrayDB
     Public VehVer As String
-    Public VELDATIXIncluded As DataTable
+    Public VELDATIXIncluded As DataTable = FPSIncluded
     Public VrmAr() As String = {String.Empty}
     Public VRMctr As Integer
     Public VrmDate As String
@@ -351,6 +352,14 @@ Partial Public Module Globals
     Public Enum WhCol
         PrtNum = 0
     End Enum
+
+    ''' <summary>The columns that the FPS includes write and frmEstimate posts (Part Nr and Qty, OtherInfo "vehicle~account" at 11).</summary>
+    Private Function FPSIncludedTable() As DataTable
+        FPSIncludedTable = New DataTable("FPSIncluded")
+        For Each col As String In "Part Nr|Brand|Qty|Description|Nett|GM%|Surcharge|Branch Stock|Buddy Stock|Sheffield Stock|Status|OtherInfo".Split("|"c)
+            FPSIncludedTable.Columns.Add(col).DefaultValue = String.Empty
+        Next
+    End Function
 
 End Module
 End Namespace

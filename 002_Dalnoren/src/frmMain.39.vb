@@ -193,34 +193,54 @@ Partial Public Class frmMain
 
 #Region "FPS"
     ''' <summary>
-    ''' The FPS part system's lines for the chosen catalogue part ("part~description~price~free^"
-    ''' records from PartLookup) into the supplier-part grid.
+    ''' The FPS part system's lines for the chosen catalogue part, through an ADP enquiry ("part
+    ''' (supplier)"), into the supplier-part grid in the FPS columns; the reply's account shows in
+    ''' lblCustAccount.
     ''' </summary>
     Private Sub GetFpsPart()
+        If flxCatParts.Rows.Count <= 1 Then Exit Sub
+        Dim cat As C1.Win.C1FlexGrid.Row = flxCatParts.Rows(flxCatParts.Row)
+        Dim ap As DataTable = ACDATASET.Tables("AutoPartParts")
+        Dim Msg As String = "Nothing returned"
+        ap.Rows.Clear()
+        lblCustAccount.Text = String.Empty
         Try
-            If flxCatParts.Rows.Count <= 1 Then Exit Sub
-            Dim CatPart As String = flxCatParts.Rows(flxCatParts.Row)("Part Number") & ""
-            Dim Request As String = "<PART>" & CatPart & "</PART><ACC>" & FPSunameV8 & "</ACC>"
-            Dim Response As String = String.Empty
-            FPSAllServicesRev3.PartLookup(Request, Response)
-            Dim ap As DataTable = ACDATASET.Tables("AutoPartParts")
-            ap.Rows.Clear()
-            For Each rec As String In Response.Split("^"c)
-                If Trim(rec) = "" Then Continue For
-                Dim f() As String = rec.Split("~"c)
-                Dim r As DataRow = ap.NewRow
-                r("CatPart") = "FPS"
-                r("Part Number") = f(0)
-                If f.Length > 1 Then r("Description") = f(1)
-                If f.Length > 2 Then r("Cust1") = f(2)
-                If f.Length > 3 Then r("Free") = f(3)
-                ap.Rows.Add(r)
-            Next
-            flxAutoPartDets.DataSource = ap
-            flxAutoPartDets.Cols("CatPart").Visible = False
+            rc = ADP("<ENQUIRY><SYSID>" & FPSunameV8 & "</SYSID><PWD>" & FPSpwdV8 & "</PWD><PCID>" & PCname & "</PCID><PART>" & cat("Part Number") & " (" & cat("Supplier") & ")</PART></ENQUIRY>", 1)
+            If rc = 107 Then Msg = "Product not found"
+            If rc = 0 Then
+                Dim Resp As New Xml.XmlDocument
+                Resp.LoadXml(ADPResp)
+                If Resp.GetElementsByTagName("ENQRESP").Count > 0 Then
+                    Msg = "No Parts Found"
+                    lblCustAccount.Text = Resp.GetElementsByTagName("ACC")(0).InnerText & " - " & Resp.GetElementsByTagName("CUST")(0).InnerText
+                    For Each p As Xml.XmlNode In Resp.GetElementsByTagName("PART")
+                        Dim r As DataRow = ap.NewRow
+                        r("Part Number") = Trim(field(field(p.InnerText, "|", 1), "(", 1))
+                        r("Description") = cat("Supplier")
+                        r("Qty") = "1"
+                        r("Free") = field(p.InnerText, "|", 18)
+                        r("Cust1") = field(p.InnerText, "|", 12)
+                        r("Cust2") = field(p.InnerText, "|", 20)
+                        r("Order Qty") = field(p.InnerText, "|", 11)
+                        r("Min") = field(p.InnerText, "|", 14)
+                        r("Max") = field(p.InnerText, "|", 16)
+                        r("Product Information") = field(p.InnerText, "|", 15)
+                        r("SaleStatus") = field(p.InnerText, "|", 13)
+                        ap.Rows.Add(r)
+                    Next
+                End If
+            End If
         Catch ex As Exception
             WriteAClog("GetFpsPart - " & ex.Message)
         End Try
+        If ap.Rows.Count = 0 Then
+            Dim r As DataRow = ap.NewRow
+            r("Part Number") = Msg
+            ap.Rows.Add(r)
+        End If
+        flxAutoPartDets.DataSource = ap
+        AlterAPGridCols()
+        If flxAutoPartDets.Rows.Count > 1 Then flxAutoPartDets.Row = 1
     End Sub
 
     Private Sub GetFPSPrices()
@@ -233,20 +253,14 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Include for FPS accounts: the chosen FPS line joins the list that frmEstimate posts, with
-    ''' the vehicle, and is marked SOLD.
+    ''' the vehicle and the FPS account, and is marked SOLD.
     ''' </summary>
     Private Sub FPSIncude()
         If flxAutoPartDets.Rows.Count <= flxAutoPartDets.Rows.Fixed Then Exit Sub
-        If FPSIncluded Is Nothing Then
-            FPSIncluded = New DataTable("FPSIncluded")
-            For Each col As String In "Part Number|Description|Qty|Unit Price|Free|Branch|Supplier|Sec|CatPart|Product Line|OtherInfo|Vehicle|Status".Split("|"c)
-                FPSIncluded.Columns.Add(col).DefaultValue = String.Empty
-            Next
-        End If
         Dim g As C1.Win.C1FlexGrid.Row = flxAutoPartDets.Rows(flxAutoPartDets.Row)
-        If g("Qty") & "" = "SOLD" Then Exit Sub
-        Dim Vehicle As String = Trim(field(cmbVrm.Text, "-", 1)) & "," & ddCarList.Text & "," & lstSelMod.Text & "," & lstSelSmod.Text & "," & lstSelEng.Text & "," & lstSelYear.Text
-        FPSIncluded.Rows.Add(g("Part Number"), g("Description"), "1", g("Cust1"), g("Free"), "", flxCatParts.Rows(flxCatParts.Row)("Supplier"), flxCatParts.Rows(flxCatParts.Row)("Sec"), flxCatParts.Rows(flxCatParts.Row)("Part Number"), "", "", Vehicle, "")
+        If g("Qty") & "" = "SOLD" OrElse lblCustAccount.Text = String.Empty Then Exit Sub
+        FPSIncluded.Rows.Add(g("Part Number"), g("Description"), g("Qty"), g("Free"), g("Cust1"), g("Cust2"), g("Order Qty"), g("Min"), g("Max"), g("Product Information"), g("SaleStatus"),
+                             CurVRM & "," & CurMake & "," & CurModel & "," & CurSMod & "," & CurEng & "," & CurYear & "~" & Trim(field(lblCustAccount.Text, "-", 1)))
         g("Qty") = "SOLD"
     End Sub
 #End Region

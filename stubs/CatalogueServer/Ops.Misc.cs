@@ -226,29 +226,56 @@ namespace CatalogueServer
             return DataErrors(c, u == null ? "-" : S(u, "SybemexCode"));
         }
 
-        // The FPS parts system (FPSAllServicesRev3, SOAP RPC): PartLookup(sRequest = <PART>p</PART><ACC>acc</ACC>,
-        // sResponse) returns 0 and, in sResponse, that account's lines for the catalogue part:
-        // part~description~price~free stock, joined by "^"; PartsPost(sRequest, sResponse) records a
-        // posted order and answers 0. The ACWeb proxies' PartLookup(request) answers the same text.
+        // The FPS parts system (FPSAllServicesRev3, SOAP RPC), which the program reaches through ADP.
+        // PartLookup(sRequest = <ENQUIRY><SYSID/><PWD/><PCID/><PART>part (supplier)</PART></ENQUIRY>,
+        // sResponse) answers <ENQRESP> with the FPS account (ACC, CUST) and one PART per line, its fields
+        // joined by "|" where the program reads them (1 part, 11 surcharge, 12 nett, 13 status, 14 brand
+        // stock, 15 Sheffield stock, 16 buddy stock, 18 description, 20 GM%). PartsPost(sRequest =
+        // <POST>...</POST>, sResponse) records the order and answers <POSTRESP>. The return code is ADP's:
+        // 0, 102 not that document, 103 unknown system id, 104 wrong password. The ACWeb proxies'
+        // PartLookup(request) and PartsPost(request) answer the reply text alone.
         static string Tag(string text, string tag)
         {
             int a = text.IndexOf("<" + tag + ">", StringComparison.OrdinalIgnoreCase), b = text.IndexOf("</" + tag + ">", StringComparison.OrdinalIgnoreCase);
             return a < 0 || b < a ? "" : text.Substring(a + tag.Length + 2, b - a - tag.Length - 2).Trim();
         }
 
-        public static Reply PartLookup(Call c)
+        static Reply Fps(Call c, string root, Func<string, DataRow[], string> answer)
         {
             string request = c.Has("sRequest") ? c["sRequest"] : c["request"];
-            string lines = string.Join("", c.Data.Rows("fpsstock", "PartNo", Tag(request, "PART")).Where(r => Store.Same(r["Account"], Tag(request, "ACC")))
-                .Select(r => S(r, "FpsPart") + "~" + S(r, "Description") + "~" + S(r, "Price") + "~" + S(r, "Free") + "^"));
-            return c.Has("sRequest") ? Reply.Rpc(0, "sRequest", request, "sResponse", lines) : Reply.Text(lines);
+            DataRow[] rows = c.Data.Rows("fpsstock").Where(r => Store.Same(r["SysId"], Tag(request, "SYSID"))).ToArray();
+            int rc = !request.TrimStart().StartsWith("<" + root + ">", StringComparison.OrdinalIgnoreCase) ? 102
+                : rows.Length == 0 ? 103 : S(rows[0], "Pwd") != Tag(request, "PWD") ? 104 : 0;
+            string reply = rc == 0 ? answer(request, rows) : "";
+            return c.Has("sRequest") ? Reply.Rpc(rc, "sRequest", request, "sResponse", reply) : Reply.Text(reply);
+        }
+
+        static string Esc(string text) { return System.Security.SecurityElement.Escape(text); }
+
+        public static Reply PartLookup(Call c)
+        {
+            return Fps(c, "ENQUIRY", (request, rows) =>
+            {
+                string part = Tag(request, "PART").Split('(')[0].Trim();
+                return "<ENQRESP><ACC>" + Esc(S(rows[0], "Acc")) + "</ACC><CUST>" + Esc(S(rows[0], "Cust")) + "</CUST>"
+                    + string.Join("", rows.Where(r => Store.Same(r["PartNo"], part)).Select(r =>
+                    {
+                        string[] f = new string[20];
+                        f[0] = S(r, "FpsPart"); f[10] = S(r, "Surcharge"); f[11] = S(r, "Nett"); f[12] = S(r, "Status");
+                        f[13] = S(r, "BrandStock"); f[14] = S(r, "SheffieldStock"); f[15] = S(r, "BuddyStock");
+                        f[17] = S(r, "Description"); f[19] = S(r, "GM");
+                        return "<PART>" + Esc(string.Join("|", f)) + "</PART>";
+                    })) + "</ENQRESP>";
+            });
         }
 
         public static Reply PartsPost(Call c)
         {
-            string request = c.Has("sRequest") ? c["sRequest"] : c["request"];
-            c.Data.Add("events", "SybemexCode", Tag(request, "ACC"), "Kind", "FPSPOST", "Text", request, "Time", Now());
-            return c.Has("sRequest") ? Reply.Rpc(0, "sRequest", request, "sResponse", "OK") : Reply.Text("OK");
+            return Fps(c, "POST", (request, rows) =>
+            {
+                c.Data.Add("events", "SybemexCode", S(rows[0], "SysId"), "Kind", "FPSPOST", "Text", request, "Time", Now());
+                return "<POSTRESP><ACC>" + Esc(Tag(request, "ACC")) + "</ACC><PARTS>" + (request.Split(new[] { "<PART>" }, StringSplitOptions.None).Length - 1) + "</PARTS></POSTRESP>";
+            });
         }
     }
 }

@@ -368,6 +368,24 @@ Public Class FrmMainPosTests
     End Sub
 
     <Fact>
+    Public Sub FpsAccountLooksUpIncludesAndPostsThroughThePartSystem()
+        ' The FPS account FPST2 (user fps); with no fpsurlv8.txt the code's own system id asks the part system.
+        File.WriteAllLines(IO.Path.Combine(Garrevex, "conf.dat"), Array.ConvertAll({"UserName=fps", "Password=fps123", "vrmfps", "vrmpass"}, Function(l) Enc.Encr(l, True)))
+        Start("fps.csv")
+        LookUp("AB12CDE", "Pads", "P24061")
+        Dim ap = Main.flxAutoPartDets
+        Assert.Equal("FPS-BP24061|BREMBO|1|Brembo front pad set|34.20", String.Join("|", {"Part Number", "Description", "Qty", "Free", "Cust1"}.Select(Function(c) ap.Rows(1)(c))))
+        Assert.Equal("C1001 - Demo Garage Ltd", Main.lblCustAccount.Text)
+        Press(Main, Keys.F11)
+        Assert.Equal("SOLD", ap.Rows(1)("Qty"))
+        Assert.Equal("AB12CDE,FORD,FOCUS", String.Join(",", CStr(Globals.FPSIncluded.Rows(0)("OtherInfo")).Split(","c).Take(3)))
+        OnShow("frmEstimate") = Sub(f) CType(f, frmEstimate).cmdECPPost.PerformClick()
+        Press(Main, Keys.F8)
+        Assert.Contains(Boxes, Function(b) b.Contains("Parts Post Complete"))
+        Assert.Equal(0, Globals.FPSIncluded.Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub VrmQueryGoesToTheServerUnderTheAccount()
         Start()
         LookUp("AB12CDE", "")
