@@ -46,7 +46,9 @@ Partial Public Module Globals
     ''' </summary>
     Public Sub StartUp()
         Path = "C:\garrevex\"
-        DefaultEncoding = Encoding.Default
+        ' The code page's encoding, without the mark that Mono's UTF-8 default writes at the head
+        ' of a file: LineInput, which reads the VRM history back, would take it as text.
+        DefaultEncoding = If(TypeOf Encoding.Default Is UTF8Encoding, New UTF8Encoding(False), Encoding.Default)
         xArrayCOM = New XA.clXA
         ' The tables that LoadWebS and LoadSuppInfo refill in place.
         WebSadd = xArrayCOM.newXArrayDB

@@ -246,13 +246,20 @@ Partial Public Class frmMain
         ' Display/F2: the parts of the chosen vehicle for the product in the multi-product list
         ' (in tree view, the first product ticked in the tree).
         If IsTreeView AndAlso ProductSelection IsNot Nothing AndAlso ProductSelection.Rows.Count > 0 Then
-            Dim Sel As DataRow = ProductSelection.Rows(0)
-            ProductTreeIndex = 0
-            If Not lstSubProd.Contains(Sel("SubGrp") & "^" & Sel("PodMainGrp")) Then
-                lstSubProd.Add(Sel("SubGrp") & "^" & Sel("PodMainGrp"))
-                lstMulti.Items.Add(Sel("SubGrp"))
+            ' The ticks become the tree selection that DisplayDetsNew2015 and btnFwd/btnBk read,
+            ' as PerformTreeListLookup makes it, each ticked sub group one page.
+            If ACDATASET.Tables("ProductTreeSelection") IsNot ProductSelection Then
+                ACDATASET.Tables.Remove("ProductTreeSelection")
+                ACDATASET.Tables.Add(ProductSelection)
             End If
-            lstPos = lstSubProd.IndexOf(Sel("SubGrp") & "^" & Sel("PodMainGrp"))
+            For Each Sel As DataRow In ProductSelection.Rows
+                If Not lstSubProd.Contains(Sel("SubGrp") & "^" & Sel("PodMainGrp")) Then
+                    lstSubProd.Add(Sel("SubGrp") & "^" & Sel("PodMainGrp"))
+                    lstMulti.Items.Add(Sel("SubGrp"))
+                End If
+            Next
+            ProductTreeIndex = 0
+            lstPos = lstSubProd.IndexOf(ProductSelection.Rows(0)("SubGrp") & "^" & ProductSelection.Rows(0)("PodMainGrp"))
         End If
         If lstMulti.Items.Count = 0 Then
             MsgBox("Please select a product group.", MsgBoxStyle.Information)

@@ -55,8 +55,8 @@ namespace CatalogueServer
                 && (S(p, "Fuel") == "" || v.Fuel == "" || Store.Same(p["Fuel"], v.Fuel));
         }
 
-        // The parts of the asked sub-products (or sections) that fit the vehicle, in the account's
-        // order of supplier preference; sections the account has set to 99 are left out.
+        // The parts of the asked sub-products or products (or sections) that fit the vehicle, in the
+        // account's order of supplier preference; sections the account has set to 99 are left out.
         static List<Tuple<int, DataRow>> Parts(Call c, string code, IEnumerable<string> subProducts, IEnumerable<string> sections, Vehicle v)
         {
             var subs = new HashSet<string>(subProducts.Where(s => s != ""), StringComparer.OrdinalIgnoreCase);
@@ -64,7 +64,7 @@ namespace CatalogueServer
             var list = new List<Tuple<int, DataRow>>();
             foreach (DataRow s in c.Data.Rows("sections"))
             {
-                if (!(subs.Contains(S(s, "SubProdCode")) || secs.Contains(S(s, "Sec")))) continue;
+                if (!(subs.Contains(S(s, "SubProdCode")) || subs.Contains(S(s, "ProdCode")) || secs.Contains(S(s, "Sec")))) continue;
                 int pref = (int)Num(Pref(c, code, s)[0]);
                 if (pref == 99) continue;
                 foreach (DataRow p in c.Data.Rows("parts", "Sec", S(s, "Sec")).Where(p => Fits(p, v)))
@@ -204,9 +204,16 @@ namespace CatalogueServer
             return Reply.Of(Reply.Lines(lines));
         }
 
+        // Registration years as the screens read them, month/two-digit year: "01/05-12/11", or "01/05-"
+        // for a part still made (the data holds years only).
+        static string RegYears(DataRow p)
+        {
+            return "01/" + S(p, "StartYr").Substring(2) + "-" + (S(p, "EndYr") == "" ? "" : "12/" + S(p, "EndYr").Substring(2));
+        }
+
         // GetBuyNew(Prt, Up): the applications of a part. Up 4 (the cross-reference screen):
-        // make^model^years^fitment^supplier^image^model description^sub-model^engine^year^sub-product^
-        // section^product code^id^position, in AC and nothing in AC1. Other Up values (the older buyers
+        // make^model^years (RegYears)^fitment^supplier^image^model description^sub-model^engine^year^
+        // sub-product^section^product code^id^position, in AC and nothing in AC1. Other Up values (the older buyers
         // guide): section^part number^supplier^applications^sizes^..^preferred^order^brand.
         public static Reply GetBuyNew(Call c)
         {
@@ -216,7 +223,7 @@ namespace CatalogueServer
                 return Reply.Of(Reply.Lines(parts.Select(p =>
                 {
                     DataRow s = c.Data.Row("sections", "Sec", S(p, "Sec"));
-                    return string.Join("^", S(p, "Make"), S(p, "Model"), S(p, "StartYr") + "-" + S(p, "EndYr"), S(p, "Pos"), S(s, "Supplier"),
+                    return string.Join("^", S(p, "Make"), S(p, "Model"), RegYears(p), S(p, "Pos"), S(s, "Supplier"),
                         S(p, "Image"), (S(p, "Model") + " " + S(p, "SubModel")).Trim(), S(p, "SubModel"), S(p, "Engine"), S(p, "StartYr"),
                         S(s, "SubProdCode"), S(p, "Sec"), S(s, "ProdCode"), S(p, "Sec") + ":" + S(p, "PartNo"), S(p, "Pos"));
                 })), Reply.Lines(new string[0]));

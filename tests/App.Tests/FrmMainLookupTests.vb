@@ -15,11 +15,11 @@ Friend Module MainWindow
     Private Watch As Timer
 
     ''' <summary>
-    ''' Opens the main window signed in as demo, in a new working folder whose C:/garrevex holds
-    ''' conf.dat and the files given (name below C:/garrevex, text).
+    ''' Opens the main window signed in as demo, in a new working folder (or, again, in the last
+    ''' one) whose C:/garrevex holds conf.dat and the files given (name below C:/garrevex, text).
     ''' </summary>
-    Friend Function Start(Optional ByVal files As IDictionary(Of String, String) = Nothing) As frmMain
-        Dim work As String = IO.Path.Combine(IO.Path.GetTempPath(), "autocat-main-" & Guid.NewGuid.ToString("N"))
+    Friend Function Start(Optional ByVal files As IDictionary(Of String, String) = Nothing, Optional ByVal again As Boolean = False) As frmMain
+        Dim work As String = If(again, Environment.CurrentDirectory, IO.Path.Combine(IO.Path.GetTempPath(), "autocat-main-" & Guid.NewGuid.ToString("N")))
         Directory.CreateDirectory(IO.Path.Combine(work, "C:", "garrevex"))
         For Each f In If(files, New Dictionary(Of String, String))
             Dim target = IO.Path.Combine(work, "C:", "garrevex", f.Key)
@@ -153,6 +153,18 @@ Public Class FrmMainLookupTests
         main.grdVRMnew.Controls.Cast(Of Control).SelectMany(Function(p) p.Controls.OfType(Of Button)).First.PerformClick()
         Dim vin = Application.OpenForms.OfType(Of frmVin).Single
         vin.Dispose()
+        ' Print VRM details (the APLL accounts' button): the printer dialog, then the question; the
+        ' printout needs all 26 rows of the VRM table (with no printer here it is logged, not printed).
+        WhenShown(Of Form)(Sub(p) p.AcceptButton.PerformClick(), Function(p) p.Text = "Print")
+        Raise(main.btnPrintVRM, "OnClick", EventArgs.Empty)
+        Check()
+        Assert.Contains(Boxes, Function(b) b.Contains("print the VRM details"))
+        ' Two more starts in the same folder read the history back as the start before rewrote it.
+        For i As Integer = 1 To 2
+            main.Dispose()
+            main = Start(again:=True)
+        Next
+        Assert.Equal("AB12CDE", main.ACDATASET.Tables("VRMHistory").Rows(0)("VRM"))
         main.Dispose()
     End Sub
 
@@ -276,11 +288,28 @@ Public Class FrmMainLookupTests
     <Fact>
     Public Sub TreeViewSwitchShowsTheProductTree()
         Dim main = Start()
+        LookUp(main, "AB12CDE")
         main.btnListSwitch.PerformClick()
         Assert.True(Globals.IsTreeView)
         Assert.True(main.lstNewProds.Visible)
         Assert.True(main.lstNewProds.Items.Count > 0)
         Assert.True(main.tvSubGrp.Nodes.Count > 0)
+        ' Products ticked in two groups: Display shows the first, and the paging buttons step on.
+        Dim tick = Sub(code As String)
+                       Dim n = main.tvSubGrp.Nodes.Find(code & "~ProdCode", True).Single
+                       n.Checked = True
+                       Raise(main.tvSubGrp, "OnAfterCheck", New TreeViewEventArgs(n, TreeViewAction.ByMouse))
+                   End Sub
+        tick("PADS")
+        main.lstNewProds.SelectedIndex = main.lstNewProds.Items.Cast(Of DataRowView).ToList.FindIndex(Function(r) r("ProdMainGrp") = "Electrical")
+        tick("BATT")
+        main.btnNext.PerformClick()
+        Assert.Contains(main.flxCatParts.Rows.Cast(Of C1.Win.C1FlexGrid.Row).Skip(1), Function(r) CStr(r("Part Number")) = "P24061")
+        main.btnFwd.PerformClick()
+        Assert.Equal("Electrical · Batteries", main.ddlProdGrp.Text)
+        Assert.Equal("E38", CStr(main.flxCatParts.Rows(1)("Part Number")))
+        main.btnBk.PerformClick()
+        Assert.StartsWith("Braking · ", main.ddlProdGrp.Text)
         main.btnListSwitch.PerformClick()
         Assert.False(Globals.IsTreeView)
         Assert.True(main.lstPrgGrp.Visible)
@@ -322,6 +351,34 @@ Public Class FrmMainLookupTests
         Assert.NotNull(xref)
         Assert.Equal(main.flxCatParts.Rows(main.flxCatParts.Row)("Part Number"), xref.PartNumber)
         xref.Dispose()
+        ' Buyers guide (F5): a line's "Create User Catalogue", after the account password, opens
+        ' frmUserCatDetails filled from the line; Send stores it (listed, then deleted). The item's
+        ' handler is called for line 1, since Mono's right-click menu would hold the test.
+        Raise(main, "OnKeyDown", New KeyEventArgs(Keys.F5))
+        Dim buyers = Application.OpenForms.OfType(Of frmBuyersXref).Single
+        Dim listed As String = Nothing
+        WhenShown(Of frmUserCatDetails)(Sub(d)
+                                            d.cmdSend.PerformClick()
+                                            d.cmdList.PerformClick()
+                                            d.cmdDisplay.PerformClick()
+                                            Dim row = Enumerable.Range(1, d.tdbList.Rows.Count - 1).First(Function(r) CStr(d.tdbList(r, 9)) = "P24061")
+                                            listed = String.Join("|", Enumerable.Range(1, 9).Select(Function(c) CStr(d.tdbList(row, c))))
+                                            For Each r As C1.Win.C1FlexGrid.Row In d.tdbList.Rows
+                                                r.Selected = (r.Index = row)
+                                            Next
+                                            d.tdbList.Row = row
+                                            d.cmdDel.PerformClick()
+                                            listed &= " " & Enumerable.Range(1, d.tdbList.Rows.Count - 1).Count(Function(r) CStr(d.tdbList(r, 9)) = "P24061")
+                                        End Sub)
+        buyers.GetType.GetField("flxRowIndex", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(buyers, 1)
+        buyers.BeginInvoke(Sub()
+                               buyers.txtPword.Text = Globals.ClientPW
+                               buyers.btnPWOK.PerformClick()
+                           End Sub)
+        buyers.GetType.GetMethod("LoadUserCatDet", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(buyers, {Nothing, EventArgs.Empty})
+        Check()
+        Assert.Equal("FORD|FOCUS||Focus||05-11|05-11|1.6|P24061 0", listed)
+        buyers.Dispose()
         main.Dispose()
     End Sub
 End Class
