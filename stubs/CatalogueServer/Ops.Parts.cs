@@ -213,7 +213,8 @@ namespace CatalogueServer
 
         // GetBuyNew(Prt, Up): the applications of a part. Up 4 (the cross-reference screen):
         // make^model^years (RegYears)^fitment^supplier^image^model description^sub-model^engine^year^
-        // sub-product^section^product code^id^position, in AC and nothing in AC1. Other Up values (the older buyers
+        // sub-product^section^product code^id^position (engine 0: any size; frmUserCatDetails parses it),
+        // in AC and nothing in AC1. Other Up values (the older buyers
         // guide): section^part number^supplier^applications^sizes^..^preferred^order^brand.
         public static Reply GetBuyNew(Call c)
         {
@@ -224,7 +225,7 @@ namespace CatalogueServer
                 {
                     DataRow s = c.Data.Row("sections", "Sec", S(p, "Sec"));
                     return string.Join("^", S(p, "Make"), S(p, "Model"), RegYears(p), S(p, "Pos"), S(s, "Supplier"),
-                        S(p, "Image"), (S(p, "Model") + " " + S(p, "SubModel")).Trim(), S(p, "SubModel"), S(p, "Engine"), S(p, "StartYr"),
+                        S(p, "Image"), (S(p, "Model") + " " + S(p, "SubModel")).Trim(), S(p, "SubModel"), S(p, "Engine") == "" ? "0" : S(p, "Engine"), S(p, "StartYr"),
                         S(s, "SubProdCode"), S(p, "Sec"), S(s, "ProdCode"), S(p, "Sec") + ":" + S(p, "PartNo"), S(p, "Pos"));
                 })), Reply.Lines(new string[0]));
             return Reply.Of(Reply.Lines(parts.GroupBy(p => S(p, "Sec")).Select(g =>

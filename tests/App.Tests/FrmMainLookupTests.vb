@@ -354,6 +354,7 @@ Public Class FrmMainLookupTests
         ' Buyers guide (F5): a line's "Create User Catalogue", after the account password, opens
         ' frmUserCatDetails filled from the line; Send stores it (listed, then deleted). The item's
         ' handler is called for line 1, since Mono's right-click menu would hold the test.
+        main.flxCatParts.Row = main.flxCatParts.Rows.Cast(Of C1.Win.C1FlexGrid.Row).First(Function(r) r.Index > 0 AndAlso CStr(r("Part Number")) = "P24061").Index
         Raise(main, "OnKeyDown", New KeyEventArgs(Keys.F5))
         Dim buyers = Application.OpenForms.OfType(Of frmBuyersXref).Single
         Dim listed As String = Nothing
@@ -369,7 +370,7 @@ Public Class FrmMainLookupTests
                                             d.tdbList.Row = row
                                             d.cmdDel.PerformClick()
                                             listed &= " " & Enumerable.Range(1, d.tdbList.Rows.Count - 1).Count(Function(r) CStr(d.tdbList(r, 9)) = "P24061")
-                                        End Sub)
+                                        End Sub, Function(d) d.txtDescription.Text <> "")
         buyers.GetType.GetField("flxRowIndex", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(buyers, 1)
         buyers.BeginInvoke(Sub()
                                buyers.txtPword.Text = Globals.ClientPW
