@@ -354,7 +354,7 @@ Partial Public Class frmParamMaintenance
 
 #End Region
 #Region "cmdLoadPrice_Click"
-    Private Sub cmdLoadPrice_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdLoadPrice_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLoadPrice.Click
 
         Dim sf As IO.StreamWriter = Nothing
         Dim sr As IO.StreamReader = Nothing

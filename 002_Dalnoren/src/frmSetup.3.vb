@@ -9,7 +9,7 @@ Namespace Dalnoren
 Partial Public Class frmParamMaintenance
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub cmdSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSetup.Click
         Dim ow As StreamWriter = Nothing
         Dim added As Integer
         Dim oldAsc As Integer
@@ -167,7 +167,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmdRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemove.Click
         Try
             If lstMsg.SelectedIndex > -1 Then
                 If lstMsg.Items(lstMsg.SelectedIndex) <> String.Empty Then
@@ -224,7 +224,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmdTestNet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTestNet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTestNet.Click
         Try
             '//test adress
             If Trim(txtWebAdd.Text) = String.Empty Then
@@ -244,7 +244,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmdSprod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSprod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSprod.Click
         Try
             Using ofdPF As New OpenFileDialog
                 With ofdPF
@@ -264,7 +264,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmdLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoad.Click
         Dim ir As StreamReader = Nothing
         Dim ow As StreamWriter = Nothing
         Dim strLine As String
@@ -359,7 +359,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Try
             Dim fileList() As String
             If Directory.Exists(Path & "pricefiles\") Then
@@ -375,7 +375,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmdInsWeb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdInsWeb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdInsWeb.Click
         Try
             '//Validation 
             If Trim(cmbSupp.Text) = String.Empty Then

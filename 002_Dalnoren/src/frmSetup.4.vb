@@ -6,7 +6,7 @@ Namespace Dalnoren
 Partial Public Class frmParamMaintenance
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub cmdTrace_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdTrace_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTrace.Click
         Try
             ' CDbl throws on non-numeric text, and that lands in the Catch without starting a
             ' trace.
@@ -31,7 +31,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmdWebRem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdWebRem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdWebRem.Click
         Try
             If lstWeb.SelectedIndex > -1 Then
                 ' WebSC is set as soon as a row is selected, even if the entry is blank or the
@@ -48,7 +48,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmdClearSupp_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdClearSupp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdClearSupp.Click
         Try
             If Trim(cmbLPSupp.Text) = String.Empty Then
                 MsgBox("Please select a valid supplier to remove prices against   ", MsgBoxStyle.Information, "Remove Price File")
@@ -70,7 +70,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub picFPS_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub picFPS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicFPS.Click
         Try
             fraFPS.Visible = True
             fraFPS.BringToFront()
@@ -85,7 +85,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub picLogo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub picLogo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picLogo.Click
         Dim sr As StreamReader = Nothing
         Try
             fraECP.Visible = True
@@ -119,7 +119,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtURL_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtURL_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtURL.KeyPress
         Try
             ' Enter (character 13) navigates to the typed address; other keys pass through
             ' unchanged.
@@ -133,7 +133,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub lstSIF_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lstSIF_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstSIF.MouseDoubleClick
         Try
             If lstSIF.SelectedIndex > -1 Then
                 lstSIF.Items.RemoveAt(lstSIF.SelectedIndex)
@@ -155,7 +155,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbSI_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbSI_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSI.SelectedIndexChanged
         Try
             ' The Created guard skips work while the form is still being built and lists are
             ' filled from code.
@@ -187,7 +187,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbSIDes_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbSIDes_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSIDes.SelectedIndexChanged
         Try
             If Not Me.Created Then Exit Sub
             Dim x As Integer
@@ -245,7 +245,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub List3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub List3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles List3.SelectedIndexChanged
         Dim sw As StreamWriter = Nothing
         Try
             If Not Me.Created Then Exit Sub
@@ -276,7 +276,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub lstSI_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSI_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSI.SelectedIndexChanged
         Try
             If Not Me.Created Then Exit Sub
             ' The two-column limit is checked before adding. A third pick only shows the message
@@ -324,7 +324,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub chkExplorer_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkExplorer_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkExplorer.CheckedChanged
         Try
             If Not Me.Created Then Exit Sub
             ' While LoadSet is set, loading the checkbox state does not run cmdUpdate_Click.
@@ -335,7 +335,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub chkRes_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkRes_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRes.CheckedChanged
         Try
             If Not Me.Created Then Exit Sub
             ' The two resolution boxes exclude each other. Unchecking the other box raises its
@@ -346,7 +346,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub chkRes1024_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkRes1024_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRes1024.CheckedChanged
         Try
             If Not Me.Created Then Exit Sub
             If chkRes1024.Checked Then Me.chkRes.Checked = False
@@ -354,7 +354,7 @@ Partial Public Class frmParamMaintenance
             E7000(ModuleName & Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
-    Private Sub chkShowScreen_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkShowScreen_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkShowScreen.CheckedChanged
         Try
             If Not Me.Created Then Exit Sub
             ' The screen option takes effect at once, without waiting for cmdTrace.
@@ -368,7 +368,7 @@ Partial Public Class frmParamMaintenance
     ''' On entry the list takes Tab_On, and Leave restores Tab_Off. For the UPART and UPARTE codes
     ''' the text also turns white and bold, and Leave undoes both.
     ''' </summary>
-    Private Sub lstSI_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSI_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSI.Enter
         Try
             lstSI.BackColor = Tab_On
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then
@@ -379,7 +379,7 @@ Partial Public Class frmParamMaintenance
             E7000(ModuleName & Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
-    Private Sub lstSI_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSI_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSI.Leave
         Try
             lstSI.BackColor = Tab_Off
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then
@@ -390,7 +390,7 @@ Partial Public Class frmParamMaintenance
             E7000(ModuleName & Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
-    Private Sub lstSIF_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSIF_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSIF.Enter
         Try
             lstSIF.BackColor = Tab_On
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then
@@ -401,7 +401,7 @@ Partial Public Class frmParamMaintenance
             E7000(ModuleName & Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
-    Private Sub lstSIF_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstSIF_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSIF.Leave
         Try
             lstSIF.BackColor = Tab_Off
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then
@@ -412,7 +412,7 @@ Partial Public Class frmParamMaintenance
             E7000(ModuleName & Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
-    Private Sub lstV_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstV_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstV.Enter
         Try
             lstV.BackColor = Tab_On
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then
@@ -423,7 +423,7 @@ Partial Public Class frmParamMaintenance
             E7000(ModuleName & Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
-    Private Sub lstV_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstV_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstV.Leave
         Try
             lstV.BackColor = Tab_Off
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then
@@ -437,7 +437,7 @@ Partial Public Class frmParamMaintenance
     ''' <summary>
     ''' lstWeb changes colour only; its font weight stays as it is.
     ''' </summary>
-    Private Sub lstWeb_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstWeb_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstWeb.Enter
         Try
             lstWeb.BackColor = Tab_On
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then
@@ -447,7 +447,7 @@ Partial Public Class frmParamMaintenance
             E7000(ModuleName & Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
-    Private Sub lstWeb_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstWeb_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstWeb.Leave
         Try
             lstWeb.BackColor = Tab_Off
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then
@@ -457,28 +457,28 @@ Partial Public Class frmParamMaintenance
             E7000(ModuleName & Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
-    Private Sub txtECPID_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtECPID_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtECPID.Enter
         Try
             txtECPID.BackColor = Tab_On
         Catch ex As Exception
             E7000(ModuleName & Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
-    Private Sub txtECPID_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtECPID_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtECPID.Leave
         Try
             txtECPID.BackColor = Tab_Off
         Catch ex As Exception
             E7000(ModuleName & Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
-    Private Sub txtECPPW_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtECPPW_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtECPPW.Enter
         Try
             txtECPPW.BackColor = Tab_On
         Catch ex As Exception
             E7000(ModuleName & Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
-    Private Sub txtECPPW_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtECPPW_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtECPPW.Leave
         Try
             txtECPPW.BackColor = Tab_Off
         Catch ex As Exception

@@ -10,10 +10,9 @@ Partial Public Class frmParamMaintenance
 
     ''' <summary>
     ''' Each control's Enter and Leave handlers form a pair. Whatever Enter or DropDown changes,
-    ''' Leave must put back. These methods have no Handles clause, so they run only where they are
-    ''' attached to the events.
+    ''' Leave must put back.
     ''' </summary>
-    Private Sub txtExPW_Enter(sender As Object, e As System.EventArgs)
+    Private Sub txtExPW_Enter(sender As Object, e As System.EventArgs) Handles txtExPW.Enter
         Try
             txtExPW.BackColor = Tab_On
         Catch ex As Exception
@@ -23,7 +22,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtExPW_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtExPW_Leave(sender As Object, e As System.EventArgs) Handles txtExPW.Leave
         Try
             txtExPW.BackColor = Tab_Off
         Catch ex As Exception
@@ -31,7 +30,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtKURL_Enter(sender As Object, e As System.EventArgs)
+    Private Sub txtKURL_Enter(sender As Object, e As System.EventArgs) Handles txtKURL.Enter
         Try
             txtKURL.BackColor = Tab_On
         Catch ex As Exception
@@ -39,7 +38,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtKURL_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtKURL_Leave(sender As Object, e As System.EventArgs) Handles txtKURL.Leave
         Try
             txtKURL.BackColor = Tab_Off
         Catch ex As Exception
@@ -47,7 +46,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtlVrm_Enter(sender As Object, e As System.EventArgs)
+    Private Sub txtlVrm_Enter(sender As Object, e As System.EventArgs) Handles txtlVrm.Enter
         Try
             txtlVrm.BackColor = Tab_On
             ' Option Compare Text makes this test ignore case, so "upart" also matches. Or
@@ -58,7 +57,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtlVrm_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtlVrm_Leave(sender As Object, e As System.EventArgs) Handles txtlVrm.Leave
         Try
             txtlVrm.BackColor = Tab_Off
             ' Leave always restores black, not whatever ForeColor the control had before Enter, so
@@ -69,7 +68,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtMsg_Enter(sender As Object, e As System.EventArgs)
+    Private Sub txtMsg_Enter(sender As Object, e As System.EventArgs) Handles txtMsg.Enter
         Try
             txtMsg.BackColor = Tab_On
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then txtMsg.ForeColor = Color.White
@@ -78,7 +77,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtMsg_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtMsg_Leave(sender As Object, e As System.EventArgs) Handles txtMsg.Leave
         Try
             txtMsg.BackColor = Tab_Off
             ' This has the same code test as txtMsg_Enter, so the white text set there is always
@@ -89,7 +88,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtNPW_Enter(sender As Object, e As System.EventArgs)
+    Private Sub txtNPW_Enter(sender As Object, e As System.EventArgs) Handles txtNPW.Enter
         Try
             txtNPW.BackColor = Tab_On
         Catch ex As Exception
@@ -97,7 +96,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtNPW_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtNPW_Leave(sender As Object, e As System.EventArgs) Handles txtNPW.Leave
         Try
             txtNPW.BackColor = Tab_Off
         Catch ex As Exception
@@ -105,7 +104,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtPword_Enter(sender As Object, e As System.EventArgs)
+    Private Sub txtPword_Enter(sender As Object, e As System.EventArgs) Handles txtPword.Enter
         Try
             txtPword.BackColor = Tab_On
         Catch ex As Exception
@@ -113,7 +112,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtPword_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtPword_Leave(sender As Object, e As System.EventArgs) Handles txtPword.Leave
         Try
             txtPword.BackColor = Tab_Off
         Catch ex As Exception
@@ -121,7 +120,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtUname_Enter(sender As Object, e As System.EventArgs)
+    Private Sub txtUname_Enter(sender As Object, e As System.EventArgs) Handles txtUname.Enter
         Try
             txtUname.BackColor = Tab_On
         Catch ex As Exception
@@ -129,7 +128,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtUname_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtUname_Leave(sender As Object, e As System.EventArgs) Handles txtUname.Leave
         Try
             txtUname.BackColor = Tab_Off
         Catch ex As Exception
@@ -137,7 +136,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtVrmPath_Enter(sender As Object, e As System.EventArgs)
+    Private Sub txtVrmPath_Enter(sender As Object, e As System.EventArgs) Handles txtVrmPath.Enter
         Try
             txtVrmPath.BackColor = Tab_On
         Catch ex As Exception
@@ -145,7 +144,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtVrmPath_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtVrmPath_Leave(sender As Object, e As System.EventArgs) Handles txtVrmPath.Leave
         Try
             txtVrmPath.BackColor = Tab_Off
         Catch ex As Exception
@@ -153,7 +152,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtVrmPword_Enter(sender As Object, e As System.EventArgs)
+    Private Sub txtVrmPword_Enter(sender As Object, e As System.EventArgs) Handles txtVrmPword.Enter
         Try
             txtVrmPword.BackColor = Tab_On
         Catch ex As Exception
@@ -161,7 +160,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtVrmPword_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtVrmPword_Leave(sender As Object, e As System.EventArgs) Handles txtVrmPword.Leave
         Try
             txtVrmPword.BackColor = Tab_Off
         Catch ex As Exception
@@ -169,7 +168,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtVrmuname_Enter(sender As Object, e As System.EventArgs)
+    Private Sub txtVrmuname_Enter(sender As Object, e As System.EventArgs) Handles txtVrmuname.Enter
         Try
             txtVrmuname.BackColor = Tab_On
         Catch ex As Exception
@@ -177,7 +176,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtVrmuname_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtVrmuname_Leave(sender As Object, e As System.EventArgs) Handles txtVrmuname.Leave
         Try
             txtVrmuname.BackColor = Tab_Off
         Catch ex As Exception
@@ -185,7 +184,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtWebAdd_Enter(sender As Object, e As System.EventArgs)
+    Private Sub txtWebAdd_Enter(sender As Object, e As System.EventArgs) Handles txtWebAdd.Enter
         Try
             txtWebAdd.BackColor = Tab_On
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then txtWebAdd.ForeColor = Color.White
@@ -194,7 +193,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub txtWebAdd_Leave(sender As Object, e As System.EventArgs)
+    Private Sub txtWebAdd_Leave(sender As Object, e As System.EventArgs) Handles txtWebAdd.Leave
         Try
             txtWebAdd.BackColor = Tab_Off
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then txtWebAdd.ForeColor = Color.Black
@@ -203,7 +202,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbSIDes_Enter(sender As Object, e As System.EventArgs)
+    Private Sub cmbSIDes_Enter(sender As Object, e As System.EventArgs) Handles cmbSIDes.Enter
         Try
             ' Enter only sets the background. For the UPART codes, the white text comes from
             ' cmbSIDes_DropDown, and cmbSIDes_Leave sets it back to black either way.
@@ -213,7 +212,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbSIDes_Leave(sender As Object, e As System.EventArgs)
+    Private Sub cmbSIDes_Leave(sender As Object, e As System.EventArgs) Handles cmbSIDes.Leave
         Try
             cmbSIDes.BackColor = Tab_Off
             ' Black is set even if the list was never opened. Setting it again does no harm.
@@ -223,7 +222,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbSupp_Enter(sender As Object, e As System.EventArgs)
+    Private Sub cmbSupp_Enter(sender As Object, e As System.EventArgs) Handles cmbSupp.Enter
         Try
             cmbSupp.BackColor = Tab_On
         Catch ex As Exception
@@ -231,7 +230,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbSupp_Leave(sender As Object, e As System.EventArgs)
+    Private Sub cmbSupp_Leave(sender As Object, e As System.EventArgs) Handles cmbSupp.Leave
         Try
             cmbSupp.BackColor = Tab_Off
             ' This undoes the white text from cmbSupp_DropDown. Closing the list alone does not
@@ -242,7 +241,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub lstMsg_Enter(sender As Object, e As System.EventArgs)
+    Private Sub lstMsg_Enter(sender As Object, e As System.EventArgs) Handles lstMsg.Enter
         Try
             lstMsg.BackColor = Tab_On
             ' The white text and bold font are set together, and lstMsg_Leave clears both under
@@ -256,7 +255,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub lstMsg_Leave(sender As Object, e As System.EventArgs)
+    Private Sub lstMsg_Leave(sender As Object, e As System.EventArgs) Handles lstMsg.Leave
         Try
             lstMsg.BackColor = Tab_Off
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then
@@ -268,7 +267,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbCHP_Enter(sender As Object, e As System.EventArgs)
+    Private Sub cmbCHP_Enter(sender As Object, e As System.EventArgs) Handles cmbCHP.Enter
         Try
             cmbCHP.BackColor = Tab_On
         Catch ex As Exception
@@ -276,7 +275,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbCHP_Leave(sender As Object, e As System.EventArgs)
+    Private Sub cmbCHP_Leave(sender As Object, e As System.EventArgs) Handles cmbCHP.Leave
         Try
             cmbCHP.BackColor = Tab_Off
         Catch ex As Exception
@@ -284,7 +283,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbCorteco_Enter(sender As Object, e As System.EventArgs)
+    Private Sub cmbCorteco_Enter(sender As Object, e As System.EventArgs) Handles cmbCorteco.Enter
         Try
             cmbCorteco.BackColor = Tab_On
         Catch ex As Exception
@@ -292,7 +291,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbCorteco_Leave(sender As Object, e As System.EventArgs)
+    Private Sub cmbCorteco_Leave(sender As Object, e As System.EventArgs) Handles cmbCorteco.Leave
         Try
             cmbCorteco.BackColor = Tab_Off
             ' Nothing shown here makes cmbCorteco white or bold, so for these codes this only
@@ -306,7 +305,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbDEN_Enter(sender As Object, e As System.EventArgs)
+    Private Sub cmbDEN_Enter(sender As Object, e As System.EventArgs) Handles cmbDEN.Enter
         Try
             cmbDEN.BackColor = Tab_On
         Catch ex As Exception
@@ -314,7 +313,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbDEN_Leave(sender As Object, e As System.EventArgs)
+    Private Sub cmbDEN_Leave(sender As Object, e As System.EventArgs) Handles cmbDEN.Leave
         Try
             cmbDEN.BackColor = Tab_Off
             ' This undoes the white text and bold font from cmbDEN_DropDown. The test must stay
@@ -328,7 +327,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbLPSupp_Enter(sender As Object, e As System.EventArgs)
+    Private Sub cmbLPSupp_Enter(sender As Object, e As System.EventArgs) Handles cmbLPSupp.Enter
         Try
             cmbLPSupp.BackColor = Tab_On
         Catch ex As Exception
@@ -336,7 +335,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbLPSupp_Leave(sender As Object, e As System.EventArgs)
+    Private Sub cmbLPSupp_Leave(sender As Object, e As System.EventArgs) Handles cmbLPSupp.Leave
         Try
             cmbLPSupp.BackColor = Tab_Off
         Catch ex As Exception
@@ -344,7 +343,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbSI_Enter(sender As Object, e As System.EventArgs)
+    Private Sub cmbSI_Enter(sender As Object, e As System.EventArgs) Handles cmbSI.Enter
         Try
             cmbSI.BackColor = Tab_On
         Catch ex As Exception
@@ -352,7 +351,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbSI_Leave(sender As Object, e As System.EventArgs)
+    Private Sub cmbSI_Leave(sender As Object, e As System.EventArgs) Handles cmbSI.Leave
         Try
             cmbSI.BackColor = Tab_Off
             ' This undoes the white text from cmbSI_DropDown. cmbSI_Enter changes only the
@@ -363,7 +362,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbNGK_Enter(sender As Object, e As System.EventArgs)
+    Private Sub cmbNGK_Enter(sender As Object, e As System.EventArgs) Handles cmbNGK.Enter
         Try
             cmbNGK.BackColor = Tab_On
         Catch ex As Exception
@@ -371,7 +370,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbNGK_Leave(sender As Object, e As System.EventArgs)
+    Private Sub cmbNGK_Leave(sender As Object, e As System.EventArgs) Handles cmbNGK.Leave
         Try
             cmbNGK.BackColor = Tab_Off
             ' This undoes the white text and bold font from cmbNGK_DropDown.
@@ -411,7 +410,7 @@ Partial Public Class frmParamMaintenance
     ''' DropDown can fire while the control already has focus, so setting Tab_On again is harmless.
     ''' The colours stay until cmbSupp_Leave runs.
     ''' </summary>
-    Private Sub cmbSupp_DropDown(sender As Object, e As System.EventArgs)
+    Private Sub cmbSupp_DropDown(sender As Object, e As System.EventArgs) Handles cmbSupp.DropDown
         Try
             cmbSupp.BackColor = Tab_On
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then cmbSupp.ForeColor = Color.White
@@ -420,7 +419,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbSIDes_DropDown(sender As Object, e As System.EventArgs)
+    Private Sub cmbSIDes_DropDown(sender As Object, e As System.EventArgs) Handles cmbSIDes.DropDown
         Try
             cmbSIDes.BackColor = Tab_On
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then cmbSIDes.ForeColor = Color.White
@@ -429,7 +428,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbSI_DropDown(sender As Object, e As System.EventArgs)
+    Private Sub cmbSI_DropDown(sender As Object, e As System.EventArgs) Handles cmbSI.DropDown
         Try
             cmbSI.BackColor = Tab_On
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then cmbSI.ForeColor = Color.White
@@ -438,7 +437,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbNGK_DropDown(sender As Object, e As System.EventArgs)
+    Private Sub cmbNGK_DropDown(sender As Object, e As System.EventArgs) Handles cmbNGK.DropDown
         Try
             cmbNGK.BackColor = Tab_On
             ' White and bold are applied only when the list opens, not on Enter. cmbNGK_Leave
@@ -455,7 +454,7 @@ Partial Public Class frmParamMaintenance
     ''' <summary>
     ''' Only the background changes here. cmbLPSupp_Leave likewise resets only the background.
     ''' </summary>
-    Private Sub cmbLPSupp_DropDown(sender As Object, e As System.EventArgs)
+    Private Sub cmbLPSupp_DropDown(sender As Object, e As System.EventArgs) Handles cmbLPSupp.DropDown
         Try
             cmbLPSupp.BackColor = Tab_On
         Catch ex As Exception
@@ -463,7 +462,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbDEN_DropDown(sender As Object, e As System.EventArgs)
+    Private Sub cmbDEN_DropDown(sender As Object, e As System.EventArgs) Handles cmbDEN.DropDown
         Try
             cmbDEN.BackColor = Tab_On
             ' Bold set here is cleared only by cmbDEN_Leave, so the code test there must match

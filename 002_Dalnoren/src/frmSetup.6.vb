@@ -30,7 +30,7 @@ Partial Public Class frmParamMaintenance
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths
-    Private Sub cmbCorteco_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbCorteco_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCorteco.DropDown
         Try
             cmbCorteco.BackColor() = Tab_On
             ' Option Compare Text makes these SYBEMEXCode comparisons case-insensitive, so "upart"
@@ -44,7 +44,7 @@ Partial Public Class frmParamMaintenance
         End Try
     End Sub
 
-    Private Sub cmbCHP_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbCHP_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCHP.DropDown
         Try
             cmbCHP.BackColor() = Tab_On
         Catch ex As Exception

@@ -35,7 +35,7 @@ Partial Public Class frmParamMaintenance
             For i As Integer = 0 To lstWeb.Items.Count() - 1
                 straddy = [Field](lstWeb.Items(i), Chr(160), 1) & Chr(160) & Trim$([Field](lstWeb.Items(i), Chr(160), 2))
                 WebSadd(WebSadd.UpperBound(1), 0) = [Field](lstWeb.Items(i), Chr(160), 1)
-                WebSadd(WebSadd.UpperBound(1), 1) = [Field](lstWeb.Items(i), Chr(160), 2)
+                WebSadd(WebSadd.UpperBound(1), 1) = Trim$([Field](lstWeb.Items(i), Chr(160), 2))
                 WebSadd.AppendRows(1)
                 swu.WriteLine(Encr(straddy, True))
             Next i

@@ -598,7 +598,6 @@ Partial Class frmParamMaintenance
         '
         Me.fraParams.Controls.Add(Me.picLogo)
         Me.fraParams.Controls.Add(Me.PicFPS)
-        Me.fraParams.Controls.Add(Me.fraSuppField)
         Me.fraParams.Controls.Add(Me.chkOneClick)
         Me.fraParams.Controls.Add(Me.chkAmendPrice)
         Me.fraParams.Controls.Add(Me.chkRemStock)
@@ -1676,6 +1675,7 @@ Partial Class frmParamMaintenance
         Me.Controls.Add(Me.fraBlank)
         Me.Controls.Add(Me.fraFPS)
         Me.Controls.Add(Me.fraECP)
+        Me.Controls.Add(Me.fraSuppField)
         Me.Controls.Add(Me.List2)
         Me.Controls.Add(Me.List1)
         Me.Controls.Add(Me.cmdSetup)

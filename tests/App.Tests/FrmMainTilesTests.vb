@@ -148,6 +148,9 @@ Public Class FrmMainTilesTests
     Public Sub ParametersAreSavedToTheServer()
         Dim main = Start()
         Dim sent As String = Nothing
+        Dim sites As New List(Of String)
+        Dim mann As String = Nothing
+        Dim siPage As Boolean
         OnTile(Of frmParamMaintenance)(main, Function(t) t.Tile8,
                                        Sub(f)
                                            Assert.True(f.fraParams.Visible)
@@ -157,6 +160,21 @@ Public Class FrmMainTilesTests
                                            f.txtlVrm.Text = "30"
                                            sent = f.chkUpd.Checked & "^" & f.chkShAll.Checked & "^"
                                            f.cmdUpdate.PerformClick()
+                                           ' F7 shows the supplier information page over the parameters.
+                                           Raise(f, "OnKeyDown", New KeyEventArgs(Keys.F7))
+                                           siPage = f.fraSuppField.Visible AndAlso f.cmbSI.Items.Count > 0
+                                           f.cmdQuit.PerformClick()
+                                           ' Supplier web sites: MANN added, BOSCH removed, saved on quit.
+                                           f.cmdSuppWeb.PerformClick()
+                                           f.cmbSupp.Text = "MANN"
+                                           f.txtWebAdd.Text = "https://www.mann.example"
+                                           f.cmdInsWeb.PerformClick()
+                                           mann = CStr(f.lstWeb.Items(f.lstWeb.Items.Count - 1))
+                                           f.lstWeb.SelectedIndex = f.lstWeb.FindString("BOSCH")
+                                           f.cmdWebRem.PerformClick()
+                                           f.cmdQuit.PerformClick()
+                                           f.cmdSuppWeb.PerformClick()
+                                           sites.AddRange(f.lstWeb.Items.Cast(Of String))
                                        End Sub, "SETUP1")
         Assert.Contains(Boxes, Function(b) b.Contains("The minimum number is 10"))
         Assert.Contains(Boxes, Function(b) b.Contains("Update Complete"))
@@ -165,7 +183,31 @@ Public Class FrmMainTilesTests
         Dim doc As New XmlDocument
         Globals.GetRemoteXML(Globals.MainUrl & "GetLoginDEC?UName=demo^" & Globals.Pcn & "&pword=" & Enc.Encr("demo123", False), doc)
         Assert.StartsWith(sent, doc.GetElementsByTagName("Params")(0).InnerText)
+        Assert.True(siPage)
+        Assert.Contains(Boxes, Function(b) b.Contains("Supplier Websites have been updated."))
+        Assert.Equal(2, sites.Count)
+        Assert.Contains(mann, sites)
+        Assert.Equal({"BREMBO^https://www.brembo.example", "MANN^https://www.mann.example"}, ServerLines(31).OrderBy(Function(l) l))
         main.Dispose()
+        ' The set-up page (the form without xScr): F2 writes conf.dat as typed, and the sign-in at
+        ' the next start reads it as that user.
+        WhenShown(Of frmParamMaintenance)(Sub(f)
+                                              f.txtUname.Text = "apll"
+                                              f.txtPword.Text = "apll123"
+                                              f.txtVrmuname.Text = "vrmapll"
+                                              f.txtVrmPword.Text = "vrmpass"
+                                              f.txtVrmPath.Text = "C:\garrevex"
+                                              Raise(f, "OnKeyDown", New KeyEventArgs(Keys.F2))
+                                          End Sub)
+        Dim setup As New frmParamMaintenance With {.xScr = False}
+        setup.ShowDialog()
+        Check()
+        Assert.Contains(Boxes, Function(b) b.Contains("please re-start"))
+        Assert.Equal({"UserName=apll", "Password=apll123", "vrmapll", "vrmpass", "VrmPath=C:\garrevex\"},
+                     File.ReadAllLines(IO.Path.Combine("C:", "garrevex", "conf.dat")).Select(Function(l) Enc.Decr(l, True)))
+        Globals.CreateLoadINI()
+        Assert.True(Globals.GetLoginDetails())
+        Assert.Equal("APLL01", Globals.SYBEMEXCode)
     End Sub
 
     <Fact>
