@@ -388,8 +388,8 @@ EndP:
                     Dim ln As String = fs.ReadLine
                     ' The True flag pairs with Enc.Encr(..., True) used when the file is written.
                     Dim Txt As String = Enc.Decr(ln, True)
-                    strUsr = field(Txt, "=", 1)
-                    strPdw = field(Txt, "=", 2)
+                    strUsr = field(Txt, Chr(160), 1)
+                    strPdw = field(Txt, Chr(160), 2)
 
                     strUsr = Replace(strUsr, "amp;", "&")
                     strPdw = Replace(strPdw, "amp;", "&")
