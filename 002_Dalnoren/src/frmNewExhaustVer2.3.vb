@@ -16,7 +16,7 @@ Partial Public Class frmNewExhaustVer2
     End Sub
 
 
-    Private Sub cmdQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdQuit.Click
 
         Try
             ' The first quit hides the image comparison panel. Only a second quit closes the form.
@@ -32,7 +32,7 @@ Partial Public Class frmNewExhaustVer2
     End Sub
 
 
-    Private Sub cmdDisplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDisplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDisplay.Click
 
         Dim fp As IO.StreamWriter = Nothing
         Try
@@ -48,9 +48,6 @@ Partial Public Class frmNewExhaustVer2
             strng2 = String.Empty
             strng3 = String.Empty
             Dim ExRws As DataRow
-            ' Looks up the part row using the system number as it stood before the next lines
-            ' overwrite it from the selected grid row.
-            ExRws = PartsList.Select("[Part Number] = '" & txtExhaust.Text & "'").FirstOrDefault()
 
             Dim j As Integer
             Dim k As Integer
@@ -58,6 +55,8 @@ Partial Public Class frmNewExhaustVer2
             ' From here on, the system number always comes from column 3 of the current row in
             ' tdbParts.
             Me.txtExhaust.Text = tdbParts(tdbParts.Row, 3)
+            ' The part row of the system now shown, whose information fills GrdPrtInfo below.
+            ExRws = PartsList.Select("[Part Number] = '" & txtExhaust.Text & "'").FirstOrDefault()
             ' Exit Sub inside the Try still runs Finally, so the button and form are re-enabled.
             If tdbParts.Cols(3).Caption = String.Empty Then Exit Sub
             cmdDisplay.Enabled = False
@@ -283,7 +282,7 @@ Partial Public Class frmNewExhaustVer2
 
     End Sub
 
-    Private Sub cmdComp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdComp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdComp.Click
         Try
             If PartsList.Rows.Count >= 0 Then
                 UpdateTdbGrid(Me.tdbParts2, FullPrt)
@@ -302,7 +301,7 @@ Partial Public Class frmNewExhaustVer2
     End Sub
 
 
-    Private Sub cmdStockMB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdStockMB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStockMB.Click
         Try
 
             ' Needs an upper bound of at least 1, i.e. two or more rows, before a stock lookup.
@@ -319,7 +318,7 @@ Partial Public Class frmNewExhaustVer2
     End Sub
 
 
-    Private Sub cmdFback_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdFback_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFback.Click
         Try
             Dim x As String
             Dim strng As String
@@ -387,7 +386,7 @@ Partial Public Class frmNewExhaustVer2
     End Sub
 
 
-    Private Sub cmdEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEmail.Click
         Try
 
 
@@ -400,7 +399,7 @@ Partial Public Class frmNewExhaustVer2
         End Try
     End Sub
 
-    Private Sub cmdAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAll.Click
 
         Try
             Dim i As Integer
@@ -418,7 +417,7 @@ Partial Public Class frmNewExhaustVer2
 
     End Sub
 
-    Private Sub cmdNone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdNone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNone.Click
 
         Try
             Dim i As Integer

@@ -5,7 +5,7 @@ Namespace Dalnoren
 Partial Public Class frmNewExhaustVer2
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
-    Private Sub cmdInclude_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdInclude_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdInclude.Click
         Try
             Dim ViStr As String
             Dim ViStr2 As String
@@ -79,7 +79,7 @@ Partial Public Class frmNewExhaustVer2
         End Try
     End Sub
 
-    Private Sub cmdGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGo.Click
         Try
             Dim SrchTxt As String = String.Empty
             Dim PrtStr As String = String.Empty
@@ -148,7 +148,7 @@ Partial Public Class frmNewExhaustVer2
         End Try
     End Sub
 
-    Private Sub cmdShowAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdShowAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowAll.Click
         Try
             Dim tmpArray As XArrayDBObject.XArrayDB
             Dim I As Integer, J As Integer
@@ -242,7 +242,7 @@ Partial Public Class frmNewExhaustVer2
         End Try
     End Sub
 
-    Private Sub tdbParts2_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tdbParts2_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tdbParts2.RowColChange
         Try
             ' The post event only runs when there are data rows beyond the fixed rows.
             If tdbParts2.Rows.Count > tdbParts2.Rows.Fixed Then
@@ -253,7 +253,7 @@ Partial Public Class frmNewExhaustVer2
         End Try
     End Sub
 
-    Private Sub GrdPrtInfo_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub GrdPrtInfo_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GrdPrtInfo.MouseDown
         Try
             Dim I As Integer, J As Integer
             Dim xTxt As String
@@ -326,7 +326,7 @@ Partial Public Class frmNewExhaustVer2
         End Try
     End Sub
 
-    Private Sub GrdExh_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub GrdExh_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GrdExh.MouseClick
         Try
             GrdExh_PostEvent(1)
         Catch ex As Exception

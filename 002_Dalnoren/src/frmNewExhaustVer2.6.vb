@@ -357,7 +357,7 @@ Partial Public Class frmNewExhaustVer2
             End If
         Next
     End Sub
-    Private Sub tdbParts2_AfterFilter(sender As Object, e As EventArgs)
+    Private Sub tdbParts2_AfterFilter(sender As Object, e As EventArgs) Handles tdbParts2.AfterFilter
         Dim rw As Integer = 0
         For rw = 1 To tdbParts2.Rows.Count - 1
             If tdbParts2.Rows(rw).IsVisible Then

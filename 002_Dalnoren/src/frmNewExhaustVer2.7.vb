@@ -7,22 +7,24 @@ Partial Public Class frmNewExhaustVer2
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     ''' <summary>
-    ''' The catalogue lines that frmMain hands over (PartsList) into both part grids, one grid row per
-    ''' list row in the same order, so that a grid row's GetRow is its PartsList row.
+    ''' The catalogue lines that frmMain hands over (PartsList) into FullPrt, in the part grids' column
+    ''' order with the line's section^product in column 18 (the supplier preference that Include looks
+    ''' up), and from it into both part grids (Comp refills tdbParts2 from it), one row per list row in
+    ''' the same order, so that a grid row's GetRow is its PartsList row.
     ''' </summary>
     Private Sub FillGrid()
         Try
-            For Each grid As SYBEMEXFlexGrid In {tdbParts, tdbParts2}
-                grid.Rows.Count = grid.Rows.Fixed
-                If PartsList Is Nothing Then Continue For
-                Dim Cols() As String = {"Model Details", "Years", "Description", "Part Number", "", "", "Supplier", "Pos", "FT", "Body", "CC", "Cyl", "Cam", "Valve", "Trans"}
-                grid.Rows.Count = grid.Rows.Fixed + PartsList.Rows.Count
-                For r As Integer = 0 To PartsList.Rows.Count - 1
-                    For c As Integer = 0 To Cols.Length - 1
-                        If Cols(c) <> "" Then grid(grid.Rows.Fixed + r, c) = PartsList.Rows(r)(Cols(c))
-                    Next
+            Dim Cols() As String = {"Model Details", "Years", "Description", "Part Number", "", "", "Supplier", "Pos", "FT", "Body", "CC", "Cyl", "Cam", "Valve", "Trans"}
+            Dim Count As Integer = If(PartsList Is Nothing, 0, PartsList.Rows.Count)
+            FullPrt.ReDim(0, Count - 1, 0, 18)
+            For r As Integer = 0 To Count - 1
+                For c As Integer = 0 To Cols.Length - 1
+                    If Cols(c) <> "" Then FullPrt(r, c) = PartsList.Rows(r)(Cols(c))
                 Next
+                FullPrt(r, 18) = PartsList.Rows(r)("Sec") & "^" & PartsList.Rows(r)("ProdCode")
             Next
+            UpdateTdbGrid(tdbParts, FullPrt)
+            UpdateTdbGrid(tdbParts2, FullPrt)
             If tdbParts.Rows.Count > tdbParts.Rows.Fixed Then tdbParts.Row = tdbParts.Rows.Fixed
         Catch ex As Exception
             E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)

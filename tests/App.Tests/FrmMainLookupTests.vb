@@ -333,10 +333,62 @@ Public Class FrmMainLookupTests
         LookUp(main, "AB12CDE")
         CType(main.tlpShortcuts.Controls.Cast(Of Control).First(Function(c) c.Text = "Exhausts"), Button).PerformClick()
         Dim parts As Integer = -1
-        WhenShown(Of frmExhaust)(Sub(x) parts = x.GrdExh.Rows.Count - x.GrdExh.Rows.Fixed, Function(x) x.GrdExh.Rows.Count > x.GrdExh.Rows.Fixed)
+        Dim used As String = Nothing
+        ' frmExhaust: Comp lists the catalogue's systems; Use (its link) shows the one picked there.
+        WhenShown(Of frmExhaust)(Sub(x)
+                                     parts = x.GrdExh.Rows.Count - x.GrdExh.Rows.Fixed
+                                     x.cmdComp.PerformClick()
+                                     x.GrdComp.Row = x.GrdComp.Rows.Cast(Of C1.Win.C1FlexGrid.Row).First(Function(r) CStr(r(3)) = "281-345").Index
+                                     GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(x.cmdUse, {New LinkLabelLinkClickedEventArgs(Nothing)})
+                                     used = x.txtExhaust.Text & " " & (x.GrdExh.Rows.Count - x.GrdExh.Rows.Fixed) & " " & x.Panel2.Visible
+                                 End Sub, Function(x) x.GrdExh.Rows.Count > x.GrdExh.Rows.Fixed)
         Raise(main, "OnKeyDown", New KeyEventArgs(Keys.F7))
         Check()
         Assert.True(parts > 0)
+        Assert.Equal("281-345 2 False", used)
+        ' An APLL account (apll), started with the till link (the fps.csv marker), gets frmNewExhaustVer2.
+        main.Dispose()
+        File.WriteAllText(IO.Path.Combine("C:", "garrevex", "fps.csv"), "")
+        File.WriteAllLines(IO.Path.Combine("C:", "garrevex", "conf.dat"), Array.ConvertAll({"UserName=apll", "Password=apll123", "vrmapll", "vrmpass"}, Function(l) Enc.Encr(l, True)))
+        Dim forms = GetType(frmMain).Assembly.GetType("My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        main = CType(forms.GetType.GetProperty("frmMain").GetValue(forms), frmMain)
+        main.Show()
+        LookUp(main, "AB12CDE")
+        CType(main.tlpShortcuts.Controls.Cast(Of Control).First(Function(c) c.Text = "Exhausts"), Button).PerformClick()
+        Dim journal As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PosLink.journal.txt")
+        Dim mark As Integer = If(File.Exists(journal), File.ReadAllLines(journal).Length, 0)
+        Dim seen As New List(Of String)
+        Dim kit As String = Nothing
+        WhenShown(Of frmNewExhaustVer2)(Sub(x)
+                                            ' Moving to a line displays its system's parts and the line's details.
+                                            For Each sys In {"281-346", "281-345"}
+                                                x.tdbParts.Row = x.tdbParts.Rows.Cast(Of C1.Win.C1FlexGrid.Row).First(Function(r) CStr(r(3)) = sys).Index
+                                            Next
+                                            seen.Add(x.lblPFnd.Text & ", " & x.GrdExh(2, 1) & ", " & x.GrdPrtInfo(0, 1))
+                                            ' None, then a click in Sel ticks the fitting kit alone; Include (F11) sends it to the till.
+                                            x.cmdNone.PerformClick()
+                                            x.GrdExh.Row = 2
+                                            x.GrdExh.Col = 9
+                                            Raise(x.GrdExh, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                                            Raise(x, "OnKeyDown", New KeyEventArgs(Keys.F11))
+                                            x.cmdAll.PerformClick()
+                                            seen.Add(x.GrdExh(1, 9) & x.GrdExh(2, 9))
+                                            kit = CStr(x.GrdExh(2, 0))
+                                            ' Comp shows the next catalogue line beside it; the first Quit closes that panel.
+                                            x.cmdComp.PerformClick()
+                                            seen.Add(x.frmImgComp.Visible & " " & x.txtExsys1.Text & " " & x.GrdPrtInfoC(0, 1))
+                                            x.cmdQuit.PerformClick()
+                                            ' A right click in the details opens the text search; Go closes it.
+                                            Raise(x.GrdPrtInfo, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+                                            seen.Add(x.frmImgComp.Visible & " " & x.Frame3.Visible)
+                                            x.cmdGo.PerformClick()
+                                            x.cmdQuit.PerformClick()
+                                            seen.Add(x.Frame3.Visible & " " & x.Visible)
+                                        End Sub, Function(x) x.tdbParts.Rows.Count > x.tdbParts.Rows.Fixed)
+        Raise(main, "OnKeyDown", New KeyEventArgs(Keys.F7))
+        Check()
+        Assert.Equal({"Total parts found = 2, Fitting kit, Rear", "11", "True 281-346 Front", "False True", "False False"}, seen)
+        Assert.Equal({"PassPartToPOS " & kit & "~1~AB12CDE FORD FOCUS 1.6"}, File.ReadAllLines(journal).Skip(mark).Where(Function(l) l.Contains("PassPartToPOS")).Select(Function(l) l.Substring(20).Trim))
         main.Dispose()
     End Sub
 
