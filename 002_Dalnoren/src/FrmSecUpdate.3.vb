@@ -112,7 +112,7 @@ Partial Public Class FrmSecUpdate
         End Try
     End Sub
 
-    Private Sub cmdDisplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDisplay.Click
+    Private Sub cmdDisplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDisplay.Click, cmdDisplay2.Click
         Display()
     End Sub
 

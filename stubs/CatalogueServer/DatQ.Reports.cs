@@ -115,13 +115,13 @@ namespace CatalogueServer
                 S(u, "bsupp"), S(u, "subpg"), S(u, "edyr"), S(u, "proddesc"), S(u, "xinfo1")))));
         }
 
-        // 36: the same for the report screen: make^model^sub-model^engines^engine^date^sub-product^
-        // part^supplier^^position^^^information 1-3^^^^years^id.
+        // 36: the same for the report screen, in the fields it reads: make^model^sub-model^years^
+        // engine^date^sub-product^supplier^position^^id^^^information 1-3^^^^machine^part.
         public static Reply V36(Call c)
         {
             return Reply.Of(Reply.Lines(c.Data.Rows("usercat", "SybemexCode", Code(c)).Select(u => string.Join("^", S(u, "Manuf"), S(u, "Model"),
-                S(u, "SModel"), "0", "0.00", DateTime.Now.ToString("dd MMM yyyy"), S(u, "subpg"), S(u, "partn"), S(u, "bsupp"), "", S(u, "proddesc"),
-                "", "", S(u, "xinfo1"), S(u, "xinfo2"), S(u, "xinfo3"), "", "", "", S(u, "styr") + "-" + S(u, "edyr"), S(u, "Id")))));
+                S(u, "SModel"), S(u, "styr") + "-" + S(u, "edyr"), "0.00", DateTime.Now.ToString("dd MMM yyyy"), S(u, "subpg"), S(u, "bsupp"), S(u, "proddesc"), "",
+                S(u, "Id"), "", "", S(u, "xinfo1"), S(u, "xinfo2"), S(u, "xinfo3"), "", "", "", "", S(u, "partn")))));
         }
 
         // The lookups of one month (MAMc = MM/yyyy + code), from the events the parts calls log.

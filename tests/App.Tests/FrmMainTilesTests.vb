@@ -310,11 +310,17 @@ Public Class FrmMainTilesTests
         Dim seen As New List(Of String)
         ' Latest section data: the sections updated in the last fortnight (Pagid's front pads).
         OnTile(Of FrmSecUpdateRpt)(main, Function(t) t.Tile2, Sub(f) seen.Add(f.Label3.Text & "|" & CStr(f.grdPref(f.grdPref.Rows.Fixed, 1))))
-        ' The section update screen in mode 4 lists the account's own catalogue lines.
+        ' The section update screen in mode 4 lists the account's own catalogue lines through its
+        ' Display/2 button (the toolbar's does the same), each field under its caption; F4 exports them.
         OnTile(Of FrmSecUpdate)(main, Function(t) t.Tile17,
                                 Sub(f)
-                                    f.cmdDisplay.PerformClick()
-                                    seen.Add(f.Text & "|" & Enumerable.Range(f.grdPref.Rows.Fixed, f.grdPref.Rows.Count - f.grdPref.Rows.Fixed).Count(Function(r) CStr(f.grdPref(r, 1)) = "FORD"))
+                                    f.cmdDisplay2.PerformClick()
+                                    Dim cell = Function(caption As String) CStr(f.grdPref(f.grdPref.Rows.Fixed, Enumerable.Range(0, f.grdPref.Cols.Count).First(Function(c) f.grdPref.Cols(c).Caption = caption)))
+                                    seen.Add(f.Text & "|" & Enumerable.Range(f.grdPref.Rows.Fixed, f.grdPref.Rows.Count - f.grdPref.Rows.Fixed).Count(Function(r) CStr(f.grdPref(r, 1)) = "FORD") &
+                                             "|" & cell("Year") & "|" & cell("Supplier") & "|" & cell("Part No."))
+                                    Raise(f, "OnKeyDown", New KeyEventArgs(Keys.F4))
+                                    Dim line() As String = File.ReadAllLines(IO.Path.Combine("C:", "garrevex", "LostSaleReport.txt"))(1).Split(ControlChars.Tab)
+                                    seen.Add(line(7) & line(11))
                                 End Sub)
         ' Performance analysis of this month's look-ups, on a UK PC (its months are read day first).
         LookUp(main, "AB12CDE")
@@ -342,7 +348,7 @@ Public Class FrmMainTilesTests
                                          seen.Add(f.WebBrowser1.Document.Title)
                                      End Sub)
         Next
-        Assert.Equal({"Total sections : 1|Pagid Front Pads", "Lost Sale Report|1", Date.Now.ToString("MMM yyyy", New Globalization.CultureInfo("en-GB")) & "|Brake Pads", "Autocat+ Disclaimer|True",
+        Assert.Equal({"Total sections : 1|Pagid Front Pads", "Lost Sale Report|1|2005-2011|EBC|EBC123", """EBC""""EBC123""", Date.Now.ToString("MMM yyyy", New Globalization.CultureInfo("en-GB")) & "|Brake Pads", "Autocat+ Disclaimer|True",
                       "What's New in Version 9", "Supplier Review", "Training - Walkthrough"}, seen)
         Assert.Equal("", Errors())
         main.Dispose()
