@@ -115,13 +115,14 @@ namespace CatalogueServer
                 S(u, "bsupp"), S(u, "subpg"), S(u, "edyr"), S(u, "proddesc"), S(u, "xinfo1")))));
         }
 
-        // 36: the same for the report screen, in the fields it reads: make^model^sub-model^years^
-        // engine^date^sub-product^supplier^position^^id^^^information 1-3^^^^machine^part.
+        // 36: the account's lost sales (CreateQuery V 2) in the fields the report screen reads:
+        // make^model^sub-model^years^engine size^date^product group^supplier^comment^^^^^contact^
+        // phone^e-mail^^^^PC^part.
         public static Reply V36(Call c)
         {
-            return Reply.Of(Reply.Lines(c.Data.Rows("usercat", "SybemexCode", Code(c)).Select(u => string.Join("^", S(u, "Manuf"), S(u, "Model"),
-                S(u, "SModel"), S(u, "styr") + "-" + S(u, "edyr"), "0.00", DateTime.Now.ToString("dd MMM yyyy"), S(u, "subpg"), S(u, "bsupp"), S(u, "proddesc"), "",
-                S(u, "Id"), "", "", S(u, "xinfo1"), S(u, "xinfo2"), S(u, "xinfo3"), "", "", "", "", S(u, "partn")))));
+            return Reply.Of(Reply.Lines(c.Data.Rows("lostsales", "SybemexCode", Code(c)).Select(l => string.Join("^", S(l, "Make"), S(l, "Model"),
+                S(l, "SubModel"), S(l, "Years"), S(l, "Engine"), S(l, "Date"), S(l, "Group"), S(l, "Supplier"), S(l, "Comment"), "", "", "", "",
+                S(l, "Contact"), S(l, "Phone"), S(l, "Email"), "", "", "", S(l, "PCName"), S(l, "Part")))));
         }
 
         // The lookups of one month (MAMc = MM/yyyy + code), from the events the parts calls log.

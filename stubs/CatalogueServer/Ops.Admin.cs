@@ -147,12 +147,24 @@ namespace CatalogueServer
                 S(c.Data.Row("products", "SubProdCode", S(n, "SubProdCode")), "SubProduct"), S(n, "Nid"), S(n, "Operator") })));
         }
 
-        // CreateQuery(UserName, Password, prfs = clsQuery): a data query or lost sale.
+        // CreateQuery(UserName, Password, prfs = clsQuery): a data query (V 0) or a lost sale (V 2:
+        // Nv = group^supplier with "&" sent as "_", Com = text^operator with "&" as "amp;", Cd =
+        // part^VRM^contact^phone^e-mail^query type^number^branch^PC).
         public static Reply CreateQuery(Call c)
         {
             XmlElement p = c.Element("prfs");
             string[] cd = Sub(p, "Cd").Split('^'), nv = Sub(p, "Nv").Replace('¬', '^').Split('^');
             Func<string[], int, string> at = (a, i) => i < a.Length ? a[i] : "";
+            if (Sub(p, "V") == "2")
+            {
+                decimal size;
+                decimal.TryParse(Sub(p, "Es"), NumberStyles.Number, CultureInfo.InvariantCulture, out size);
+                c.Data.Add("lostsales", "SybemexCode", Sub(p, "Mc"), "Date", DateTime.Now.ToString("MMM dd yyyy h:mmtt", CultureInfo.InvariantCulture),
+                    "Make", Sub(p, "Man"), "Model", Sub(p, "Model"), "SubModel", Sub(p, "Smod"), "Years", Sub(p, "Yr"), "Engine", size.ToString("0.00", CultureInfo.InvariantCulture),
+                    "Group", at(nv, 0).Replace('_', '&'), "Supplier", at(nv, 1).Replace('_', '&'), "Comment", Sub(p, "Com").Split('^')[0].Replace("amp;", "&"),
+                    "Contact", at(cd, 2), "Phone", at(cd, 3), "Email", at(cd, 4), "PCName", at(cd, cd.Length - 1), "Part", Sub(p, "Part"));
+                return Reply.Done;
+            }
             AddQuery(c, "DATA", Sub(p, "Mc"), at(cd, 5) == "" ? "Data Query" : at(cd, 5), at(cd, cd.Length - 1), at(nv, 1),
                 Sub(p, "Com").Split('^')[0], at(cd, 1), (Sub(p, "Man") + " " + Sub(p, "Model") + " " + Sub(p, "Smod")).Trim(), Sub(p, "Part"), Sub(p, "Sec"));
             return Reply.Done;

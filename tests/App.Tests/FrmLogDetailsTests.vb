@@ -61,7 +61,7 @@ Public Class FrmLogDetailsTests
         Return frm
     End Function
 
-    ''' <summary>GetCustDatQ lines of the account (V=0 open data queries, V=2 open VRM queries).</summary>
+    ''' <summary>GetCustDatQ lines of the account (V=0 open data queries, V=2 open VRM queries, V=36 lost sales).</summary>
     Private Function ServerLines(ByVal v As Integer) As List(Of String)
         Dim doc As New XmlDocument
         Globals.GetRemoteXML(Globals.MainUrl & "GetCustDatQ?UserName=demo&Password=" & Enc.Encr("demo123", False) & "&MAMc=DEMO01&V=" & v, doc)
@@ -102,7 +102,7 @@ Public Class FrmLogDetailsTests
             frm.cmdSend.PerformClick()
             Application.DoEvents()
             Assert.Contains(Boxes, Function(b) b.Contains("Lost Sale Updated."))
-            Assert.Contains(ServerLines(0), Function(l) l.Contains("Lost Sale: Customer bought elsewhere"))
+            Assert.Contains(ServerLines(36), Function(l) l.Contains("^Customer bought elsewhere^"))
         End Using
     End Sub
 

@@ -310,16 +310,37 @@ Public Class FrmMainTilesTests
         Dim seen As New List(Of String)
         ' Latest section data: the sections updated in the last fortnight (Pagid's front pads).
         OnTile(Of FrmSecUpdateRpt)(main, Function(t) t.Tile2, Sub(f) seen.Add(f.Label3.Text & "|" & CStr(f.grdPref(f.grdPref.Rows.Fixed, 1))))
-        ' The section update screen in mode 4 lists the account's own catalogue lines through its
-        ' Display/2 button (the toolbar's does the same), each field under its caption; F4 exports them.
+        ' A lost sale, logged on the catalogue query screen as the exhaust screen opens it
+        ' (frmNewExhaustVer2.cmdFback: screen 3, the part line and the vehicle), query type Lost Sale,
+        ' on the PC that the program was started for (/PCN=).
+        Dim lost As Integer = ServerLines(36).Count + 1
+        Globals.PCname = "TESTPC1"
+        Using log As New FrmLogDetails
+            log.xWhichScreen = 3
+            log.xUseVrm = False
+            log.xDataDetails = "FORD, FOCUS^^Rear silencer^EXH123*FORD^FOCUS^ZETEC^1.6^2008*EXHS-EX*EXH123*Rear silencer"
+            log.xVehDetails = "FORD^FOCUS^ZETEC^1.6^2008"
+            log.Show()
+            log.txtCConn.Text = "Jo Bloggs"
+            log.txtCCno.Text = "01234 567890"
+            log.cmdNext.PerformClick()
+            log.cmbQuery.SelectedItem = "Lost Sale"
+            log.cmbSupplier.SelectedIndex = 0
+            log.cmbLSR.SelectedItem = "Price"
+            log.txtDataLog.Text = "Bought at A & B"
+            log.cmdSend.PerformClick()
+        End Using
+        Globals.PCname = String.Empty
+        ' The lost sale report (the section update screen in mode 4) lists it through its Display/2
+        ' button (the toolbar's does the same), each field under its caption; F4 exports them.
         OnTile(Of FrmSecUpdate)(main, Function(t) t.Tile17,
                                 Sub(f)
                                     f.cmdDisplay2.PerformClick()
-                                    Dim cell = Function(caption As String) CStr(f.grdPref(f.grdPref.Rows.Fixed, Enumerable.Range(0, f.grdPref.Cols.Count).First(Function(c) f.grdPref.Cols(c).Caption = caption)))
-                                    seen.Add(f.Text & "|" & Enumerable.Range(f.grdPref.Rows.Fixed, f.grdPref.Rows.Count - f.grdPref.Rows.Fixed).Count(Function(r) CStr(f.grdPref(r, 1)) = "FORD") &
-                                             "|" & cell("Year") & "|" & cell("Supplier") & "|" & cell("Part No."))
+                                    Dim col = Function(caption As String) Enumerable.Range(0, f.grdPref.Cols.Count).First(Function(c) f.grdPref.Cols(c).Caption = caption)
+                                    Dim row As Integer = RowOf(f.grdPref, col("Comments"), "Bought at A & B")
+                                    seen.Add(f.Label3.Text & "|" & String.Join("|", {"Make", "Model", "Sub Model", "Eng", "Year", "Product Group", "Supplier", "Part No.", "Machine ID", "User Details"}.Select(Function(c) CStr(f.grdPref(row, col(c))))))
                                     Raise(f, "OnKeyDown", New KeyEventArgs(Keys.F4))
-                                    Dim line() As String = File.ReadAllLines(IO.Path.Combine("C:", "garrevex", "LostSaleReport.txt"))(1).Split(ControlChars.Tab)
+                                    Dim line() As String = File.ReadAllLines(IO.Path.Combine("C:", "garrevex", "LostSaleReport.txt")).First(Function(l) l.Contains("Bought at A & B")).Split(ControlChars.Tab)
                                     seen.Add(line(7) & line(11))
                                 End Sub)
         ' Performance analysis of this month's look-ups, on a UK PC (its months are read day first).
@@ -348,7 +369,7 @@ Public Class FrmMainTilesTests
                                          seen.Add(f.WebBrowser1.Document.Title)
                                      End Sub)
         Next
-        Assert.Equal({"Total sections : 1|Pagid Front Pads", "Lost Sale Report|1|2005-2011|EBC|EBC123", """EBC""""EBC123""", Date.Now.ToString("MMM yyyy", New Globalization.CultureInfo("en-GB")) & "|Brake Pads", "Autocat+ Disclaimer|True",
+        Assert.Equal({"Total sections : 1|Pagid Front Pads", "Total Lost Sales : " & lost & "|FORD|FOCUS|ZETEC|1.6|2008|Exhaust Systems|BOSAL|EXH123|TESTPC1|Jo Bloggs, 01234 567890, ", """BOSAL""""EXH123""", Date.Now.ToString("MMM yyyy", New Globalization.CultureInfo("en-GB")) & "|Brake Pads", "Autocat+ Disclaimer|True",
                       "What's New in Version 9", "Supplier Review", "Training - Walkthrough"}, seen)
         Assert.Equal("", Errors())
         main.Dispose()
