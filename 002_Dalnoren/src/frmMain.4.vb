@@ -133,7 +133,7 @@ Partial Public Class frmMain
             End If
             pC = InStr(UCase(Command), "/PCN=", CompareMethod.Text)
             If pC > 0 Then
-                PCname = Trim(field$(Mid(Command, pC + 6), "/", 1))
+                PCname = Trim(field$(Mid(Command, pC + 5), "/", 1))
             End If
 
             pC = InStr(UCase(Command), "/APVER=", CompareMethod.Text)
