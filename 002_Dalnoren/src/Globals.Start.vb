@@ -54,6 +54,9 @@ Partial Public Module Globals
         WebSadd = xArrayCOM.newXArrayDB
         SupAdv = xArrayCOM.newXArrayDB
         SinfARu = xArrayCOM.newXArrayDB
+        ' The registration's details in MainForm's layout, blank until its lookup fills them (frmMain's
+        ' lookup fills its VRM table instead), so the feedback screens send the vehicle by make and model.
+        VrmDets.ReDim(0, 36, 0, 2)
         KeyboardState.WatchKeys()
         CreateWebServices()
     End Sub

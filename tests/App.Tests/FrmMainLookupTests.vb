@@ -382,12 +382,15 @@ Public Class FrmMainLookupTests
                                             Raise(x.GrdPrtInfo, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
                                             seen.Add(x.frmImgComp.Visible & " " & x.Frame3.Visible)
                                             x.cmdGo.PerformClick()
+                                            ' Feedback opens the catalogue query (FrmLogDetails, screen 3) for the vehicle.
+                                            WhenShown(Of FrmLogDetails)(Sub(l) seen.Add(l.lblMake.Text & " " & l.lblModel.Text))
+                                            x.cmdFback.PerformClick()
                                             x.cmdQuit.PerformClick()
                                             seen.Add(x.Frame3.Visible & " " & x.Visible)
                                         End Sub, Function(x) x.tdbParts.Rows.Count > x.tdbParts.Rows.Fixed)
         Raise(main, "OnKeyDown", New KeyEventArgs(Keys.F7))
         Check()
-        Assert.Equal({"Total parts found = 2, Fitting kit, Rear", "11", "True 281-346 Front", "False True", "False False"}, seen)
+        Assert.Equal({"Total parts found = 2, Fitting kit, Rear", "11", "True 281-346 Front", "False True", "FORD FOCUS", "False False"}, seen)
         Assert.Equal({"PassPartToPOS " & kit & "~1~AB12CDE FORD FOCUS 1.6"}, File.ReadAllLines(journal).Skip(mark).Where(Function(l) l.Contains("PassPartToPOS")).Select(Function(l) l.Substring(20).Trim))
         main.Dispose()
     End Sub
