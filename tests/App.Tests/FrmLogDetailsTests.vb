@@ -31,7 +31,7 @@ Public Class FrmLogDetailsTests
         AddHandler Watch.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                        If f.GetType.Name = "MessageBoxForm" Then
-                                           Boxes.Add(f.Text & ": " & String.Join(" ", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
+                                           Boxes.Add(BoxText(f))
                                            f.DialogResult = DialogResult.OK
                                            f.Close()
                                        End If

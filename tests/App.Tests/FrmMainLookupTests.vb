@@ -26,8 +26,7 @@ Friend Module MainWindow
             Directory.CreateDirectory(IO.Path.GetDirectoryName(target))
             File.WriteAllText(target, f.Value)
         Next
-        Dim lines() As String = {"UserName=demo", "Password=demo123", "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\"}
-        File.WriteAllLines(IO.Path.Combine(work, "C:", "garrevex", "conf.dat"), Array.ConvertAll(lines, Function(l) Enc.Encr(l, True)))
+        WriteConf(work, "UserName=demo", "Password=demo123", "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\")
         Environment.CurrentDirectory = work
         Globals.Branch = String.Empty
         Globals.StartUp()
@@ -41,11 +40,20 @@ Friend Module MainWindow
         AddHandler Watch.Tick, AddressOf Watch_Tick
         Watch.Start()
         ' The program's own instance (My.Forms.frmMain), which the other screens read as frmMain.
-        Dim forms = GetType(frmMain).Assembly.GetType("My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Dim main = CType(forms.GetType.GetProperty("frmMain").GetValue(forms), frmMain)
+        Dim main = My.MyProject.Forms.frmMain
         main.Show()
         Application.DoEvents()
         Return main
+    End Function
+
+    ''' <summary>Writes C:/garrevex/conf.dat below folder, each line encoded as the program reads it (Enc.Encr).</summary>
+    Friend Sub WriteConf(ByVal folder As String, ByVal ParamArray lines() As String)
+        File.WriteAllLines(IO.Path.Combine(folder, "C:", "garrevex", "conf.dat"), Array.ConvertAll(lines, Function(l) Enc.Encr(l, True)))
+    End Sub
+
+    ''' <summary>A message box's caption and text, as the tests record it.</summary>
+    Friend Function BoxText(ByVal f As Form) As String
+        Return f.Text & ": " & String.Join(" ", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f))))
     End Function
 
     ''' <summary>
@@ -88,7 +96,7 @@ Friend Module MainWindow
     Private Sub Watch_Tick(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If f.GetType.Name = "MessageBoxForm" Then
-                Boxes.Add(f.Text & ": " & String.Join(" ", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
+                Boxes.Add(BoxText(f))
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue, DialogResult.Yes)
                 f.Close()
             Else
@@ -349,9 +357,8 @@ Public Class FrmMainLookupTests
         ' An APLL account (apll), started with the till link (the fps.csv marker), gets frmNewExhaustVer2.
         main.Dispose()
         File.WriteAllText(IO.Path.Combine("C:", "garrevex", "fps.csv"), "")
-        File.WriteAllLines(IO.Path.Combine("C:", "garrevex", "conf.dat"), Array.ConvertAll({"UserName=apll", "Password=apll123", "vrmapll", "vrmpass"}, Function(l) Enc.Encr(l, True)))
-        Dim forms = GetType(frmMain).Assembly.GetType("My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        main = CType(forms.GetType.GetProperty("frmMain").GetValue(forms), frmMain)
+        WriteConf(Environment.CurrentDirectory, "UserName=apll", "Password=apll123", "vrmapll", "vrmpass")
+        main = My.MyProject.Forms.frmMain
         main.Show()
         LookUp(main, "AB12CDE")
         CType(main.tlpShortcuts.Controls.Cast(Of Control).First(Function(c) c.Text = "Exhausts"), Button).PerformClick()

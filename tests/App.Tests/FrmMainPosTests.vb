@@ -25,13 +25,12 @@ Public Class FrmMainPosTests
     Public Sub New(ByVal server As CatalogueServerFixture)
         Me.Server = server
         Directory.CreateDirectory(Garrevex)
-        Dim lines() As String = {"UserName=demo", "Password=demo123", "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\"}
-        File.WriteAllLines(IO.Path.Combine(Garrevex, "conf.dat"), Array.ConvertAll(lines, Function(l) Enc.Encr(l, True)))
+        WriteConf(Work, "UserName=demo", "Password=demo123", "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\")
         Environment.CurrentDirectory = Work
         AddHandler Watch.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                        If f.GetType.Name = "MessageBoxForm" Then
-                                           Dim box As String = f.Text & ": " & String.Join(" ", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f))))
+                                           Dim box As String = BoxText(f)
                                            Boxes.Add(box)
                                            f.DialogResult = If(f.Controls.OfType(Of Button).Count > 1, Answer(box), DialogResult.OK)
                                            f.Close()
@@ -370,7 +369,7 @@ Public Class FrmMainPosTests
     <Fact>
     Public Sub FpsAccountLooksUpIncludesAndPostsThroughThePartSystem()
         ' The FPS account FPST2 (user fps); with no fpsurlv8.txt the code's own system id asks the part system.
-        File.WriteAllLines(IO.Path.Combine(Garrevex, "conf.dat"), Array.ConvertAll({"UserName=fps", "Password=fps123", "vrmfps", "vrmpass"}, Function(l) Enc.Encr(l, True)))
+        WriteConf(Work, "UserName=fps", "Password=fps123", "vrmfps", "vrmpass")
         Start("fps.csv")
         LookUp("AB12CDE", "Pads", "P24061")
         Dim ap = Main.flxAutoPartDets

@@ -481,8 +481,7 @@ Public Class FrmMainTilesTests
         ' The program itself (its start ends the process once the screen closes), signed in as cons.
         Dim work As String = IO.Path.Combine(IO.Path.GetTempPath(), "autocat-cons-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(IO.Path.Combine(work, "C:", "garrevex"))
-        Dim lines() As String = {"UserName=cons", "Password=cons123", "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\"}
-        File.WriteAllLines(IO.Path.Combine(work, "C:", "garrevex", "conf.dat"), Array.ConvertAll(lines, Function(l) Enc.Encr(l, True)))
+        WriteConf(work, "UserName=cons", "Password=cons123", "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\")
         Dim before As Integer = Server.Log.Length
         Dim exe As String = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(frmMain).Assembly.CodeBase).LocalPath), "Autocat.exe")
         Using program = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", """" & exe & """") With {.WorkingDirectory = work, .UseShellExecute = False})

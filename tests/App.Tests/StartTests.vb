@@ -21,8 +21,7 @@ Public Class StartTests
     Private Function StartAs(ByVal user As String, ByVal password As String, ByRef main As frmMain) As List(Of String)
         Dim work As String = IO.Path.Combine(IO.Path.GetTempPath(), "autocat-start-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(IO.Path.Combine(work, "C:", "garrevex"))
-        Dim lines() As String = {"UserName=" & user, "Password=" & password, "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\"}
-        File.WriteAllLines(IO.Path.Combine(work, "C:", "garrevex", "conf.dat"), Array.ConvertAll(lines, Function(l) Enc.Encr(l, True)))
+        WriteConf(work, "UserName=" & user, "Password=" & password, "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\")
         Environment.CurrentDirectory = work
         Globals.Branch = String.Empty
         Globals.StartUp()
@@ -31,7 +30,7 @@ Public Class StartTests
         AddHandler watch.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                        If f.GetType.Name = "MessageBoxForm" Then
-                                           boxes.Add(f.Text & ": " & String.Join(" ", f.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
+                                           boxes.Add(BoxText(f))
                                            f.DialogResult = DialogResult.OK
                                            f.Close()
                                        End If
