@@ -197,7 +197,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
         Public Overloads Function Add(name As String) As Series
             Dim s As New Series(name)
-            s.Points.Owner = Owner
             Add(s)
             Return s
         End Function
