@@ -84,6 +84,9 @@ namespace CatenaryPlot.Tests
             var result0 = Get<Frm_Main.CatenaryResult>(frm, "catenaryResult");
             Assert.Equal(result0.AnguloTopo, double.Parse(lines[2].Split(';')[angle], System.Globalization.CultureInfo.InvariantCulture), 9);
             Assert.Equal("2", lines[2].Split(';')[0]);
+            // The tick's lengths and density: 2500 m of riser at 100 kg/m, RxF KP 0.
+            foreach (var (column, value) in new[] { ("ComprimentoTotal", "2500"), ("ComprimentoUtil", "2500"), ("DensidadeLinMedia", "100") })
+                Assert.Equal(value, lines[2].Split(';')[Array.IndexOf(header, column)]);
 
             // The parameters and the states on the first page, then one page per snapshot.
             using (var document = PdfReader.Open(pdf, PdfDocumentOpenMode.Import))

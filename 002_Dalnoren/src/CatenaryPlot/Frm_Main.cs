@@ -1337,7 +1337,9 @@ namespace CatenaryPlot
                 //Plot catenary line
                 if (tcp_GPS.lastgps_data.lat != 0 || tcp_GPS.lastgps_data.lon != 0 || tcp_GYRO.lastgyro_data.true_radheading != 0)
                 {
+                    var tick = results;
                     results = DrawCatenary(results.XTotal, results.YSuspenso, results.ComprimentoUtil, results.DensidadeLinMedia);
+                    (results.ComprimentoTotal, results.ComprimentoUtil, results.DensidadeLinMedia) = (tick.ComprimentoTotal, tick.ComprimentoUtil, tick.DensidadeLinMedia);
 
                 }
 
