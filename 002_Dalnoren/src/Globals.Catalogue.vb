@@ -48,6 +48,8 @@ Partial Public Module Globals
             Dim Groups As New List(Of String)
             PrsGAr = xArrayCOM.newXArrayDB
             PrsGAr.ReDim(0, -1, 0, 4)
+            ' The default groups replace the account's in ProdCodesDt, the table the user group screen shows.
+            If Defaults Then ProdCodesDt.Rows.Clear()
             For Each Grp As XmlElement In Doc.DocumentElement.ChildNodes
                 ' The group is "code^name", each sub-product "code^name".
                 Dim GrpCode As String = field(Grp.GetAttribute("a"), "^", 1)
@@ -62,6 +64,7 @@ Partial Public Module Globals
                         PrsGAr(r, 2) = field(SubGrp.InnerText, "^", 2)
                         PrsGAr(r, 3) = SubCode
                         PrsGAr(r, 4) = If(Defaults, String.Empty, Used(SubCode))
+                        If Defaults Then ProdCodesDt.Rows.Add(GrpName, GrpCode, PrsGAr(r, 2), SubCode, "", "")
                         If Not Groups.Contains(GrpName & "^" & GrpCode) Then Groups.Add(GrpName & "^" & GrpCode)
                     End If
                 Next

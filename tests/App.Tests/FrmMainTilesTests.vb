@@ -251,16 +251,25 @@ Public Class FrmMainTilesTests
                 Loop
                 f.cmdUpdate.PerformClick()
                 groups.Add(ServerLines(273))
-                ' Deleted: left unticked.
+                ' Deleted: left unticked, with Batteries.
                 f.flxProdGrps.Controls.OfType(Of CheckBox).First(Function(c) c.Name = "Workshop Kit").Checked = False
+                f.flxProdGrps.Controls.OfType(Of CheckBox).First(Function(c) c.Name = "Batteries").Checked = False
+                f.cmdUpdate.PerformClick()
+                groups.Add(ServerLines(273))
+                ' Load Default brings back every group of the catalogue.
+                f.CmdDefault.PerformClick()
                 f.cmdUpdate.PerformClick()
                 groups.Add(ServerLines(273))
             End Sub, "SETUP1")
-        Assert.Equal(3, Boxes.Where(Function(b) b.Contains("User groups have been updated.")).Count)
+        Assert.Equal(4, Boxes.Where(Function(b) b.Contains("User groups have been updated.")).Count)
         Assert.Equal("Workshop Kit^Oil Filter^OILF^OILF-FL", groups(0).Last)
         Assert.StartsWith("Workshop Kit^", groups(1).First)
-        Assert.DoesNotContain(groups(2), Function(l) l.StartsWith("Workshop Kit^"))
+        Assert.DoesNotContain(groups(2), Function(l) l.StartsWith("Workshop Kit^") OrElse l.StartsWith("Batteries^"))
         Assert.Contains(groups(2), Function(l) l.StartsWith("Brake Pads^"))
+        Assert.Equal(9, groups(3).Count)
+        Assert.Contains("Batteries^Batteries^^BATT-EL", groups(3))
+        ' The account goes back to the catalogue's groups, as the other tests expect.
+        Globals.ACwebPrimaryAllServices.ACDelPGUser("DEMO01")
         main.Dispose()
     End Sub
 
