@@ -144,7 +144,7 @@ Public Class frmCatNoteMtn
                     NoteAr(xa + z, 5) = field(List.Item(xa).ChildNodes(0).InnerXml, "^", 4)
                     NoteAr(xa + z, 6) = Replace(field(List.Item(xa).ChildNodes(0).InnerXml, "^", 6), "_", "&")
                     NoteAr(xa + z, 7) = List.Item(xa).ChildNodes(3).InnerXml
-                    NoteAr(xa + z, 8) = Format(field(List.Item(xa).ChildNodes(0).InnerXml, "^", 7), "dd/MM/yyyy")
+                    NoteAr(xa + z, 8) = Format(field(List.Item(xa).ChildNodes(0).InnerXml, "^", 7), "dd/MM/yyyy", True)
                     NoteAr(xa + z, 9) = List.Item(xa).ChildNodes(5).InnerXml
                     NoteAr(xa + z, 10) = List.Item(xa).ChildNodes(7).InnerXml.Replace("&amp;", "&")
                     NoteAr(xa + z, 11) = field(List.Item(xa).ChildNodes(4).InnerXml, "^", 2)
@@ -160,7 +160,7 @@ Public Class frmCatNoteMtn
                     NoteAr(xa, 5) = field(List.Item(xa).ChildNodes(0).InnerXml, "^", 3)
                     NoteAr(xa, 6) = String.Empty
                     NoteAr(xa, 7) = field(List.Item(xa).ChildNodes(0).InnerXml, "^", 2)
-                    NoteAr(xa, 8) = Format(field(List.Item(xa).ChildNodes(0).InnerXml, "^", 1), "dd/MM/yyyy")
+                    NoteAr(xa, 8) = Format(field(List.Item(xa).ChildNodes(0).InnerXml, "^", 1), "dd/MM/yyyy", True)
                     NoteAr(xa, 9) = String.Empty
                     NoteAr(xa, 10) = field(List.Item(xa).ChildNodes(0).InnerXml, "^", 4)
                     NoteAr(xa, 12) = field(List.Item(xa).ChildNodes(0).InnerText, "^", 5)
@@ -493,7 +493,7 @@ Public Class frmCatNoteMtn
                     NwDatNotes(x, 5) = field(List.Item(x).InnerText, "^", 4)
                     NwDatNotes(x, 6) = field(List.Item(x).InnerText, "^", 6)
                     NwDatNotes(x, 7) = List.Item(x).ChildNodes(3).InnerText
-                    NwDatNotes(x, 8) = Format(field(List.Item(x).ChildNodes(0).InnerXml, "^", 7), "dd/MM/yyyy")
+                    NwDatNotes(x, 8) = Format(field(List.Item(x).ChildNodes(0).InnerXml, "^", 7), "dd/MM/yyyy", True)
                     NwDatNotes(x, 9) = List.Item(x).ChildNodes(5).InnerXml
                     NwDatNotes(x, 10) = List.Item(x).ChildNodes(7).InnerXml
                     NwDatNotes(x, 11) = field(List.Item(x).ChildNodes(4).InnerXml, "^", 2)

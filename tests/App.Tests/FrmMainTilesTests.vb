@@ -319,6 +319,7 @@ Public Class FrmMainTilesTests
                 f.cmdDisplay.PerformClick()
                 Dim abs As Integer = RowOf(f.TdbNotes, 5, "P24061")
                 notes.Add(CStr(f.TdbNotes(abs, 7)))
+                notes.Add(CStr(f.TdbNotes(abs, 8)))
                 f.TdbNotes.Row = abs
                 f.TdbNotes.Col = 7
                 f.TdbNotes.StartEditing()
@@ -329,7 +330,7 @@ Public Class FrmMainTilesTests
                 notes.Add(CStr(f.TdbNotes(RowOf(f.TdbNotes, 5, "P24061"), 7)))
             End Sub, "SETUP1")
         Assert.Contains(Boxes, Function(b) b.Contains("Catalogue notes complete."))
-        Assert.Equal({"1", "2"}, notes)
+        Assert.Equal({"1", "15/01/2024", "2"}, notes)
         main.Dispose()
     End Sub
 
