@@ -454,7 +454,11 @@ Public Class FrmMainTilesTests
         WhenShown(Of Consumables.frmAdditionalInfo)(Sub(a) seen.Add(a.Text & "|" & a.wbNote.DocumentText.Contains("Box of 100")))
         f.btnSelect1.PerformClick()
         f.btnAdd1.PerformClick()
-        WhenShown(Of Consumables.frmBasket)(Sub(b) seen.Add(String.Join(",", Consumables.ConsumableGlobals.ConsumableTables.Tables("Basket").Rows.Cast(Of DataRow).Select(Function(r) r("Part Number") & "x" & r("Qty")))))
+        WhenShown(Of Consumables.frmBasket)(Sub(b)
+                                                seen.Add(String.Join(",", Consumables.ConsumableGlobals.ConsumableTables.Tables("Basket").Rows.Cast(Of DataRow).Select(Function(r) r("Part Number") & "x" & r("Qty"))))
+                                                b.dgvBasket.Rows(0).Selected = True
+                                                b.cmdRemove.PerformClick()
+                                            End Sub)
         f.btnBasket.PerformClick()
         seen.Add(f.btnBasket.Text)
         ' A search by description, across the supplier's tiers.
@@ -469,7 +473,7 @@ Public Class FrmMainTilesTests
         Raise(f.lnkWebsite, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.lnkWebsite.Links(0)))
         Check()
         Assert.Equal({"WORKSHOP SUPPLIES", "Workshop>Nitrile", "GL-100Nitrile gloves large (100),GL-101Nitrile gloves medium (100)", "GL-100Nitrile gloves large (100)",
-                      "GL-100|True", "GL-100x1", "VIEW BASKET (1)", "BC-500Brake cleaner 500ml", "Consumables"}, seen)
+                      "GL-100|True", "GL-100x1", "VIEW BASKET (0)", "BC-500Brake cleaner 500ml", "Consumables"}, seen)
         f.Dispose()
         main.Dispose()
     End Sub

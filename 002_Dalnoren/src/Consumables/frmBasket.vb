@@ -171,8 +171,7 @@ Public Class frmBasket
     Private Sub RemoveItem()
         Try
             For Each r As DataGridViewRow In dgvBasket.SelectedRows
-                ' Removal goes through the binding to the Basket table.
-                dgvBasket.Rows.RemoveAt(r.Index)
+                ConsumableTables.Tables("Basket").Rows.Remove(CType(r.DataBoundItem, DataRowView).Row)
             Next
 
         Catch excep As Exception
