@@ -342,7 +342,7 @@ Partial Class frmmain_old
         '
         Me.ddlProdGrp.AutoSize = False
         Me.ddlProdGrp.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ddlProdGrp.DropDownFormClassName = "Autocat.DropDown.PartsList"
+        Me.ddlProdGrp.DropDownFormClassName = "Dalnoren.DropDown.PartsList"
         Me.ddlProdGrp.Location = New System.Drawing.Point(3, 3)
         Me.ddlProdGrp.Name = "ddlProdGrp"
         Me.ddlProdGrp.Size = New System.Drawing.Size(402, 20)
@@ -414,7 +414,7 @@ Partial Class frmmain_old
         '
         Me.ddCarList.BorderColor = System.Drawing.Color.FromArgb(CType(CType(177, Byte), Integer), CType(CType(187, Byte), Integer), CType(CType(198, Byte), Integer))
         Me.ddCarList.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ddCarList.DropDownFormClassName = "Autocat.CarList"
+        Me.ddCarList.DropDownFormClassName = "Dalnoren.CarList"
         Me.ddCarList.Location = New System.Drawing.Point(3, 74)
         Me.ddCarList.Name = "ddCarList"
         Me.ddCarList.Size = New System.Drawing.Size(126, 20)
