@@ -251,16 +251,25 @@ Public Class FrmMainTilesTests
                 Loop
                 f.cmdUpdate.PerformClick()
                 groups.Add(ServerLines(273))
-                ' Deleted: left unticked.
+                ' Deleted: left unticked, with Batteries.
                 f.flxProdGrps.Controls.OfType(Of CheckBox).First(Function(c) c.Name = "Workshop Kit").Checked = False
+                f.flxProdGrps.Controls.OfType(Of CheckBox).First(Function(c) c.Name = "Batteries").Checked = False
+                f.cmdUpdate.PerformClick()
+                groups.Add(ServerLines(273))
+                ' Load Default brings back every group of the catalogue.
+                f.CmdDefault.PerformClick()
                 f.cmdUpdate.PerformClick()
                 groups.Add(ServerLines(273))
             End Sub, "SETUP1")
-        Assert.Equal(3, Boxes.Where(Function(b) b.Contains("User groups have been updated.")).Count)
+        Assert.Equal(4, Boxes.Where(Function(b) b.Contains("User groups have been updated.")).Count)
         Assert.Equal("Workshop Kit^Oil Filter^OILF^OILF-FL", groups(0).Last)
         Assert.StartsWith("Workshop Kit^", groups(1).First)
-        Assert.DoesNotContain(groups(2), Function(l) l.StartsWith("Workshop Kit^"))
+        Assert.DoesNotContain(groups(2), Function(l) l.StartsWith("Workshop Kit^") OrElse l.StartsWith("Batteries^"))
         Assert.Contains(groups(2), Function(l) l.StartsWith("Brake Pads^"))
+        Assert.Equal(9, groups(3).Count)
+        Assert.Contains("Batteries^Batteries^^BATT-EL", groups(3))
+        ' The account goes back to the catalogue's groups, as the other tests expect.
+        Globals.ACwebPrimaryAllServices.ACDelPGUser("DEMO01")
         main.Dispose()
     End Sub
 
@@ -310,6 +319,7 @@ Public Class FrmMainTilesTests
                 f.cmdDisplay.PerformClick()
                 Dim abs As Integer = RowOf(f.TdbNotes, 5, "P24061")
                 notes.Add(CStr(f.TdbNotes(abs, 7)))
+                notes.Add(CStr(f.TdbNotes(abs, 8)))
                 f.TdbNotes.Row = abs
                 f.TdbNotes.Col = 7
                 f.TdbNotes.StartEditing()
@@ -320,7 +330,7 @@ Public Class FrmMainTilesTests
                 notes.Add(CStr(f.TdbNotes(RowOf(f.TdbNotes, 5, "P24061"), 7)))
             End Sub, "SETUP1")
         Assert.Contains(Boxes, Function(b) b.Contains("Catalogue notes complete."))
-        Assert.Equal({"1", "2"}, notes)
+        Assert.Equal({"1", "15/01/2024", "2"}, notes)
         main.Dispose()
     End Sub
 
@@ -444,7 +454,11 @@ Public Class FrmMainTilesTests
         WhenShown(Of Consumables.frmAdditionalInfo)(Sub(a) seen.Add(a.Text & "|" & a.wbNote.DocumentText.Contains("Box of 100")))
         f.btnSelect1.PerformClick()
         f.btnAdd1.PerformClick()
-        WhenShown(Of Consumables.frmBasket)(Sub(b) seen.Add(String.Join(",", Consumables.ConsumableGlobals.ConsumableTables.Tables("Basket").Rows.Cast(Of DataRow).Select(Function(r) r("Part Number") & "x" & r("Qty")))))
+        WhenShown(Of Consumables.frmBasket)(Sub(b)
+                                                seen.Add(String.Join(",", Consumables.ConsumableGlobals.ConsumableTables.Tables("Basket").Rows.Cast(Of DataRow).Select(Function(r) r("Part Number") & "x" & r("Qty"))))
+                                                b.dgvBasket.Rows(0).Selected = True
+                                                b.cmdRemove.PerformClick()
+                                            End Sub)
         f.btnBasket.PerformClick()
         seen.Add(f.btnBasket.Text)
         ' A search by description, across the supplier's tiers.
@@ -459,7 +473,7 @@ Public Class FrmMainTilesTests
         Raise(f.lnkWebsite, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.lnkWebsite.Links(0)))
         Check()
         Assert.Equal({"WORKSHOP SUPPLIES", "Workshop>Nitrile", "GL-100Nitrile gloves large (100),GL-101Nitrile gloves medium (100)", "GL-100Nitrile gloves large (100)",
-                      "GL-100|True", "GL-100x1", "VIEW BASKET (1)", "BC-500Brake cleaner 500ml", "Consumables"}, seen)
+                      "GL-100|True", "GL-100x1", "VIEW BASKET (0)", "BC-500Brake cleaner 500ml", "Consumables"}, seen)
         f.Dispose()
         main.Dispose()
     End Sub
