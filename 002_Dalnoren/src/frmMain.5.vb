@@ -562,6 +562,7 @@ Partial Public Class frmMain
                         dr("SybemexMake") = temp2
                         dr("SybemexModel") = TheTitle
                         dr("SybemexSModel") = TheAuthor
+                        dr("MaMSModel") = TheAuthor
                         dr("MvrisMakeCode") = vrmDoc.SelectSingleNode("//Vrm:MvrisMakeCode", nsmgr).InnerText
                         dr("MvrisModelCode") = vrmDoc.SelectSingleNode("//Vrm:MvrisModelCode", nsmgr).InnerText
                         dr("RelatedMVRIS") = vrmDoc.SelectSingleNode("//Vrm:RelatedMVRIS", nsmgr).InnerText

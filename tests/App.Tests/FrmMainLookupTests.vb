@@ -152,6 +152,9 @@ Public Class FrmMainLookupTests
         LookUp(main, "AB12CDE")
         Assert.Equal("FORD", main.ddCarList.Text)
         Assert.Equal("FOCUS", main.lstSelMod.Text)
+        Dim vehicle = Function() String.Join(" / ", main.ddCarList.Text, main.lstSelMod.Text, main.lstSelSmod.Text, main.lstSelEng.Text, String.Join(",", main.lstSelYear.Items.Cast(Of Object)))
+        Dim first As String = vehicle()
+        Assert.StartsWith("FORD / FOCUS / ZETEC / 1.6 / 2", first)
         Assert.Contains(main.ACDATASET.Tables("VRM").Rows.Cast(Of DataRow), Function(r) r("l1") = "WF0AXXGCDA8U12345")
         Assert.Contains(main.ACDATASET.Tables("VRMHistory").Rows.Cast(Of DataRow), Function(r) r("VRM") = "AB12CDE")
         ' The context menu's Copy puts the VIN on the clipboard.
@@ -173,6 +176,10 @@ Public Class FrmMainLookupTests
             main = Start(again:=True)
         Next
         Assert.Equal("AB12CDE", main.ACDATASET.Tables("VRMHistory").Rows(0)("VRM"))
+        Assert.Equal("ZETEC", main.ACDATASET.Tables("VRMHistory").Rows(0)("Sub Model"))
+        ' Looked up again, from the history, it shows the vehicle as the first lookup did.
+        LookUp(main, "AB12CDE")
+        Assert.Equal(first, vehicle())
         main.Dispose()
     End Sub
 
