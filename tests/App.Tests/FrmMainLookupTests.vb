@@ -405,7 +405,7 @@ Public Class FrmMainLookupTests
         Raise(main, "OnKeyDown", New KeyEventArgs(Keys.F7))
         Check()
         Assert.Equal({"Total parts found = 2, Fitting kit, Rear", "11", "True 281-346 Front", "False True", "FORD FOCUS", "False False"}, seen)
-        Assert.Equal({"PassPartToPOS " & kit & "~1~AB12CDE FORD FOCUS 1.6"}, File.ReadAllLines(journal).Skip(mark).Where(Function(l) l.Contains("PassPartToPOS")).Select(Function(l) l.Substring(20).Trim))
+        Assert.Equal({"PassPartToPOS " & kit & "~1~AB12CDE 2008 FORD FOCUS ZETEC 1.6"}, File.ReadAllLines(journal).Skip(mark).Where(Function(l) l.Contains("PassPartToPOS")).Select(Function(l) l.Substring(20).Trim))
         main.Dispose()
     End Sub
 
