@@ -163,7 +163,7 @@ Partial Public Class frmMain
             If download = True Then
 Redo:
                 LoadFile = True        '29/05/13
-                If Not IO.File.Exists("upfile.exe") Then
+                If Not IO.File.Exists(Path & "upfile.exe") Then
                     DownloadFile("https://www.parts-catalogue.example/acweb/download/arnc/upfile.exe", Path & "upfile.exe", False)
                 End If
                 Me.Enabled = False
@@ -171,7 +171,7 @@ Redo:
                 Cursor = Cursors.WaitCursor
                 DownloadFile("https://www.parts-catalogue.example/download/arnc/arcnew.zip", Path & "arcnew.zip", False)
                 DoingEvents = True : System.Windows.Forms.Application.DoEvents() : DoingEvents = False
-                IO.File.Create(Path & "ARCLL.dl")
+                IO.File.Create(Path & "ARCLL.dl").Dispose()
                 Call Shell(Path & "upfile.exe" & " " & Path & "arcnew.zip", AppWinStyle.Hide)
                 Me.Enabled = True
                 Me.Text = msg

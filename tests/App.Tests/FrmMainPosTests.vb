@@ -322,6 +322,19 @@ Public Class FrmMainPosTests
         Dim line As String = Rows(Main.flxAutoPartDets)(0)
         Assert.StartsWith("|P24061|Brembo front pad set|", line)
         Assert.Contains("|Glasgow|A12|", line)
+        ' The first start, with an empty arc.dl (the marker alone): the start waits for the feed
+        ' and shows its lines.
+        Main.Dispose()
+        File.WriteAllText(arc, "")
+        File.Delete(IO.Path.Combine(Garrevex, "ARCLL.dl"))
+        Dim requests As Integer = Server.Log.Length
+        Start()
+        Assert.True(Main.Enabled)
+        Assert.DoesNotContain("PLEASE WAIT", Main.Text)
+        LookUp("AB12CDE", "Pads", "P24061")
+        Assert.Contains(Rows(Main.flxAutoPartDets), Function(l) l.StartsWith("|P24061|Brembo front pad set|") AndAlso l.Contains("|Dundee|B03|"))
+        ' Its retries use the upfile.exe that the first start left beside the program.
+        Assert.DoesNotContain("upfile.exe", Server.Log.Substring(requests))
     End Sub
 
     <Fact>
