@@ -152,6 +152,9 @@ Public Class FrmMainLookupTests
         LookUp(main, "AB12CDE")
         Assert.Equal("FORD", main.ddCarList.Text)
         Assert.Equal("FOCUS", main.lstSelMod.Text)
+        Dim vehicle = Function() String.Join(" / ", main.ddCarList.Text, main.lstSelMod.Text, main.lstSelSmod.Text, main.lstSelEng.Text, String.Join(",", main.lstSelYear.Items.Cast(Of Object)))
+        Dim first As String = vehicle()
+        Assert.StartsWith("FORD / FOCUS / ZETEC / 1.6 / 2", first)
         Assert.Contains(main.ACDATASET.Tables("VRM").Rows.Cast(Of DataRow), Function(r) r("l1") = "WF0AXXGCDA8U12345")
         Assert.Contains(main.ACDATASET.Tables("VRMHistory").Rows.Cast(Of DataRow), Function(r) r("VRM") = "AB12CDE")
         ' The context menu's Copy puts the VIN on the clipboard.
@@ -173,6 +176,10 @@ Public Class FrmMainLookupTests
             main = Start(again:=True)
         Next
         Assert.Equal("AB12CDE", main.ACDATASET.Tables("VRMHistory").Rows(0)("VRM"))
+        Assert.Equal("ZETEC", main.ACDATASET.Tables("VRMHistory").Rows(0)("Sub Model"))
+        ' Looked up again, from the history, it shows the vehicle as the first lookup did.
+        LookUp(main, "AB12CDE")
+        Assert.Equal(first, vehicle())
         main.Dispose()
     End Sub
 
@@ -398,7 +405,7 @@ Public Class FrmMainLookupTests
         Raise(main, "OnKeyDown", New KeyEventArgs(Keys.F7))
         Check()
         Assert.Equal({"Total parts found = 2, Fitting kit, Rear", "11", "True 281-346 Front", "False True", "FORD FOCUS", "False False"}, seen)
-        Assert.Equal({"PassPartToPOS " & kit & "~1~AB12CDE FORD FOCUS 1.6"}, File.ReadAllLines(journal).Skip(mark).Where(Function(l) l.Contains("PassPartToPOS")).Select(Function(l) l.Substring(20).Trim))
+        Assert.Equal({"PassPartToPOS " & kit & "~1~AB12CDE 2008 FORD FOCUS ZETEC 1.6"}, File.ReadAllLines(journal).Skip(mark).Where(Function(l) l.Contains("PassPartToPOS")).Select(Function(l) l.Substring(20).Trim))
         main.Dispose()
     End Sub
 
