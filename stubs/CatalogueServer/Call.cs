@@ -71,7 +71,8 @@ namespace CatalogueServer
                     if (n is XmlElement) call.values[n.LocalName] = n.InnerText;
                 return call;
             }
-            if (last.Contains(".") && !last.EndsWith(".asmx", StringComparison.OrdinalIgnoreCase)) return call;
+            // A file, or the root of a site (a page, not an operation).
+            if (last.Length == 0 || last.Contains(".") && !last.EndsWith(".asmx", StringComparison.OrdinalIgnoreCase)) return call;
             call.Op = last;
             Parse(request.Url.Query, call.values);
             if (body.Length > 0) Parse(body, call.values);

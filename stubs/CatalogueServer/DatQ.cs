@@ -203,6 +203,25 @@ namespace CatalogueServer
             return Reply.Of(Reply.Lines(new string[0]));
         }
 
+        // 95, 137, 138: the APLL consumables screen (frmCons) from the consumables: the sub groups
+        // (main tiers), MAMc = sub group: its product lines (tier 1), MAMc = sub group^line: its
+        // products, part^description^supplier^notes.
+        public static Reply V95(Call c)
+        {
+            return Reply.Of(Reply.Lines(c.Data.Rows("consumables").Select(r => S(r, "MainTier")).Distinct()));
+        }
+
+        public static Reply V137(Call c)
+        {
+            return Reply.Of(Reply.Lines(c.Data.Rows("consumables", "MainTier", Code(c)).Select(r => S(r, "Tier1")).Distinct()));
+        }
+
+        public static Reply V138(Call c)
+        {
+            return Reply.Of(Reply.Lines(c.Data.Rows("consumables", "MainTier", Code(c)).Where(r => Store.Same(r["Tier1"], c.Field("MAMc", 2)))
+                .Select(r => S(r, "PartNumber") + "^" + S(r, "ProductDesc") + "^" + S(r, "Supplier") + "^" + S(r, "Notes"))));
+        }
+
         // 47: MAMc = a section: its supplier-information row, Sec^captions (as GetSInfo).
         public static Reply V47(Call c)
         {

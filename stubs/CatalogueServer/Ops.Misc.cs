@@ -94,6 +94,27 @@ namespace CatalogueServer
             return Reply.Of(Reply.Lines(c.Data.Rows("rss").OrderByDescending(r => S(r, "Date")).Select(r => S(r, "Title") + " - " + S(r, "Text"))));
         }
 
+        // The pages that the data set makes: the news page (download/v9rss/index.html) from the RSS
+        // items, newest first, and the root of a site (the program sends a supplier's web site here
+        // as "/", its host left behind) as a plain page; null for any other address.
+        public static byte[] Page(Call c, string path)
+        {
+            string page = Uri.UnescapeDataString(path).Trim('/'), title, body;
+            if (page == "")
+            {
+                title = "Web site";
+                body = "<p>A supplier's own web site: the catalogue server does not hold its pages.</p>";
+            }
+            else if (page.EndsWith("download/v9rss/index.html", StringComparison.OrdinalIgnoreCase))
+            {
+                title = "News";
+                body = string.Concat(c.Data.Rows("rss").OrderByDescending(r => S(r, "Date"))
+                    .Select(r => "<h2>" + Esc(S(r, "Title")) + "</h2><p>" + Esc(Date(S(r, "Date"))) + ": " + Esc(S(r, "Text")) + "</p>"));
+            }
+            else return null;
+            return System.Text.Encoding.UTF8.GetBytes("<html><head><title>" + title + "</title></head><body><h1>" + title + "</h1>" + body + "</body></html>");
+        }
+
         // CheckVersion(CV, Username, Password) on the misc service: <VersionInfo><Version>latest</Version>
         // <Details>the upgrade zip's address, or empty when CV is already the latest</Details>; a wrong
         // user or password answers "Unable to verify username or password" first.

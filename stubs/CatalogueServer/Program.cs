@@ -65,7 +65,7 @@ namespace CatalogueServer
                 string type;
                 if (call.Op == null)
                 {
-                    body = store.File(ctx.Request.Url.AbsolutePath);
+                    body = Ops.Page(call, ctx.Request.Url.AbsolutePath) ?? store.File(ctx.Request.Url.AbsolutePath);
                     if (body == null) { status = "404"; Send(ctx, 404, "text/plain", Encoding.UTF8.GetBytes("Not found")); }
                     else Send(ctx, 200, MimeType(ctx.Request.Url.AbsolutePath), body);
                     Console.WriteLine(ctx.Request.HttpMethod + " " + ctx.Request.Url.AbsolutePath + " " + status);

@@ -84,7 +84,7 @@ namespace CatalogueServer
             return string.Equals(Convert.ToString(a).Trim(), (b ?? "").Trim(), StringComparison.OrdinalIgnoreCase);
         }
 
-        // A file under data/files by its path, or else by its name alone, ignoring case; a .zip that
+        // A file under data/files by its path, or else (but for a page) by its name alone, ignoring case; a .zip that
         // is not there is made from the folder of the same name; null if none.
         public byte[] File(string urlPath)
         {
@@ -106,7 +106,8 @@ namespace CatalogueServer
         string Find(string[] all, string wanted)
         {
             return all.FirstOrDefault(f => f.Substring(files.Length + 1).Replace('\\', '/').Equals(wanted, StringComparison.OrdinalIgnoreCase))
-                ?? all.FirstOrDefault(f => Path.GetFileName(f).Equals(Path.GetFileName(wanted), StringComparison.OrdinalIgnoreCase));
+                ?? (Path.GetExtension(wanted).StartsWith(".htm", StringComparison.OrdinalIgnoreCase) ? null
+                : all.FirstOrDefault(f => Path.GetFileName(f).Equals(Path.GetFileName(wanted), StringComparison.OrdinalIgnoreCase)));
         }
 
         public IEnumerable<string> FileNames(string folder)

@@ -4,9 +4,9 @@ Imports Dalnoren
 
 ''' <summary>
 ''' FrmLogDetails as its callers open it, signed in as demo (account DEMO01): the catalogue query of
-''' the exhaust screens (frmNewExhaustVer2), the lost sale of frmConfig and the VRM query that
-''' frmExhaust's query button opens, each filled in, sent to the stand-in catalogue server and read
-''' back from it; a required entry left empty gets the form's own message and sends nothing.
+''' the exhaust screens (frmNewExhaustVer2) and the lost sale of frmConfig, and from the start as eps the
+''' VRM query that frmExhaust's query button opens, each filled in, sent to the stand-in catalogue server
+''' and read back from it; a required entry left empty gets the form's own message and sends nothing.
 ''' </summary>
 <Collection("CatalogueServer")>
 Public Class FrmLogDetailsTests
@@ -108,18 +108,49 @@ Public Class FrmLogDetailsTests
 
     <Fact>
     Public Sub ExhaustVrmQueryReachesTheServer()
-        ' frmExhaust.cmdFback sets no screen, so the form opens as the VRM query of the registration.
-        Using frm = Open(Nothing, "AB12CDE", "FORD, FOCUS^^^**AB12CDE**")
-            Assert.Equal("Log VRM Detail", frm.Text)
-            frm.cmdNext.PerformClick()
-            Assert.True(frm.frmVrm.Visible)
-            frm.chkVRM12.Checked = True
-            frm.txtVrmcom.Text = "Colour is blue"
-            frm.cmdSend.PerformClick()
-            Application.DoEvents()
-            Assert.Contains(Boxes, Function(b) b.Contains("Your VRM query will be dealt with"))
-            Assert.Contains(ServerLines(2), Function(l) l.StartsWith("AB12CDE^") AndAlso l.Contains("Colour is blue"))
-        End Using
+        ' From the start, signed in as eps (account EPS, whose exhaust screen shows its Query button):
+        ' the silencer's exhaust screen (frmExhaust), whose cmdFback sets no screen, so the form opens
+        ' as the VRM query (of the registration, which frmMain's lookup leaves out of VrmDets); EPS must
+        ' give its branch.
+        Watch.Stop()
+        Dim main = Start()
+        Dim started As String = Environment.CurrentDirectory
+        main.Dispose()
+        WriteConf(started, "UserName=eps", "Password=eps123", "vrmeps", "vrmpass", "VrmPath=C:\garrevex\")
+        main = My.MyProject.Forms.frmMain
+        main.Show()
+        LookUp(main, "AB12CDE")
+        CType(main.tlpShortcuts.Controls.Cast(Of Control).First(Function(c) c.Text = "Exhausts"), Button).PerformClick()
+        Dim seen As New List(Of String)
+        WhenShown(Of frmExhaust)(Sub(x)
+                                     seen.Add(x.Text & " " & x.cmdFback.Visible)
+                                     WhenShown(Of FrmLogDetails)(Sub(frm)
+                                                                     seen.Add(frm.Text & " " & frm.lblVrm.Text)
+                                                                     frm.txtCConn.Text = "Jo Bloggs"
+                                                                     frm.txtCCno.Text = "01234 567890"
+                                                                     frm.cmdNext.PerformClick()
+                                                                     seen.Add(frm.frmVrm.Visible & " " & MainWindow.Boxes.Last.Contains("Please enter your Branch."))
+                                                                     frm.txtBranch.Text = "Leeds"
+                                                                     frm.cmdNext.PerformClick()
+                                                                     seen.Add(frm.frmVrm.Visible.ToString)
+                                                                     frm.chkVRM12.Checked = True
+                                                                     frm.txtVrmcom.Text = "Colour is blue"
+                                                                     frm.cmdSend.PerformClick()
+                                                                     Application.DoEvents()
+                                                                 End Sub)
+                                     x.cmdFback.PerformClick()
+                                 End Sub, Function(x) x.GrdExh.Rows.Count > x.GrdExh.Rows.Fixed)
+        Raise(main, "OnKeyDown", New KeyEventArgs(Keys.F7))
+        Check()
+        MainWindow.Stop()
+        main.Dispose()
+        Environment.CurrentDirectory = Work
+        Directory.Delete(started, True)
+        Assert.Equal({"Kits True", "Log VRM Detail ", "False True", "True"}, seen)
+        Assert.Contains(MainWindow.Boxes, Function(b) b.Contains("Your VRM query will be dealt with"))
+        Dim doc As New XmlDocument
+        Globals.GetRemoteXML(Globals.MainUrl & "GetCustDatQ?UserName=eps&Password=" & Enc.Encr("eps123", False) & "&MAMc=EPS&V=2", doc)
+        Assert.Contains(doc.GetElementsByTagName("AC").Cast(Of XmlNode), Function(n) n.InnerText.Contains("Colour is blue"))
     End Sub
 
     <Fact>

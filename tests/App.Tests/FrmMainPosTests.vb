@@ -236,6 +236,15 @@ Public Class FrmMainPosTests
         Click(Main.btnWebSites)
         Dim sites As frmWebSites = Application.OpenForms.OfType(Of frmWebSites).Single
         Assert.Contains(sites.lstWS.Items.Cast(Of String), Function(i) i.Contains("https://www.brembo.example") AndAlso i.Contains("(BREMBO)"))
+        ' A site opens in the browser window (the root of the site, on the stand-in a plain page).
+        OnShow("frmWebBrowser") = Sub(f)
+                                      Dim browser = CType(f, frmWebBrowser).WebBrowser1
+                                      WaitFor(Function() browser.ReadyState = WebBrowserReadyState.Complete)
+                                      shown.Add(browser.Document.Title)
+                                      f.Close()
+                                  End Sub
+        sites.lstWS.SelectedIndex = sites.lstWS.Items.Cast(Of String).ToList.FindIndex(Function(i) i.Contains("(BREMBO)"))
+        Raise(sites.lstWS, "OnDoubleClick", EventArgs.Empty)
         sites.Close()
         ' The quick guide and the news line open in the browser window.
         OnShow("frmWebBrowser") = Sub(f)
@@ -244,8 +253,11 @@ Public Class FrmMainPosTests
                                   End Sub
         Click(Main.btnQuickGuide)
         Assert.True(Main.lblRSS.Text.Contains("Spark plug applications for 2024 models added") OrElse Main.lblRSS.Text.Contains("Catalogue servers down"), Main.lblRSS.Text)
+        ' The news line opens the news page, made from the server's news items.
         OnShow("frmWebBrowser") = Sub(f)
-                                      shown.Add(CType(f, frmWebBrowser).Url)
+                                      Dim browser = CType(f, frmWebBrowser).WebBrowser1
+                                      WaitFor(Function() browser.ReadyState = WebBrowserReadyState.Complete)
+                                      shown.Add(CType(f, frmWebBrowser).Url & "|" & browser.Document.Title & "|" & browser.DocumentText.Contains("Spark plug applications for 2024 models added"))
                                       f.Close()
                                   End Sub
         Click(Main.lblRSS)
@@ -256,9 +268,10 @@ Public Class FrmMainPosTests
                                End Sub
         Click(Main.FlashyButton1)
         Assert.Equal("DEMO01", shown(0))
-        Assert.EndsWith("v91walkthrough/index91.html", shown(1))
-        Assert.EndsWith("v9rss/index.html", shown(2))
-        Assert.Equal("History - Mk2", shown(3))
+        Assert.Equal("Web site", shown(1))
+        Assert.EndsWith("v91walkthrough/index91.html", shown(2))
+        Assert.EndsWith("v9rss/index.html|News|True", shown(3))
+        Assert.Equal("History - Mk2", shown(4))
     End Sub
 
     <Fact>

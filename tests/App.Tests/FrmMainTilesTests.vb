@@ -466,13 +466,33 @@ Public Class FrmMainTilesTests
 
     <Fact>
     Public Sub AnApllAccountGetsTheOlderConsumablesScreen()
+        ' Signed in as apllc (account APLL): its news and misc pages, and Cons opens frmCons on the
+        ' account's sub groups, their product lines and products.
         Dim main = Start()
-        Dim opened As String = Nothing
-        Globals.SYBEMEXCode = "APLL"
-        WhenShown(Of frmCons)(Sub(c) opened = c.Name)
+        main.Dispose()
+        WriteConf(Environment.CurrentDirectory, "UserName=apllc", "Password=apllc123", "vrmapllc", "vrmpass")
+        main = My.MyProject.Forms.frmMain
+        main.Show()
+        Dim seen As New List(Of String)
+        For Each page In {main.btnAPNews, main.btnMisc}
+            WhenShown(Of frmWebBrowser)(Sub(f)
+                                            WaitFor(Function() f.WebBrowser1.ReadyState = WebBrowserReadyState.Complete)
+                                            seen.Add(f.WebBrowser1.Document.Title)
+                                        End Sub)
+            page.PerformClick()
+            Check()
+        Next
+        WhenShown(Of frmCons)(Sub(c)
+                                  seen.Add(String.Join(",", c.lstSubGroup.Items.Cast(Of String)))
+                                  c.lstSubGroup.SelectedItem = "Workshop"
+                                  seen.Add(String.Join(",", c.lstProdLine.Items.Cast(Of String)))
+                                  c.lstProdLine.SelectedItem = "Gloves"
+                                  c.lstProd.SelectedIndex = 0
+                                  seen.Add(c.lstProd.Items.Count & " " & c.lblECPnumber.Text & " " & c.lblSupp.Text & " " & c.txtInfo.Text)
+                              End Sub, Function(c) c.lstSubGroup.Items.Count > 0)
         main.btnCons.PerformClick()
         Check()
-        Assert.Equal("frmCons", opened)
+        Assert.Equal({"Product News", "Misc Parts", "Car Care,Workshop", "Chemicals,Gloves", "2 GL-100 WORKSHOP SUPPLIES Box of 100"}, seen)
         main.Dispose()
     End Sub
 
