@@ -457,6 +457,7 @@ Partial Public Class frmExhaust
             Dim xPos As Integer = -1
 
             Dim logForm As New FrmLogDetails
+            logForm.xWhichScreen = 3
 
             If Not PrsGAr Is Nothing Then
                 ' The registration is looked up by the lblInfo text in column 3. xRegN stays empty

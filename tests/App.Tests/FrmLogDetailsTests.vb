@@ -5,8 +5,8 @@ Imports Dalnoren
 ''' <summary>
 ''' FrmLogDetails as its callers open it, signed in as demo (account DEMO01): the catalogue query of
 ''' the exhaust screens (frmNewExhaustVer2) and the lost sale of frmConfig, and from the start as eps the
-''' VRM query that frmExhaust's query button opens, each filled in, sent to the stand-in catalogue server
-''' and read back from it; a required entry left empty gets the form's own message and sends nothing.
+''' catalogue query that frmExhaust's query button opens, each filled in, sent to the stand-in catalogue
+''' server and read back from it; a required entry left empty gets the form's own message and sends nothing.
 ''' </summary>
 <Collection("CatalogueServer")>
 Public Class FrmLogDetailsTests
@@ -107,11 +107,9 @@ Public Class FrmLogDetailsTests
     End Sub
 
     <Fact>
-    Public Sub ExhaustVrmQueryReachesTheServer()
+    Public Sub ExhaustQueryFromTheStartReachesTheServer()
         ' From the start, signed in as eps (account EPS, whose exhaust screen shows its Query button):
-        ' the silencer's exhaust screen (frmExhaust), whose cmdFback sets no screen, so the form opens
-        ' as the VRM query (of the registration, which frmMain's lookup leaves out of VrmDets); EPS must
-        ' give its branch.
+        ' the silencer's exhaust screen (frmExhaust) opens the catalogue query; EPS must give its branch.
         Watch.Stop()
         Dim main = Start()
         Dim started As String = Environment.CurrentDirectory
@@ -129,12 +127,13 @@ Public Class FrmLogDetailsTests
                                                                      frm.txtCConn.Text = "Jo Bloggs"
                                                                      frm.txtCCno.Text = "01234 567890"
                                                                      frm.cmdNext.PerformClick()
-                                                                     seen.Add(frm.frmVrm.Visible & " " & MainWindow.Boxes.Last.Contains("Please enter your Branch."))
+                                                                     seen.Add(frm.frmQuery.Visible & " " & MainWindow.Boxes.Last.Contains("Please enter your Branch."))
                                                                      frm.txtBranch.Text = "Leeds"
                                                                      frm.cmdNext.PerformClick()
-                                                                     seen.Add(frm.frmVrm.Visible.ToString)
-                                                                     frm.chkVRM12.Checked = True
-                                                                     frm.txtVrmcom.Text = "Colour is blue"
+                                                                     seen.Add(frm.frmQuery.Visible.ToString)
+                                                                     frm.cmbQuery.SelectedItem = "Incorrect Part number"
+                                                                     frm.cmbSupplier.SelectedIndex = 0
+                                                                     frm.txtDataLog.Text = "Wrong kit listed"
                                                                      frm.cmdSend.PerformClick()
                                                                      Application.DoEvents()
                                                                  End Sub)
@@ -146,11 +145,11 @@ Public Class FrmLogDetailsTests
         main.Dispose()
         Environment.CurrentDirectory = Work
         Directory.Delete(started, True)
-        Assert.Equal({"Kits True", "Log VRM Detail ", "False True", "True"}, seen)
-        Assert.Contains(MainWindow.Boxes, Function(b) b.Contains("Your VRM query will be dealt with"))
+        Assert.Equal({"Kits True", "Catalogue Data Query ", "False True", "True"}, seen)
+        Assert.Contains(MainWindow.Boxes, Function(b) b.Contains("Your data query will be dealt with"))
         Dim doc As New XmlDocument
-        Globals.GetRemoteXML(Globals.MainUrl & "GetCustDatQ?UserName=eps&Password=" & Enc.Encr("eps123", False) & "&MAMc=EPS&V=2", doc)
-        Assert.Contains(doc.GetElementsByTagName("AC").Cast(Of XmlNode), Function(n) n.InnerText.Contains("Colour is blue"))
+        Globals.GetRemoteXML(Globals.MainUrl & "GetCustDatQ?UserName=eps&Password=" & Enc.Encr("eps123", False) & "&MAMc=EPS&V=0", doc)
+        Assert.Contains(doc.GetElementsByTagName("AC").Cast(Of XmlNode), Function(n) n.InnerText.Contains("Incorrect Part number: Wrong kit listed"))
     End Sub
 
     <Fact>
