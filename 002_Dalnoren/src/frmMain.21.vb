@@ -73,11 +73,9 @@ Partial Public Class frmMain
                             If Trim(APVer) = String.Empty Then
                                 Stage = "13"
                                 Shell(Path & "V8UPGN.exe" & " " & VerDetx, AppWinStyle.NormalFocus)
-                                Me.Dispose()
                             Else
                                 Stage = "14"
                                 Shell(Path & "V8UPGN.exe" & " " & VerDetx, AppWinStyle.NormalFocus)
-                                Me.Dispose()
                             End If
                             DoingEvents = True
                             Application.DoEvents()

@@ -344,13 +344,43 @@ Public Class FrmMainPosTests
         Press(Main, Keys.Escape)
         Assert.Contains(Boxes, Function(b) b.Contains("Are you sure you want to quit Autocat"))
         Assert.True(Main.Visible)
-        ' Yes quits: the window's place is kept for the next start, and the newer version that the
-        ' server offers is asked about (and declined here).
-        Answer = Function(box) If(box.Contains("Download the latest"), DialogResult.No, DialogResult.Yes)
-        Press(Main, Keys.Escape)
+        ' Yes quits: the window's place is kept for the next start, the newer version that the server
+        ' offers is taken, the updater in the program folder (here a script that notes its arguments)
+        ' starts with the zip's address, and the program's message loop ends, as a quit without an
+        ' update ends it. The updater that the program fetches lands beside the test host (its
+        ' start-up folder) and is removed there.
+        Dim fetched = {"V8UPGN.exe", "Components.dll"}.Select(Function(f) IO.Path.Combine(Application.StartupPath, f)).Where(Function(f) Not File.Exists(f)).ToList
+        File.WriteAllText(IO.Path.Combine(Garrevex, "V8UPGN.exe"), "#!/bin/sh" & vbLf & "echo ""$@"" > updater.txt" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(Garrevex, "V8UPGN.exe")).WaitForExit()
+        Answer = Function(box) DialogResult.Yes
+        Dim stuck As Boolean = False
+        Dim running As New ApplicationContext(Main)
+        Using limit As New Timer With {.Interval = 20000}
+            AddHandler limit.Tick, Sub()
+                                       stuck = True
+                                       ' Mono posts the end of the loop to the main form's window, which is gone.
+                                       running.MainForm = Nothing
+                                       Application.ExitThread()
+                                   End Sub
+            limit.Start()
+            ' The key as the keyboard raises it, from inside the loop (Press's DoEvents would take the loop's quit message).
+            Main.BeginInvoke(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {New KeyEventArgs(Keys.Escape)}))
+            Try
+                Application.Run(running)
+            Finally
+                fetched.Where(AddressOf File.Exists).ToList.ForEach(AddressOf File.Delete)
+            End Try
+        End Using
+        Assert.False(stuck)
         Assert.False(Main.Visible)
         Assert.Contains("[ScreenDetails]", File.ReadAllText(ini))
         Assert.Contains(Boxes, Function(b) b.Contains("Do you want to Download the latest version"))
+        Dim started As String = IO.Path.Combine(Work, "updater.txt")
+        Dim until As Date = Date.Now.AddSeconds(10)
+        Do Until File.Exists(started) AndAlso File.ReadAllText(started).Contains(".zip") OrElse Date.Now > until
+            Threading.Thread.Sleep(100)
+        Loop
+        Assert.Equal(Server.Url & "/download/acatV8/acatV8.zip", File.ReadAllText(started).Trim())
     End Sub
 
     <Fact>
