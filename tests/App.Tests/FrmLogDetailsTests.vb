@@ -111,12 +111,8 @@ Public Class FrmLogDetailsTests
         ' From the start, signed in as eps (account EPS, whose exhaust screen shows its Query button):
         ' the silencer's exhaust screen (frmExhaust) opens the catalogue query; EPS must give its branch.
         Watch.Stop()
-        Dim main = Start()
+        Dim main = Start(conf:={"UserName=eps", "Password=eps123", "vrmeps", "vrmpass", "VrmPath=C:\garrevex\"})
         Dim started As String = Environment.CurrentDirectory
-        main.Dispose()
-        WriteConf(started, "UserName=eps", "Password=eps123", "vrmeps", "vrmpass", "VrmPath=C:\garrevex\")
-        main = My.MyProject.Forms.frmMain
-        main.Show()
         LookUp(main, "AB12CDE")
         CType(main.tlpShortcuts.Controls.Cast(Of Control).First(Function(c) c.Text = "Exhausts"), Button).PerformClick()
         Dim seen As New List(Of String)

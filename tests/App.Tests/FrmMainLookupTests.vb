@@ -15,10 +15,11 @@ Friend Module MainWindow
     Private Watch As Timer
 
     ''' <summary>
-    ''' Opens the main window signed in as demo, in a new working folder (or, again, in the last
-    ''' one) whose C:/garrevex holds conf.dat and the files given (name below C:/garrevex, text).
+    ''' Opens the main window signed in as demo (or with the conf.dat lines given), in a new working
+    ''' folder (or, again, in the last one) whose C:/garrevex holds conf.dat and the files given (name
+    ''' below C:/garrevex, text).
     ''' </summary>
-    Friend Function Start(Optional ByVal files As IDictionary(Of String, String) = Nothing, Optional ByVal again As Boolean = False) As frmMain
+    Friend Function Start(Optional ByVal files As IDictionary(Of String, String) = Nothing, Optional ByVal again As Boolean = False, Optional ByVal conf() As String = Nothing) As frmMain
         Dim work As String = If(again, Environment.CurrentDirectory, IO.Path.Combine(IO.Path.GetTempPath(), "autocat-main-" & Guid.NewGuid.ToString("N")))
         Directory.CreateDirectory(IO.Path.Combine(work, "C:", "garrevex"))
         For Each f In If(files, New Dictionary(Of String, String))
@@ -26,7 +27,7 @@ Friend Module MainWindow
             Directory.CreateDirectory(IO.Path.GetDirectoryName(target))
             File.WriteAllText(target, f.Value)
         Next
-        WriteConf(work, "UserName=demo", "Password=demo123", "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\")
+        WriteConf(work, If(conf, {"UserName=demo", "Password=demo123", "vrmdemo", "vrmpass", "VrmPath=C:\garrevex\"}))
         Environment.CurrentDirectory = work
         Globals.Branch = String.Empty
         Globals.StartUp()

@@ -482,11 +482,7 @@ Public Class FrmMainTilesTests
     Public Sub AnApllAccountGetsTheOlderConsumablesScreen()
         ' Signed in as apllc (account APLL): its news and misc pages, and Cons opens frmCons on the
         ' account's sub groups, their product lines and products.
-        Dim main = Start()
-        main.Dispose()
-        WriteConf(Environment.CurrentDirectory, "UserName=apllc", "Password=apllc123", "vrmapllc", "vrmpass")
-        main = My.MyProject.Forms.frmMain
-        main.Show()
+        Dim main = Start(conf:={"UserName=apllc", "Password=apllc123", "vrmapllc", "vrmpass"})
         Dim seen As New List(Of String)
         For Each page In {main.btnAPNews, main.btnMisc}
             WhenShown(Of frmWebBrowser)(Sub(f)
