@@ -309,13 +309,14 @@ namespace CatenaryPlot
         }
 
         /// <summary>
-        /// Runs on every edit of the water depth. double.Parse throws FormatException while the box
-        /// is empty or holds partial text such as "-". The designer assigns Text before attaching
-        /// this handler, so it never runs before _seabed exists.
+        /// Runs on every edit of the water depth. While the box is empty or holds partial text such
+        /// as "-", the seabed stays where it is. The designer assigns Text before attaching this
+        /// handler, so it never runs before _seabed exists.
         /// </summary>
         private void txtbx_lda_TextChanged(object sender, EventArgs e)
         {
-            _seabed.Y = 0 - double.Parse(txtbx_lda.Text) - 10;
+            if (!double.TryParse(txtbx_lda.Text, out double lda)) return;
+            _seabed.Y = 0 - lda - 10;
             _model.InvalidatePlot(false);
         }
 
@@ -1878,6 +1879,12 @@ namespace CatenaryPlot
         /// </summary>
         private void saveSnapReportToolStripMenuItem_Click(object sender, EventArgs e)
         {
+            if (_snapshots.Count == 0)
+            {
+                MessageBox.Show("No snapshots to export.", "Information",
+                                MessageBoxButtons.OK, MessageBoxIcon.Information);
+                return;
+            }
             ExportSnapshotsReport(Project.Proj_name, _snapshots);
         }
 
