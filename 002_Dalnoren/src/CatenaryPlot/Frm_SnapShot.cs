@@ -20,7 +20,10 @@ namespace CatenaryPlot
         {
             using (var ms = new MemoryStream(ImageBytes))
             {
-                pb_snapshotplot.Image = Image.FromStream(ms);
+                using (var img = Image.FromStream(ms))
+                {
+                    pb_snapshotplot.Image = new Bitmap(img);
+                }
             }
         }
 
