@@ -43,6 +43,12 @@ namespace CatenaryPlot.Tests
                 Assert.Equal("133.33", Box(other, "txtbx_tot_den").Text);
                 // The seabed line follows the water depth read from the file.
                 Assert.Equal(-1510, Get<OxyPlot.Annotations.LineAnnotation>(other, "_seabed").Y);
+                // Clearing the depth to type another keeps the seabed until the box holds a number.
+                Box(other, "txtbx_lda").Text = "";
+                Box(other, "txtbx_lda").Text = "-";
+                Assert.Equal(-1510, Get<OxyPlot.Annotations.LineAnnotation>(other, "_seabed").Y);
+                Box(other, "txtbx_lda").Text = "1200";
+                Assert.Equal(-1210, Get<OxyPlot.Annotations.LineAnnotation>(other, "_seabed").Y);
             });
         }
 

@@ -68,6 +68,21 @@ namespace CatenaryPlot.Tests
             string pdf = Path.Combine(Home, "Report.pdf"), csv = Path.Combine(Home, "Report.csv");
             Ui(() =>
             {
+                // Before any snapshot, Save report says there is nothing to export.
+                Form told = null;
+                var timer = new Timer { Interval = 200 };
+                timer.Tick += (s, e) =>
+                {
+                    told = Application.OpenForms.Cast().FirstOrDefault(f => f.Text == "Information");
+                    if (told == null) return;
+                    timer.Stop();
+                    told.Close();
+                };
+                timer.Start();
+                Call(frm, "saveSnapReportToolStripMenuItem_Click", null, EventArgs.Empty);
+                timer.Dispose();
+                Assert.NotNull(told);
+
                 var snapshots = Get<List<Frm_Main.CatenarySnapshot>>(frm, "_snapshots");
                 var png = Frm_Main.ExportPlotToPng(Get<OxyPlot.PlotModel>(frm, "_model"));
                 var result = Get<Frm_Main.CatenaryResult>(frm, "catenaryResult");
