@@ -1,5 +1,5 @@
 // Stand-in for the point-of-sale program behind the bellaRix COM server: the till's side of the
-// clsAcatLink object, reached in process by the interop (003_bellaRix) instead of through COM.
+// clsAcatLink object, reached in process by the interop (bellaRix) instead of through COM.
 // What the catalogue passes (vehicle, parts and every other call) is written to the till's journal,
 // PosLink.journal.txt; prices, stock, refusals, units of issue and password answers come from
 // PosLink.data.txt, both in the program's folder. After answering, each call raises its event on the
