@@ -1251,7 +1251,8 @@ namespace CatenaryPlot
 
         /// <summary>
         /// Runs every 1000 ms. Each input is polled, and a timeout on any of them stops all
-        /// connections. The catenary is computed only while all three are connected.
+        /// connections. The catenary is computed only while all three are connected and the water
+        /// depth box holds a number.
         /// </summary>
         private void scktreadertimer_Tick(object sender, EventArgs e)
         {
@@ -1308,7 +1309,7 @@ namespace CatenaryPlot
             UpdateProjectInUse();
 
             //Chamando o gráfico após leitura de dados do GPS e GYRO
-            if (tcp_GPS.connected == true && tcp_GYRO.connected == true && tcp_HIPAP.connected == true)
+            if (tcp_GPS.connected == true && tcp_GYRO.connected == true && tcp_HIPAP.connected == true && double.TryParse(txtbx_lda.Text, out _))
             {
                 //conversão de coordenadas geodésicas para UTM
                 var (x_gps, y_gps) = LatLonToUTM24S(tcp_GPS.lastgps_data.lat + double.Parse(Project.Gpsoffset_x), tcp_GPS.lastgps_data.lon + double.Parse(Project.Gpsoffset_y));

@@ -44,7 +44,12 @@ namespace CatenaryPlot.Tests
                 Assert.Equal("1000.00", Box(frm, "txtbx_cattopxbds").Text);
                 Assert.Equal(Color.Green, Get<Panel>(frm, "hipapstatuspnl").BackColor);
                 Assert.Equal(201, Get<OxyPlot.Series.LineSeries>(frm, "_catenarylineSeries").Points.Count);
+                // While the water depth is cleared to be typed again, a tick keeps the last solution.
+                Box(frm, "txtbx_lda").Text = "";
             });
+            Tick(frm);
+            Assert.Same(r, Get<Frm_Main.CatenaryResult>(frm, "catenaryResult"));
+            Ui(() => Assert.Equal("315.00", Box(frm, "txtbx_depth").Text));
         }
 
         [Fact]
