@@ -32,8 +32,8 @@ Imports Microsoft.VisualBasic
         Dim startInfo As New ProcessStartInfo("C:\Garrevex\Misc\reg_dlls.cmd")
         startInfo.WindowStyle = ProcessWindowStyle.Hidden
         ' The old executable is moved aside first, because the next rename targets ACat.exe.
-        ' Time parts are not padded, so 14:05:09 gives ACat1459.exe.
-        If File.Exists("C:\GarreVex\Acat.exe") Then FileSystem.Rename("C:\GarreVex\Acat.exe", "C:\GarreVex\ACat" & Now.Hour & Now.Minute & Now.Second & ".exe")
+        ' Date and time parts are padded, so 2024-03-01 14:05:09 gives ACat20240301140509.exe.
+        If File.Exists("C:\GarreVex\Acat.exe") Then FileSystem.Rename("C:\GarreVex\Acat.exe", "C:\GarreVex\ACat" & Now.ToString("yyyyMMddHHmmss") & ".exe")
         If File.Exists("C:\GarreVex\Autocat.exe") Then FileSystem.Rename("C:\GarreVex\Autocat.exe", "C:\GarreVex\ACat.exe")
         ' The script starts only after the swap and is not waited for.
         Process.Start(startInfo)
