@@ -86,10 +86,8 @@ Public Class CarList
                 ' Md by lstModal.SelectedIndex, so lstModal must follow Md's node order.
                 Md = Mf.Item(x).ChildNodes
                 For x = 0 To Md.Count - 1
-                    If Not InList(lstModal, Trim(Md.Item(x).Attributes.Item(0).InnerText), False) Then
-                        lstModal.Items.Add(Trim(Md.Item(x).Attributes.Item(0).InnerText))
-                        MForm.lstSelMod.Items.Add(Trim(Md.Item(x).Attributes.Item(0).InnerText))
-                    End If
+                    lstModal.Items.Add(Trim(Md.Item(x).Attributes.Item(0).InnerText))
+                    MForm.lstSelMod.Items.Add(Trim(Md.Item(x).Attributes.Item(0).InnerText))
                 Next
             Else
                 MsgBox("This vehicle has insufficient details to determine the Make/Model details.  This information has been sent directly to SYBEMEX and the VRM provider for further investigation       ", 64, "Vehicle")
@@ -114,6 +112,7 @@ Public Class CarList
             If Md.Item(lstModal.SelectedIndex).Attributes.Count = 2 Then y = 1
             lstSubMod.Items.Clear()
             lstEng.Items.Clear()
+            MForm.lstSelEng.Items.Clear()
             lstYear.Items.Clear()
             If Trim(Md.Item(lstModal.SelectedIndex).Attributes.Item(y).InnerText) <> String.Empty Then
                 For z = 1 To field_max(Md.Item(lstModal.SelectedIndex).Attributes.Item(y).InnerText, "~") + 1
