@@ -165,6 +165,7 @@ Namespace Dalnoren.Consumables
             Catch ex As Exception
                 WriteAClog("GetConsumableButtons - " & ex.Message)
             End Try
+            Return ConItemsSearch
         End Function
 
         Public Sub GetConsumableFilters(ByVal Supplier As String, ByVal MainTier As String, ByVal Tier1 As String,
