@@ -142,6 +142,8 @@ Public Class frmAdditionalInfo
 
             Col = New DataColumn("CatPart", System.Type.GetType("System.String"))
             Dt.Columns.Add(Col)
+            Col = New DataColumn("FreeSort", System.Type.GetType("System.Double"))
+            Dt.Columns.Add(Col)
 
             ' Fields 0 to 5 are required; a shorter entry throws inside the inner Try and that row
             ' is silently left out. Fields 6 and 7 are read only when there are at least 8 fields,
@@ -154,6 +156,7 @@ Public Class frmAdditionalInfo
                     DR("Part Number") = Sp(0)
                     DR("Description") = Sp(1)
                     DR("Free") = Sp(4)
+                    DR("FreeSort") = Val(Sp(4))
                     DR("Cust1") = Sp(2)
                     DR("Cust2") = Sp(3)
                     DR("Cost Price") = Sp(5)
@@ -183,7 +186,7 @@ Public Class frmAdditionalInfo
                                 CompQty = field(CompQty, "!", 2)
                                 CompQty = field(CompQty, "@", 1)
                                 If Val(CompQty) > 0 Then
-                                    Comp = Comp + Double.Parse(CompQty)
+                                    Comp = Comp + Val(CompQty)
                                 End If
                             Next x
                             For x = 2 To field_max(Sp(8), "(TO)") + 1 Step 1
@@ -191,7 +194,7 @@ Public Class frmAdditionalInfo
                                 CompQty = field(CompQty, "!", 2)
                                 CompQty = field(CompQty, "@", 1)
                                 If Val(CompQty) > 0 Then
-                                    Comp = Comp + Double.Parse(CompQty)
+                                    Comp = Comp + Val(CompQty)
                                 End If
                             Next x
 
@@ -213,8 +216,8 @@ Public Class frmAdditionalInfo
             Next
             PopAPCust()
             Dim view As DataView = New DataView(Dt)
-            ' Every column is a String, so these keys compare as text, not numbers.
-            view.Sort = "Sort ASC, Free DESC, Min DESC, Max DESC"
+            ' Free sorts through the numeric FreeSort column; Min and Max are Strings and compare as text.
+            view.Sort = "Sort ASC, FreeSort DESC, Min DESC, Max DESC"
 
             flxAPParts.AllowResizing = C1.Win.C1FlexGrid.AllowResizingEnum.Columns
             flxAPParts.AllowFiltering = True
@@ -273,6 +276,7 @@ Public Class frmAdditionalInfo
             flxAPParts.Cols("Cust2").Caption = Cust2
             flxAPParts.Cols("SaleStatus").Visible = False
             flxAPParts.Cols("CatPart").Visible = False
+            flxAPParts.Cols("FreeSort").Visible = False
 
             flxAPParts.Row = 1
             flxAPParts.ExtendLastCol = True
