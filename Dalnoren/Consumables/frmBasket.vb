@@ -1,4 +1,5 @@
 Imports System.Text
+Imports System.Collections.Generic
 Namespace Dalnoren.Consumables
 ''' <summary>
 ''' Basket window bound to the shared "Basket" table; quantity edits, removals and the final clear
@@ -91,6 +92,7 @@ Public Class frmBasket
     End Sub
 
     Private Sub APInclude()
+        Dim Passed As New List(Of Data.DataRow)
         Try
             Dim ACQty As Integer
             Dim ACPartNo As String
@@ -111,14 +113,20 @@ Public Class frmBasket
                 sbPass.Append(ACQty)
 
                 ACLink.APPassPart(sbPass.ToString)
+                Passed.Add(dr)
             Next
 
-            ' Reached only when every line was passed; if a pass throws, the basket stays and the
-            ' window stays open.
+            ' Reached only when every line was passed; if a pass throws, the lines already passed
+            ' are taken out of the basket and the window stays open.
             ConsumableTables.Tables("Basket").Rows.Clear()
             Me.Close()
         Catch excep As Exception
             WriteAClog("APInclude - " & excep.Message)
+            For Each pr As Data.DataRow In Passed
+                ConsumableTables.Tables("Basket").Rows.Remove(pr)
+            Next
+            UpdateGrandtotal()
+            MsgBox("Not every part could be included. Parts already included have been removed from the basket.", MsgBoxStyle.Exclamation, "Consumables")
         End Try
     End Sub
 
@@ -151,7 +159,7 @@ Public Class frmBasket
     Private Sub frmBasket_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Select Case e.KeyCode
             Case Keys.F1
-                APInclude()
+                If ApartLink Then APInclude()
                 Exit Sub
             Case Keys.F2
                 RemoveItem()
