@@ -25,11 +25,12 @@ Partial Public Class frmConsumables
                     End If
                 Next
 
-                ' This replaces the /CUST1 value parsed above. When ACLink is set, Cust1 comes
-                ' from it; otherwise Cust1 is cleared. RunLink runs only after this step.
+                ' When ACLink is set, Cust1 comes from it and replaces the /CUST1 value parsed
+                ' above; otherwise the parsed value is kept, or set to empty if none was given.
+                ' RunLink runs only after this step.
                 If ACLink IsNot Nothing Then
                     Cust1 = ACLink.Cust1
-                Else
+                ElseIf Cust1 Is Nothing Then
                     Cust1 = ""
                 End If
 
@@ -89,12 +90,13 @@ Partial Public Class frmConsumables
             HomePageSetup()
             SetupConsuambleTables()
             CheckForTestAccount()
-            ' With no suppliers, the website is shown modally and this form is then disposed.
+            ' With no suppliers, the website is shown modally and this form is then closed.
             If _DtConsumableSuppliers.Rows.Count = 0 Then
                 Dim Form As New frmWebBrowser
                 frmWebBrowser.Url = lnkWebsite.Text
                 frmWebBrowser.ShowDialog()
-                Me.Dispose()
+                Me.Close()
+                Exit Sub
             End If
             LoadUserSettings()
         Catch ex As Exception
@@ -220,6 +222,7 @@ Partial Public Class frmConsumables
                     btn.Location = _GroupTierBtnLoc
                     btn.FlatAppearance.MouseOverBackColor = Color.SteelBlue
                     AddHandler btn.MouseClick, AddressOf btn_GroupTierHover
+                    Me.pnlButtonFilters.Controls.Add(btn)
                     ' Each next button is placed 102 px on: its 100 px width plus a 2 px gap.
                     _GroupTierBtnLoc.X = btn.Left + 102
                 End If
@@ -309,7 +312,7 @@ Partial Public Class frmConsumables
             ' overlay the grid. btn_GroupTierHover scans Me.Controls for it.
             Me.Controls.Add(Panel)
             Panel.BringToFront()
-            SetupCateroryList(Panel, btn.Text)
+            SetupCateroryList(Panel, Mid(btn.Name, 4))
             Panel.Focus()
         Catch ex As Exception
             WriteAClog("SetupCategoryPanel - " & ex.Message)
@@ -332,7 +335,7 @@ Partial Public Class frmConsumables
 
             Dim distiCat1 = From mainTier In ConButtons
                            Where mainTier.MainTier = category
-                           Select mainTier.MainTier Distinct
+                           Select mainTier.Tier1 Distinct
 
             Dim lstTier1 As List(Of String) = distiCat1.ToList
 
@@ -435,10 +438,12 @@ Partial Public Class frmConsumables
                         sb.Append("\")
                     End If
                 Next
-                ' This drops the trailing "\". A row with every tier empty leaves sb empty, so
-                ' Remove throws. The exception is logged, and the remaining rows are not added.
-                sb.Remove(sb.Length - 1, 1)
-                CreatedNodes(_TvMainFilter.Nodes, sb.ToString)
+                ' This drops the trailing "\". A row with every tier empty leaves sb empty and
+                ' adds no node.
+                If sb.Length > 0 Then
+                    sb.Remove(sb.Length - 1, 1)
+                    CreatedNodes(_TvMainFilter.Nodes, sb.ToString)
+                End If
             Next
         Catch ex As Exception
             WriteAClog("CreateMianTreeView - " & ex.Message)
@@ -468,13 +473,13 @@ Partial Public Class frmConsumables
                 If t <> String.Empty Then
                     iLoop += 1
                     ' When the count passes _ButtonSpaceAvailable, the row grows by 40 and this
-                    ' button starts a new line. iLoop restarts at 0 for this button, so with 3
-                    ' spaces the first line holds 3 buttons and later lines hold 4.
+                    ' button starts a new line. iLoop restarts at 1 for this button, so with 3
+                    ' spaces every line holds 3 buttons.
                     If iLoop > _ButtonSpaceAvailable Then
                         Me.typMain.RowStyles(1).Height += 40
                         _GroupTierBtnLoc.X = 2
                         _GroupTierBtnLoc.Y += 40
-                        iLoop = 0
+                        iLoop = 1
                     End If
 
                     'Add MainCategory Button***************
@@ -503,6 +508,7 @@ Partial Public Class frmConsumables
                     End With
                 End If
             Next
+            g.Dispose()
             _Resizing = False
         Catch ex As Exception
             WriteAClog("CreateMianTreeView - " & ex.Message)
