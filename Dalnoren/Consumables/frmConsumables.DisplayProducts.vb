@@ -90,7 +90,6 @@ Partial Public Class frmConsumables
 
                     counter += 1
                     If counter > 10 Then
-                        counter = 0
                         Exit For
                     End If
                 Next
@@ -215,9 +214,11 @@ Partial Public Class frmConsumables
                     Dim lblPrice As Label = CType(FindControl(Me, "lblPrice" & x), Label)
                     Dim lblPartNo As Label = CType(FindControl(Me, "lblPartNo" & x), Label)
                     Dim txtQty As TextBox = CType(FindControl(Me, "txtQty" & x), TextBox)
-                    ' Quantity is reset to 1 for every visible slot, even when no price entry
-                    ' matches.
+                    ' Quantity, stock and price are reset for every visible slot, even when no
+                    ' price entry matches.
                     txtQty.Text = 1
+                    txtAvailable.Text = 0
+                    lblPrice.Text = FormatCurrency(0)
 
                     For Each Pric As APParts In _APPrices
                         If Pric.ConsumablePart = lblPartNo.Text Then
@@ -427,6 +428,7 @@ Partial Public Class frmConsumables
             details.APParts = APParts
             details.Qty = qty.Text
             details.ShowDialog()
+            details.Dispose()
         Catch ex As Exception
             WriteAClog("DisplayAdtionalInfo - " & ex.Message)
         End Try
@@ -481,7 +483,7 @@ Partial Public Class frmConsumables
                 End If
             Next
         End If
-        pnlMain.Dispose()
+        If Not pnlMain Is Nothing Then pnlMain.Dispose()
         _GetAPPricesThread = New Threading.Thread(AddressOf GetAPParts)
         _GetAPPricesThread.Start()
         _GetAPPricesThread.Join()
