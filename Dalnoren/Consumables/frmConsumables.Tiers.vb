@@ -153,10 +153,11 @@ Partial Public Class frmConsumables
 					If Not SearchedItems.Contains(_FilterValues(0)) Then
 						GetConsumableItemsSearch(_CurrentSupplier, _FilterValues(0))
 					End If
-					' Option Compare Text makes this Like case-insensitive. Wildcard characters
-					' such as * ? # [ in the search text act as pattern characters.
+					' Option Compare Text makes this Like case-insensitive. Characters such as
+					' * ? # [ in the search text are bracketed so they match literally.
+					Dim searchPattern As String = "*" & CStr(_FilterValues(0)).Replace("[", "[[]").Replace("*", "[*]").Replace("?", "[?]").Replace("#", "[#]") & "*"
 					_Results = (From conItem In ConItemsSearch
-								Where conItem.ProductDesc Like "*" & _FilterValues(0) & "*"
+								Where conItem.ProductDesc Like searchPattern
 								Select conItem).ToList
 			End Select
 
@@ -357,7 +358,7 @@ Partial Public Class frmConsumables
 
 				For Each filtValues As Object In (From filtVal In lstFilters
 										Where filtVal.FilterHeader = filterHeader
-										Select New With {.ConsId = filtVal.ConsId, .FilterValue = filtVal.FilterValue}).Distinct.ToList
+										Select New With {Key .ConsId = filtVal.ConsId, Key .FilterValue = filtVal.FilterValue}).Distinct.ToList
 					If Not IsDBNull(filtValues.ConsId) Then tv.Nodes.Add(filtValues.ConsId, filtValues.FilterValue)
 				Next
 				' One item height per node plus the label and 25 pixels of padding, e.g. 23 + 4 ×
