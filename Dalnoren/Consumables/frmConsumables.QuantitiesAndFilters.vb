@@ -43,6 +43,8 @@ Partial Public Class frmConsumables
                 End If
             Next
 
+            lblFiltNo.Text = "(" & FiltCount & ")"
+
             ' With nothing checked, the list falls back to the plain group listing.
             If _FilterValues.Count > 0 Then
                 DisplayProductsVer2(ProductLookupType.Filter)
@@ -83,7 +85,7 @@ Partial Public Class frmConsumables
             Pnl.Controls.Add(lbl)
 
             For Each dr As DataRow In dt.Rows
-                tree.Nodes.Add(dr(FilterName))
+                tree.Nodes.Add(dr(FilterName).ToString, dr(FilterName).ToString)
             Next
 
             ' The panel is sized to show every node without scrolling. For example, a 13-pixel

@@ -450,6 +450,10 @@ Public Class FrmMainTilesTests
         size.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Large").Checked = True
         Application.DoEvents()
         seen.Add(shown())
+        ' Unticked again, no filter is counted.
+        size.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Large").Checked = False
+        Application.DoEvents()
+        Assert.Equal("(0)", f.lblFiltNo.Text)
         ' More information, and the basket.
         WhenShown(Of Consumables.frmAdditionalInfo)(Sub(a) seen.Add(a.Text & "|" & a.wbNote.DocumentText.Contains("Box of 100")))
         f.btnSelect1.PerformClick()
