@@ -2798,7 +2798,7 @@ Partial Class frmConsumables
         Me.tlpHome.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
         Me.tlpHome.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
         Me.tlpHome.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 20.0!))
-        Me.tlpHome.Controls.Add(Me.HomePanel10, 3, 1)
+        Me.tlpHome.Controls.Add(Me.HomePanel10, 4, 1)
         Me.tlpHome.Controls.Add(Me.HomePanel9, 3, 1)
         Me.tlpHome.Controls.Add(Me.HomePanel8, 2, 1)
         Me.tlpHome.Controls.Add(Me.HomePanel7, 1, 1)
