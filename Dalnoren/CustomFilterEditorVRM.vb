@@ -57,7 +57,7 @@ Public Class CustomFilterEditorVRM
         End If
 
         If singleFilter = 1 Or allClicked Then
-            Dim editorForm As New Form
+            Dim editorForm As Form = Nothing
             For i = 0 To chkFilters.Items.Count - 1
                 If allClicked Then
                     chkFilters.SetItemCheckState(i, CheckState.Checked)
@@ -85,7 +85,7 @@ Public Class CustomFilterEditorVRM
                 End If
             Next
 
-            editorForm.Close()
+            If editorForm IsNot Nothing Then editorForm.Close()
         End If
     End Sub
 End Class
