@@ -23,10 +23,10 @@ Public Class CustomWebClient
             objWebRequest.Timeout = Timeout * 1000
             Return objWebRequest
         Catch ex As Exception
-            ' Any failure while building the request is logged and Nothing is returned instead of
-            ' the exception reaching the caller.
+            ' Any failure while building the request is logged and the exception is then passed
+            ' on to the caller.
             Call Globals.E7000("CustomWebClient/" & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
-            Return Nothing
+            Throw
         End Try
     End Function
 End Class
