@@ -99,7 +99,7 @@ Public Class PartListTree
 
                 tvSubGrp.BeginUpdate()
 
-                Dim ExistMainProd() As DataRow = MasterProdList.Tables(0).Select("ProdMainGrp = '" & MainProd.Item("ProdMainGrp").ToString & "'")
+                Dim ExistMainProd() As DataRow = MasterProdList.Tables(0).Select("ProdMainGrp = '" & Replace(MainProd.Item("ProdMainGrp").ToString, "'", "''") & "'")
                 If ExistMainProd.Length > 0 Then
                     For Each prod In ExistMainProd
                         ToBeReplaced = False
@@ -327,6 +327,7 @@ Public Class PartListTree
                 If Not mySub Is Nothing Then
                     If dr("ProdCode") <> "" Then
                         tmpPrd = dr("ProdCode").ToString.Split("^")
+                        tmpIds = New String() {""}
                         If dr("ProdDesc") <> "" Then
                             tmpIds = dr("ProdDesc").ToString.Split("^")
                         End If
@@ -363,7 +364,7 @@ Public Class PartListTree
 
             Next
         Catch ex As Exception
-
+            WriteAClog("CheckProductTree - " & ex.Message)
         End Try
 
     End Sub
@@ -492,10 +493,10 @@ Public Class PartListTree
                                 ' "AB12^CD34^". Adding and removing both search for code & "^".
                                 newRow("ProdCode") = ids(0) & "^"
                                 newRow("ProdDesc") = ""
-                                If ids(0) = "SSSS" Then
-                                    ' ProdDesc is kept only for SSSS. It holds lowercased node
-                                    ' texts, each ending in "^", to tell apart SSSS nodes under
-                                    ' different tiers.
+                                If ids(0) = "SSSS" OrElse ids(0) = "FLXM" Then
+                                    ' ProdDesc is kept only for SSSS and FLXM. It holds lowercased
+                                    ' node texts, each ending in "^", to tell apart SSSS or FLXM
+                                    ' nodes under different tiers.
                                     newRow("ProdDesc") = n.Text.ToLower & "^"
                                 End If
 
@@ -505,7 +506,7 @@ Public Class PartListTree
                                     ExistingProdRow("ProdCode") &= ids(0) & "^"
                                 End If
 
-                                If ids(0) = "SSSS" AndAlso Not ExistingProdRow("ProdDesc").ToString.Split("^").Contains(n.Text.ToLower) Then
+                                If (ids(0) = "SSSS" OrElse ids(0) = "FLXM") AndAlso Not ExistingProdRow("ProdDesc").ToString.Split("^").Contains(n.Text.ToLower) Then
                                     ExistingProdRow("ProdDesc") &= n.Text.ToLower & "^"
                                 End If
                             End If
@@ -519,10 +520,10 @@ Public Class PartListTree
                                     ExistingProdRow("ProdDesc") = ExistingProdRow("ProdDesc").ToString.Replace(n.Text.ToLower & "^", "")
                                 End If
 
-                                ' The code stays while any SSSS description remains, so it is
-                                ' dropped only when the last SSSS node in the subgroup is
-                                ' unticked.
-                                If ExistingProdRow("ProdDesc") = "" AndAlso ExistingProdRow("ProdCode").ToString.Contains(ids(0) & "^") Then
+                                ' An SSSS or FLXM code stays while any description remains, so it
+                                ' is dropped only when the last such node in the subgroup is
+                                ' unticked. Other codes are dropped at once.
+                                If ((ids(0) <> "SSSS" AndAlso ids(0) <> "FLXM") OrElse ExistingProdRow("ProdDesc") = "") AndAlso ExistingProdRow("ProdCode").ToString.Contains(ids(0) & "^") Then
                                     ExistingProdRow("ProdCode") = ExistingProdRow("ProdCode").ToString.Replace(ids(0) & "^", "")
 
                                     ' A row is deleted once its last code is removed, for example
@@ -567,6 +568,7 @@ Public Class PartListTree
                 If e.Node.Checked Then
                     ' Only a tick writes the text box and closes the drop-down. An untick leaves
                     ' it open for further changes.
+                    ReturnNode = e.Node
                     ReturnValue()
                 End If
                 lstPrgGrp.Refresh()
@@ -623,9 +625,8 @@ Public Class PartListTree
 
                     Case Is = "ProdCode"
                         If na.Checked Then
-                            If tvProdSel.Nodes.Find(na.Text, True).Length = 0 Then
-                                AddPreviousNodes(na.FullPath, tvProdSel.Nodes)
-                            End If
+                            ' AddPreviousNodes reuses any node already on this path.
+                            AddPreviousNodes(na.FullPath, tvProdSel.Nodes)
                         Else
                             RemoveNodes(na.FullPath, tvProdSel.Nodes)
                         End If
@@ -685,7 +686,9 @@ Public Class PartListTree
                 If Nds(Nds.Length - 1).Nodes.Count = 0 Then
                     Nodes.Remove(Nds(Nds.Length - 1))
 
-                    RemoveNodes(System.IO.Path.GetDirectoryName(Path), Nodes)
+                    If System.IO.Path.GetDirectoryName(Path) <> String.Empty Then
+                        RemoveNodes(System.IO.Path.GetDirectoryName(Path), Nodes)
+                    End If
                 End If
             End If
 
@@ -696,12 +699,20 @@ Public Class PartListTree
     End Sub
 
 
+    Private ReturnNode As TreeNode
+
     Private Sub ReturnValue()
-        ' This takes the last row in ProductSelection, which is the one a newly ticked subgroup
-        ' appends. The value reads "PodMainGrp · SubGrp", for example "Brakes · Pads".
-        Dim row As Integer = ProductSelection.Rows.Count - 1
-        CType(OwnerControl, C1.Win.C1Input.C1TextBox).Value = ProductSelection.AsEnumerable.ElementAtOrDefault(row)("PodMainGrp") + " · " + _
-        ProductSelection.AsEnumerable.ElementAtOrDefault(row)("SubGrp")
+        ' This takes the ProductSelection row for the subgroup of the node just ticked. The
+        ' value reads "PodMainGrp · SubGrp", for example "Brakes · Pads".
+        Dim rootNode As TreeNode = ReturnNode
+        While rootNode.Parent IsNot Nothing
+            rootNode = rootNode.Parent
+        End While
+        Dim selRow As DataRow = ProductSelection.Select("SubGrpCode='" & rootNode.Name.Split("~")(0) & "'").FirstOrDefault()
+        If Not selRow Is Nothing Then
+            CType(OwnerControl, C1.Win.C1Input.C1TextBox).Value = selRow("PodMainGrp") + " · " + _
+            selRow("SubGrp")
+        End If
 
         OwnerControl.CloseDropDown()
     End Sub
@@ -710,9 +721,13 @@ Public Class PartListTree
     End Sub
 
     Private Sub PartListTree_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        ' The selection tree's nodes are kept in ProdNodeCollection, which
+        ' Copies of the selection tree's nodes are kept in ProdNodeCollection, which
         ' PopulateProdSelectedTree reads on the next activation.
-        ProdNodeCollection = tvProdSel.Nodes
+        Dim holder As New TreeView
+        For Each TempNode As TreeNode In tvProdSel.Nodes
+            holder.Nodes.Add(CType(TempNode.Clone(), TreeNode))
+        Next
+        ProdNodeCollection = holder.Nodes
     End Sub
 
 #End Region
@@ -730,7 +745,7 @@ Public Class PartListTree
         MainGroup = lstPrgGrp.Items(e.Index)("ProdMainGrp").ToString
 
         If Not ProductSelection Is Nothing Then
-            dr = ProductSelection.Select("PodMainGrp = '" & MainGroup & "'").FirstOrDefault()
+            dr = ProductSelection.Select("PodMainGrp = '" & Replace(MainGroup, "'", "''") & "'").FirstOrDefault()
         End If
 
         Dim myFont As System.Drawing.Font = e.Font
@@ -748,6 +763,9 @@ Public Class PartListTree
         End If
 
         e.Graphics.DrawString(MainGroup, myFont, myBrush, e.Bounds, System.Drawing.StringFormat.GenericDefault)
+        If Not myFont Is e.Font Then
+            myFont.Dispose()
+        End If
 
         e.DrawFocusRectangle()
     End Sub
