@@ -113,6 +113,7 @@ Public Class PartsList
     End Sub
 
     Private Sub lstProds_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstProds.SelectedIndexChanged
+        If lstProds.SelectedItem Is Nothing Then Return
         ReturnValue(sender)
     End Sub
 
