@@ -141,10 +141,10 @@ Public Class FACET
             For Each c As String In colsDT
                 If c <> "" Then
                     ' Field 1 of the token is the xinfo column number and field 2 is the section.
-                    dtArray = flxDT.Select("Xinfo" & Globals.Field(c, "~", 1) & "<>'' and sec='" & Globals.Field(c, "~", 2) & "'")
+                    dtArray = flxDT.Select("Xinfo" & Globals.Field(c, "~", 1) & "<>'' and sec='" & Replace(Globals.Field(c, "~", 2), "'", "''") & "'")
                     If dtArray.Count > 0 Then
                         For Each rw As DataRow In dtArray
-                            secPos = flxDT.Rows.IndexOf(rw)
+                            secPos = GridRowOf(rw)
                             If Not node.Nodes.ContainsKey(rw("Xinfo" & Field(c, "~", 1))) Then
                                 counterRow = counterDt.NewRow
                                 node.Nodes.Add(rw("Xinfo" & Field(c, "~", 1))).Name = rw("Xinfo" & Field(c, "~", 1))
@@ -158,11 +158,11 @@ Public Class FACET
                                 counterPos = counterDt.Rows.IndexOf(counterRow)
                                 counterDt.Rows(counterPos)("Count") += 1
                             End If
-                            ' Adds one to step past the grid's fixed header row, which assumes
-                            ' grid rows follow flxDT row order. A cell is written only while
+                            ' The grid row bound to rw is looked up, so the grid's own sort order
+                            ' does not matter. A cell is written only while
                             ' empty, so a row matching several positions keeps its first value.
-                            If MForm.flxCatParts.Rows(secPos + 1).Item(colSource) Is Nothing Then
-                                MForm.flxCatParts.SetData(secPos + 1, colSource, rw("Xinfo" & Field(c, "~", 1)))
+                            If secPos >= 0 AndAlso MForm.flxCatParts.Rows(secPos).Item(colSource) Is Nothing Then
+                                MForm.flxCatParts.SetData(secPos, colSource, rw("Xinfo" & Field(c, "~", 1)))
                             End If
                         Next
                     End If
@@ -172,6 +172,14 @@ Public Class FACET
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, Nothing)
         End Try
     End Sub
+
+    Private Function GridRowOf(ByVal rw As DataRow) As Integer
+        For i As Integer = MForm.flxCatParts.Rows.Fixed To MForm.flxCatParts.Rows.Count - 1
+            Dim drv As DataRowView = TryCast(MForm.flxCatParts.Rows(i).DataSource, DataRowView)
+            If drv IsNot Nothing AndAlso drv.Row Is rw Then Return i
+        Next
+        Return -1
+    End Function
 
     Private Sub CheckActiveFilters(ByVal header As String)
         Try
