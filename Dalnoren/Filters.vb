@@ -14,6 +14,7 @@ Public Class Filters
     Private HeadersFileLocation As String = Application.StartupPath & "\Headers.dat"
     Private ServerVer As String = String.Empty
     Private LocalVer As String = String.Empty
+    Private HeadersSaved As Boolean = False
     ''' <summary>
     ''' This must stay serializable with its name and namespace unchanged. HeadersBinder matches on
     ''' the full type name, so a rename stops existing Headers.dat files from loading.
@@ -87,8 +88,8 @@ Public Class Filters
 
             ' These run only after a successful download. On failure the old version file stays,
             ' so the next start tries again.
-            WriteLocalVer()
             SaveHeadersToLocal()
+            If HeadersSaved Then WriteLocalVer()
         Catch ex As Exception
             WriteAClog("LoadHeaders ERROR - " & ex.Message)
         End Try
@@ -96,12 +97,12 @@ Public Class Filters
 
     Protected Sub LoadHeadersFromLocal()
         Try
-            Dim ms As Stream = New FileStream(HeadersFileLocation, FileMode.Open, FileAccess.Read, FileShare.Read)
+            Using ms As Stream = New FileStream(HeadersFileLocation, FileMode.Open, FileAccess.Read, FileShare.Read)
             Dim formatter As IFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
             formatter.Binder = New HeadersBinder()
 
             HeadersList = DirectCast(formatter.Deserialize(ms), List(Of Headers))
-            ms.Close()
+            End Using
         Catch ex As Exception
             WriteAClog("LoadHeadersFromLocal ERROR - " & ex.Message)
         End Try
@@ -109,11 +110,13 @@ Public Class Filters
 
     Protected Sub SaveHeadersToLocal()
         Try
-            Dim ms As Stream = New FileStream(HeadersFileLocation, FileMode.Create, FileAccess.Write, FileShare.Write)
+            HeadersSaved = False
+            Using ms As Stream = New FileStream(HeadersFileLocation, FileMode.Create, FileAccess.Write, FileShare.Write)
             Dim formatter As IFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
 
             formatter.Serialize(ms, HeadersList)
-            ms.Close()
+            End Using
+            HeadersSaved = True
         Catch ex As Exception
             WriteAClog("SaveHeadersToLocal ERROR - " & ex.Message)
         End Try
