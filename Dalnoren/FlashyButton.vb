@@ -50,6 +50,8 @@ Public Class FlashyButton
 
     Public Sub FlashStop()
         flashTimer.Stop()
+        Visible = True
+        isVisble = True
     End Sub
 
     Private Sub flashTimer_Tick(sender As Object, e As EventArgs) Handles flashTimer.Tick
