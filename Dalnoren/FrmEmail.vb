@@ -249,10 +249,10 @@ Public Class frmEmail
                 ToEmail = String.Empty
                 ' The line breaks are written escaped. Inside the SOAP Body element they are read
                 ' as text, and the service receives "<br>" instead of a child element.
-                EmailDets = "&lt;br&gt;&lt;br&gt;" & "From " & txtFrom.Text & "&lt;br&gt;" & "&lt;br&gt;&lt;br&gt;" & "Vehicle Details : " & Trim(field(MainCmbVrmLast, "-", 1)) & " - " & _
+                EmailDets = "&lt;br&gt;&lt;br&gt;" & "From " & XmlText(txtFrom.Text) & "&lt;br&gt;" & "&lt;br&gt;&lt;br&gt;" & "Vehicle Details : " & Trim(field(MainCmbVrmLast, "-", 1)) & " - " & _
                     MainCmbMake & ", " & MainCmbMod & ", " & MainCmbEng & ", " & MainCmbYear & "&lt;br&gt;" & "&lt;br&gt;&lt;br&gt;" & _
-                    "Order Number    : " & txtOrder.Text & "&lt;br&gt;&lt;br&gt;" & "Branch          : " & txtBranch.Text & "&lt;br&gt;&lt;br&gt;" & _
-                    "PC Name         : " & Pcn & "&lt;br&gt;&lt;br&gt;" & "Date Parts Reqd : " & txtReqd.Text & "&lt;br&gt;&lt;br&gt;" & _
+                    "Order Number    : " & XmlText(txtOrder.Text) & "&lt;br&gt;&lt;br&gt;" & "Branch          : " & XmlText(txtBranch.Text) & "&lt;br&gt;&lt;br&gt;" & _
+                    "PC Name         : " & Pcn & "&lt;br&gt;&lt;br&gt;" & "Date Parts Reqd : " & XmlText(txtReqd.Text) & "&lt;br&gt;&lt;br&gt;" & _
                     "&lt;br&gt;&lt;br&gt;" & "Email order for the following parts " & "&lt;br&gt;&lt;br&gt;"
                 ' Columns are taken by position: 0, 1 and 3 are printed, and 2 is the quantity.
                 ' Reordering the Included table changes the email. An empty table still sends an
@@ -260,7 +260,7 @@ Public Class frmEmail
                 For Each sRow As DataRow In My.MyProject.Forms.frmMain.ACDATASET.Tables("Included").Rows
                     EmailDets = EmailDets & sRow.Item(0) & " - " & sRow.Item(1) & " - " & sRow.Item(3) & " - QTY = " & sRow.Item(2) & "      -       " & "&lt;br&gt;"
                 Next
-                EmailDets = EmailDets & "&lt;br&gt;&lt;br&gt;" & txtAddText.Text & "&lt;br&gt;&lt;br&gt;&lt;br&gt;&lt;br&gt;"
+                EmailDets = EmailDets & "&lt;br&gt;&lt;br&gt;" & XmlText(txtAddText.Text) & "&lt;br&gt;&lt;br&gt;&lt;br&gt;&lt;br&gt;"
                 Dim SOAP As String = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "utf-8" & Chr(34) & "?>" & vbCrLf &
                                         "<soap:Envelope xmlns:xsi=" & Chr(34) & "http://www.w3.org/2001/XMLSchema-instance" & Chr(34) & vbCrLf &
                                         "xmlns:xsd =" & Chr(34) & "http://www.w3.org/2001/XMLSchema" & Chr(34) & vbCrLf &
@@ -270,7 +270,7 @@ Public Class frmEmail
                                         "      <UserName>" & "YOUR_USERNAME" & "</UserName>" & vbCrLf &
                                         "      <Password>" & "YOUR_PASSWORD" & "</Password>" & vbCrLf &
                                         "      <MailTo>" & cmbTo.Text & "</MailTo>" & vbCrLf &
-                                        "      <Subject>" & "Autocat " & AutocatVer & " Order  " & txtOrder.Text & "</Subject>" & vbCrLf &
+                                        "      <Subject>" & "Autocat " & AutocatVer & " Order  " & XmlText(txtOrder.Text) & "</Subject>" & vbCrLf &
                                         "      <Body>" & EmailDets & "</Body>" & vbCrLf &
                                         "    </SendEMail>" & vbCrLf &
                                         "  </soap:Body>" & vbCrLf &
@@ -297,7 +297,7 @@ Public Class frmEmail
                 For Each sRow As DataRow In My.MyProject.Forms.frmMain.ACDATASET.Tables("Included").Rows
                     EmailDets = EmailDets & sRow.Item(0) & " - " & sRow.Item(1) & " - " & sRow.Item(3) & " - QTY = " & sRow.Item(2) & "      -       " & "&lt;br&gt;"
                 Next
-                EmailDets = EmailDets & "&lt;br&gt;&lt;br&gt;" & txtAddText.Text & "&lt;br&gt;&lt;br&gt;&lt;br&gt;&lt;br&gt;"
+                EmailDets = EmailDets & "&lt;br&gt;&lt;br&gt;" & XmlText(txtAddText.Text) & "&lt;br&gt;&lt;br&gt;&lt;br&gt;&lt;br&gt;"
                 SOAP = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "utf-8" & Chr(34) & "?>" & vbCrLf &
                                         "<soap:Envelope xmlns:xsi=" & Chr(34) & "http://www.w3.org/2001/XMLSchema-instance" & Chr(34) & vbCrLf &
                                         "xmlns:xsd =" & Chr(34) & "http://www.w3.org/2001/XMLSchema" & Chr(34) & vbCrLf &
@@ -306,7 +306,7 @@ Public Class frmEmail
                                         "    <SendEMail xmlns=" & Chr(34) & "https://www.orderservice.example/services/ACWeb/" & Chr(34) & ">" & vbCrLf &
                                         "      <UserName>" & "YOUR_USERNAME" & "</UserName>" & vbCrLf &
                                         "      <Password>" & "YOUR_PASSWORD" & "</Password>" & vbCrLf &
-                                        "      <MailTo>" & txtFrom.Text & "</MailTo>" & vbCrLf &
+                                        "      <MailTo>" & XmlText(txtFrom.Text) & "</MailTo>" & vbCrLf &
                                         "      <Subject>" & "Autocat " & AutocatVer & " Order Acknowledgement" & "</Subject>" & vbCrLf &
                                         "      <Body>" & EmailDets & "</Body>" & vbCrLf &
                                         "    </SendEMail>" & vbCrLf &
@@ -352,10 +352,10 @@ Public Class frmEmail
                     Exit Sub
                 End If
                 ToEmail = String.Empty
-                EmailDets = "&lt;br&gt;&lt;br&gt;" & "From " & txtFrom.Text & "&lt;br&gt;" & "&lt;br&gt;&lt;br&gt;" & "Vehicle Details : " & Trim(field(MainCmbVrmLast, "-", 1)) & " - " & _
+                EmailDets = "&lt;br&gt;&lt;br&gt;" & "From " & XmlText(txtFrom.Text) & "&lt;br&gt;" & "&lt;br&gt;&lt;br&gt;" & "Vehicle Details : " & Trim(field(MainCmbVrmLast, "-", 1)) & " - " & _
                 MainCmbMake & ", " & MainCmbMod & ", " & MainCmbEng & ", " & MainCmbYear & "&lt;br&gt;" & "&lt;br&gt;&lt;br&gt;" & _
-                "Order Number    : " & txtOrder.Text & "&lt;br&gt;&lt;br&gt;" & "Branch Name     : " & txtBranch.Text & "&lt;br&gt;&lt;br&gt;" & _
-                "Date Parts Reqd : " & txtReqd.Text & "&lt;br&gt;&lt;br&gt;" & "&lt;br&gt;&lt;br&gt;" & "Email order for the following parts " & "&lt;br&gt;&lt;br&gt;"
+                "Order Number    : " & XmlText(txtOrder.Text) & "&lt;br&gt;&lt;br&gt;" & "Branch Name     : " & XmlText(txtBranch.Text) & "&lt;br&gt;&lt;br&gt;" & _
+                "Date Parts Reqd : " & XmlText(txtReqd.Text) & "&lt;br&gt;&lt;br&gt;" & "&lt;br&gt;&lt;br&gt;" & "Email order for the following parts " & "&lt;br&gt;&lt;br&gt;"
                 ' The Branch column is read by name. Four branch names are matched without regard
                 ' to case. Three become short codes and one is blanked. For example, "mrl royston"
                 ' prints as "ATRR". Any other name is printed as it stands, followed by the bin
@@ -377,7 +377,7 @@ Public Class frmEmail
                     EmailDets = EmailDets & sRow.Item(0) & " - " & sRow.Item(1) & " - " & sRow.Item(3) & " - QTY = " & sRow.Item(2) & "      -       " & ToEmail & _
                         "    Bin Location = " & sRow.Item(4) & "&lt;br&gt;"
                 Next
-                EmailDets = EmailDets & "&lt;br&gt;&lt;br&gt;" & txtAddText.Text & "&lt;br&gt;&lt;br&gt;&lt;br&gt;&lt;br&gt;"
+                EmailDets = EmailDets & "&lt;br&gt;&lt;br&gt;" & XmlText(txtAddText.Text) & "&lt;br&gt;&lt;br&gt;&lt;br&gt;&lt;br&gt;"
 
                 Dim SOAP As String = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "utf-8" & Chr(34) & "?>" & vbCrLf &
                                         "<soap:Envelope xmlns:xsi=" & Chr(34) & "http://www.w3.org/2001/XMLSchema-instance" & Chr(34) & vbCrLf &
@@ -411,7 +411,7 @@ Public Class frmEmail
                 For Each sRow As DataRow In My.MyProject.Forms.frmMain.ACDATASET.Tables("Included").Rows
                     EmailDets = EmailDets & sRow.Item(0) & " - " & sRow.Item(1) & " - " & sRow.Item(3) & " - QTY = " & sRow.Item(2) & "&lt;br&gt;"
                 Next
-                EmailDets = EmailDets & "&lt;br&gt;&lt;br&gt;" & txtAddText.Text & "&lt;br&gt;&lt;br&gt;&lt;br&gt;&lt;br&gt;"
+                EmailDets = EmailDets & "&lt;br&gt;&lt;br&gt;" & XmlText(txtAddText.Text) & "&lt;br&gt;&lt;br&gt;&lt;br&gt;&lt;br&gt;"
                 SOAP = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "utf-8" & Chr(34) & "?>" & vbCrLf &
                                         "<soap:Envelope xmlns:xsi=" & Chr(34) & "http://www.w3.org/2001/XMLSchema-instance" & Chr(34) & vbCrLf &
                                         "xmlns:xsd =" & Chr(34) & "http://www.w3.org/2001/XMLSchema" & Chr(34) & vbCrLf &
@@ -420,7 +420,7 @@ Public Class frmEmail
                                         "    <SendEMail xmlns=" & Chr(34) & "https://www.orderservice.example/services/ACWeb/" & Chr(34) & ">" & vbCrLf &
                                         "      <UserName>" & "YOUR_USERNAME" & "</UserName>" & vbCrLf &
                                         "      <Password>" & "YOUR_PASSWORD" & "</Password>" & vbCrLf &
-                                        "      <MailTo>" & txtFrom.Text & "</MailTo>" & vbCrLf &
+                                        "      <MailTo>" & XmlText(txtFrom.Text) & "</MailTo>" & vbCrLf &
                                         "      <Subject>" & "Autocat " & AutocatVer & " Order Acknowledgement" & "</Subject>" & vbCrLf &
                                         "      <Body>" & EmailDets & "</Body>" & vbCrLf &
                                         "    </SendEMail>" & vbCrLf &
@@ -449,7 +449,7 @@ Public Class frmEmail
                     Next
                 End With
                 If ProdDets <> "" Then
-                    ProdDets = ProdDets.Replace("&", "amp;")
+                    ProdDets = ProdDets.Replace("&", "&amp;")
                 End If
             End If
             ' EmailDets is shared, not local. The vehicle line is added only if the existing text
@@ -600,6 +600,10 @@ Public Class frmEmail
             E7000(ModuleName & Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
+
+    Private Function XmlText(ByVal s As String) As String
+        Return System.Security.SecurityElement.Escape(s)
+    End Function
 
 End Class
 End Namespace
