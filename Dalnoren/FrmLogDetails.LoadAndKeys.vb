@@ -449,6 +449,7 @@ Partial Public Class FrmLogDetails
 		Catch ex As Exception
 			E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
 		Finally
+			frmList.Enabled = True
 			Cursor = System.Windows.Forms.Cursors.Default
 		End Try
 
