@@ -273,6 +273,7 @@ Partial Public Class FrmLogDetails
         Catch ex As Exception
             E7000(ModuleName + System.Reflection.MethodBase.GetCurrentMethod.Name, ex)
         Finally
+            cmdGetList.Enabled = True
             Me.Cursor = Cursors.Default
         End Try
     End Sub
