@@ -19,7 +19,7 @@ Partial Public Class FrmSecUpdate
         Try
 
             ' This blocks re-entry while a fetch is running. The button is disabled further down,
-            ' and it is re-enabled only when the whole method completes.
+            ' and it is re-enabled when the whole method completes or an error is reported.
             If cmdDisplay2.Enabled = False Then Return
             grdColIdx = xArrayCOM.newXArrayDB
             Dim tStr As String, SrchStr As String, tmpStr As String, ParseErr As String, ColLen As Integer, cTop As Integer
@@ -266,7 +266,7 @@ Partial Public Class FrmSecUpdate
                             xNodeList = xmlD.GetElementsByTagName("AC1")
 
                             For Inx = 0 To xNodeList.Count - 1
-                                grdColIdx.ReDim(0, xNodeList.Count, 0, 5)
+                                grdColIdx.ReDim(0, IntTTotal, 0, 5)
                                 grdColIdx(IntTTotal, 0) = field(xNodeList.Item(Inx).InnerText, "^", 4)
                                 grdColIdx(IntTTotal, 1) = field(xNodeList.Item(Inx).InnerText, "^", 2)
                                 grdColIdx(IntTTotal, 2) = field(xNodeList.Item(Inx).InnerText, "^", 1)
@@ -998,7 +998,7 @@ Partial Public Class FrmSecUpdate
                     ' Moving column 19 to position 0 shifts columns 0 to 18 one place to the
                     ' right. Cols(21) below is unaffected, but the Cols(5) to Cols(8) editing
                     ' flags further down apply to the shifted columns.
-                    grdPref.Cols(19).Visible = True : grdPref.Cols(19).Move(0) : grdPref.Cols(19).Width = TwipIt(1200)
+                    grdPref.Cols(19).Visible = True : grdPref.Cols(19).Move(0) : grdPref.Cols(0).Width = TwipIt(1200)
                     If optComp.Checked Then
                         grdPref.Cols(21).Caption = "Response"
                         grdPref.Cols(21).Visible = True
@@ -1032,6 +1032,7 @@ Partial Public Class FrmSecUpdate
         Catch ex As Exception
             ' Errors are reported with this module's name and the method name.
             E7000(ModuleName & Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
+            cmdDisplay2.Enabled = True
         Finally
             ' The cursor is restored on every exit path, including after an exception.
             Cursor = Cursors.Default
