@@ -77,7 +77,7 @@ Partial Public Class FrmSecUpdate
 
                                 ' Records starting with "*" and supplier codes (field 1) already
                                 ' taken are skipped, so each supplier appears in the grid once.
-                                If InStr(APMatchAll, field(wrkg, "~", 1), CompareMethod.Text) = 0 _
+                                If InStr("," & APMatchAll, "," & field(wrkg, "~", 1) & ",", CompareMethod.Text) = 0 _
                                 And Strings.Left(wrkg, 1) <> "*" Then
                                     APMatchAll &= field(wrkg, "~", 1) & ","
                                     APMatch &= field(wrkg, "~", 1) & ","
@@ -163,7 +163,7 @@ Partial Public Class FrmSecUpdate
                     ' "AB-Alpha^CD-Delta", a row whose column 12 is "CD" becomes "Delta"; codes
                     ' with no pair are left as they are.
                     If Trim(ACLink.LastVRM) <> String.Empty Then
-                        For rr = 1 To ApartGrd.UpperBound(1)
+                        For rr = ApartGrd.LowerBound(1) To ApartGrd.UpperBound(1)
                             wrkg = ApartGrd(rr, 12)
 
                             For o = 1 To field_max(ACLink.LastVRM, "^")
@@ -187,7 +187,9 @@ Partial Public Class FrmSecUpdate
                     UpdateTdbGrid(tdbAPartInfo, ApartGrd)
                 End If
                 ' Restores the LastVRM value saved at the start.
-                ACLink.LastVRM = KeepLVRM
+                If ACLink IsNot Nothing Then
+                    ACLink.LastVRM = KeepLVRM
+                End If
             Catch ex As Exception
                 E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod().Name, ex)
             End Try
@@ -349,7 +351,6 @@ Partial Public Class FrmSecUpdate
                 cmbMonth.Items.Clear()
                 cmbMonth.Visible = True
                 cmbMonth.Top = TwipIt(30)
-                SetCombo(cmbMonth, Format(Now, "MMM yyyy"))
                 Dim mm As Integer = Format(Now, "MM")
                 Dim yyyy As Integer = Format(Now, "yyyy")
                 yyyy -= 1
@@ -363,6 +364,7 @@ Partial Public Class FrmSecUpdate
                     cmbMonth.Items.Add(Format(New DateTime(yyyy, i, 1), "MMM yyyy"))
 
                 Next
+                SetCombo(cmbMonth, Format(Now, "MMM yyyy"))
             End If
             If ScrType = 4 Then
                 Me.Text = "Lost Sale Report"
