@@ -152,8 +152,8 @@ Partial Public Class FrmSecUpdate
             Dim xd As New XmlDocument()
             Dim sParseErr As String = String.Empty
             Dim xDoc As XmlDocument = Nothing
-            If GetRemoteXML(Url, xDoc, sParseErr, 0) Then
-                If InStr(Url, "<Updated>true</Updated>") = 0 Then
+            If GetRemoteXML(Url, xd, sParseErr, 0) Then
+                If InStr(xd.OuterXml, "<Updated>true</Updated>") = 0 Then
                     MsgBox("Error updating data query log.           ", MsgBoxStyle.Information, "Failed")
                 Else
                     MsgBox("Data query log updated.       ", MsgBoxStyle.Information, "Updated")
@@ -231,7 +231,7 @@ Partial Public Class FrmSecUpdate
                         End If
                     Next
                     strGxx = [Field](sGXtx, "~", 4)
-                    For iCnt As Integer = 1 To field_max(strGxx, "^")
+                    For iCnt As Integer = 1 To field_max(strGxx, "^") + 1
                         If Trim([Field](strGxx, "^", iCnt)) <> String.Empty Then
                             lstNewVeh.Items.Add([Field](strGxx, "^", iCnt))
                         End If
