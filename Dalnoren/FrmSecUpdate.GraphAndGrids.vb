@@ -56,7 +56,7 @@ Partial Public Class FrmSecUpdate
                 For II As Integer = 1 To 10
                     ' Slots past the end of the data still add a series, with an empty label and
                     ' zero value, so the chart always gets ten series.
-                    If II < RepD.UpperBound(1) Then
+                    If II - 1 <= RepD.UpperBound(1) Then
                         ' The value column is picked by the report's name, but the label columns
                         ' are picked by its position in cmbRep. Renaming or reordering reports
                         ' affects each part separately.
@@ -188,7 +188,7 @@ Partial Public Class FrmSecUpdate
                             ' Xord is shared with the parts grid, so a header click on either grid
                             ' flips the direction for both. After an ascending sort here, the next
                             ' header click on tdbAPartInfo sorts descending.
-                            If Me.Text = "VRM Query Report" Or Me.Text = "Data Query Report" And Ctrl = NewIndex(1) Or Ctrl = NewIndex(4) Or Ctrl = NewIndex(11) Then
+                            If (Me.Text = "VRM Query Report" Or Me.Text = "Data Query Report") And (Ctrl = NewIndex(1) Or Ctrl = NewIndex(4) Or Ctrl = NewIndex(11)) Then
                                 RepD.QuickSort(RepD.LowerBound(1), RepD.UpperBound(1), _
                                     Ctrl, SortOrder.XORDER_ASCEND, DataType.XTYPE_DATE)
                             ElseIf Ctrl = NewIndex(6) Then
@@ -204,7 +204,7 @@ Partial Public Class FrmSecUpdate
 
                             Xord = False
                         Else
-                            If Me.Text = "VRM Query Report" Or Me.Text = "Data Query Report" And Ctrl = NewIndex(1) Or Ctrl = NewIndex(4) Or Ctrl = NewIndex(11) Then
+                            If (Me.Text = "VRM Query Report" Or Me.Text = "Data Query Report") And (Ctrl = NewIndex(1) Or Ctrl = NewIndex(4) Or Ctrl = NewIndex(11)) Then
                                 RepD.QuickSort(RepD.LowerBound(1), RepD.UpperBound(1), _
                                         Ctrl, SortOrder.XORDER_DESCEND, DataType.XTYPE_DATE)
                             ElseIf Ctrl = NewIndex(6) Then
