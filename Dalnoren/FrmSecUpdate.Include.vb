@@ -211,6 +211,7 @@ Partial Public Class FrmSecUpdate
                     ' cancels.
                     If Val(Dqty) > 100 Then
                         DoneOk = False
+                        r = 0
                         Do Until DoneOk = True
                             Try
                                 ACLink.APPassword("1023", r)
