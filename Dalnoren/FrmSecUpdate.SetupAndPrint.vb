@@ -262,7 +262,7 @@ Partial Public Class FrmSecUpdate
             X.FontSize = 10
             X.Print(String.Empty, False, 0, 0)
             X.FontBold = True
-            X.Print("Date : " & Globals.Format(Now, "ddd MMMM yyyy", False), False, 0, 0)
+            X.Print("Date : " & Globals.Format(Now, "dd MMMM yyyy", False), False, 0, 0)
             X.FontBold = False
             X.Print(String.Empty, False, 0, 0)
             X.Print(String.Empty, False, 0, 0)
@@ -280,7 +280,7 @@ Partial Public Class FrmSecUpdate
 
                 ' n is the longest of the three lists. Shorter lists give empty cells from here
                 ' on, so every row keeps its three column positions.
-                For i As Integer = 0 To n
+                For i As Integer = 0 To n - 1
                     If i < lstNewPrt.Items.Count Then
                         sNewPrt = CStr(lstNewPrt.Items(i))
                     Else
