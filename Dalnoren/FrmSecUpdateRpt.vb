@@ -165,7 +165,7 @@ Public Class FrmSecUpdateRpt
                     If Trim(ACLink.LastVRM) <> String.Empty Then
 
                         'Supplier Code 
-                        For i1 = 1 To ApartGrd.UpperBound(1) Step 1
+                        For i1 = 0 To ApartGrd.UpperBound(1) Step 1
                             myPrtC = ApartGrd(i1, 12) 'Part number
 
                             For i2 = 1 To field_max(ACLink.LastVRM, "^") Step 1
@@ -682,7 +682,7 @@ Public Class FrmSecUpdateRpt
             prtr.FontSize = 10
             prtr.Print()
             prtr.FontBold = True
-            prtr.Print("Date : " & Format(Now, "ddd MMMM yyyy"), False)
+            prtr.Print("Date : " & Format(Now, "dd MMMM yyyy"), False)
             prtr.FontBold = False
             prtr.Print()
             prtr.Print()
@@ -721,8 +721,8 @@ Public Class FrmSecUpdateRpt
                     Else
                         NewP = String.Empty
                     End If
-                    If lcount < lstDelPrt.Items.Count And Not lcount = 0 Then
-                        DelP = lstDelPrt.Items(lcount)
+                    If lcount <= lstDelPrt.Items.Count And Not lcount = 0 Then
+                        DelP = lstDelPrt.Items(lcount - 1)
                         If flxDelPrts.Cols.Count > 2 Then prt2 = flxDelPrts.Rows(lcount)(2)
                     Else
                         DelP = String.Empty
@@ -981,10 +981,12 @@ Public Class FrmSecUpdateRpt
                 ' The For limit is fixed when the loop starts, so once DeleteRows shrinks RepD the
                 ' index can pass the new upper bound. The check below and the empty Catch end the
                 ' loop there.
-                For RCnt = 0 To RepD.UpperBound(1) - 1
+                For RCnt = 0 To RepD.UpperBound(1)
+                    If RCnt > RepD.UpperBound(1) Then Exit For
                     If Trim(RepD(RCnt, 0)) = "" Then
                         RepD.DeleteRows(RCnt, 1)
                         If RCnt = RepD.UpperBound(1) + 1 Then Exit For
+                        RCnt = RCnt - 1
                     End If
                 Next
             Catch ex As Exception
@@ -1146,6 +1148,7 @@ Public Class FrmSecUpdateRpt
             End If
 
         Catch ex As Exception
+            E7000(ModuleName & System.Reflection.MethodInfo.GetCurrentMethod.Name, ex)
         Finally
             Me.Cursor = Cursors.Default
         End Try
