@@ -12,6 +12,7 @@ Partial Public Module Globals
     Public xArrayCOM As XA.clXA
     Public SuppInfo As XArrayDBObject.XArrayDB
     Public SinfARu As XArrayDBObject.XArrayDB
+    Private SuppDetailsLoaded As Boolean
 
     Public Sub LoadSuppInfo()
         'New sup info
@@ -38,6 +39,7 @@ Partial Public Module Globals
                 temp = String.Empty
                 i = -1
                 oRead = OpenReader(Path & "sinf.dl")
+                If oRead.EndOfStream = False Then oRead.ReadLine()
                 Do While oRead.EndOfStream = False
                     temp = oRead.ReadLine
                     i += 1
@@ -85,6 +87,7 @@ Partial Public Module Globals
                     End If
                     ' The empty lock file marks the cache as being rewritten while sinf.dl is
                     ' truncated and refilled. It is deleted once writing finishes.
+                    If SuppDetailsLoaded Then
                     oWrite = OpenWriter(Path & "ls.lck", False)
                     CloseWriter(oWrite, True)
                     oWrite = OpenWriter(Path & "sinf.dl", False)
@@ -102,10 +105,12 @@ Partial Public Module Globals
                     Next
                     CloseWriter(oWrite, True)
                     System.IO.File.Delete(Path & "ls.lck")
+                    End If
                 Else
                     temp = String.Empty
                     i = -1
                     oRead = OpenReader(Path & "sinf.dl")
+                    If oRead.EndOfStream = False Then oRead.ReadLine()
                     Do While oRead.EndOfStream = False
                         temp = oRead.ReadLine
                         i += 1
@@ -121,6 +126,7 @@ Partial Public Module Globals
                     ' fetched and the file is created.
                     If System.IO.File.Exists(Path & "supadv.dl") Then
                         oRead = OpenReader(Path & "supadv.dl")
+                        If oRead.EndOfStream = False Then oRead.ReadLine()
                         Do While oRead.EndOfStream = False
                             temp = oRead.ReadLine
                             i = i + 1
@@ -148,9 +154,10 @@ Partial Public Module Globals
                     Else
                         temp = String.Empty
                         i = -1
-                        ' This file is read with the system ANSI code page. Each line is decrypted
-                        ' before being split on "~".
+                        ' This file is read with the system ANSI code page. Each line after the
+                        ' version line is decrypted before being split on "~".
                         oRead = New StreamReader(Path & "sif.dl", Text.Encoding.Default)
+                        If oRead.EndOfStream = False Then oRead.ReadLine()
                         Do While oRead.EndOfStream = False
                             temp = oRead.ReadLine
                             temp = Enc.Decr(temp, False)
@@ -229,6 +236,7 @@ Partial Public Module Globals
 
     Private Sub GetDetails(ByRef TestSupp As String, ByRef SuppURL As String, ByRef ObjXml As XmlDocument, ByRef NodeList As XmlNodeList)
         Dim i As Integer = -1
+        SuppDetailsLoaded = False
         Try
             ' ECPLPL always uses the main service with code EPS, even for test accounts.
             If SYBEMEXCode = "ECPLPL" Then
@@ -254,6 +262,7 @@ Partial Public Module Globals
                         SuppInfo(i, Z - 1) = field(Temp, "^", Z)
                     Next
                 Next
+                SuppDetailsLoaded = True
                 ' Notices are refreshed only after a successful supplier download. On failure,
                 ' VRMErr is set and SuppInfo is left as it was.
                 GetSUpp(ObjXml, NodeList)
@@ -290,7 +299,7 @@ Partial Public Module Globals
                     ' Only the first "^" field of each AC element is kept as the notice text.
                     Dim temp As String = field(NodeList(i).InnerText, "^", 1)
                     SupAdv(SupAdv.UpperBound(1), 0) = temp
-                    SupAdv.AppendRows(1)
+                    If i < NodeList.Count - 1 Then SupAdv.AppendRows(1)
                     oWrite.WriteLine(Enc.Encr(temp, True))
                 Next
                 CloseWriter(oWrite, True)

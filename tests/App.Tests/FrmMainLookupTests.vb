@@ -178,6 +178,10 @@ Public Class FrmMainLookupTests
         Next
         Assert.Equal("AB12CDE", main.ACDATASET.Tables("VRMHistory").Rows(0)("VRM"))
         Assert.Equal("ZETEC", main.ACDATASET.Tables("VRMHistory").Rows(0)("Sub Model"))
+        ' The supplier details come back from their cache, sinf.dl, whose first line is its version.
+        Dim sinf = File.ReadAllLines(IO.Path.Combine("C:", "garrevex", "sinf.dl"))
+        Assert.Equal(sinf.Length - 2, Globals.SuppInfo.UpperBound(1))
+        Assert.Equal(sinf(1).Split("^"c)(0), Globals.SuppInfo(0, 0))
         ' Looked up again, from the history, it shows the vehicle as the first lookup did.
         LookUp(main, "AB12CDE")
         Assert.Equal(first, vehicle())
