@@ -189,7 +189,7 @@ Partial Public Module Globals
 
             XmlUrl = MainUrl & "CWREP?UserName=" & UserName & "&Password=" & Enc.Encr(Password, False) & "&Mamc=" & SYBEMEXCode & "&Sg=" & _
                     "&Mfg=" & PCname _
-                     & "&modl=0" & "&Supp=" & SendMailtxt & "&V=10&Lim=0"
+                     & "&modl=0" & "&Supp=" & System.Uri.EscapeDataString(SendMailtxt) & "&V=10&Lim=0"
             GetRemoteXML(XmlUrl, Nothing, "", 0)
 
         Catch ex As Exception
