@@ -87,6 +87,8 @@ Partial Module Globals
 
         Catch ex As Exception
             Call E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
+        Finally
+            CloseReader(reader, True)
         End Try
 
 
@@ -215,7 +217,7 @@ Partial Module Globals
         Try
             ' For example, "2.0" becomes "2".
             If Trim$(Right$(Engsize, 2)) = ".0" Then
-                RemPntZero = Left(Engsize, 1)
+                RemPntZero = Left(Engsize, Len(Engsize) - 2)
             End If
         Catch ex As Exception
             Call E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
@@ -452,6 +454,9 @@ Partial Module Globals
                 If frm.cmbMod.Text = String.Empty Then Exit Sub
                 If frm.cmbEng.Text = String.Empty Then Exit Sub
 
+                firstyear = 0
+                lastyear = 0
+
                 If NetDown = True Then
 
                     stm = "SELECT TOP 1 startyr AS a" & _
@@ -478,9 +483,6 @@ Partial Module Globals
                     End If
 
                 End If
-
-                firstyear = 0
-                lastyear = 0
 
                 If frm.cmbSubMod.Text = String.Empty Then
 
@@ -535,8 +537,8 @@ Partial Module Globals
                 ' An end year of 3000 is shown up to the current year.
                 If lastyear = 3000 Then lastyear = Format(Date.Now, "yyyy", False)
 
-                ' Years are added newest first. When no engine matched, both years stay 0 and a
-                ' single 0 entry is added.
+                ' Years are added newest first. When no engine matched and no local years were
+                ' read, both years stay 0 and a single 0 entry is added.
                 For iloop = 0 To Val(lastyear) - Val(firstyear) '  years
                     'always shows the most current year at the top of the combo
                     frm.cmbYear.Items.Add(lastyear - iloop)
