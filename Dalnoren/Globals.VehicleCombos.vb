@@ -83,14 +83,14 @@ Partial Module Globals
 
           CloseWriter(sWriter, True)
         Catch ex As Exception
-
+          Throw
         Finally
           CloseWriter(sWriter, False)
         End Try
 
       End If
-      ' This is reached even when the page write failed, because the inner Catch swallows those
-      ' errors.
+      ' This is reached only when the page write succeeded or was skipped, because the inner Catch
+      ' rethrows those errors.
       ImageUsing = newimg
     Catch ex As Exception
       E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
@@ -222,11 +222,11 @@ Partial Module Globals
                 Dr!PDF = i
               End If
             Next
-            If SearchText = "" Then Dr!PDF = "99"
+            If Pos = 0 Then Dr!PDF = "99"
           End If
         End If
       End If
-    Else
+    ElseIf Dr IsNot Nothing Then
       Dr!PDF = "99"
     End If
 
@@ -258,9 +258,9 @@ Partial Module Globals
             ValX = field(Md(lstModal.SelectedIndex).Attributes.Item(x).InnerText, "^", i)
             If InStr(ValX, "~") > 0 Then
               If field(ValX, "~", 2) <> String.Empty Then
-                ' FindString matches on the start of an item, so a name that begins an existing
-                ' item is treated as already listed.
-                If lstSModel.FindString(Trim(field(ValX, "~", 2))) <= -1 Then
+                ' FindStringExact matches the whole item, so only the same name is treated as
+                ' already listed.
+                If lstSModel.FindStringExact(Trim(field(ValX, "~", 2))) <= -1 Then
                   lstSModel.Items.Add(field(ValX, "~", 2))
                 End If
               End If
@@ -296,7 +296,7 @@ Partial Module Globals
             If lstEng.FindString(Format(field(Md(lstModal.SelectedIndex).Attributes.Item(1).InnerText, ",", i), "0.0", False)) <= -1 Then
               Dim tmpstr As String = field(Md(lstModal.SelectedIndex).Attributes.Item(1).InnerText, ",", i)
               If RunEurope Then tmpstr = tmpstr.Replace(".", ",")
-              If Val(tmpstr) <> 0 Then
+              If Val(tmpstr.Replace(",", ".")) <> 0 Then
                 If RunEurope Then
                   lstEng.Items.Add(field(Md(lstModal.SelectedIndex).Attributes.Item(1).InnerText, ",", i))
                 Else
