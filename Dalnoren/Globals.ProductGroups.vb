@@ -151,7 +151,7 @@ Partial Public Module Globals
     Public Function FormOnScreen(ByVal frm As Form) As Boolean
         ' True only when all four corners lie on some screen. The corners may be on different
         ' monitors.
-        Return PointVisible(New Point(frm.Left, frm.Top)) AndAlso PointVisible(New Point(frm.Right, frm.Top)) AndAlso PointVisible(New Point(frm.Right, frm.Bottom)) AndAlso PointVisible(New Point(frm.Left, frm.Bottom))
+        Return PointVisible(New Point(frm.Left, frm.Top)) AndAlso PointVisible(New Point(frm.Right - 1, frm.Top)) AndAlso PointVisible(New Point(frm.Right - 1, frm.Bottom - 1)) AndAlso PointVisible(New Point(frm.Left, frm.Bottom - 1))
     End Function
     Private Function PointVisible(ByVal p As Point) As Boolean
         ' Screen.FromPoint returns the nearest screen even for a point outside every screen, so
@@ -259,7 +259,7 @@ Partial Public Module Globals
 
             If RMErr <> String.Empty Then VRMErr = "Parse error = " & RMErr
 
-            If VObjXml.ChildNodes(1).ChildNodes.Count <> 0 Then
+            If VObjXml.ChildNodes.Count > 1 AndAlso VObjXml.ChildNodes(1).ChildNodes.Count <> 0 Then
                 Dim VObjXmlNodes As XmlNodeList = VObjXml.GetElementsByTagName("AC")
                 AllPrg.ReDim(0, VObjXmlNodes.Count, 0, 4)
                 For ac = 0 To VObjXmlNodes.Count - 1
@@ -404,9 +404,11 @@ Partial Public Module Globals
         Dim Img As Image = Nothing
         Try
             Dim req As System.Net.HttpWebRequest = DirectCast(System.Net.HttpWebRequest.Create(ServerUrl(URL)), HttpWebRequest)
-            Dim res As System.Net.HttpWebResponse = DirectCast(req.GetResponse(), HttpWebResponse)
-            Img = Image.FromStream(res.GetResponseStream())
-            res.Close()
+            Using res As System.Net.HttpWebResponse = DirectCast(req.GetResponse(), HttpWebResponse)
+                Using tmpImg As Image = Image.FromStream(res.GetResponseStream())
+                    Img = New Bitmap(tmpImg)
+                End Using
+            End Using
         Catch ex As Exception
             WriteAClog("UrlImageToPictureBoxImage - " & ex.Message)
         End Try
