@@ -506,7 +506,9 @@ Partial Public Module Globals
                         sw.WriteLine(Enc.Encr(ClientName, False))
                         CloseWriter(sw)
                         SeeAssSalesPAGE = True
-                        If WhFile = "as.dl" Then AssSPageFlash = False
+                        If WhFile = "as.dl" Then AssSPageFlash = Replace(UCase(AssSPageFlash), "SALES", String.Empty)
+                        If WhFile = "ps.dl" Then AssSPageFlash = Replace(UCase(AssSPageFlash), "PROD", String.Empty)
+                        If WhFile = "ms.dl" Then AssSPageFlash = Replace(UCase(AssSPageFlash), "MISC", String.Empty)
                     End If
                 Else
                     sw = OpenWriter(Path & WhFile, False)
