@@ -30,7 +30,7 @@ Partial Public Class MainForm
             Dim Tempstr As String
             Dim YY As String
             ' XX keeps the width text for the blocks further down, which test it as a string
-            ' against "1024", "800" and "1152".
+            ' against "1024" and "800", and by its numeric value against 1152.
             Tempstr = Field(ScRes, "x", 1)
             YY = Field(ScRes, "x", 2)
             XX = Tempstr
@@ -482,7 +482,7 @@ Partial Public Class MainForm
             End If
             ' The POS button is shown only with ApartLink, and never for the ECP, UPART-prefixed
             ' or APLL codes listed.
-            If ApartLink = True AndAlso (SYBEMEXCode <> "EPS" And SYBEMEXCode <> "ECPL" And SYBEMEXCode <> "ECPLPL" And Strings.Left(SYBEMEXCode, 5) <> "UPART" And SYBEMEXCode <> "APLL" And SYBEMEXCode <> "APLL1" And SYBEMEXCode <> "APLLT") Then
+            If ApartLink = True AndAlso (SYBEMEXCode <> "EPS" And SYBEMEXCode <> "ECPL" And SYBEMEXCode <> "ECPLPL" And Strings.Left(SYBEMEXCode, 5) <> "UPART" And SYBEMEXCode <> "APLL" And SYBEMEXCode <> "APLL1" And SYBEMEXCode <> "APLL01" And SYBEMEXCode <> "APLLT") Then
                 cmdPOS0.Visible = True : cmdPOS0.BringToFront()
                 cmdPOS0.Top = ToolStrip1.Top - 20
                 cmdPOS0.Left = 2
@@ -491,7 +491,7 @@ Partial Public Class MainForm
             ' has already hidden it.
             picWhatsn1.Top = ToolStrip1.Top - 130
             picWhatsn1.Left = 1
-            If XX >= "1152" Then
+            If Val(XX) >= 1152 Then
                 Label11.Text = "Cross Reference"
                 Label11.Visible = True
                 Label11.Top = 625
