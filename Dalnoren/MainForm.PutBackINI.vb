@@ -135,7 +135,7 @@ Partial Public Class MainForm
 
                             GetSubModel()
                             Application.DoEvents()
-                            If cmbSubMod.Items.Count > 0 Then cmbSubMod.SelectedIndex = 1
+                            If cmbSubMod.Items.Count > 0 Then cmbSubMod.SelectedIndex = 0
                             Application.DoEvents()
 
                             GetEng()
@@ -156,7 +156,7 @@ Partial Public Class MainForm
                                 lstPrgGrp.SelectedIndex = loop2
                                 Application.DoEvents()
                                 lblInfo.Text = String.Empty
-                                For goUp2 = 0 To CInt(lstSubGrp.Items.Count = 1)
+                                For goUp2 = 0 To Math.Min(lstSubGrp.Items.Count, 1) - 1
 
                                     lstSubGrp.SelectedIndex = goUp2
                                     cmdDisplay_Click(cmdDisplay, New EventArgs)
