@@ -267,7 +267,7 @@ Partial Public Class MainForm
                 VRMGrid.Cols(I).Format = "FormatText Event"
                 I = I + 1
             Next
-            WebBrowser1.Navigate("about:blank")
+            WebBrowser1.Navigate(Path & Pcn & "v.html")
             Return
         Catch ex As Exception
             E7000(ModuleName & "" & System.Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
