@@ -18,7 +18,7 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     Private Sub DecodeVIN(ByVal Rw As Integer)
-        ' Any exception, such as CDbl on a non-numeric YOM below, stops the decode partway, so
+        ' Any exception stops the decode partway, so
         ' labels filled before it keep their new text. The error goes to E7000 with the module and
         ' method name.
         Try
@@ -91,10 +91,10 @@ Partial Public Class MainForm
 
                     ' Right(..., 4) reads the year whether YOM is "2005" or has already been
                     ' prefixed with a month, as in "04/2005" after an earlier Ford decode. And
-                    ' does not short-circuit, so CDbl always runs and throws if those four
-                    ' characters are not numeric. For Mondeo built after 2001 the body description
+                    ' does not short-circuit, so Val always runs and reads 0 if those four
+                    ' characters are empty or not numeric. For Mondeo built after 2001 the body description
                     ' is left empty, but the raw code is still shown.
-                    If Not (CDbl(Strings.Right(VrmC.YOM, 4)) > 2001 And UCase(VrmC.SYBEMEXModel) = "MONDEO") Then
+                    If Not (Val(Strings.Right(VrmC.YOM, 4)) > 2001 And UCase(VrmC.SYBEMEXModel) = "MONDEO") Then
                         Select Case UCase(Mid(vmodel, 4, 1))
                             Case "3" : s = "Van High Roof"
                             Case "5" : s = "Combi High Roof"
@@ -188,20 +188,23 @@ Partial Public Class MainForm
                     ' "A" give "XA". r stays negative when no row matches.
                     r = FordDates.Find(0, 0, Label146.Text & Label147.Text, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING) 'v150222
                     ' Label156 and Label157 are not cleared at the start of this method, so when
-                    ' no row matches they keep their earlier text.
+                    ' no row matches they are cleared here.
                     If r >= 0 Then
                         ' Column 1 is read as two "^"-separated parts: part 2 goes to the year
                         ' label and part 1 to the month label.
                         Label156.Text = [Field](FordDates(r, 1), "^", 2)
                         Label157.Text = [Field](FordDates(r, 1), "^", 1)
+                    Else
+                        Label156.Text = String.Empty
+                        Label157.Text = String.Empty
                     End If
                     '*** Year of Build ***
                     If Len(Label156.Text) = 4 Then
                         ' Val gives a Double, so "2010" is converted and compared as a number.
                         ' From 2010 on, the catalogue year replaces the VIN year. Before that, the
                         ' VIN year is applied only when cmbYear lists it.
-                        If Val(VrmC.YOM) >= "2010" Then
-                            cmbYear.Text = VrmC.YOM
+                        If Val(Strings.Right(VrmC.YOM, 4)) >= "2010" Then
+                            cmbYear.Text = Strings.Right(VrmC.YOM, 4)
                             CurYear = cmbYear.Text
                             Label156.Text = CurYear
                         Else
@@ -215,7 +218,7 @@ Partial Public Class MainForm
                     '*** Year of Build ***
                     '*** Month of Build /YOM month***
 
-                    If Trim(Label157.Text) <> String.Empty Then VrmC.YOM = Label157.Text & "/" & VrmC.YOM '*** 23 Apr 2012 ***
+                    If Trim(Label157.Text) <> String.Empty Then VrmC.YOM = Label157.Text & "/" & Strings.Right(VrmC.YOM, 4) '*** 23 Apr 2012 ***
 
                 Case "VAUXHALL"
                     cmdVIND.Enabled = True
@@ -423,18 +426,18 @@ Partial Public Class MainForm
                         Case "W" : s = "1998"
                         Case "X" : s = "1999"
                         Case "Y" : s = "2000"
-                        ' There is no numeric check here, unlike the Vauxhall branch. Any
-                        ' character from "1" upward that is not listed, letters included, gives
-                        ' "200" plus that character, for example "5" gives "2005".
+                        ' As in the Vauxhall branch, an unlisted digit from "1" upward gives
+                        ' "200" plus that character, for example "5" gives "2005". Any other
+                        ' letter leaves s empty.
                         Case Is >= "1"
-                            s = "200" & UCase(Mid(vmodel, 10, 1))
+                            If Val(Mid(vmodel, 10, 1)) > 0 Then s = "200" & UCase(Mid(vmodel, 10, 1))
                     End Select
                     ' From 2010 on, the catalogue year replaces the VIN-decoded year.
                     If VrmC.YOM >= "2010" Then s = VrmC.YOM '*** 24 Aug 2010 ***
                     Label156.Text = s
                     VrmC.YOM = Label156.Text
                     Label146.Text = UCase(Mid(vmodel, 10, 1))
-                    If Label156.Text <> VrmC.YOM Then VrmC.YOM = Label156.Text : cmbYear.Text = Label156.Text
+                    If Label156.Text <> String.Empty And Label156.Text <> cmbYear.Text Then VrmC.YOM = Label156.Text : cmbYear.Text = Label156.Text
                     '*** Year Code ***
 
                     '*** Nation of Origin ***
@@ -508,6 +511,7 @@ Partial Public Class MainForm
                     ' The model text in brackets is compared with "A4)", "B6)" and so on below. A
                     ' match needs both the VIN code at positions 7 and 8 and this model text.
                     s = [Field](VrmC.Model, "(", 2)
+                    Label156.Text = String.Empty
 
                     If UCase(cmbMod.Text) = "A3" Then '*** 21 Jun 2012 *** ' *** 31 May 2013 *** ' *** 31 Oct 2018 ***
                         Select Case UCase(Mid(vmodel, 7, 2))
@@ -537,8 +541,8 @@ Partial Public Class MainForm
                         End Select
                     End If
 
-                    ' The button is enabled only when a date range was set. Label156 is not
-                    ' cleared at the start, so text left from an earlier decode also counts.
+                    ' The button is enabled only when a date range was set. Label156 is
+                    ' cleared at the start of this branch, so text left from an earlier decode does not count.
                     If Trim(Label156.Text) <> String.Empty Then cmdVIND.Enabled = True
 
                 Case "BMWxxxxxx"
