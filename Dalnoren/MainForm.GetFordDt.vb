@@ -430,14 +430,14 @@ Partial Public Class MainForm
                 ' "00" + 1 is a numeric addition that gives 1. The result is padded back to two
                 ' digits before it is used in FirstDate.
                 StartingMonth = Format(StartingMonth + 1, "00", False)
-                Dim FirstDate As String = "01/" & StartingMonth & "/" & StartingYear
                 If StartingMonth = 13 Then
-                    StartingMonth = 1
+                    StartingMonth = "01"
                     StartingYear = StartingYear + 1
                     ' Two-digit years wrap at the century. Row 240 would reach 100 and becomes 0,
                     ' which is later shown as 2000.
                     If StartingYear = 100 Then StartingYear = 0
                 End If
+                Dim FirstDate As String = "01/" & StartingMonth & "/" & StartingYear
                 ' Only years 80 to 99 occur in this range, so those rows get the "19" prefix. The
                 ' years after the wrap, 0 to 12, take the other branch.
                 If StartingYear >= 78 And StartingYear <= 99 Then
