@@ -29,15 +29,15 @@ Partial Public Class MainForm
                 If SecRow >= 0 Then
                     For ScanCol = 1 To SuppInfo.UpperBound(2)
                         If Trim(SuppInfo(SecRow, ScanCol)) <> String.Empty Then
-                            If InStr("ENG CODE/SERIES", UCase(SuppInfo(SecRow, ScanCol))) > 0 Then 'BR134 - al
+                            If InStr(UCase(SuppInfo(SecRow, ScanCol)), "ENG CODE/SERIES") > 0 Then 'BR134 - al
                                 'engine codes col found
                                 EngCodeCol = ScanCol + 15
                                 Exit For
-                            ElseIf InStr("ENG CODE", UCase(SuppInfo(SecRow, ScanCol))) > 0 Then 'BR134 - al
+                            ElseIf InStr(UCase(SuppInfo(SecRow, ScanCol)), "ENG CODE") > 0 Then 'BR134 - al
                                 'engine codes col found
                                 EngCodeCol = ScanCol + 15
                                 Exit For
-                            ElseIf InStr("ENGINE CODE", UCase(SuppInfo(SecRow, ScanCol))) > 0 Then 'BR134 - al
+                            ElseIf InStr(UCase(SuppInfo(SecRow, ScanCol)), "ENGINE CODE") > 0 Then 'BR134 - al
                                 'engine codes col found
                                 EngCodeCol = ScanCol + 15
                                 Exit For
@@ -56,7 +56,7 @@ Partial Public Class MainForm
                         fd = True
                     End If
                     'end BR177
-                    If PrtRow + 1 < WhGrd.UpperBound(1) Then
+                    If PrtRow + 1 <= WhGrd.UpperBound(1) Then
                         PrtRow = WhGrd.Find(PrtRow + 1, WhCol.PrtNum, PrtNum, XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING)
                         'BR177 End Loop once Engine codes are found
                         If fd Then
@@ -106,6 +106,7 @@ Partial Public Class MainForm
         Dim Rewr As StreamWriter = Nothing
         Dim Rerd As StreamReader = Nothing
         Dim str As String
+        Dim LockHeld As Boolean = False
 
         If RecHist Then Exit Sub
         Try
@@ -154,6 +155,7 @@ Partial Public Class MainForm
                 End If
 
                 Rewr = OpenWriter(VRMPath & "lvh.lck", False)
+                LockHeld = True
                 Call CloseWriter(Rewr, True)
             End If
 
@@ -211,13 +213,15 @@ Partial Public Class MainForm
             End If
 
             'remove lock
-            File.Delete(VRMPath & "lvh.lck")
+            If LockHeld Then File.Delete(VRMPath & "lvh.lck")
+            LockHeld = False
         Catch ex As Exception
             MsgBox("Problem writing VRM history - " & Err.Description, MsgBoxStyle.Information, "Write VRM History")
             Call E7000(ModuleName & System.Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", True)
         Finally
             Call CloseReader(Rerd, False)
             Call CloseWriter(Rewr, False)
+            If LockHeld Then File.Delete(VRMPath & "lvh.lck")
         End Try
     End Sub
 
@@ -233,6 +237,7 @@ Partial Public Class MainForm
         Dim Rewr As StreamWriter = Nothing
         Dim Rerd As StreamReader = Nothing
         Dim str As String
+        Dim LockHeld As Boolean = False
         Try
             If ShowLastVRM = 0 Then Exit Sub
             'BR157 remove the lock on history if a previous one has crashed out
@@ -249,6 +254,7 @@ Partial Public Class MainForm
             End If
             'end BR157
             File.Create(VRMPath & "lv.lck").Close()
+            LockHeld = True
             'find new entry
             ThisVrm = String.Empty
             For CurRow = 0 To UBound(VrmAr)
@@ -320,6 +326,7 @@ Partial Public Class MainForm
             End If
 
             File.Delete(VRMPath & "lv.lck")
+            LockHeld = False
 
             'rewrite the array excluding the removed ones
             VrmCnt = 0
@@ -335,6 +342,7 @@ Partial Public Class MainForm
         Finally
             Call CloseReader(Rerd, False)
             Call CloseWriter(Rewr, False)
+            If LockHeld Then File.Delete(VRMPath & "lv.lck")
         End Try
     End Sub
 #End Region
