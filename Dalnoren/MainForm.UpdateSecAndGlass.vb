@@ -138,8 +138,8 @@ Partial Public Class MainForm
                             iAcui(iNR, 1) = field(Replace(VobjNode(I).InnerText, ",,", ","), "^", 2)
                             iAcui(iNR, 2) = field(VobjNode(I).InnerText, "^", 3)
                             iAcui(iNR, 3) = String.Empty
-                            cdwtr.WriteLine(iAcui(iNR, 0) & "^" & iAcui(iNR, 1) & "^" & iAcui(iNR, 2) & "^" & iAcui(iNR, 3))
                             If SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPLPL" Then iAcui(iNR, 3) = "Preferred"
+                            cdwtr.WriteLine(iAcui(iNR, 0) & "^" & iAcui(iNR, 1) & "^" & iAcui(iNR, 2) & "^" & iAcui(iNR, 3))
                         Next
                         CloseWriter(cdwtr, True)
                     End If
@@ -195,7 +195,7 @@ Partial Public Class MainForm
             GrdGlass.Cols(5).Visible = False
             XmlUrl = MainURL & "XGETMGC?UserName=" & UserName & "&Password=" & Enc.Encr(Password, False) & "&GLC=" & GlassC1
             Dim VobjNode As Xml.XmlNodeList
-            Dim r As Integer
+            Dim r As Integer = -1
             Dim VObjXml As Xml.XmlDocument
             VObjXml = New Xml.XmlDocument
             Dim VRMRes As String = String.Empty
