@@ -126,7 +126,7 @@ Partial Public Class MainForm
                     ECPArray(Cptr, 0) = Cd : ECPArray(Cptr, 1) = Dsc
                     ECPArray(Cptr, 2) = F1 : ECPArray(Cptr, 3) = F2
                     ECPArray(Cptr, 4) = F3 : ECPArray(Cptr, 5) = F4
-                    ECPArray(Cptr, 6) = F5 : ECPArray(Cptr, 6) = F6
+                    ECPArray(Cptr, 6) = F5 : ECPArray(Cptr, 7) = F6
                 End While
                 CloseReader(ecpstrm, True) : Me.Text = "EPS - Ver 7.0"
             End If
@@ -138,6 +138,7 @@ Partial Public Class MainForm
                     Cptr = -1 : ecpstrm = OpenReader(Path & "ecpc.csv")
                     While (ecpstrm.EndOfStream = False)
                         strRw = ecpstrm.ReadLine() : Cptr += 1
+                        If (Cptr > ECPSC.UpperBound(1)) Then ECPSC.ReDim(0, Cptr, 0, 1)
                         ECPSC(Cptr, 0) = field(strRw, ",", 1) : ECPSC(Cptr, 1) = field(strRw, ",", 2)
                     End While : CloseReader(ecpstrm, True)
                 End If
