@@ -111,9 +111,10 @@ Partial Public Class MainForm
                     Spc2 = Replace(Spc2, ")", String.Empty, 1, -1, CompareMethod.Text)
                 End If
 
+                Dim Spc3 As String = Spc2
                 If InStr(PrtGrd(Prw, B1 + yrMax), ",") > 0 Then
-                    For X = 1 To field_max(PrtGrd(Prw, B1 + yrMax), ",")
-                        Spc2 = field(PrtGrd(Prw, B1 + yrMax), ",", CInt(Val(X)))
+                    For X = 1 To field_max(Spc3, ",")
+                        Spc2 = field(Spc3, ",", CInt(Val(X)))
                         If Val(Spc2) > Val(BHP) - PCnt And Val(Spc2) <= Format(Val(BHP) + 3 * Val(BHP) / 100, "0") Then
                             OK1 = True
                             Exit For
@@ -165,11 +166,11 @@ Partial Public Class MainForm
                 Dim B3 As Integer
 
                 For B1 = 1 To field_max(buff, "^")
-                    If InStr(UCase(VrmDets(1, 0)), Trim(field(buff, "^", B1))) > 0 Then
+                    If Trim(field(buff, "^", B1)) <> String.Empty AndAlso InStr(" " & UCase(VrmDets(1, 0)), field(buff, "^", B1)) > 0 Then
 
                         If InStr(PrtGrd(Prw, 14), ",") > 0 Or InStr(PrtGrd(Prw, 14), "+") > 0 Then
                             For B2 = 1 To field_max(PrtGrd(Prw, 14), ",")
-                                If field(PrtGrd(Prw, 14), ",", B2) & "V" = Trim(Microsoft.VisualBasic.Left(field(buff, "^", B1), 3)) Then
+                                If field(PrtGrd(Prw, 14), ",", B2) & "V" = Trim(field(buff, "^", B1)) Then
                                     PrtGrd(Prw, 50) = "X"
                                     If InStr(PrtGrd(Prw, 47), "valve") = 0 Then
                                         PrtGrd(Prw, 47) = PrtGrd(Prw, 47) & "valve^"
