@@ -19,7 +19,7 @@ Partial Public Class MainForm
         Dim WMakeI, WModelI As String
         Dim Lp3, Lp, Lp2, Lp4 As Integer
         Dim VinF, Fnd, Part4N As Boolean
-        Dim IdentFound, CodeFnd As Boolean
+        Dim IdentFound, CodeFnd, AltFound As Boolean
         Dim PrtO As String
         Dim IChk As String
         Try
@@ -420,9 +420,9 @@ Partial Public Class MainForm
                     End If
                     If Not Fnd Then
                         If Trim(WMakeI) <> String.Empty Then
-                            Replace(PrtGrd.Item(Prw, Lp2), ".", String.Empty)
-                            Replace(PrtGrd.Item(Prw, Lp2), " ", String.Empty)
-                            If InStr(Replace(PrtGrd.Item(Prw, Lp2), "-", String.Empty), WMakeI) > 0 Then
+                            Col = Replace(PrtGrd.Item(Prw, Lp2), ".", String.Empty)
+                            Col = Replace(Col, " ", String.Empty)
+                            If InStr(Replace(Col, "-", String.Empty), WMakeI) > 0 Then
                                 If CheckExactEngcodeMatch(Replace(PrtGrd.Item(Prw, Lp2), " ", String.Empty), WMakeI) Then
                                     PrtGrd.Item(Prw, Lp) = _
                                     PrtGrd.Item(Prw, Lp - 6) & "^" & _
@@ -719,7 +719,7 @@ Partial Public Class MainForm
                             PrtGrd.Item(Prw, 47) = PrtGrd.Item(Prw, 47) & "IDENT^"
                         End If
                     End If
-                    If InStr(UCase(PrtGrd.Item(Prw, 1)), DecVin) > 0 Then
+                    If Not IdentFound AndAlso InStr(UCase(PrtGrd.Item(Prw, 1)), DecVin) > 0 Then
                         IdentFound = True
                         PrtGrd.Item(Prw, 47) = PrtGrd.Item(Prw, 47) & "IDENT^"
                     End If
@@ -744,19 +744,20 @@ Partial Public Class MainForm
                         End If
                     End If
                     ' DecVin may list alternatives separated by ";". Parentheses are stripped, and
-                    ' IdentFound keeps the result of the last alternative tried unless one matched
-                    ' earlier. A hit also counts as an engine match.
+                    ' a matching alternative sets IdentFound without clearing an earlier hit. A hit
+                    ' also counts as an engine match.
                     If InStr(DecVin, ";") <> 0 Then
                         DecVin = Replace(DecVin, "(", String.Empty)
                         DecVin = Replace(DecVin, ")", String.Empty)
                         For Lp2 = 1 To field_max(DecVin, ";") + 1
                             If InStr(PrtGrd.Item(Prw, 1), field(DecVin, ";", Lp2)) <> 0 Then
-                                IdentFound = True
+                                AltFound = True
                                 Exit For
                             End If
-                            IdentFound = False
+                            AltFound = False
                         Next
-                        If IdentFound Then
+                        If AltFound Then
+                            IdentFound = True
                             PrtGrd.Item(Prw, 47) = PrtGrd.Item(Prw, 47) & "IDENT^"
                             Fnd = True
                         End If
@@ -870,6 +871,7 @@ Partial Public Class MainForm
                         If Trim(WMakeI) = String.Empty Then
                             PrtO = Replace(PrtO, "ENGNO", String.Empty)
                             PrtGrd.Item(Prw, 52) = "X"
+                            CodeFnd = True
                         End If
                     End If
                 End If
