@@ -147,25 +147,25 @@ Partial Public Class MainForm
                                 If SharedNotesINV.Find(0, 0, NList.Item(AA).ChildNodes.Item(3).InnerXml) = -1 Then
                                     B1 += 1
                                     Tg.ReDim(0, B1, 0, 8)
-                                    Tg(AA, 0) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 1)
-                                    Tg(AA, 1) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 2)
-                                    Tg(AA, 2) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 3)
-                                    Tg(AA, 5) = Replace(field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 4), Chr(194), String.Empty)
-                                    Tg(AA, 4) = NList.Item(AA).ChildNodes.Item(1).InnerXml
-                                    Tg(AA, 3) = Format(NList.Item(AA).ChildNodes.Item(2).InnerXml, "0.0", False)
+                                    Tg(B1, 0) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 1)
+                                    Tg(B1, 1) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 2)
+                                    Tg(B1, 2) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 3)
+                                    Tg(B1, 5) = Replace(field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 4), Chr(194), String.Empty)
+                                    Tg(B1, 4) = NList.Item(AA).ChildNodes.Item(1).InnerXml
+                                    Tg(B1, 3) = Format(NList.Item(AA).ChildNodes.Item(2).InnerXml, "0.0", False)
                                     ' Column 6 is "A" when the note's owner (child 4) equals
                                     ' SYBEMEXCode, otherwise "X^" plus that owner; the sort at
                                     ' the end depends on this.
-                                    Tg(AA, 6) = "A"
+                                    Tg(B1, 6) = "A"
                                     If NList.Item(AA).ChildNodes.Item(4).InnerXml <> SYBEMEXCode Then
-                                        Tg(AA, 6) = "X^" & NList.Item(AA).ChildNodes.Item(4).InnerXml
+                                        Tg(B1, 6) = "X^" & NList.Item(AA).ChildNodes.Item(4).InnerXml
                                     End If
-                                    Tg(AA, 7) = NList.Item(AA).ChildNodes.Item(3).InnerXml
-                                    Tg(AA, 8) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 6)
+                                    Tg(B1, 7) = NList.Item(AA).ChildNodes.Item(3).InnerXml
+                                    Tg(B1, 8) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 6)
                                     ' When several notes have field 6 set to "1", each one
                                     ' overwrites PrintThisNote, so the last flagged note is the
                                     ' one kept.
-                                    If Tg(AA, 8) = "1" Then PrintThisNote = Tg(AA, 5)
+                                    If Tg(B1, 8) = "1" Then PrintThisNote = Tg(B1, 5)
                                 End If
                             Next
                         End If
@@ -177,36 +177,38 @@ Partial Public Class MainForm
                     NList = xmlDoc.GetElementsByTagName("AC1")
                     If NList.Count > 0 Then
                         If Prn = True Then
-                            If AA > 0 Then BB += 1
+                            BB = PrnArray.UpperBound(1) + 1
                             Tg.ReDim(0, NList.Count - 1, 0, 8)
-                            PrnArray.ReDim(0, NList.Count - 1, 0, 8)
+                            PrnArray.ReDim(0, BB + NList.Count - 1, 0, 8)
                             For AA = 0 To NList.Count - 1
-                                PrnArray(AA, 0) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 1)
-                                PrnArray(AA, 1) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 2)
-                                PrnArray(AA, 2) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 3)
-                                PrnArray(AA, 5) = Replace(field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 4), Chr(194), String.Empty)
-                                PrnArray(AA, 4) = NList.Item(AA).ChildNodes.Item(1).InnerXml
-                                PrnArray(AA, 3) = Format(NList.Item(AA).ChildNodes.Item(2).InnerXml, "0.0", False)
+                                PrnArray(BB + AA, 0) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 1)
+                                PrnArray(BB + AA, 1) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 2)
+                                PrnArray(BB + AA, 2) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 3)
+                                PrnArray(BB + AA, 5) = Replace(field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 4), Chr(194), String.Empty)
+                                PrnArray(BB + AA, 4) = NList.Item(AA).ChildNodes.Item(1).InnerXml
+                                PrnArray(BB + AA, 3) = Format(NList.Item(AA).ChildNodes.Item(2).InnerXml, "0.0", False)
                             Next
 
                         Else
                             If AA > 0 Then BB += 1
-                            Tg.ReDim(0, NList.Count - 1, 0, 8)
+                            Tg.ReDim(0, B1, 0, 8)
                             For AA = 0 To NList.Count - 1
                                 If SharedNotesINV.Find(0, 0, NList.Item(AA).ChildNodes.Item(3).InnerXml) = -1 Then
+                                    B1 += 1
+                                    Tg.ReDim(0, B1, 0, 8)
                                     ' AC1 rows keep only the note text and the print flag; the
                                     ' part, price and owner columns are left blank.
-                                    Tg(AA, 0) = String.Empty
-                                    Tg(AA, 1) = String.Empty
-                                    Tg(AA, 2) = String.Empty
-                                    Tg(AA, 5) = Replace(field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 4), Chr(194), String.Empty)
-                                    Tg(AA, 4) = String.Empty
-                                    Tg(AA, 3) = String.Empty
+                                    Tg(B1, 0) = String.Empty
+                                    Tg(B1, 1) = String.Empty
+                                    Tg(B1, 2) = String.Empty
+                                    Tg(B1, 5) = Replace(field(NList.Item(AA).ChildNodes.Item(0).InnerXml, "^", 4), Chr(194), String.Empty)
+                                    Tg(B1, 4) = String.Empty
+                                    Tg(B1, 3) = String.Empty
                                     ' AC1 notes take their print flag from the second
                                     ' Chr(165)-separated piece, not from caret field 6 as AC notes
                                     ' do.
-                                    Tg(AA, 8) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, Chr(165), 2)
-                                    If Tg(AA, 8) = "1" Then PrintThisNote = Tg(AA, 5)
+                                    Tg(B1, 8) = field(NList.Item(AA).ChildNodes.Item(0).InnerXml, Chr(165), 2)
+                                    If Tg(B1, 8) = "1" Then PrintThisNote = Tg(B1, 5)
                                 End If
                             Next
                         End If
