@@ -96,18 +96,16 @@ Partial Public Class MainForm
             If VrmSupplier = "IRISHVRM" Then
                 VRMUrl = VrmUrlini & "Vrm=" & Trim(cmbVrmLast.Text) & "&ProviderUn=" & VRMUserName & "&ProviderPw=" & VRMPword
             End If
-            ' The later assignments in this block overwrite VRMUrl and VrmSupplier, so the last
-            ' matching rule decides. VrmSupplier is not local, so a change made here carries over
+            ' Within the UPART block the first matching rule decides; the later EPS rule still
+            ' overwrites VRMUrl. VrmSupplier is not local, so a change made here carries over
             ' to later lookups.
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then
                 If UpartUseHPIVRM <> 0 Then
                     VrmSupplier = "BB"
                     VRMUrl = "http://203.0.113.10/PrileriaDirect/servlet/ead.vehicle.SYBEMEXDvlaServlet?BRANCH=b1213&REGNO=" & Trim(cmbVrmLast.Text)
-                End If
-                If Strings.Left(SYBEMEXCode, 5) = "UPART" And RunPrileriaOwnData = True Then
+                ElseIf Strings.Left(SYBEMEXCode, 5) = "UPART" And RunPrileriaOwnData = True Then
                     VRMUrl = "https://www1.carwebuk.com/CarweBVRRB2Bproxy/carwebvrrwebservice.asmx/strB2BGetVehicleByVRM?strUserName=YOUR_CARWEB_USERNAME&strPassword=YOUR_CARWEB_PASSWORD&strClientRef=UPART&strClientDescription=prileria test&strKey1=YOUR_CARWEB_KEY&strVersion=0.31.Prileria1&strVRM=" & Trim(cmbVrmLast.Text)
-                End If
-                If RunPrileriaOwnData = False Then
+                ElseIf RunPrileriaOwnData = False Then
                     VrmSupplier = "SYBEMEX"
                     VRMUrl = VrmUrlini & "Username=" & VRMUserName & "&Password=" & VRMPword & "&Vrm=" & Trim(cmbVrmLast.Text)
                 End If
@@ -187,10 +185,10 @@ SkipVrm:
                         ' node has only two attributes. It holds "^"-separated entries of the form
                         ' "sizes~submodel", with the sizes comma-separated, e.g.
                         ' "1.4,1.6~GL^2.0~GTI". For GTI only 2.0 is added. Md is indexed by
-                        ' cmbMod.SelectedIndex, so a model must be selected by this point.
+                        ' cmbMod.SelectedIndex, so it is read only when a model is selected.
                         x = 2
-                        If Md(cmbMod.SelectedIndex).Attributes.Count = 2 Then x = 1
-                        If field_max(Md(cmbMod.SelectedIndex).Attributes(x).InnerText, "~") > 0 Then
+                        If cmbMod.SelectedIndex >= 0 AndAlso Md(cmbMod.SelectedIndex).Attributes.Count = 2 Then x = 1
+                        If cmbMod.SelectedIndex >= 0 AndAlso field_max(Md(cmbMod.SelectedIndex).Attributes(x).InnerText, "~") > 0 Then
                             For Mloop = 1 To field_max(Md(cmbMod.SelectedIndex).Attributes(x).InnerText, "~") + 1
                                 SS = field(Md(cmbMod.SelectedIndex).Attributes(x).InnerText, "^", Mloop)
                                 If InStr(SS, "~") > 0 Then
@@ -305,8 +303,8 @@ SkipVrm:
                     End If
                 End If
             Else
-                ' With no make, UPART own-data sites still copy the details into VrmC. Every site
-                ' has its selectors cleared.
+                ' With no make, UPART own-data sites still copy all the details into VrmC, and other
+                ' sites copy the identifying ones. Every site has its selectors cleared.
                 If Strings.Left(SYBEMEXCode, 5) = "UPART" And RunPrileriaOwnData = True Then
                     VrmC.SYBEMEXMake = VrmData.SYBEMEXMake
                     VrmC.SYBEMEXModel = VrmData.SYBEMEXModel
@@ -337,6 +335,15 @@ SkipVrm:
                     VrmC.Co2 = VrmData.Co2
                     VrmC.Ident1 = VrmData.Ident1
                     VrmC.PRILERIACarwebCode = VrmData.PRILERIACarwebCode
+                Else
+                    VrmC.SYBEMEXMake = VrmData.SYBEMEXMake
+                    VrmC.SYBEMEXModel = VrmData.SYBEMEXModel
+                    VrmC.MaMSModel = VrmData.MaMSModel
+                    VrmC.Make = VrmData.Make
+                    VrmC.Model = VrmData.Model
+                    VrmC.Fuel = Capitalise(VrmData.Fuel)
+                    VrmC.YOM = VrmData.YOM
+                    VrmC.Co2 = VrmData.Co2
                 End If
                 cmbMake.SelectedIndex = -1
                 cmbMod.SelectedIndex = -1
