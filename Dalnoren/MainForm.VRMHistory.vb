@@ -323,11 +323,11 @@ Partial Public Class MainForm
             If SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPLPL" Then
                 ' Spaces in the search text become % only for these codes, and V differs per code
                 ' (45, 80, 11).
-                XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & "&Password=" & Enc.Encr(Password) & "&MAMc=" & Replace(txtSearch.Text, Chr(32), "%") & "&V=45"
+                XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & "&Password=" & Enc.Encr(Password) & "&MAMc=" & Uri.EscapeDataString(Replace(txtSearch.Text, Chr(32), "%")) & "&V=45"
             ElseIf Strings.Left(SYBEMEXCode, 4) = "APLL" Then
-                XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & "&Password=" & Enc.Encr(Password) & "&MAMc=" & txtSearch.Text & "&V=80"
+                XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & "&Password=" & Enc.Encr(Password) & "&MAMc=" & Uri.EscapeDataString(txtSearch.Text) & "&V=80"
             Else
-                XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & "&Password=" & Enc.Encr(Password) & "&MAMc=" & txtSearch.Text & "&V=11"
+                XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & "&Password=" & Enc.Encr(Password) & "&MAMc=" & Uri.EscapeDataString(txtSearch.Text) & "&V=11"
             End If
             WriteAClog(" Subsearch start   - " & DateAndTime.Timer)
 
