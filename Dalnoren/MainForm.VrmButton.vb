@@ -383,6 +383,8 @@ Partial Public Class MainForm
                             Else
                                 Tries = 3
                             End If
+                        Else
+                            Tries = 3
                         End If
                     End Try
                 End While
