@@ -197,7 +197,7 @@ Partial Public Class MainForm
                     If ImageProp = 0 Then W.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & "  " & ">")
                     W.WriteLine("<center>")
                     If field(KeyNue, "^", 1) = "SYBEMEX" Then
-                        W.WriteLine("    <img src=" & Chr(34) & HtmlAttr(PicUrl & "/large/" & field(KeyNue, "^", 2)) & Chr(34) & " alt=" & Chr(34) & HtmlAttr(ApartGrd(GetRow(CType(tdbAPartInfo, SYBEMEXFlexGrid)), GetAPartGridCol(0))) & Chr(34) & " hspace = " & Chr(34) & "0" & Chr(34) & Chr(34) & "></font></tr></td>")
+                        W.WriteLine("    <img src=" & Chr(34) & HtmlAttr(PicUrl & "large/" & field(KeyNue, "^", 2)) & Chr(34) & " alt=" & Chr(34) & HtmlAttr(ApartGrd(GetRow(CType(tdbAPartInfo, SYBEMEXFlexGrid)), GetAPartGridCol(0))) & Chr(34) & " hspace = " & Chr(34) & "0" & Chr(34) & Chr(34) & "></font></tr></td>")
                     Else
                         W.WriteLine("    <img src=" & Chr(34) & HtmlAttr(PicUrl & "vallero/large/" & KeyNue) & Chr(34) & " alt=" & Chr(34) & HtmlAttr(ApartGrd(GetRow(CType(tdbAPartInfo, SYBEMEXFlexGrid)), GetAPartGridCol(0))) & Chr(34) & " align=" & Chr(34) & "middle" & Chr(34) & Chr(34) & "></font></tr></td>")
                     End If
@@ -288,9 +288,9 @@ Partial Public Class MainForm
     ''' second call from starting while one is running, since DoEvents can let clicks through.
     ''' </summary>
     Private Sub GetValleroImage()
+        If GettingVALLEROImage = True Then Exit Sub
         Try
 
-            If GettingVALLEROImage = True Then Exit Sub
 
             GettingVALLEROImage = True
             Dim WebRef As System.Xml.XmlDocument
@@ -311,7 +311,7 @@ Partial Public Class MainForm
 
             If Trim(tmpstr) <> String.Empty Then
                 tmpstr = Microsoft.VisualBasic.Left(tmpstr, Len(tmpstr) - 1)
-                XmlUrl = MainUrl & "CWREP?UserName=" & UserName & "&Password=" & Encr(Password) & "&Mamc=" & SYBEMEXCode & "&Sg=0&Mfg=0&modl=0&Supp=" & tmpstr & "&V=7&Lim=0"
+                XmlUrl = MainUrl & "CWREP?UserName=" & System.Uri.EscapeDataString(Convert.ToString(UserName)) & "&Password=" & System.Uri.EscapeDataString(Convert.ToString(Encr(Password))) & "&Mamc=" & SYBEMEXCode & "&Sg=0&Mfg=0&modl=0&Supp=" & System.Uri.EscapeDataString(tmpstr) & "&V=7&Lim=0"
                 WebRef = New System.Xml.XmlDocument
                 Dim ErrorMessage = String.Empty
                 If GetRemoteXML(XmlUrl, WebRef, ErrorMessage) Then
@@ -339,9 +339,10 @@ Partial Public Class MainForm
                 WebRef = Nothing
 
             End If
-            GettingVALLEROImage = False
         Catch excep As Exception
             E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod().Name, excep)
+        Finally
+            GettingVALLEROImage = False
         End Try
     End Sub
 
