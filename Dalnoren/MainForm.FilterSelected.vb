@@ -234,6 +234,7 @@ SkipOut:
 
                         Click_tdbParts()
                     End If
+                    frmCfg.Dispose()
                     ' The "Other" path never reaches the normal filtering below.
                     Exit Sub
                 ElseIf FCol = 4 And cmbFilter4.SelectedIndex > (-1) Then
@@ -563,6 +564,7 @@ NextOut:
                     Cf12 = cmbFilter12.Text
                     Cf13 = cmbFilter13.Text
                     Cf14 = cmbFilter14.Text
+                    Cf15 = cmbFilter15.Text
                 End If
 
                 ' Put the options for each filter from the new grid.
@@ -601,7 +603,7 @@ NextOut:
                 ' 33. That agrees with filtering on column 14 + 34.
                 For rCnt = 1 To TmpGrd.UpperBound(1)
                     ColInc = 6
-                    If RunLarge = True Then ColInc = 15
+                    If RunLarge = True Then ColInc = 16
                     For rCnt2 = 1 To ColInc
                         If rCnt2 >= 5 Then
                             If rCnt2 <= 14 Then
@@ -714,13 +716,16 @@ NextOut:
                     If Trim(Cf14) <> String.Empty Then
                         SetCombo(cmbFilter14, Cf14)
                     End If
+                    If Trim(Cf15) <> String.Empty Then
+                        SetCombo(cmbFilter15, Cf15)
+                    End If
                 End If
                 BmCol = 36
                 If RunLarge = True Then BmCol = 41
                 ' Column 36 (41 in the large layout) is cleared on every row, then set to "X"
                 ' where the upper-case brand in column 11 (16) equals the chosen brand. The
                 ' filtered copy is marked when FiltArray is True, and the full list otherwise.
-                If cmbBrSup.Visible = True And cmbBrSup.Items.Count > 1 Then
+                If cmbBrSup.Visible = True And cmbBrSup.Items.Count > 1 AndAlso cmbBrSup.SelectedIndex > (-1) Then
                     If cmbBrSup.Items(cmbBrSup.SelectedIndex) <> "(All)" And _
                     cmbBrSup.Items(cmbBrSup.SelectedIndex) <> String.Empty Then
                         If FiltArray = True Then
@@ -874,10 +879,10 @@ SkipReset:
 
             FilTxt = String.Empty
             ' Column 1 marks matched vehicle details with "4". Old marks are first reset, to "0"
-            ' in rows 0 to 6 and to "2" from row 7 on. The reset loop stops one row before the
-            ' upper bound.
+            ' in rows 0 to 6 and to "2" from row 7 on. The reset loop runs up to the upper
+            ' bound.
             If VrmDets.UpperBound(1) > 1 Then
-                For i = 0 To VrmDets.UpperBound(1) - 1
+                For i = 0 To VrmDets.UpperBound(1)
                     If i < 7 Then
                         If VrmDets(i, 1) = "4" Then
                             VrmDets(i, 1) = "0"
