@@ -472,8 +472,8 @@ Partial Public Class MainForm
                 End If
             Next
             ' Row 1 is selected only when at least one entry matched.
-            If TmpX.UpperBound(1) >= 1 Then SetRow(tdbVRM, 1, True, True)
             UpdateTdbGrid(tdbVRM, TmpX)
+            If TmpX.UpperBound(1) >= 1 Then SetRow(tdbVRM, 1, True, True)
             tdbVRM.Visible = True
         Catch ex As Exception
             E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
