@@ -337,6 +337,7 @@ Partial Public Class MainForm
                     frm.xWhichScreen = 6
                     frm.xGridArray = PrtGrd
                     frm.ShowDialog()
+                    frm.Dispose()
                     Exit Sub
                 End If
                 ' The current selection is cancelled before the switch, as the grid contents
@@ -440,7 +441,7 @@ Partial Public Class MainForm
                     cmbFilter10.Left = 890
                     cmbFilter11.Left = 927
                     cmbFilter12.Left = 962
-                    cmbFilter14.Left = 997
+                    cmbFilter13.Left = 997
                     cmbFilter15.Left = 1060
                     For i As Integer = 0 To 12
                         cmbFilter(i).BringToFront()
