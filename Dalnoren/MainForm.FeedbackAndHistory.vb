@@ -74,7 +74,7 @@ Partial Public Class MainForm
                         strAllData = TmpGrd(GetRow(tdbParts), 1) & "^" & TmpGrd(GetRow(tdbParts), 2) & "^" & TmpGrd(GetRow(tdbParts), 3) & "^" & TmpGrd(GetRow(tdbParts), 4) & "^" & TmpGrd(GetRow(tdbParts), 7) & "^" & TmpGrd(GetRow(tdbParts), FD) & "^" & TmpGrd(GetRow(tdbParts), 8)
                     End If
                     strAllData = strAllData & "*" & strVehicleDetails & "*" & strFn & "*"
-                    If TmpGrd.UpperBound(1) > 0 Then strAllData = strAllData & TmpGrd(GetRow(tdbParts), 56)
+                    If GetRow(tdbParts) <= TmpGrd.UpperBound(1) Then strAllData = strAllData & TmpGrd(GetRow(tdbParts), 56)
                 Else
                     strAllData = PrtGrd(GetRow(tdbParts), 1) & "^" & PrtGrd(GetRow(tdbParts), 2) & "^" & PrtGrd(GetRow(tdbParts), 3) & "^" & PrtGrd(GetRow(tdbParts), 4) & "^" & PrtGrd(GetRow(tdbParts), 7) & "^" & PrtGrd(GetRow(tdbParts), FD)
                     strAllData = strAllData & "*" & strVehicleDetails & "*" & strFn & "*" & PrtGrd(GetRow(tdbParts), 56)
