@@ -42,11 +42,11 @@ Partial Public Class MainForm
                         ' InStr returning Nothing (0) means not found, so each
                         ' picture~part/description entry is added once. Under Option Compare Text
                         ' this check ignores case.
-                        If InStr(PicD, ResGrd(i, 39) & "~" & PrtGrd(i, 4) & Chr(160) & tDesc) = Nothing Then
+                        If InStr(PicD, ResGrd(i, 39) & "~" & ResGrd(i, 4) & Chr(160) & tDesc) = Nothing Then
                             ' PicD is a comma-terminated list of "picture~part" plus Chr(160) and
                             ' the description. PicDAdd gets a matching entry on the same
                             ' condition, so both lists stay in step.
-                            PicD = PicD & ResGrd(i, 39) & "~" & PrtGrd(i, 4) & Chr(160) & tDesc & ","
+                            PicD = PicD & ResGrd(i, 39) & "~" & ResGrd(i, 4) & Chr(160) & tDesc & ","
 
                             PicDAdd = PicDAdd & ResGrd(i, 3) & " - " & ResGrd(i, 7) & "~" & ResGrd(i, 1) & ","
 
@@ -67,7 +67,7 @@ Partial Public Class MainForm
                     Next
                 Else
                     For i = 0 To TmpGrd.UpperBound(1)
-                        If Trim(tPart) = String.Empty Then tPart = TmpGrd(i, 7)
+                        If Trim(tPart) = String.Empty Then tPart = TmpGrd(i, 4)
                         If Trim(TmpGrd(i, 39)) <> String.Empty Then
                             tDesc = TmpGrd(i, 8)
                             If InStr(PicD, TmpGrd(i, 39) & "~" & TmpGrd(i, 4) & Chr(160) & tDesc) = Nothing Then
