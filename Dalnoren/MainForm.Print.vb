@@ -186,7 +186,7 @@ Partial Public Class MainForm
             Prn.Print(String.Empty, False, 0, 0)
             Prn.Print(String.Empty, False, 0, 0)
             ' Note - so can skip it 
-            If TmpGrd.Value(GetRow(tdbParts), 6) = 1 Then
+            If (FiltArray AndAlso TmpGrd.Value(GetRow(tdbParts), 6) = 1) OrElse (Not FiltArray AndAlso PrtGrd.Value(GetRow(tdbParts), 6) = 1) Then
                 Prn.Print(String.Empty, False, 0, 0)
                 Prn.FontBold = True
                 Prn.FontUnderline = True
@@ -203,7 +203,7 @@ Partial Public Class MainForm
                     ShowNote(PrtGrd.Value(GetRow(tdbParts), 30), PrtGrd.Value(GetRow(tdbParts), 4), cmbMake.Text, cmbMod.Text, cmbSubMod.Text, cmbEng.Text, cmbYear.Text, True)
                 End If
                 For Cntr = 0 To PrnArray.UpperBound(1)
-                    Prn.Print(Tab(4) & PrnArray.Value(0, 5), False, 0, 0)
+                    Prn.Print(Tab(4) & PrnArray.Value(Cntr, 5), False, 0, 0)
                 Next
             End If
             PartNum = String.Empty
@@ -220,7 +220,7 @@ Partial Public Class MainForm
                 End If
             Else
                 If PrtGrd.Value(GetRow(tdbParts), 5) = "1" Then
-                    PartNum = TmpGrd.Value(GetRow(tdbParts), TopVal)
+                    PartNum = PrtGrd.Value(GetRow(tdbParts), TopVal)
                 End If
             End If
             ' For EPS the picture name always comes from the A-Part grid, prefixed "ECP/",
