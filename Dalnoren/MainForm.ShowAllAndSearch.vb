@@ -198,7 +198,7 @@ Partial Public Class MainForm
 			' and sets it back.
 			If cmdShowAll.Text = "Show All" Then
 
-				InGrid = -1
+				InGrid = 0
 				' FiltArray picks TmpGrd as the source, otherwise PrtGrd. The paired loops must
 				' stay identical apart from the source.
 				If FiltArray Then
@@ -215,7 +215,7 @@ Partial Public Class MainForm
 								' the rows are copied.
 								If j = 47 Then
 									If Trim(ResGrd(InGrid, j)) <> String.Empty Then
-										If InStr(ResGrd(InGrid, j), MatchFields) = 0 Then
+										If InStr(MatchFields, ResGrd(InGrid, j)) = 0 Then
 											MatchFields = MatchFields & ResGrd(InGrid, j)
 										End If
 									End If
@@ -235,7 +235,7 @@ Partial Public Class MainForm
 								ResGrd(InGrid, j) = PrtGrd(i, j)
 								If j = 47 Then
 									If Trim(ResGrd(InGrid, j)) <> String.Empty Then
-										If InStr(ResGrd(InGrid, j), MatchFields) = 0 Then
+										If InStr(MatchFields, ResGrd(InGrid, j)) = 0 Then
 											MatchFields = MatchFields & ResGrd(InGrid, j)
 										End If
 									End If
