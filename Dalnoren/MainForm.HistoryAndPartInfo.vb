@@ -94,9 +94,9 @@ Partial Public Class MainForm
                         cmbSubMod.Text = Trim(Field(Harr(GetRow(GrdHistory), 0), ",", 3))
                         SetCombo(cmbSubMod, Trim(Field(Harr(GetRow(GrdHistory), 0), ",", 3)), False, False)
                     End If
-                    GetEng()
                 End If
             End If
+            GetEng()
 
             'ENGINE
             SetCombo(cmbEng, Format(Trim(Field(Harr(GetRow(GrdHistory), 0), ",", 4)), "0.0", False), False, False)
@@ -158,7 +158,7 @@ Partial Public Class MainForm
         Try
             ' The cast throws if the editor is not a TextBox, and that exception is reported
             ' through E7000.
-            CType(GrdPrtInfo.Editor, TextBox).ReadOnly = True
+            CType(GrdPrtInfo.Editor, TextBox).ReadOnly = Not GrdPrtInfo.Cols(e.Col).AllowEditing
         Catch ex As Exception
             E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
         End Try
