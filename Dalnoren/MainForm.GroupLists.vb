@@ -230,7 +230,7 @@ Partial Public Class MainForm
             Sgrp = String.Empty
             Dim SelID As Integer
             If Globals.SYBEMEXCode = "ECPL" Or Globals.SYBEMEXCode = "EPS" Or Globals.SYBEMEXCode = "ECPLPL" Then
-                For SelID = 0 To PrsGAr.UpperBound(1) - 1
+                For SelID = 0 To PrsGAr.UpperBound(1)
                     If InStr(PrsGAr(SelID, 4), field(lstMulti.Text, "^", 2)) Then
                         SSub = PrsGAr(SelID, 2)
                         Sgrp = PrsGAr(SelID, 0)
