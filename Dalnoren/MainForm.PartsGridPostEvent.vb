@@ -276,7 +276,7 @@ L0:
                                 ' EPS and ECPLPL also write ecpvlg.html pointing at the "large/"
                                 ' folder under PicUrl.
                                 If SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPLPL" Then
-                                    If UCase$(xSec) <> "EURO CAR PARTS" Or UCase$(Strings.Left(xSec, 4)) <> "VALLERO " Then
+                                    If UCase$(xSec) <> "EURO CAR PARTS" And UCase$(Strings.Left(xSec, 8)) <> "VALLERO " Then
                                         fsImgCache = OpenWriter(Path & "ecpvlg.html", False)
                                         If ImageProp = 0 Then
                                             fsImgCache.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & ">")
@@ -764,6 +764,7 @@ L4:
                         ' Ms+3, matched against PrefAr2 column 4. The prefix itself is PrefAr2
                         ' column 3.
                         R = PrefAr2.Find(0, 4, ResGrd(GetRow(tdbParts), Ms) & "^" & Field(ResGrd(GetRow(tdbParts), Ms + 3), "^", 6), XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_DEFAULT)
+                        If R >= 0 Then xPref = PrefAr2(R, 3)
 
 
                         If Strings.Left(SYBEMEXCode, 5) = "UPART" And RunPrileriaOwnData = True Then
@@ -772,7 +773,6 @@ L4:
                             If R >= 0 Then xPref = PrileriaPrefs(R, 1)
                         End If
 
-                        If R >= 0 Then xPref = PrefAr2(R, 3)
 
                         ' Result and filtered rows strip "*" from the part number before pricing.
                         ' Plain rows pass it unchanged.
@@ -860,7 +860,9 @@ L4:
 
                 WriteAClog("TDBPARTS - " & " shownotes")
                 cmdCancel.Enabled = False
-                If FiltArray = True Then
+                If UseRes = True Then
+                    OpenForm.DisplayNotes(Ms, GetRow(tdbParts), ResGrd)
+                ElseIf FiltArray = True Then
                     OpenForm.DisplayNotes(Ms, GetRow(tdbParts), TmpGrd)
                 Else
                     OpenForm.DisplayNotes(Ms, GetRow(tdbParts), PrtGrd)
@@ -914,6 +916,7 @@ L4:
                         TechNotes.ShowDialog()
                     End If
                 End If
+                TechNotes.Dispose()
             End If
             WriteAClog("TDBPARTS - " & " ws")
 
