@@ -482,7 +482,7 @@ Partial Public Class MainForm
                         oNE.ShowDialog()
                     End If
                 End If
-                Select Case UCase(lstSubGrp.Items(lstSubGrp.SelectedIndex))
+                Select Case If(lstSubGrp.SelectedIndex >= 0, UCase(lstSubGrp.Items(lstSubGrp.SelectedIndex)), String.Empty)
                     Case "BRAKE KIT"
                         If System.Diagnostics.Debugger.IsAttached AndAlso cmbMake.Text = "Audi" Then
                             Dim frmMainSetupKits As New frmKitsScreen
