@@ -18,7 +18,7 @@ Partial Public Class MainForm
 
         Try
 
-            Dim Frm As New frmExhaust
+            Using Frm As New frmExhaust
             Dim ExSystem As String
             Dim ExField As Integer
             Dim ExNum As Integer = 32
@@ -161,13 +161,15 @@ Partial Public Class MainForm
 
             ' APLL accounts get frmNewExhaust. All others get frmExhaust with the same string.
             If VB.Left(SYBEMEXCode, 4) = "APLL" Then
-                Dim Frm2 As New frmNewExhaust
+                Using Frm2 As New frmNewExhaust
                 Frm2.xExSystem = ExSystem
                 Frm2.ShowDialog()
+                End Using
             Else
                 Frm.xExSystem = ExSystem
                 Frm.ShowDialog()
             End If
+            End Using
 
         Catch ex As Exception
 
@@ -207,7 +209,7 @@ Partial Public Class MainForm
                 End If
             End If
 
-            Dim frmImg As New frmImage
+            Using frmImg As New frmImage
 
             '349 start
             If SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPLPL" Then
@@ -238,6 +240,7 @@ Partial Public Class MainForm
             ' Showing the image form can change the grid link, so the row click is replayed after
             ' it closes.
             Click_tdbParts() 'reset link to this grid if changed.
+            End Using
 
         Catch ex As Exception
 
