@@ -290,7 +290,7 @@ Namespace Dalnoren
             End If
 
             ' This reads as (code = "EPS") = False, so it means not equal.
-            If SYBEMEXCode = "EPS" = False And SYBEMEXCode = "EPCL" = False Then
+            If SYBEMEXCode = "EPS" = False And SYBEMEXCode = "ECPL" = False Then
                 If Strings.Left(SYBEMEXCode, 4) <> "APLL" Then
                     If RunDistinct = True Then
                         UseResGrd = True
@@ -450,7 +450,7 @@ UpdateCodes:
                 EstParts(ffi, 13) = cmbVrmLast.Text & "," & CurMake & "," & CurModel & "," & CurSMod & "," & CurEng & "," & CurYear & "~" & Trim$(Field(lblVALLEROCust.Text, "-", 1))
                 lblVALLEROCar.Text = cmbVrmLast.Text
 
-                ApartGrd(GetRow(tdbAPartInfo), GetAPartGridCol(2)) = "Sold"
+                ApartGrd(GetRow(tdbAPartInfo), GetAPartGridCol(1)) = "Sold"
                 UpdateTdbGrid(tdbAPartInfo, ApartGrd)
 
                 '''Need to put part into CartPart to show shopping basket
@@ -612,8 +612,8 @@ UpdateCodes:
                         SearchPrice = TmpGrd(GetRow(tdbParts), 14)
                     End If
                 Else
-                    If CStr(TmpGrd(GetRow(tdbParts), 14)) <> String.Empty Then
-                        SearchPrice = TmpGrd(GetRow(tdbParts), 14)
+                    If CStr(PrtGrd(GetRow(tdbParts), 14)) <> String.Empty Then
+                        SearchPrice = PrtGrd(GetRow(tdbParts), 14)
                     End If
                 End If
             End If
