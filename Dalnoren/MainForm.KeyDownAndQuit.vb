@@ -245,15 +245,17 @@ Partial Public Class MainForm
                         ErrMsg = String.Empty
                         xml1 = New System.Xml.XmlDocument
                         GetRemoteXML(XmlUrl, xml1, ErrMsg)
-                        root = xml1.GetElementsByTagName("AC")
-                        OpSysWriter = OpenWriter(Path & "epspr.dl", False)
-                        ' The file is written even when no AC elements come back, so its timestamp
-                        ' still moves and the download is not retried until that field of Now
-                        ' changes again.
-                        For I = 0 To root.Count - 1
-                            OpSysWriter.WriteLine(root(I).InnerText)
-                        Next
-                        CloseWriter(OpSysWriter, True)
+                        If ErrMsg = String.Empty Then
+                            root = xml1.GetElementsByTagName("AC")
+                            OpSysWriter = OpenWriter(Path & "epspr.dl", False)
+                            ' The file is written even when no AC elements come back, so its timestamp
+                            ' still moves and the download is not retried until that field of Now
+                            ' changes again.
+                            For I = 0 To root.Count - 1
+                                OpSysWriter.WriteLine(root(I).InnerText)
+                            Next
+                            CloseWriter(OpSysWriter, True)
+                        End If
                         root = Nothing
                         xml1 = Nothing
                     End If
