@@ -356,7 +356,7 @@ L2:
 
 
         If SYBEMEXCode = "APLL" Or SYBEMEXCode = "APLL01" Or SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then
-            If XX > "1024x768" Then
+            If Val(XX) > 1024 Or (Val(XX) = 1024 And XX > "1024x768") Then
                 XX = "1024x768"
             End If
 
@@ -508,7 +508,7 @@ L2:
         lenadj = Len(CtrMsg)
         If lenadj < 75 Then
 
-            tspc = 75 - Len(lblMsg.Text)
+            tspc = 75 - Len(CtrMsg)
             CtrMsg = CtrMsg + Space(Math.Abs(tspc))
 
         End If
