@@ -59,7 +59,7 @@ Partial Public Class MainForm
             oDom.LoadXml(cXmlReturnString)
 
             '--look for salestax properties
-            cPath = "SOAP:Envelope/SOAP:Body/m:GetSalesTaxResponse/SalesTax"
+            cPath = "*[local-name()='Envelope']/*[local-name()='Body']/*[local-name()='GetSalesTaxResponse']/*[local-name()='SalesTax']"
             Dim nSalesTax = CType(oDom.SelectSingleNode(cPath).InnerText, Double)
 
         Catch ex As Exception
@@ -157,8 +157,8 @@ Partial Public Class MainForm
             lstSubGrp.Items.Clear()
 
             bEnd = False
-            ' Same scan as on selection, but on the raw group text; "* " is not stripped here.
-            I = PrsGAr.Find(0, 0, lstPrgGrp.Text, XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT)
+            ' Same scan as on selection; "* " is stripped from the group text before the lookup.
+            I = PrsGAr.Find(0, 0, Replace(lstPrgGrp.Text, "* ", String.Empty), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT)
             If I >= 0 Then
                 lstSubGrp.Items.Add(PrsGAr(I, 2))
                 Do Until bEnd = True
@@ -166,7 +166,7 @@ Partial Public Class MainForm
                     If I > PrsGAr.UpperBound(1) Then
                         Exit Do
                     Else
-                        I = PrsGAr.Find(I, 0, lstPrgGrp.Text, XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT)
+                        I = PrsGAr.Find(I, 0, Replace(lstPrgGrp.Text, "* ", String.Empty), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT)
                     End If
 
                     If I = -1 Then
@@ -177,6 +177,19 @@ Partial Public Class MainForm
                         lstSubGrp.Items.Add(PrsGAr(I, 2))
                     End If
 
+                Loop
+            Else
+                I = NewGrp.Find(0, 1, Replace(lstPrgGrp.Text, "* ", ""), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ,
+                                    XTYPE.XTYPE_STRING)
+                Do Until I < 0
+                    lstSubGrp.Items.Add(Field(NewGrp(I, 0), "^", 3))
+                    I = I + 1
+                    If I <= NewGrp.UpperBound(1) Then
+                        I = NewGrp.Find(I, 1, Replace(lstPrgGrp.Text, "* ", ""), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ,
+                                            XTYPE.XTYPE_STRING)
+                    Else
+                        I = -1
+                    End If
                 Loop
             End If
 
@@ -330,6 +343,7 @@ Partial Public Class MainForm
         Try
             If Asc(e.KeyChar) = 13 Then
                 e.KeyChar = String.Empty
+                cmbYear.Focus()
             End If
 
         Catch ex As Exception
