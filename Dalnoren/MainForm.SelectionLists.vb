@@ -226,7 +226,7 @@ Partial Public Class MainForm
 
     Private Sub lstSelYear_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstSelYear.KeyUp
         Try
-            LstYRk = True
+            LstYRk = False
         Catch ex As Exception
             E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
         End Try
