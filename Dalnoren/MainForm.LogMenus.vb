@@ -154,8 +154,8 @@ Partial Public Class MainForm
                 End If
                 LogLn = LogLn & "*" & AreStr & "*" & AreStr2 & "*"
 				' Column 56 is appended after the trailing "*" only when TmpGrd has more than one
-				' row.
-				If TmpGrd.UpperBound(1) > 0 Then LogLn = LogLn & TmpGrd(GetRow(tdbParts), 56)
+				' row and holds the cursor row.
+				If TmpGrd.UpperBound(1) > 0 AndAlso GetRow(tdbParts) <= TmpGrd.UpperBound(1) Then LogLn = LogLn & TmpGrd(GetRow(tdbParts), 56)
 
 				LogForm.xDataDetails = LogLn
 			Else
