@@ -205,7 +205,7 @@ Partial Public Class MainForm
             End If
 
             'Update Record count
-            lblTotRec.Text = "Total parts found = " & TmpGrd.UpperBound(1)
+            lblTotRec.Text = "Total parts found = " & If(UseRes, ResGrd.UpperBound(1), TmpGrd.UpperBound(1))
 
         Catch ex As System.Exception
 
@@ -371,11 +371,14 @@ Partial Public Class MainForm
                     ' so the caller resets it to "N" before each row.
                     tstr = SelD
                     ' The value must start "MM/": "07/15" gives mth "07" and yr "15". Otherwise
-                    ' mth and yr keep what the previous call left, since they are the caller's
+                    ' mth and yr are cleared, since they are the caller's
                     ' ByRef variables reused across rows.
                     If InStr(tstr, "/") = 3 Then
                         mth = Strings.Left(tstr, 2)
                         yr = Mid(tstr, 4, 2)
+                    Else
+                        mth = String.Empty
+                        yr = String.Empty
                     End If
                     'VRM registered in set year or later
                     If cmbYear.Text = field(VrmDets(13, 0), "/", 2) Or cmbYear.Text = VrmDets(13, 0) Then
