@@ -307,10 +307,10 @@ Partial Public Class MainForm
             End If
             tdbParts.Focus()
 
-            picWhatsn1.Enabled = True
-
         Catch ex As Exception
             E7000(ModuleName & Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
+        Finally
+            picWhatsn1.Enabled = True
         End Try
     End Sub
 #End Region
