@@ -118,16 +118,16 @@ Partial Public Class MainForm
                         ' < "10" is False.
                         If VF < MonthF Then
                             If UseRes Then
-                                ' A non-empty column 56 on the current row stops the red warning.
-                                If ResGrd(GetRow(tdbParts), 56) <> String.Empty Then
+                                ' A non-empty column 56 on the drawn row stops the red warning.
+                                If ResGrd(e.Row - tdbParts.Rows.Fixed, 56) <> String.Empty Then
                                     CanDo = False
                                 End If
                             ElseIf FiltArray Then
-                                If TmpGrd(GetRow(tdbParts), 56) <> String.Empty Then
+                                If TmpGrd(e.Row - tdbParts.Rows.Fixed, 56) <> String.Empty Then
                                     CanDo = False
                                 End If
                             Else
-                                If PrtGrd(GetRow(tdbParts), 56) <> String.Empty Then
+                                If PrtGrd(e.Row - tdbParts.Rows.Fixed, 56) <> String.Empty Then
                                     CanDo = False
                                 End If
                             End If
@@ -163,7 +163,7 @@ Partial Public Class MainForm
             If RunLarge Then CodeCol = 41
 
             ' Row colours come from ResGrd first, then TmpGrd, then PrtGrd. The picture columns
-            ' below only look at TmpGrd and PrtGrd.
+            ' below follow the same order.
             If UseRes Then
                 TdbPartsFetchRowStyle(ResGrd, CodeCol, CRow, e)
             ElseIf FiltArray Then
@@ -179,7 +179,18 @@ Partial Public Class MainForm
             'GRID IMAGES
             If e.Col = 4 AndAlso e.Row > 0 Then
                 If tdbParts.Cols(4).Visible Then
-                    If FiltArray Then
+                    If UseRes Then
+                        If Not ResGrd Is Nothing Then
+                            If ResGrd.UpperBound(1) >= e.Row - tdbParts.Rows.Fixed Then
+                                If ResGrd(e.Row - tdbParts.Rows.Fixed, 5) = "1" Then
+                                    e.Image = My.Resources.GridPicture
+                                End If
+                                If ResGrd(e.Row - tdbParts.Rows.Fixed, 5) = "2" Then
+                                    e.Image = My.Resources.GridPicture2
+                                End If
+                            End If
+                        End If
+                    ElseIf FiltArray Then
                         If Not TmpGrd Is Nothing Then
                             If TmpGrd.UpperBound(1) >= e.Row - tdbParts.Rows.Fixed Then
                                 ' A value of "1" or "2" in array column 5 selects the picture. Any
@@ -208,7 +219,15 @@ Partial Public Class MainForm
             End If
             If e.Col = 5 AndAlso e.Row > 0 Then
                 If tdbParts.Cols(5).Visible Then
-                    If FiltArray Then
+                    If UseRes Then
+                        If Not ResGrd Is Nothing Then
+                            If ResGrd.UpperBound(1) >= e.Row - tdbParts.Rows.Fixed Then
+                                If ResGrd(e.Row - tdbParts.Rows.Fixed, 6) = "1" Then
+                                    e.Image = My.Resources.GridPictureCol5
+                                End If
+                            End If
+                        End If
+                    ElseIf FiltArray Then
                         If Not TmpGrd Is Nothing Then
                             If TmpGrd.UpperBound(1) >= e.Row - tdbParts.Rows.Fixed Then
                                 If TmpGrd(e.Row - tdbParts.Rows.Fixed, 6) = "1" Then
