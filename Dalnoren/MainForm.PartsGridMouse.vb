@@ -52,8 +52,9 @@ Partial Public Class MainForm
                     End If
                 End If
                 RowCnt = curRow
-                If RowCnt > TmpGrd.UpperBound(1) Then Exit Sub
-                If TmpGrd(RowCnt, 41) <> "OWN" Then
+                Dim MenuGrd As XArrayDBObject.XArrayDB = If(UseRes, ResGrd, If(FiltArray, TmpGrd, PrtGrd))
+                If RowCnt > MenuGrd.UpperBound(1) Then Exit Sub
+                If MenuGrd(RowCnt, 41) <> "OWN" Then
                     mnuRemRed.Visible = True
                     If VB.Left(SYBEMEXCode, 5) = "UPART" Then
                         mnuRemRed.Text = "Remove Red Dates"
@@ -74,7 +75,7 @@ Partial Public Class MainForm
                 Next
                 If UseRes Then
                     If ResGrd.UpperBound(1) < curRow Then Exit Sub
-                    txtECPSC1.Top = CInt(tdbParts.Top + e.Y / 16)
+                    txtECPSC1.Top = linY
                     txtECPSC1.Left = tdbParts.Left + 449
                     txtECPSC1.Visible = True
                     txtECPSC1.BringToFront()
@@ -88,7 +89,7 @@ Partial Public Class MainForm
                     ClipboardSetText(TmpGrd(curRow, 4))
                 Else
                     If PrtGrd.UpperBound(1) < curRow Then Exit Sub
-                    txtECPSC1.Top = CInt(tdbParts.Top + e.Y / 16)
+                    txtECPSC1.Top = linY
                     txtECPSC1.Left = tdbParts.Left + 449
                     txtECPSC1.Visible = True
                     txtECPSC1.BringToFront()
