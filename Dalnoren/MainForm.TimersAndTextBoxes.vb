@@ -19,7 +19,7 @@ Partial Public Class MainForm
         Dim DummyXml1 As XmlDocument
         Try
             If RunBackupURL Then
-                If DateDiff("n", LastPriCheck, Format(Now, "HH:mm:ss", False)) >= CheckPriInterval Then
+                If (DateDiff("n", LastPriCheck, Format(Now, "HH:mm:ss", False)) + 1440) Mod 1440 >= CheckPriInterval Then
                     XmlUrl = OrigMainUrl & "GetLoginDEC?UName=" & UserName & "^" & Pcn & "&pword=" & Enc.Encr(Password, False)
                     WriteAClog(" try primary server start   - " & DateAndTime.Timer)
 
@@ -95,8 +95,8 @@ Partial Public Class MainForm
             If VRMctr >= 4000 Then
                 VRMctr = 0
                 If File.Exists(VRMPath & "lv.dl") Then
-                    DummyDate = CStr(CDate(VrmDate).AddDays(1))
-                    If CDate(DummyDate) <= CDate(Format(Now, "dd/MM/yyyy", False)) Then
+                    DummyDate = CStr(Date.ParseExact(VrmDate, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture).AddDays(1))
+                    If CDate(DummyDate) <= Today Then
                         If File.Exists(VRMPath & "lv.lck") Then
                             DummyDate = FileDateTime(VRMPath & "lv.lck")
                             Do While File.Exists(VRMPath & "lv.lck")
@@ -109,7 +109,7 @@ Partial Public Class MainForm
                         File.Create(VRMPath & "lv.lck").Close()
                         If File.Exists(VRMPath & "lv.dl") Then
                             DummyDate = CStr(CDate(field(FileDateTime(VRMPath & "lv.dl"), " ", 1)).AddDays(1))
-                            If CDate(DummyDate) <= CDate(Format(Now, "dd/MM/yyyy", False)) Then File.Delete(VRMPath & "lv.dl")
+                            If CDate(DummyDate) <= Today Then File.Delete(VRMPath & "lv.dl")
                         End If
                         File.Delete(VRMPath & "lv.lck")
                         VrmDate = Format(Now, "dd/MM/yyyy", False)
@@ -152,7 +152,7 @@ Partial Public Class MainForm
                 cmdXref_Click(cmdXref, New EventArgs)
                 frm = FindFormByName("frmBuyersGuide")
                 If frm IsNot Nothing Then
-                    frm.txtBuyPrt.Text = txtECPSC0.Text
+                    frm.txtBuyPrt.Text = txtECPSC(TmpIdx).Text
                 End If
             End If
         Catch ex As Exception
@@ -196,14 +196,14 @@ Partial Public Class MainForm
                         Exit Sub
                     Else
                         If File.Exists(Path & "ecpvlg.html") Then File.Delete(Path & "ecpvlg.html")
-                        XmlUrl = MainUrl & "CWREP?UserName=" & UserName & "&Password=" & Enc.Encr(Password, False) & "&Mamc=" & SYBEMEXCode & "&Sg=0&Mfg=0&modl=0&Supp=" & txtPrtFly.Text & "&V=7&Lim=0"
+                        XmlUrl = MainUrl & "CWREP?UserName=" & UserName & "&Password=" & Enc.Encr(Password, False) & "&Mamc=" & SYBEMEXCode & "&Sg=0&Mfg=0&modl=0&Supp=" & System.Net.WebUtility.UrlEncode(txtPrtFly.Text) & "&V=7&Lim=0"
                     End If
                 ElseIf SYBEMEXCode = "ECPL" Then
-                    XmlUrl = MainUrl & "GetBuyNew?Prt=" & txtPrtFly.Text & "&Up=6"
+                    XmlUrl = MainUrl & "GetBuyNew?Prt=" & System.Net.WebUtility.UrlEncode(txtPrtFly.Text) & "&Up=6"
                 ElseIf SYBEMEXCode = "APLL" Or SYBEMEXCode = "APLL01" Then
-                    XmlUrl = MainUrl & "GetBuyNew?Prt=" & txtPrtFly.Text & "&Up=7"
+                    XmlUrl = MainUrl & "GetBuyNew?Prt=" & System.Net.WebUtility.UrlEncode(txtPrtFly.Text) & "&Up=7"
                 Else
-                    XmlUrl = MainUrl & "GetBuyNew?Prt=" & txtPrtFly.Text & "&Up=4"
+                    XmlUrl = MainUrl & "GetBuyNew?Prt=" & System.Net.WebUtility.UrlEncode(txtPrtFly.Text) & "&Up=4"
                 End If
                 Dim xDoc As New XmlDocument
                 Dim terr As String = String.Empty
