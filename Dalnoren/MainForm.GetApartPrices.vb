@@ -70,7 +70,7 @@ Partial Public Class MainForm
                         ApartGrd(ArrIdx, GetAPartGridCol(7)) = CStr(PrinerexAr(i, 5))
                         ApartGrd(ArrIdx, GetAPartGridCol(8)) = CStr(PrinerexAr(i, 7))
 
-                        If i + 1 >= PrinerexAr.UpperBound(1) Then
+                        If i + 1 > PrinerexAr.UpperBound(1) Then
                             i = -1
                         Else
                             i = PrinerexAr.Find(i + 1, 0, CatPart, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
@@ -173,7 +173,7 @@ Partial Public Class MainForm
 
                             End If
                         Next
-                        If i + 1 >= PrinerexAr.UpperBound(1) Then
+                        If i + 1 > PrinerexAr.UpperBound(1) Then
                             i = -1
                         Else
                             i = PrinerexAr.Find(i + 1, 0, CatPart, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
@@ -217,7 +217,7 @@ Partial Public Class MainForm
                         ApartGrd(ArrIdx, GetAPartGridCol(3)) = Format(CStr(PriceFileArr(i, 2)), "0.00", False)
                         ApartGrd(ArrIdx, GetAPartGridCol(2)) = Format(CStr(PriceFileArr(i, 3)), "0.00", False)
                         ApartGrd(ArrIdx, GetAPartGridCol(4)) = CStr(PriceFileArr(i, 4))
-                        If i + 1 >= PriceFileArr.UpperBound(1) Then
+                        If i + 1 > PriceFileArr.UpperBound(1) Then
                             i = -1
                         Else
                             i = PriceFileArr.Find(i + 1, 0, CatPart, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
@@ -262,7 +262,7 @@ Partial Public Class MainForm
 
             If SYBEMEXCode = "ECPLPL" Or SYBEMEXCode = "NSN" Or SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPL" Then
 
-                lblVALLEROCust.Text = "Waiting for ADP"
+                If SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPL" Then lblVALLEROCust.Text = "Waiting for ADP"
                 ' Lets the label repaint before the ADP call blocks.
                 Application.DoEvents()
 
@@ -274,7 +274,7 @@ Partial Public Class MainForm
                     If lblVALLEROCust.Visible = False Then lblVALLEROCust.Visible = True
                     Call WriteECPlog("ADP Partlookup Start    - " & CatPart)
                     ' A return code of 0 means ADPResp holds the reply XML.
-                    rc = ADP("<ENQUIRY><SYSID>" & VALLEROSysID & "</SYSID><PWD>" & ECPpwd & "</PWD><PCID>" & PCname & "</PCID><PART>" & CatPart & "</PART></ENQUIRY>", 1)
+                    rc = ADP("<ENQUIRY><SYSID>" & VALLEROSysID & "</SYSID><PWD>" & ECPpwd & "</PWD><PCID>" & PCname & "</PCID><PART>" & System.Security.SecurityElement.Escape(CatPart) & "</PART></ENQUIRY>", 1)
                     Call WriteECPlog("ADP Partlookup Finished - " & CatPart)
                     If DisInc Then
                         cmdInclude.Enabled = False
@@ -339,9 +339,9 @@ Partial Public Class MainForm
                         End If
                         KObjXml = Nothing
                     Else
-                        ' Only 112 and 107 change the label. Any other non-zero code leaves
-                        ' "Waiting for ADP" showing, and with it, later calls for non-ECPLPL codes
-                        ' return at the busy check.
+                        ' 112 and 107 have their own messages. Any other non-zero code shows
+                        ' "Nothing returned", so later calls are not held at the busy check.
+                        lblVALLEROCust.Text = "Nothing returned"
                         If rc = 112 Then
                             lblVALLEROCust.Text = "No ADP session found - 112"
                         End If
@@ -542,7 +542,7 @@ Partial Public Class MainForm
                 If bGetPrice Then
                     j = 0
                     j = PriceArr.Find(1, 0, CatPart, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_DEFAULT)
-                    If j <> 0 Then
+                    If j > 0 Then
                         bFound = True
                     End If
                 End If
@@ -666,11 +666,11 @@ Partial Public Class MainForm
                                         ApartGrd(ArrIdx, GetAPartGridCol(2)) = CStr(ProdInfo(0, 1))
                                     End If
                                 End If
-                            Else
-                                If UCase(ProdInfo(0, 0)) = "NO OF PLUGS" Then
-                                    If IsNumeric(ProdInfo(0, 1)) Then
-                                        ApartGrd(ArrIdx, GetAPartGridCol(2)) = CStr(ProdInfo(0, 1))
-                                    End If
+                            End If
+                        Else
+                            If UCase(ProdInfo(0, 0)) = "NO OF PLUGS" Then
+                                If IsNumeric(ProdInfo(0, 1)) Then
+                                    ApartGrd(ArrIdx, GetAPartGridCol(2)) = CStr(ProdInfo(0, 1))
                                 End If
                             End If
                         End If
