@@ -43,8 +43,8 @@ Partial Public Class MainForm
             If Trim$(VrmC.DoorPlan) <> String.Empty Then
                 SrcStr = UCase(VrmC.DoorPlan)
 
-                ' Column 45 is tested by substring, so a code list holding 14 also satisfies the
-                ' tests for "4" and "1". A boolean And an InStr position gives a non-zero result
+                ' Column 45 is tested by substring, so a code list holding 13 also satisfies the
+                ' test for "3". A boolean And an InStr position gives a non-zero result
                 ' only when both the text and the code are found. Every later match overwrites
                 ' PreFix and Body, so the last matching test wins.
                 If (InStr(SrcStr, "CAR DERIVED VAN") > 0 And InStr(PrtGrd(Prw, 45), "14")) Then
@@ -56,7 +56,7 @@ Partial Public Class MainForm
                     PreFix = "5"
                     Body = "COUPE"
                 End If
-                If (InStr(SrcStr, "CONVERTIBLE") > 0 And InStr(PrtGrd(Prw, 45), "4")) Then
+                If (InStr(SrcStr, "CONVERTIBLE") > 0 And InStr("," & PrtGrd(Prw, 45) & ",", ",4,")) Then
                     PrtGrd(Prw, 53) = "X"
                     PreFix = "4"
                     Body = "CONV"
