@@ -143,7 +143,7 @@ Partial Public Class MainForm
             Next
 
             ResGrd.Clear()
-            Ix = 0
+            Ix = -1
 
             If UPD Then Ix = -1
 
@@ -319,7 +319,7 @@ L130:
                 If VObjXml.ChildNodes(1).ChildNodes.Count > 0 Then
                     XMle = VObjXml.GetElementsByTagName("AC")
                     AllPrg.Clear()
-                    AllPrg.ReDim(0, XMle.Count, 0, 4)
+                    AllPrg.ReDim(0, XMle.Count - 1, 0, 4)
                     For I = 0 To XMle.Count - 1
                         AllPrg(I, 0) = field(XMle.Item(I).InnerText, "^", 1)
                         AllPrg(I, 1) = field(XMle.Item(I).InnerText, "^", 2)
