@@ -28,6 +28,7 @@ Partial Public Class MainForm
         Dim Argum As String
         Dim DataOK As Boolean
         Dim ProgCaption As String
+        Dim Downloaded As Boolean
 
         Try
             ProgCaption = Me.Text
@@ -46,6 +47,7 @@ Partial Public Class MainForm
             If DataOK Then
 ElrotraCPricing:
                 LoadFile = True 'V8.0 Force load file after download.
+                Downloaded = True
 
                 If Not File.Exists(Path & "upfile.exe") Then  'V6.1 The up file executable must be present before you do the download,
                     'as you have deleted the .dl file and the next time you open Dalnoren, you will not load the new file, but 
@@ -59,8 +61,8 @@ ElrotraCPricing:
                 Me.Cursor = Cursors.WaitCursor
                 DownloadFile("https://downloads.partsupdate.example/feeds/a/arcnew.zip", Path & "arcnew.zip", False)
                 Application.DoEvents()
-                File.Create(Path & "ARCLL.dl")
-                Shell(Path & "upfile.exe" & " " & Path & "arcnew.zip", AppWinStyle.Hide, False)
+                File.Create(Path & "ARCLL.dl").Dispose()
+                Shell("""" & Path & "upfile.exe"" """ & Path & "arcnew.zip""", AppWinStyle.Hide, True)
                 Me.Enabled = True
                 Me.Text = ProgCaption
 
@@ -69,7 +71,7 @@ ElrotraCPricing:
 
             If LoadFile Then
 
-                If Not File.Exists(Path & "arc.dl") Then
+                If Not File.Exists(Path & "arc.dl") AndAlso Not Downloaded Then
                     GoTo ElrotraCPricing
                 End If
                 ArncAr = xArrayCOM.newXArrayDB
@@ -87,12 +89,12 @@ ElrotraCPricing:
                 FileClose(sFile)
 
                 If TotalRecords = 0 Then
-                    If InStr(ProgCaption, "BACKUP SERVER", CompareMethod.Text) = 0 Then GoTo ElrotraCPricing
+                    If InStr(ProgCaption, "BACKUP SERVER", CompareMethod.Text) = 0 AndAlso Not Downloaded Then GoTo ElrotraCPricing
                     MsgBox("Please quit and reload Dalnoren+ to download the latest Price/Stock information.   ", MsgBoxStyle.ApplicationModal + MsgBoxStyle.Information, "Download Stock/Price Information")
                     Exit Sub
                 End If
                 Application.DoEvents()
-                ArncAr.ReDim(0, TotalRecords, 0, 7)
+                ArncAr.ReDim(0, TotalRecords - 1, 0, 7)
                 i = -1
                 sFile = FreeFile()
                 FileOpen(sFile, Path & "arc.dl", OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
@@ -152,6 +154,8 @@ ElrotraCPricing:
 
         Catch ex As Exception
 
+            Me.Enabled = True
+            Me.Text = ProgCaption
             E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
             Exit Sub
 
@@ -166,6 +170,7 @@ ElrotraCPricing:
         'then the latest stock and price information is downloaded.
 
         Dim ProgCaption As String
+        Dim Downloaded As Boolean
         Dim TotalRecords As Integer
         Dim i As Integer
         Dim ThisLine As String
@@ -230,6 +235,7 @@ ElrotraCPricing:
 
 SyvofenPricing:
                 LoadFile = True 'Force load file after download.
+                Downloaded = True
                 Me.Enabled = False
 
                 Me.Text = "    PLEASE WAIT.....   DOWNLOADING LATEST STOCK AND PRICE INFORMATION"
@@ -240,7 +246,7 @@ SyvofenPricing:
                 End If
                 FilePrefix = String.Empty
                 DownloadFile("https://downloads.partsupdate.example/feeds/q/qco.zip", Path & "qco.zip", False)
-                File.Create(Path & "qll.dl")
+                File.Create(Path & "qll.dl").Dispose()
                 Application.DoEvents()
                 If Not File.Exists(Path & "upfile.exe") Then  'V6.1 The up file executable must be present before you do the download,
                     'as you have deleted the .dl file and the next time you open Dalnoren, you will not load the new file, but 
@@ -248,7 +254,7 @@ SyvofenPricing:
                     DownloadFile("https://downloads.partsupdate.example/tools/upfile.exe", Path & "upfile.exe", False)
                 End If
                 Application.DoEvents()
-                Shell(Path & "upfile.exe" & " " & Path & "qco.zip", AppWinStyle.Hide, False)
+                Shell("""" & Path & "upfile.exe"" """ & Path & "qco.zip""", AppWinStyle.Hide, True)
                 Application.DoEvents()
                 Me.Enabled = True
 
@@ -259,7 +265,7 @@ SyvofenPricing:
 
             If LoadFile Then
 
-                If Not File.Exists(Path & "qco.dl") Then
+                If Not File.Exists(Path & "qco.dl") AndAlso Not Downloaded Then
                     GoTo SyvofenPricing
                 End If
 
@@ -277,12 +283,12 @@ SyvofenPricing:
                 CloseReader(sR, True)
 
                 If TotalRecords = 0 Then
-                    If InStr(ProgCaption, "BACKUP SERVER", CompareMethod.Text) = 0 Then GoTo SyvofenPricing
+                    If InStr(ProgCaption, "BACKUP SERVER", CompareMethod.Text) = 0 AndAlso Not Downloaded Then GoTo SyvofenPricing
                     MsgBox("Please quit and reload Dalnoren+ to download the latest Price/Stock information.   ", MsgBoxStyle.ApplicationModal + MsgBoxStyle.Information, "Download Stock/Price Information")
                     Exit Sub
                 End If
                 Application.DoEvents()
-                ArncAr.ReDim(0, TotalRecords, 0, 30) 'Extra columns for carcode info.
+                ArncAr.ReDim(0, TotalRecords - 1, 0, 30) 'Extra columns for carcode info.
                 i = -1
 
 
@@ -356,6 +362,9 @@ SyvofenPricing:
 
         Catch ex As Exception
 
+            Me.Enabled = True
+            Me.Text = ProgCaption
+            Me.Cursor = Cursors.Default
             If FilePrefix = "KillQCO" Then
                 If File.Exists(Path & "qco.zip") Then
                     File.Move(Path & "qco.zip", Path & Format(Now, "HHmmss", False) & "qco.zip")

@@ -172,7 +172,7 @@ Redo:
                 DownloadFile("https://www.parts-catalogue.example/download/arnc/arcnew.zip", Path & "arcnew.zip", False)
                 DoingEvents = True : System.Windows.Forms.Application.DoEvents() : DoingEvents = False
                 IO.File.Create(Path & "ARCLL.dl").Dispose()
-                Call Shell(Path & "upfile.exe" & " " & Path & "arcnew.zip", AppWinStyle.Hide)
+                Call Shell("""" & Path & "upfile.exe"" """ & Path & "arcnew.zip""", AppWinStyle.Hide)
                 Me.Enabled = True
                 Me.Text = msg
                 DoingEvents = True : System.Windows.Forms.Application.DoEvents() : DoingEvents = False

@@ -178,7 +178,7 @@ DownloadLatest:
                 End If
 
                 Application.DoEvents()
-                Shell(Path & "upfile.exe" + " " + Path & "qco.zip", AppWinStyle.Hide)
+                Shell("""" & Path & "upfile.exe"" """ & Path & "qco.zip""", AppWinStyle.Hide)
 
                 Application.DoEvents()
 
