@@ -45,11 +45,11 @@ Public Class Printer
 
     Public Property Font() As String
         Get
-            Return printFont.FontFamily.ToString
+            Return printFont.FontFamily.Name
         End Get
         Set(ByVal Value As String)
             ' Each change builds a new Font. Entries already queued keep the Font they were given.
-            If Value <> String.Empty AndAlso Value.ToUpper <> printFont.FontFamily.ToString.ToUpper Then
+            If Value <> String.Empty AndAlso Value.ToUpper <> printFont.FontFamily.Name.ToUpper Then
                 printFont = New Font(Value, printFont.Size, printFont.Style)
             End If
         End Set
@@ -225,6 +225,7 @@ Public Class Printer
         Try
             Dim PrintDoc As New Printing.PrintDocument
             PrintDoc.PrinterSettings = pSettings
+            PrintDoc.DefaultPageSettings.Margins = New Margins(0, PrintDoc.DefaultPageSettings.Margins.Right, 0, 0)
             AddHandler PrintDoc.PrintPage, AddressOf pd_PrintPage
             PrintDoc.Print()
             ' PrintDoc.Print runs the page handler before returning, so clearing the queue here
@@ -255,20 +256,20 @@ Public Class Printer
             TopMargin = ev.MarginBounds.Top
 
             Static Line As Integer = 0
-            ' Rows per page use the current printFont, not each entry's Font. For example, 900 /
-            ' 16 = 56.25 lets Count run 0..56, so 57 entries fit.
+            ' Each row takes the height of its own entry's Font, and rows are drawn while their top
+            ' lies inside the margins.
             LinesPerPage = ev.MarginBounds.Height / printFont.GetHeight(ev.Graphics)
-            While Count < LinesPerPage
+            YPos = TopMargin
+            While YPos < TopMargin + ev.MarginBounds.Height
                 If Line > UBound(WhatToPrint) Then
                     LineToPrint = Nothing
                     GoTo ExitHere
                 End If
                 With WhatToPrint(Line)
                     LineToPrint = .LineToPrint
-                    ' Text Y comes from the row number on this page. OffsetY is used only for
+                    ' Text Y comes from the rows above it on this page. OffsetY is used only for
                     ' images, which still take up a row.
                     If Not .isImage Then
-                        YPos = TopMargin + (Count * printFont.GetHeight(ev.Graphics))
                         ev.Graphics.DrawString(LineToPrint, .Font, Brushes.Black, .OffsetX, YPos, New StringFormat)
                     Else
                         'Draw Image
@@ -280,15 +281,14 @@ Public Class Printer
                             img = Nothing
                         End If
                     End If
-
+                    YPos += .Font.GetHeight(ev.Graphics)
                 End With
                 Count += 1
                 Line += 1
             End While
 
-            ' If the last entry fills the final row of a page, another page is requested. That
-            ' page then finds nothing and ends the document.
-            If LineToPrint IsNot Nothing Then
+            ' Another page is requested only while queued entries remain.
+            If LineToPrint IsNot Nothing AndAlso Line <= UBound(WhatToPrint) Then
                 ev.HasMorePages = True
             Else
 ExitHere:
@@ -301,9 +301,10 @@ ExitHere:
 
     Private Function GetTextSize(ByVal myText As String) As Point
         Try
-            Dim grfMeasure As Graphics = pSettings.CreateMeasurementGraphics
-            ' Returns (0, 0) when measuring fails.
-            GetTextSize = New Point(grfMeasure.MeasureString(myText, printFont).Width, grfMeasure.MeasureString(myText, printFont).Height)
+            Using grfMeasure As Graphics = pSettings.CreateMeasurementGraphics
+                ' Returns (0, 0) when measuring fails.
+                GetTextSize = New Point(grfMeasure.MeasureString(myText, printFont).Width, grfMeasure.MeasureString(myText, printFont).Height)
+            End Using
         Catch ex As Exception
             E7000(ModuleName + System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
         End Try
