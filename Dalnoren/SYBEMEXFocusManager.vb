@@ -634,8 +634,8 @@ Public Class SYBEMEXFocusManager
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)
         If Not Me._disposedValue Then
             If disposing Then
-                If (_tempControl IsNot Nothing AndAlso Not _tempControl.IsDisposed) Then _tempControl.Dispose()
-                If (_tempMouseControl IsNot Nothing AndAlso Not _tempMouseControl.IsDisposed) Then _tempMouseControl.Dispose()
+                If (_tempControl IsNot Nothing) Then _tempControl = Nothing
+                If (_tempMouseControl IsNot Nothing) Then _tempMouseControl = Nothing
             End If
         End If
         Me._disposedValue = True
