@@ -171,7 +171,7 @@ Partial Public Class frmBuyersGuide
                 Dim x As Integer
                 For x = 0 To MForm._BuyG.UpperBound(1)
                     If fraBuy.Text = "Buyers Guide" Then
-                        prnDoc.Print(Strings.Left(MForm._BuyG(x, 0) & Space(15), 15) & Strings.Left(MForm._BuyG(x, 1) & Space(40), 40) & Strings.Left(MForm._BuyG(x, 2) & Space(15), 15) & Strings.Left(MForm._BuyG(x, 3) & Space(30), 30) & Strings.Left(MForm._BuyG(x, 4) & Space(20), 20), False, 0, 0)
+                        prnDoc.Print(Strings.Left(MForm._BuyG(x, 0) & Space(15), 15) & Strings.Left(MForm._BuyG(x, 1) & Space(40), 40) & Strings.Left(MForm._BuyG(x, 2) & Space(20), 20) & Strings.Left(MForm._BuyG(x, 3) & Space(30), 30) & Strings.Left(MForm._BuyG(x, 4) & Space(20), 20), False, 0, 0)
                     End If
                     If fraBuy.Text = "Cross Reference" Then
                         prnDoc.Print(Strings.Left(MForm._BuyG(x, 0) & Space(20), 20) & Strings.Left(MForm._BuyG(x, 1) & Space(20), 20) & Strings.Left(MForm._BuyG(x, 2) & Space(30), 30) & Strings.Left(MForm._BuyG(x, 3) & Space(30), 30), False, 0, 0)
