@@ -242,6 +242,7 @@ Partial Public Class frmBuyersGuide
                 cmdDisBuy.Enabled = True
             End If
         Catch ex As Exception
+            cmdDisBuy.Enabled = True
             E7000(ModuleName & System.Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
             ' UseTrace is on only for this one log write.
             UseTrace = True
