@@ -104,6 +104,7 @@ Partial Public Class frmBuyersGuide
             ' this event.
             If Not Created Then Exit Sub
             Dim ix As Integer = -1
+            BuygTmp.ReDim(0, -1, 0, 4)
             For cnt As Integer = 0 To MForm._BuyG.UpperBound(1)
                 ' Option Compare Text makes the supplier and "(All)" comparisons ignore case.
                 ' "(All)" copies every row.
