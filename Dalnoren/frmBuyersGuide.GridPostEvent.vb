@@ -191,7 +191,7 @@ Partial Public Class frmBuyersGuide
                                 EI = Trim(MForm._BuyG(GetRow(tdbBuyG), 9))
                                 e = -1
                                 e = Globals.PrsGAr.Find(0, 3, Trim(field(MForm._BuyG(GetRow(tdbBuyG), 7), "^", 5)), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT)
-                                Do While e > 0
+                                Do While e >= 0
                                     If Globals.PrsGAr(e, 4) = String.Empty Then
                                         SetCombo(.lstPrgGrp, Globals.PrsGAr(e, 0), False, False)
                                         SetCombo(.lstSubGrp, Globals.PrsGAr(e, 2), False, False)
@@ -330,7 +330,7 @@ Partial Public Class frmBuyersGuide
                         MForm._ApartGrd(J, 3) = Format(CStr(PriceFileArr(i, 2)), "0.00", False)
                         MForm._ApartGrd(J, 2) = Format(CStr(PriceFileArr(i, 3)), "0.00", False)
                         MForm._ApartGrd(J, 4) = CStr(PriceFileArr(i, 4))
-                        If (i + 1) < PriceFileArr.UpperBound(1) Then i = PriceFileArr.Find(i + 1, 0, Trim(txtBuyPrt.Text), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING) Else i = -1
+                        If (i + 1) <= PriceFileArr.UpperBound(1) Then i = PriceFileArr.Find(i + 1, 0, Trim(txtBuyPrt.Text), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING) Else i = -1
                     Loop
                 End If
             End If
