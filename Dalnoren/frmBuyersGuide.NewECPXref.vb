@@ -64,11 +64,11 @@ Partial Public Class frmBuyersGuide
                             End If
                         End If
                     Else
-                        ' The dedupe key joins fields 2 and 3 with no separator, for example "123"
-                        ' & "BOSCH" gives "123BOSCH".
-                        If List1Arr.Find(0, 0, Field(xmlXref(lIdx).InnerText, "^", 2) & Field(xmlXref(lIdx).InnerText, "^", 3)) = -1 Then
+                        ' The dedupe key joins fields 2 and 3 with a "^" separator, for example "123"
+                        ' & "BOSCH" gives "123^BOSCH".
+                        If List1Arr.Find(0, 0, Field(xmlXref(lIdx).InnerText, "^", 2) & "^" & Field(xmlXref(lIdx).InnerText, "^", 3)) = -1 Then
                             List1Arr.ReDim(0, List1Arr.UpperBound(1) + 1, 0, 0)
-                            List1Arr(List1Arr.UpperBound(1), 0) = Field(xmlXref(lIdx).InnerText, "^", 2) & Field(xmlXref(lIdx).InnerText, "^", 3)
+                            List1Arr(List1Arr.UpperBound(1), 0) = Field(xmlXref(lIdx).InnerText, "^", 2) & "^" & Field(xmlXref(lIdx).InnerText, "^", 3)
                             List2Arr.ReDim(0, List2Arr.UpperBound(1) + 1, 0, 0)
                             List2Arr(List2Arr.UpperBound(1), 0) = Field(xmlXref(lIdx).InnerText, "^", 3) & "^" & Field(xmlXref(lIdx).InnerText, "^", 2) & "^" & Field(xmlXref(lIdx).InnerText, "^", 4)
                         End If
