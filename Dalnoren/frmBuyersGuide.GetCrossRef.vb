@@ -272,7 +272,7 @@ Partial Public Class frmBuyersGuide
                                                                   Field(Sm.Item(ipos).InnerText, "^", 1),
                                                                   XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ,
                                                                   XArrayDBObject.XTYPE.XTYPE_DEFAULT)
-                                        If newidx - 1 <> 0 Then _
+                                        If newidx = -1 Then _
                                             newidx = MForm._BuyG.Find(0, 8, Field(Sm.Item(ipos).InnerText, "^", 2) &
                                                                       Field(Sm.Item(ipos).InnerText, "^", 3),
                                                                       XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ,
@@ -414,6 +414,7 @@ Partial Public Class frmBuyersGuide
             Exit Sub
 
         Catch ex As Exception
+            txtBuyPrt.Enabled = True
             E7000(ModuleName & MethodBase.GetCurrentMethod.Name, ex, "", False)
             ' Tracing is switched on only for this one log write and switched off again
             ' afterwards.
