@@ -273,12 +273,12 @@ Partial Public Class frmBuyersGuide
                 End If
             Else
                 VRMErr = "Parse error = " & E
+                Exit Sub
             End If
             XmlNodes = Nothing : XmlDoc = Nothing
 
-            ' The file is rewritten on every call, whether or not the fetch succeeded, so its
-            ' timestamp becomes today and CrossReference reads it instead of fetching again until
-            ' the date changes.
+            ' The file is rewritten only when the fetch succeeded, so its timestamp becomes today
+            ' and CrossReference reads it instead of fetching again until the date changes.
             tFile = OpenWriter(Path & "srf.dl", False)
             For T = 0 To SuppNames.UpperBound(1)
                 tFile.WriteLine(Enc.Encr(SuppNames(T, 0), True))
