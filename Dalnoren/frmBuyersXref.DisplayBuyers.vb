@@ -284,15 +284,15 @@ Partial Public Class frmBuyersXref
             End If
 
             ' Both the AC and AC1 tables must be present in the returned DataSet. A missing table
-            ' throws here and lands in the silent Catch.
+            ' throws here and lands in the Catch, which reports it.
             If xref.Tables("AC").Rows.Count > 0 Then
                 For Each row As DataRow In xref.Tables("AC").Rows
                     Dim dr As DataRow
                     dr = dt.NewRow
 
                     ' Each record is one caret-delimited string. Indexes 0 to 13 are read
-                    ' unconditionally, so a record with fewer than 14 fields throws, and the bare
-                    ' Catch below leaves the grid empty with no message.
+                    ' unconditionally, so a record with fewer than 14 fields throws, and the
+                    ' Catch below reports the error and leaves the grid empty.
                     Dim strHeader() As String = row.Item(0).ToString.Split(CChar("^"))
 
                     dr.Item("Make") = strHeader(0)
@@ -388,9 +388,11 @@ Partial Public Class frmBuyersXref
                 ACSetHighlightedLine(flxGrid)
 
             End If
-        Catch
-            ' The error is swallowed here, so cmdDisplay_Click sees no exception and still resets
+        Catch ex As Exception
+            ' The error is logged and shown here, so cmdDisplay_Click sees no exception and still resets
             ' the cursor.
+            WriteAClog("DisplayBuyersGrid - " & ex.Message)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             Exit Sub
         End Try
 
