@@ -18,7 +18,7 @@ Partial Public Class frmBuyersXref
     'Refreshes the data with every search
     Private Sub DisplayXrefGrid(ByVal PartNo As String)
         Try
-            ' Any exception below is swallowed by the empty Catch, which skips the rest of the
+            ' Any exception below is logged by the Catch, which skips the rest of the
             ' refresh and the End log line.
             WriteAClog("DisplayXrefGrid" & " - Start")
 
@@ -70,12 +70,12 @@ Partial Public Class frmBuyersXref
                     ' Each record is one ^-delimited string: supplier, cross reference,
                     ' cross-reference supplier, product, image path, sub-product code, then
                     ' optional Sec and ProdCode. At least six fields are needed. A shorter record
-                    ' throws, and the empty Catch then abandons the whole refresh.
+                    ' throws, and the Catch then logs it and abandons the whole refresh.
                     sarr = acRow(0).ToString.Split("^")
                     If sarr(0) <> "" Then
                         ' Only the first row for a given cross reference is kept; later duplicates
                         ' are dropped.
-                        drexists = dt.Select("[Cross Reference] = '" & sarr(1) & "'").FirstOrDefault
+                        drexists = dt.Select("[Cross Reference] = '" & sarr(1).Replace("'", "''") & "'").FirstOrDefault
                     End If
                     If sarr(0) <> "" And drexists Is Nothing Then
                         drow("Supplier Name") = Capitalise(sarr(0))
@@ -159,6 +159,7 @@ Partial Public Class frmBuyersXref
             WriteAClog("DisplayXrefGrid" & " - End")
 
         Catch ex As Exception
+            WriteAClog("DisplayXrefGrid" & " - " & ex.Message)
         End Try
 
     End Sub
@@ -380,6 +381,7 @@ Partial Public Class frmBuyersXref
 #Region " Tooltip "
 
     Private Sub flxGrid_MouseEnterCell(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles flxGrid.MouseEnterCell
+        Dim WebClient As WebClient = Nothing
         Try
             Dim imgpathCol As Integer
 
@@ -396,7 +398,7 @@ Partial Public Class frmBuyersXref
                 Dim ImagePath As String = drow("ImgPath")
                 Dim ImgArr() As String = {}
                 Dim MultiImg As Boolean = False
-                Dim WebClient As WebClient = New WebClient()
+                WebClient = New WebClient()
                 Dim StrBuilder As StringBuilder
                 Dim ImageData() As Byte
                 Dim mstream As New MemoryStream
@@ -421,7 +423,9 @@ Partial Public Class frmBuyersXref
                         ' enters the cell. Any failure is swallowed and no tooltip is shown.
                         ImageData = WebClient.DownloadData(ServerUrl(FullImgPath))
                         mstream = New MemoryStream(ImageData)
-                        partImage = Image.FromStream(mstream)
+                        Using srcImage As Image = Image.FromStream(mstream)
+                            partImage = New Bitmap(srcImage)
+                        End Using
                         ' A new tooltip is built on every entry and disposed in MouseLeaveCell.
                         ToolTip = New C1.Win.C1SuperTooltip.C1SuperTooltip
                         ToolTip.Images.Add("TempImg", partImage)
@@ -437,7 +441,9 @@ Partial Public Class frmBuyersXref
                         For Each Img As String In ImgArr
                             ImageData = WebClient.DownloadData(ServerUrl(Img))
                             mstream = New MemoryStream(ImageData)
-                            partImage = Image.FromStream(mstream)
+                            Using srcImage As Image = Image.FromStream(mstream)
+                                partImage = New Bitmap(srcImage)
+                            End Using
                             Dim imgname As String = "TempImg" & i
                             ToolTip.Images.Add(imgname, partImage)
                             StrBuilder.Append("<td>")
@@ -462,6 +468,10 @@ Partial Public Class frmBuyersXref
             End If
 
         Catch ex As Exception
+        Finally
+            If WebClient IsNot Nothing Then
+                WebClient.Dispose()
+            End If
         End Try
 
     End Sub
