@@ -75,7 +75,7 @@ Partial Public Class FrmSecUpdate
                         path = Dalnoren.Path & "LostSaleReport.txt"
                     End If
 
-                    If Strings.Left(SYBEMEXCode, 5) = "DORRADEX" Then
+                    If Strings.Left(SYBEMEXCode, 8) = "DORRADEX" Then
                         path = "q:\aconline\LostSaleReport.txt"
                     End If
 
@@ -112,7 +112,7 @@ Partial Public Class FrmSecUpdate
                         Else
                             path = Dalnoren.Path & "QueryIncomplete.txt"
                         End If
-                        If Strings.Left(SYBEMEXCode, 5) = "DORRADEX" Then
+                        If Strings.Left(SYBEMEXCode, 8) = "DORRADEX" Then
                             path = "q:\aconline\QueryIncomplete.txt"
                         End If
                     Else
@@ -122,7 +122,7 @@ Partial Public Class FrmSecUpdate
                             path = Dalnoren.Path & "QueryComplete.txt"
                         End If
 
-                        If Strings.Left(SYBEMEXCode, 5) = "DORRADEX" Then
+                        If Strings.Left(SYBEMEXCode, 8) = "DORRADEX" Then
                             path = "q:\aconline\QueryComplete.txt"
                         End If
                     End If
@@ -203,7 +203,7 @@ Partial Public Class FrmSecUpdate
                                 If SYBEMEXCode = "DALVAREX" Then
                                     sb.Append(vbTab & Trim(Me.RepD(I, NewIndex(19))) & vbTab & Trim(Me.RepD(I, NewIndex(20))))
                                 Else
-                                    If Strings.Left(SYBEMEXCode, 5) = "DORRADEX" Then
+                                    If Strings.Left(SYBEMEXCode, 8) = "DORRADEX" Then
                                         sb.Append(vbTab & """" & Trim(Me.RepD(I, NewIndex(21))) & """" & vbTab & """" & Trim(Me.RepD(I, NewIndex(20))) & """")
                                     Else
                                         sb.Append(vbTab & """" & Trim(Me.RepD(I, NewIndex(19))) & """" & vbTab & """" & Trim(Me.RepD(I, NewIndex(20))) & """")

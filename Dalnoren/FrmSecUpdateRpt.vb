@@ -1122,7 +1122,7 @@ Public Class FrmSecUpdateRpt
                 ' which is written to the V8 file.
                 If cmdV7List.Text = "V7 List/3" Then
                     myFileName = Application.StartupPath & "\LatestDataSectionsV8.txt"
-                    If Strings.Left(SYBEMEXCode, 5) = "DORRADEX" Then myFileName = "H:\aconline\LastestDataSections.txt"
+                    If Strings.Left(SYBEMEXCode, 8) = "DORRADEX" Then myFileName = "H:\aconline\LastestDataSections.txt"
                 Else
                     myFileName = Application.StartupPath & "\LatestDataSectionsV7.txt"
                     If Strings.Left(SYBEMEXCode, 5) = "DORRADEX" Then myFileName = "H:\aconline\V7LatestDataSections.txt"

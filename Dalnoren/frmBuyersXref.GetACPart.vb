@@ -31,6 +31,7 @@ Partial Public Class frmBuyersXref
         ' The form is disabled while the lookup runs, so further clicks and keys cannot start a
         ' second one.
         Me.Enabled = False
+        Try
         Dim r As C1.Win.C1FlexGrid.Row = flxGrid.Rows(flxGrid.Row)
         ' The grid's Name decides the row layout. The Buyers layout carries vehicle columns, while
         ' the other layout carries a Cross Reference column.
@@ -82,7 +83,9 @@ Partial Public Class frmBuyersXref
             ' not empty. This call also covers the case where Buyers was already checked.
             Call DisplayBuyersGrid(catPart)
         End If
+        Finally
         Me.Enabled = True
+        End Try
     End Sub
 
     Private Sub txtXref_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -154,8 +157,8 @@ Partial Public Class frmBuyersXref
                 ' reset here. If the button was already checked, no event fired and the grid is
                 ' loaded here instead.
                 If checkedChanged = False Then
-                    Call DisplayXrefGrid(PartNumber)
-                    checkedChanged = True
+                    Call DisplayXrefGrid(txtBuyXref.Text)
+                    checkedChanged = False
                 Else
                     checkedChanged = False
                 End If
@@ -166,8 +169,8 @@ Partial Public Class frmBuyersXref
                 rbBuyers.Checked = True
                 flxPartInfo.Visible = True
                 If checkedChanged = False Then
-                    Call DisplayBuyersGrid(PartNumber)
-                    checkedChanged = True
+                    Call DisplayBuyersGrid(txtBuyXref.Text)
+                    checkedChanged = False
                 Else
                     checkedChanged = False
                 End If
@@ -301,8 +304,8 @@ Partial Public Class frmBuyersXref
                             For e = 1 To SuppInfo.UpperBound(2)
                                 If SuppInfo(xRef, e) IsNot Nothing Then
                                     If SuppInfo(xRef, e).ToUpper.Contains("PLUG") Then
-                                        Dim xrw As DataRow = CType(frmMain.flxCatParts.DataSource, DataTable).Select("[Part Number] = '" & CatPart & "'").FirstOrDefault
-                                        drAP.Item("Qty") = xrw("xinfo" & e)
+                                        Dim xrw As DataRow = CType(frmMain.flxCatParts.DataSource, DataTable).Select("[Part Number] = '" & CatPart.Replace("'", "''") & "'").FirstOrDefault
+                                        If xrw IsNot Nothing Then drAP.Item("Qty") = xrw("xinfo" & e) Else drAP.Item("Qty") = ""
                                         Exit For
                                     Else
                                         drAP.Item("Qty") = ""
@@ -472,10 +475,10 @@ Partial Public Class frmBuyersXref
             If savedPartNo = "" Then Exit Sub
             If rbXRef.Checked = True Then
                 path = Application.StartupPath & "\crossreference.csv"
-                If Microsoft.VisualBasic.Left(SYBEMEXCode, 5) = "DORRADEX" Then path = "H:\aconline\crossreference.csv"
+                If Microsoft.VisualBasic.Left(SYBEMEXCode, 8) = "DORRADEX" Then path = "H:\aconline\crossreference.csv"
             Else
                 path = Application.StartupPath & "\buyersguide.csv"
-                If Microsoft.VisualBasic.Left(SYBEMEXCode, 5) = "DORRADEX" Then path = "H:\aconline\buyersguide.csv"
+                If Microsoft.VisualBasic.Left(SYBEMEXCode, 8) = "DORRADEX" Then path = "H:\aconline\buyersguide.csv"
             End If
             ' The file is overwritten on each export.
             Dim objWriter As New System.IO.StreamWriter(path)
@@ -497,7 +500,7 @@ Partial Public Class frmBuyersXref
                 MsgBox("File has been exported to -> " & path)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 End Class
