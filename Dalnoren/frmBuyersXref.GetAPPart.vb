@@ -35,7 +35,7 @@ Partial Public Class frmBuyersXref
                         ApartGrd(Loadindex, 3) = Format(CStr(PriceFileArr(tmpindex, 2)), "0.00", False)
                         ApartGrd(Loadindex, 2) = Format(CStr(PriceFileArr(tmpindex, 3)), "0.00", False)
                         ApartGrd(Loadindex, 4) = CStr(PriceFileArr(tmpindex, 4))
-                        If tmpindex + 1 >= PriceFileArr.UpperBound(1) Then
+                        If tmpindex + 1 > PriceFileArr.UpperBound(1) Then
                             tmpindex = -1
                         Else
                             tmpindex = PriceFileArr.Find(tmpindex + 1, 0, CatPart, XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING)
@@ -127,13 +127,13 @@ Partial Public Class frmBuyersXref
                                     fldval = field(strRow(8), "(T)", CInt(jcnt))
                                     fldval = field(fldval, "!", 2)
                                     fldval = field(fldval, "@", 1)
-                                    If Val(fldval) > 0 Then compvl += Double.Parse(fldval)
+                                    If Val(fldval) > 0 Then compvl += Val(fldval)
                                 Next
                                 For jcnt As Integer = 2 To CInt(field_max(strRow(8), "(TO)")) + 1
                                     fldval = field(strRow(8), "(TO)", CInt(jcnt))
                                     fldval = field(fldval, "!", 2)
                                     fldval = field(fldval, "@", 1)
-                                    If Val(fldval) > 0 Then compvl += Double.Parse(fldval)
+                                    If Val(fldval) > 0 Then compvl += Val(fldval)
                                 Next
                             End If
                             dr("Comp") = compvl
@@ -294,7 +294,7 @@ Partial Public Class frmBuyersXref
                 ApartGrd(Loadindex, GetAPartGridCol(6)) = CStr(ArncAr(tmpindex, 6))
                 ApartGrd(Loadindex, GetAPartGridCol(8)) = CStr(ArncAr(tmpindex, 5))
                 ApartGrd(Loadindex, GetAPartGridCol(7)) = CStr(ArncAr(tmpindex, 7))
-                If tmpindex + 1 >= ArncAr.UpperBound(1) Then
+                If tmpindex + 1 > ArncAr.UpperBound(1) Then
                     tmpindex = -1
                 Else
                     tmpindex = ArncAr.Find(tmpindex + 1, 0, CatPart, XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING)
