@@ -110,7 +110,7 @@ Partial Public Class frmBuyersXref
                     ' mark cleared.
                     dr("Qty") = "1"
                     dr("Unit Price") = ACPartsRow(3)
-                    dr("Ext Price") = ACPartsRow(7)
+                    dr("Ext Price") = ACPartsRow(3)
                     dr("Branch") = ACPartsRow(6)
                     frmMain.ACDATASET.Tables("Included").Rows.Add(dr)
 
@@ -255,7 +255,7 @@ Partial Public Class frmBuyersXref
                     End If
                 Next c
 
-                If srow + 1 >= PrinerexAr.UpperBound(1) Then
+                If srow + 1 > PrinerexAr.UpperBound(1) Then
                     srow = -1
                 Else
                     srow = PrinerexAr.Find(srow + 1, 0, str, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
