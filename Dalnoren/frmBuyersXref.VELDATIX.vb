@@ -28,7 +28,7 @@ Partial Public Class frmBuyersXref
                 rc = ADP("<ENQUIRY><SYSID>" & FPSunameV8 & "</SYSID>" & _
                                     "<PWD>" & FPSpwdV8 & "</PWD>" & _
                                     "<PCID>" & Pcn & "</PCID>" & _
-                                    "<PART>" & xref & " (" & prefix & ")</PART>" & _
+                                    "<PART>" & System.Security.SecurityElement.Escape(xref & " (" & prefix & ")") & "</PART>" & _
                                     "</ENQUIRY>", 1)
                 WriteFPSlog("ADP Partlookup Finished - " & xref)
                 If rc = 0 Then
@@ -185,7 +185,7 @@ Partial Public Class frmBuyersXref
         If Row > 0 Then
             Dim selRow As Row = flxAutoPartDets.Rows(Row)
             If Not selRow Is Nothing Then
-                If selRow("Qty") <> "SOLD" Then
+                If Not IsDBNull(selRow("Qty")) AndAlso selRow("Qty") <> "SOLD" Then
                     r1 = VELDATIXIncluded.NewRow()
                     r1.Item("Part Nr") = selRow("Part Number")
                     r1.Item("Brand") = selRow("Description")
