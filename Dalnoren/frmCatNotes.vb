@@ -168,7 +168,7 @@ Private Sub UpdateNote()
             soapsend = soapsend & "        <Smod>" & SrcString & "</Smod>" & vbCrLf
             soapsend = soapsend & "        <Yr>" & xYr & "</Yr>" & vbCrLf
             soapsend = soapsend & "        <Es>" & xEDYr & "</Es>" & vbCrLf
-            soapsend = soapsend & "        <Com>" & txtDataLog.Text & "^" & xoperator & "</Com>" & vbCrLf
+            soapsend = soapsend & "        <Com>" & System.Security.SecurityElement.Escape(txtDataLog.Text) & "^" & xoperator & "</Com>" & vbCrLf
             ' Val gives 0 when NotesLive is not numeric.
             soapsend = soapsend & "        <V>" & Val(NotesLive) & "</V>" & vbCrLf
             soapsend = soapsend & "        <Sec>" & lblSecCode.Text & "</Sec>" & vbCrLf
@@ -195,10 +195,14 @@ Private Sub UpdateNote()
                 Me.Close()
             Else
                 MsgBox("Please contact SYBEMEX Technical Support and quote : Notes update. " & SOAPError)
+                cmdSend.Enabled = True
             End If
+        Else
+            cmdSend.Enabled = True
         End If
     Catch ex As Exception
         MsgBox(ex.Message)
+        cmdSend.Enabled = True
     End Try
 End Sub
 
