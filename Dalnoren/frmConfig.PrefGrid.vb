@@ -198,7 +198,7 @@ Partial Public Class frmConfig
                         ' AfterEdit can move there once this edit is done.
                         If Windows.Forms.Control.MouseButtons = MouseButtons.Left Then
                             MouseRowEdit = -1
-                            If grdPref.MouseRow >= 0 Then MouseRowEdit = grdPref.MouseRow
+                            If grdPref.MouseRow >= grdPref.Rows.Fixed Then MouseRowEdit = grdPref.MouseRow
                         End If
 
                         If SuppAr.UpperBound(1) >= 1 Then
