@@ -244,7 +244,7 @@ Partial Public Class frmConfig
             Prg = 0
 
             For I = 0 To lstProdGrp.Items.Count - 1
-                If UCase(Trim(field(lstNewPgrp.Items(I), "^", 1))) = UCase(Trim(txtGroupNew.Text)) Then
+                If UCase(Trim(field(lstProdGrp.Items(I), "^", 1))) = UCase(Trim(txtGroupNew.Text)) Then
                     Exists = True
                     Exit For
                 Else
