@@ -484,8 +484,8 @@ Partial Public Class frmConfig
                 Exit Sub
             End If
 
-            Dim RetF As String = field(lstSubGrp.Text, "^", 2)
-            Dim RetI As String = Trim(field(lstSubGrp.Text, "^", 1))
+            Dim RetF As String = field(lstCurSubGrp.Text, "^", 2)
+            Dim RetI As String = Trim(field(lstCurSubGrp.Text, "^", 1))
             Dim index As Integer
 
             index = -1
@@ -495,7 +495,7 @@ Partial Public Class frmConfig
             While index >= 0
                 If PrsGAr(index, 2) = RetI Then
                     PrsGAr.DeleteRows(index, 1)
-                    lstSubGrp.Items.RemoveAt(lstSubGrp.SelectedIndex)
+                    lstCurSubGrp.Items.RemoveAt(lstCurSubGrp.SelectedIndex)
                     index = -1
                 Else
                     index = index + 1
