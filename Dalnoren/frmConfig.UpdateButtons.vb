@@ -135,10 +135,10 @@ Partial Public Class frmConfig
                         End If
                         subgp = SuppAr(i, NewIndex(7))
                         m_xmlr = m_xmlr + "          <SuppPrefs>" & vbCrLf
-                        m_xmlr = m_xmlr + "           <SecCode>" & SuppAr(i, NewIndex(0)) & "</SecCode>" & vbCrLf
+                        m_xmlr = m_xmlr + "           <SecCode>" & System.Security.SecurityElement.Escape(CStr(SuppAr(i, NewIndex(0)))) & "</SecCode>" & vbCrLf
                         m_xmlr = m_xmlr + "           <SPref>" & pref & "</SPref>" & vbCrLf
-                        m_xmlr = m_xmlr + "           <SubGp>" & subgp & "</SubGp>" & vbCrLf
-                        m_xmlr = m_xmlr + "           <PS>" & SuppAr(i, NewIndex(4)) & "</PS>" & vbCrLf
+                        m_xmlr = m_xmlr + "           <SubGp>" & System.Security.SecurityElement.Escape(CStr(subgp)) & "</SubGp>" & vbCrLf
+                        m_xmlr = m_xmlr + "           <PS>" & System.Security.SecurityElement.Escape(CStr(SuppAr(i, NewIndex(4)))) & "</PS>" & vbCrLf
                         m_xmlr = m_xmlr + "          </SuppPrefs>" & vbCrLf
                     Next i
                 Else
@@ -290,7 +290,7 @@ Partial Public Class frmConfig
             m_xmlr = m_xmlr + "  </soap:Body>" & vbCrLf
             m_xmlr = m_xmlr + "</soap:Envelope>" & vbCrLf
 
-            m_xmlr = m_xmlr.Replace("&", "amp;")
+            m_xmlr = m_xmlr.Replace("&", "&amp;")
 
             headers(0, 0) = "Host"
             headers(0, 1) = "www.catalogue-service.example"
@@ -346,6 +346,7 @@ Partial Public Class frmConfig
             End If
 
             OtherSec = String.Empty
+            OtherSupp = String.Empty
             For i = 0 To grdPref.Rows.Selected.Count - 1
                 If i > 4 Then Exit For
 
