@@ -7,6 +7,8 @@ Namespace Dalnoren
 Partial Public Class frmConfig
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
+    Private lblSortbyBaseTop As Integer? = Nothing
+
     Private Sub cmb_Enter(ByVal sender As System.Windows.Forms.ComboBox, ByVal e As System.EventArgs) Handles cmbSupp.Enter, cmbSortBy.Enter, cmbSubGroup.Enter, cmbPrgGrp.Enter
         Try
             sender.BackColor = Tab_On
@@ -336,7 +338,8 @@ Partial Public Class frmConfig
                 lstSupp.Visible = False
                 txtSupp.Visible = False
                 lblSortby.Text = "Sort by"
-                lblSortby.Top = lblSortby.Top + 2
+                If Not lblSortbyBaseTop.HasValue Then lblSortbyBaseTop = lblSortby.Top
+                lblSortby.Top = lblSortbyBaseTop.Value + 2
                 lblSortby.Left = 568
                 lblSortby.Visible = True
                 SetGrid(False)
