@@ -352,8 +352,8 @@ Partial Public Class frmConfig
                                 Else  ' All Subgroups
                                     PG = field(lstSubGrp.Text, "^", 3)
                                     y = AllPrg.Find(0, 2, PG, , XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING)
-                                    ' A match on row 0 is not expanded here.
-                                    If y > 0 Then
+                                    ' A match on any row, row 0 included, is expanded here.
+                                    If y >= 0 Then
                                         Do Until y < 0
                                             If Not InList(lstCurSubGrp, AllPrg(y, 0) & Space(80) & "^" & AllPrg(y, 2) & "^" & AllPrg(y, 1), False) = True Then
                                                 lstCurSubGrp.Items.Add(AllPrg(y, 0) & Space(80) & "^" & AllPrg(y, 2) & "^" & AllPrg(y, 1))
@@ -514,7 +514,7 @@ Partial Public Class frmConfig
                             ' Rows are appended only for product groups this call added to the
                             ' list. Groups already listed from PrgAr never reach tPrgLst, so they
                             ' get no PrsGAr rows from this reply.
-                            If InStr(tPrgLst, field(tmppg, "^", 1)) > 0 Then
+                            If InStr("^" & tPrgLst, "^" & field(tmppg, "^", 1) & "^") > 0 Then
                                 PG = PrsGAr.UpperBound(1) + 1
                                 ' PrsGAr grows by one row per sub-group and is not cleared in this
                                 ' method, so repeated calls keep appending. Columns are 0 group
