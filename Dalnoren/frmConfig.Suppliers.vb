@@ -217,7 +217,7 @@ Partial Public Class frmConfig
 
             ' Tg is sorted by supplier so that Find with XORDER_ASCEND can locate that supplier's
             ' rows.
-            Tg.QuickSort(PrefAr.LowerBound(1), PrefAr.UpperBound(1), 5, SortOrder.XORDER_ASCEND, DataType.XTYPE_STRING)
+            Tg.QuickSort(Tg.LowerBound(1), Tg.UpperBound(1), 5, SortOrder.XORDER_ASCEND, DataType.XTYPE_STRING)
             SuppAr.Clear()
             ' SuppAr is reset to a single empty row before refilling.
             SuppAr.ReDim(0, 0, 0, 9)
@@ -265,8 +265,8 @@ Partial Public Class frmConfig
                     '  [8] - CatCode + Index
                     SuppAr(J, NewIndex(8)) = CStr(Tg(I, 0)) & CStr(Tg(I, 1))
                     '  [9] - potential V7
-                    If SuppAr(J, NewIndex(3)) <> "X" Then
-                        ' Only rows whose Age is exactly "X" are skipped. Age is the volume
+                    If CStr(Tg(I, 3)) <> "X" Then
+                        ' Only rows whose volume is "X" are skipped. Age is the volume
                         ' followed by the second |-field of the description, so a volume of 3 with
                         ' description "45|M" gives Age "3M" and Products "45".
                         CntI += 1
