@@ -211,10 +211,11 @@ Partial Public Class frmCons
                 Exit Sub
             End If
             cmdInclude.Enabled = False
-            APCnt = ApartGrd(StartLine, 2)
+            If Val(ApartGrd(StartLine, 2)) <> 0 Then APCnt = ApartGrd(StartLine, 2)
 
-            ' The row is marked Sold and redrawn before APPassPart, so it stays marked even when
-            ' the pass then fails.
+            ' The row is marked Sold and redrawn before APPassPart. When the pass fails, the
+            ' previous value is put back.
+            Dim PrevQty As String = ApartGrd(StartLine, 2)
             ApartGrd(StartLine, 2) = "Sold"
             UpdateTdbGrid(tdbAPartInfo, ApartGrd)
             tdbAPartInfo.Refresh()
@@ -225,11 +226,19 @@ Partial Public Class frmCons
                 ACLink.APPassPart(ApartGrd(StartLine, 0) & "~" & APCnt & "~")
             Catch ex As Exception
                 ' Only error number 462 gets a second try, and only when RestartACLink reports
-                ' success. Other errors from APPassPart end here without reaching E7000.
+                ' success. Other errors put the row back and go on to E7000.
+                Dim Retried As Boolean = False
                 If Err.Number = 462 Then
                     If RestartACLink() Then
                         ACLink.APPassPart(ApartGrd(StartLine, 0) & "~" & APCnt & "~")
+                        Retried = True
                     End If
+                End If
+                If Not Retried Then
+                    ApartGrd(StartLine, 2) = PrevQty
+                    UpdateTdbGrid(tdbAPartInfo, ApartGrd)
+                    tdbAPartInfo.Refresh()
+                    Throw
                 End If
             End Try
             DoingEvents = True
@@ -1164,7 +1173,7 @@ Partial Public Class frmCons
             EcpQuery = String.Empty
             If ApartGrd.UpperBound(1) >= 0 Then
 
-                For APartC = 1 To ApartGrd.UpperBound(1)
+                For APartC = 0 To ApartGrd.UpperBound(1)
                     EcpQuery = EcpQuery & ApartGrd(APartC, 0) & ","
                     ' Every queried row first gets the placeholder name. A part the reply does not
                     ' mention keeps it and shows the local placeholder picture.
@@ -1201,7 +1210,7 @@ Partial Public Class frmCons
                         APartPos = -1
                         ' Replies are matched to rows by the part number in column 0. A part that
                         ' is not in the grid is ignored.
-                        APartPos = ApartGrd.Find(1, 0, field(XmlCodes.Item(APartC).InnerText, "^", 1))
+                        APartPos = ApartGrd.Find(0, 0, field(XmlCodes.Item(APartC).InnerText, "^", 1))
                         If APartPos >= 0 Then
                             ApartGrd(APartPos, 14) = field(XmlCodes.Item(APartC).InnerText, "^", 2)
                         End If
@@ -1311,7 +1320,7 @@ Partial Public Class frmCons
             lstSg.Items.Clear()
 
             XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & _
-                "&Password=" & Enc.Encr(Password, False) & "&MAMc=" & txtSearch.Text & "&V=139"
+                "&Password=" & Enc.Encr(Password, False) & "&MAMc=" & Replace(Replace(txtSearch.Text, " ", "%20"), "&", "%26") & "&V=139"
 
             XmlDoc = New System.Xml.XmlDocument
             GetRemoteXML(XmlUrl, XmlDoc, XmlMess, 0)
