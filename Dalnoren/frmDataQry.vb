@@ -214,6 +214,10 @@ Public Class frmDataQry
                             XmlDoc = Nothing
                         End If
                         cmbSupplier.Enabled = True
+                        If Strings.Left(SYBEMEXCode, 5) = "UPART" Then
+                            SetCombo(cmbSupplier, "Prileria", False, False)
+                            cmbSupplier.Enabled = False
+                        End If
                     End If
                     If cmbQuery.Text = "Lost Sale" Then
                         cmbLSR.Items.Clear()
@@ -359,7 +363,7 @@ Public Class frmDataQry
             cmdSend.Enabled = False
 
             If RunLocal = False Then
-                EmailTxt = Replace(txtDataLog.Text, "&", "amp;")
+                EmailTxt = txtDataLog.Text
                 EmailTxt = EmailTxt.Replace(vbTab, " ")
                 EmailTxt = Regex.Replace(EmailTxt, " {2,}", " ")
                 xstring = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "utf-8" & Chr(34) & "?>" & vbCrLf
