@@ -123,7 +123,7 @@ Public Class frmDataQueryRpt
                     If (SYBEMEXCode = "EPS") Or (SYBEMEXCode = "DALVAREX") Or (SYBEMEXCode = "DALVAREX01") Then
                         If field(XmlObj(i).InnerText, "^", 3) = PCname Then
                             Vi = Vi + 1
-                            RepD.ReDim(0, Vi, 0, 5)
+                            RepD.ReDim(0, Vi, 0, 8)
                             RepD(Vi, NewIndex(1)) = Trim(field(XmlObj(i).InnerText, "^", 1))
                             RepD(Vi, NewIndex(2)) = Trim(Capitalise(field(XmlObj(i).InnerText, "^", 2)))
                             RepD(Vi, NewIndex(3)) = Trim(Capitalise(field(XmlObj(i).InnerText, "^", 4)))
@@ -359,7 +359,7 @@ Public Class frmDataQueryRpt
         If grdPref.MouseCol > 0 And grdPref.MouseRow > 0 Then
             Dim cellText As String = CStr(grdPref.Rows(grdPref.MouseRow)(grdPref.MouseCol))
 
-            ToolTip = New C1SuperTooltip()
+            If ToolTip Is Nothing Then ToolTip = New C1SuperTooltip()
             ToolTip.IsBalloon = True
             ToolTip.RoundedCorners = True
             ToolTip.MaximumWidth = 500
