@@ -71,9 +71,9 @@ Public Class frmEmailNew
             PrintLine(f, txtFrom.Text)
             PrintLine(f, txtBranch.Text)
             FileClose(f)
-            ' String.Contains is case-sensitive whatever Option Compare Text says, so only
-            ' upper-case "PDF" picks this title. The link choice below ignores case.
-            If ImgPath.Contains("PDF") Then
+            ' String.Contains is case-sensitive whatever Option Compare Text says, so the
+            ' path is lowered first, as in the link choice below.
+            If ImgPath.ToLower.Contains("pdf") Then
                 title = "Autocat+ PDF Bulletin"
             Else
                 title = "Autocat+ Image"
@@ -85,10 +85,10 @@ Public Class frmEmailNew
             Else
                 Dim spos As Integer = ImgPath.LastIndexOf("/") + 1
                 Dim fdet As String = ImgPath.Substring(spos)
-                ImgPath = ImgPath.Substring(0, spos)
+                Dim basePath As String = ImgPath.Substring(0, spos)
 
                 For Each files As String In fdet.Split(";")
-                    linktext += "<a href=""" & ImgPath & files & "/index.html"">" & files & "</a><br><br>"
+                    linktext += "<a href=""" & basePath & files & "/index.html"">" & files & "</a><br><br>"
 
                 Next
             End If
@@ -108,16 +108,18 @@ Public Class frmEmailNew
     End Sub
 
     Sub SendEmail(SendTo As String, MsgDets As String, SubJect As String)
+        Dim proxyobj As New Net.WebClient
+        Dim Email As New MailMessage()
+        Dim plainView As AlternateView = Nothing
+        Dim Smtp As SmtpClient = Nothing
         Try
             WriteAClog("SendEmail - 1")
-            Dim proxyobj As New Net.WebClient
-            Dim Email As New MailMessage()
             Dim ImgYN As String = ""
             Dim strimg As String = String.Empty
             Dim attURL As String = "https://www.catalogue.example/ACWeb/download/logo/ml.bmp"
             Dim caution As String = "<br><br><p class=MsoBodyText><span style='font-size:8.0pt;mso-bidi-font-size:8.0pt'>The information in this e-mail is intended only for the addressee(s) named above. Access to this e-mail by anyone else is unauthorised. If you are not the intended recipient of this message any disclosure, copying, distribution or any action taken in reliance on it is prohibited and may be unlawful. Sample Systems Limited does not warrant that any attachments are free from viruses or other defects and accept no liability for any losses resulting from infected e-mail transmissions. Please note that any views expressed in this e-mail may be those of the originator and do not necessarily reflect those of this organisation. A subsidiary of Sample Holdings Corp. Registered office: 1 Example Road, Exampletown, EX1 1EX. Registered in England. Registration No. 0000000. VAT No. 000 0000 00 <o:p></o:p></span></p>"
             ' ACfigb must match the ContentId given to the downloaded logo below.
-            Dim plainView = AlternateView.CreateAlternateViewFromString(MsgDets & "<br><br><img src=cid:ACfigb>" & caution, Nothing, "text/html")
+            plainView = AlternateView.CreateAlternateViewFromString(MsgDets & "<br><br><img src=cid:ACfigb>" & caution, Nothing, "text/html")
             WriteAClog("SendEmail - 2")
             If IO.Directory.Exists(Application.StartupPath & "\temp") = False Then
                 IO.Directory.CreateDirectory(Application.StartupPath & "\temp")
@@ -154,7 +156,7 @@ Public Class frmEmailNew
             Email.From = New MailAddress("webservices@mail.example")
 
 
-            Dim Smtp As New SmtpClient("smtp.gmail.com")
+            Smtp = New SmtpClient("smtp.gmail.com")
             Smtp.EnableSsl = True
             Smtp.Credentials = New Net.NetworkCredential("webservices@mail.example", "SMTP_PASSWORD_PLACEHOLDER")
             ' Port 587 with EnableSsl upgrades the connection by STARTTLS.
@@ -178,6 +180,11 @@ Public Class frmEmailNew
             WriteAClog("SendEmail - 12")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            proxyobj.Dispose()
+            If plainView IsNot Nothing Then plainView.Dispose()
+            Email.Dispose()
+            If Smtp IsNot Nothing Then Smtp.Dispose()
         End Try
     End Sub
 
