@@ -131,8 +131,8 @@ Partial Public Class frmExhaust
                     sw.WriteLine("    <img src=" & Chr(34) & PicUrl & sec & "/" & CurImg & Chr(34) & "></font></tr></td>")
                 End If
 
-                ImageUsing = Replace(sec, "OGF", "TIO") & "/" & CurImg
-                ImageUsing = Replace(sec, "OOK", "TIO") & "/" & CurImg
+                ImageUsing = Replace(sec, "OGF", "TIO")
+                ImageUsing = Replace(ImageUsing, "OOK", "TIO") & "/" & CurImg
                 If ImageProp = 0 Then
                     sw.WriteLine("</body>")
                 End If
@@ -201,7 +201,7 @@ Partial Public Class frmExhaust
                 Else
                     Dim xsec As String
                     xsec = Replace(sec, "OGF", "TIO")
-                    xsec = Replace(sec, "OOK", "TIO")
+                    xsec = Replace(xsec, "OOK", "TIO")
                     XmlUrl = MainUrl & "GetExDets?SysNo=" & txtExhaust.Text & "&Sec=" & xsec
                 End If
 
@@ -417,7 +417,6 @@ Partial Public Class frmExhaust
                 End If
 
                 txtExhaust.Visible = True
-                tdbAPartInfo.Visible = True
                 txtExhaust.Visible = True
                 GrdExh.Visible = True
 
@@ -492,7 +491,7 @@ Partial Public Class frmExhaust
             Dim row As Integer
 
             row = GetRow(tdbAPartInfo)
-            If row < ApartGrd.UpperBound(1) Then
+            If ApartGrd IsNot Nothing AndAlso row >= 0 AndAlso row <= ApartGrd.UpperBound(1) Then
                 xData = CurMake & ", " & CurModel & "^^" & ApartGrd(row, GetAPartCol(3)) & "^" & ApartGrd(row, GetAPartCol(0)) & "*" & xVehicleDetails & "*" & xRegN & "*" & ApartGrd(row, GetAPartCol(0)) & "*" & ApartGrd(row, GetAPartCol(3))
             Else
                 ' The empty fields keep every '^' and '*' separator, so field positions match the
