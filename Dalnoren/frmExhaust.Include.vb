@@ -42,10 +42,9 @@ Partial Public Class frmExhaust
             End If
             If EstParts Is Nothing Then
                 EstParts = xArrayCOM.newXArrayDB
+                ' A new EstParts starts with no rows and columns 0 to 13.
+                EstParts.ReDim(-1, -1, 0, 13)
             End If
-            ' Every click resets EstParts to no rows with columns 0 to 13, so after AppendRows(1)
-            ' the new row is row 0.
-            EstParts.ReDim(-1, -1, 0, 13)
             ' This path adds the row and exits before any Sold, quantity or password check, taking
             ' Qty from column 6 of the exhaust grid.
             If UseArnC Then
@@ -207,8 +206,8 @@ Partial Public Class frmExhaust
                     If CurVRM <> "" Then
                         loc = PrsGAr.Find(0, 3, field(PartDets, "^", 2), XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_DEFAULT)
                         Val = ""
-                        ' Only a match above row 0 supplies a value; otherwise it stays empty.
-                        If loc > 0 Then
+                        ' Only a match supplies a value; otherwise it stays empty.
+                        If loc >= 0 Then
                             Val = PrsGAr(loc, 2)
                         End If
                         tmpr = GetRow(GrdExh)
