@@ -20,11 +20,11 @@ Partial Public Class frmExhaust
             Esupp1.ReDim(-1, -1, 0, 0)
             Esupp2.Clear()
             Esupp2.ReDim(-1, -1, 0, 0)
-            ' Row 0 falls back to the first catalogue row.
+            ' Column 7 of FullPrt holds the catalogue row that each grid row came from.
             If GetRow(GrdComp) = 0 Then
-                lngRw = 1
+                lngRw = CInt(FullPrt(0, 7))
             Else
-                lngRw = GetRow(GrdComp)
+                lngRw = CInt(FullPrt(GetRow(GrdComp), 7))
             End If
             myrow = frmMain.flxCatParts.Rows(lngRw)
             ' Always joins 20 fields, keeping empty ones, so each field's position matches a
@@ -186,7 +186,7 @@ Partial Public Class frmExhaust
             lngrow = 0
             FullPrt.Clear()
             If FiltArray Then
-                ' The array is sized for every catalogue row, including skipped ones.
+                ' The array is first sized for every catalogue row and trimmed after filling.
                 FullPrt.ReDim(0, frmMain.flxCatParts.Rows.Count - 1, 0, 7)
             Else
                 FullPrt.ReDim(0, frmMain.flxCatParts.Rows.Count - 1, 0, 7)
@@ -203,9 +203,11 @@ Partial Public Class frmExhaust
                     FullPrt(lngrow, 4) = myrow("Supplier")
                     FullPrt(lngrow, 5) = myrow("Sec")
                     FullPrt(lngrow, 6) = myrow("ImgPath")
+                    FullPrt(lngrow, 7) = myrow.Index.ToString().PadLeft(frmMain.flxCatParts.Rows.Count.ToString().Length, "0"c)
                     lngrow += 1
                 End If
             Next
+            FullPrt.ReDim(0, lngrow - 1, 0, 7)
 
             ' Sorting and binding only happen when the array has at least one row.
             If FullPrt.UpperBound(1) >= 0 Then
@@ -232,9 +234,9 @@ Partial Public Class frmExhaust
         Try
             Call WriteAClog(" Get exhaust sec start   - " & Microsoft.VisualBasic.DateAndTime.Timer)
             If Strings.Left(SYBEMEXCode, 5) = "UPART" And RunPrileriaOwnData Then
-                XmlUrl = UPMSURL & "GetExhaust?Prt=" & txtExhaust.Text
+                XmlUrl = UPMSURL & "GetExhaust?Prt=" & Uri.EscapeDataString(txtExhaust.Text)
             Else
-                XmlUrl = MainUrl & "GetExhaust?Prt=" & txtExhaust.Text
+                XmlUrl = MainUrl & "GetExhaust?Prt=" & Uri.EscapeDataString(txtExhaust.Text)
             End If
             ' These are cleared before the request, so a failed fetch leaves Sec and dt empty,
             ' while CurImg keeps its old value.
