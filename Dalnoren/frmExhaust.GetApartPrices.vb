@@ -59,7 +59,7 @@ Partial Public Class frmExhaust
                     ApartGrd.Value(rfind, GetAPartCol(7)) = ArncAr(stfind, 5)
                     ApartGrd.Value(rfind, GetAPartCol(8)) = ArncAr(stfind, 7)
 
-                    If stfind + 1 >= ArncAr.UpperBound(1) Then
+                    If stfind + 1 > ArncAr.UpperBound(1) Then
                         stfind = -1
                     ElseIf Not ArncAr Is Nothing Then
                         stfind = ArncAr.Find(stfind + 1, 0, CatPart, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
@@ -122,7 +122,7 @@ Partial Public Class frmExhaust
                     ApartGrd.Value(rfind, GetAPartCol(2)) = Format(PriceFileArr(stfind, 3), "0.00", False)
                     ApartGrd.Value(rfind, GetAPartCol(4)) = PriceFileArr(stfind, 4)
 
-                    If stfind + 1 >= PriceFileArr.UpperBound(1) Then
+                    If stfind + 1 > PriceFileArr.UpperBound(1) Then
                         stfind = -1
                     ElseIf Not PriceFileArr Is Nothing Then
                         stfind = PriceFileArr.Find(stfind + 1, 0, CatPart, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
@@ -168,7 +168,7 @@ Partial Public Class frmExhaust
                             ' Rows are added only when the response contains an ENQRESP element.
                             If KObjXml.GetElementsByTagName("ENQRESP").Count <> 0 Then
 
-                                If Not KObjXml.GetElementsByTagName("ACC") Is Nothing AndAlso Not KObjXml.GetElementsByTagName("CUST") Is Nothing Then 'ACC Gives Actual Branch Name ***
+                                If KObjXml.GetElementsByTagName("ACC").Count <> 0 AndAlso KObjXml.GetElementsByTagName("CUST").Count <> 0 Then 'ACC Gives Actual Branch Name ***
 
                                     AStr1 = KObjXml.GetElementsByTagName("ACC").Item(0).InnerText
                                     AStr1 = KObjXml.GetElementsByTagName("CUST").Item(0).InnerText
