@@ -84,9 +84,9 @@ Partial Public Class frmExhaust
                 Str = "TIO/" & FullPrt(GetRow(GrdComp), 3) & ".gif"
             End If
             sw = OpenWriter(Path & Pcn & "ec.html", False)
-            ' Rows whose column 5 is TIO get a "/" between PicUrl and the path. Other paths are
+            ' Rows whose picture type is TIO get a "/" between PicUrl and the path. Other paths are
             ' appended to PicUrl directly, so one of them must carry the separator.
-            If FullPrt(GetRow(GrdComp), 5) = "TIO" Then
+            If ImgFile = "TIO" Then
                 ' When ImageProp is 0, the picture is wrapped in a body that blocks the
                 ' right-click menu.
                 If ImageProp = 0 Then sw.WriteLine("<body oncontextmenu=" & """" & "return false" & """" & ">")
