@@ -23,10 +23,9 @@ Partial Public Class frmExhaust_copy
                     ' A blank value stops here, after the browser and part count are reset but
                     ' before the grids and arrays are touched.
                     If Trim(value) = String.Empty Then Exit Property
-                    ' Option Compare Text makes this match the "Vehicle Details : " text set
-                    ' below, so the component button is hidden whenever the label holds no
-                    ' details.
-                    If .lblVehDets.Text = "Vehicle details : " Then
+                    ' The component button is hidden whenever the incoming vehicle details are
+                    ' the blank literal of commas and spaces tested below.
+                    If (Field(Field(value, "^", 4), "\/", 1)) = ",  ,  ,  " Then
                         .cmdComp.Visible = False
                         .tsscmdComp.Visible = False
                     End If
