@@ -14,7 +14,6 @@ Public Class Filters
     Private HeadersFileLocation As String = Application.StartupPath & "\Headers.dat"
     Private ServerVer As String = String.Empty
     Private LocalVer As String = String.Empty
-    Private HeadersSaved As Boolean = False
     ''' <summary>
     ''' This must stay serializable with its name and namespace unchanged. HeadersBinder matches on
     ''' the full type name, so a rename stops existing Headers.dat files from loading.
@@ -88,8 +87,7 @@ Public Class Filters
 
             ' These run only after a successful download. On failure the old version file stays,
             ' so the next start tries again.
-            SaveHeadersToLocal()
-            If HeadersSaved Then WriteLocalVer()
+            If SaveHeadersToLocal() Then WriteLocalVer()
         Catch ex As Exception
             WriteAClog("LoadHeaders ERROR - " & ex.Message)
         End Try
@@ -108,20 +106,19 @@ Public Class Filters
         End Try
     End Sub
 
-    Protected Sub SaveHeadersToLocal()
+    Protected Function SaveHeadersToLocal() As Boolean
         Try
-            HeadersSaved = False
             Using ms As Stream = New FileStream(HeadersFileLocation, FileMode.Create, FileAccess.Write, FileShare.Write)
             Dim formatter As IFormatter = New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
 
             formatter.Serialize(ms, HeadersList)
             End Using
-            HeadersSaved = True
+            Return True
         Catch ex As Exception
             WriteAClog("SaveHeadersToLocal ERROR - " & ex.Message)
         End Try
-
-    End Sub
+        Return False
+    End Function
 
     Private Sub WriteLocalVer()
         Try

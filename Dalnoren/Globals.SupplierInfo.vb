@@ -12,7 +12,6 @@ Partial Public Module Globals
     Public xArrayCOM As XA.clXA
     Public SuppInfo As XArrayDBObject.XArrayDB
     Public SinfARu As XArrayDBObject.XArrayDB
-    Private SuppDetailsLoaded As Boolean
 
     Public Sub LoadSuppInfo()
         'New sup info
@@ -67,7 +66,7 @@ Partial Public Module Globals
                 ' Both sides are trimmed, so a cached " 57" matches a SupPVer of "57" and the
                 ' cache is used.
                 If Trim(temp) <> Trim(SupPVer) Then
-                    GetDetails(TestSupp, URLName, xmlDoc, xmlNodes)
+                    Dim SuppDetailsLoaded As Boolean = GetDetails(TestSupp, URLName, xmlDoc, xmlNodes)
                     If System.IO.File.Exists(Path & "ls.lck") Then
                         ' The lock's timestamp is read once, and any wait continues until it is
                         ' more than 10 seconds old. For example, a lock stamped at 10:00:00 is
@@ -234,9 +233,10 @@ Partial Public Module Globals
         End Try
     End Sub
 
-    Private Sub GetDetails(ByRef TestSupp As String, ByRef SuppURL As String, ByRef ObjXml As XmlDocument, ByRef NodeList As XmlNodeList)
+    ''' <summary>True once the supplier rows are downloaded into SuppInfo.</summary>
+    Private Function GetDetails(ByRef TestSupp As String, ByRef SuppURL As String, ByRef ObjXml As XmlDocument, ByRef NodeList As XmlNodeList) As Boolean
         Dim i As Integer = -1
-        SuppDetailsLoaded = False
+        Dim Loaded As Boolean = False
         Try
             ' ECPLPL always uses the main service with code EPS, even for test accounts.
             If SYBEMEXCode = "ECPLPL" Then
@@ -262,18 +262,19 @@ Partial Public Module Globals
                         SuppInfo(i, Z - 1) = field(Temp, "^", Z)
                     Next
                 Next
-                SuppDetailsLoaded = True
+                Loaded = True
                 ' Notices are refreshed only after a successful supplier download. On failure,
                 ' VRMErr is set and SuppInfo is left as it was.
                 GetSUpp(ObjXml, NodeList)
             Else
                 VRMErr = "Parse error = " & ErrMsg
-                Exit Sub
+                Return False
             End If
         Catch ex As Exception
             E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
         End Try
-    End Sub
+        Return Loaded
+    End Function
 
     Private Sub GetSUpp(ByRef ObjXml As XmlDocument, ByRef NodeList As XmlNodeList)
         Dim oRead As StreamReader = Nothing
