@@ -177,41 +177,18 @@ Partial Public Class MainForm
             tdbPartsFetchCellStyle(e)
 
             'GRID IMAGES
+            Dim PicGrd As XArrayDBObject.XArrayDB = If(UseRes, ResGrd, If(FiltArray, TmpGrd, PrtGrd))
             If e.Col = 4 AndAlso e.Row > 0 Then
                 If tdbParts.Cols(4).Visible Then
-                    If UseRes Then
-                        If Not ResGrd Is Nothing Then
-                            If ResGrd.UpperBound(1) >= e.Row - tdbParts.Rows.Fixed Then
-                                If ResGrd(e.Row - tdbParts.Rows.Fixed, 5) = "1" Then
-                                    e.Image = My.Resources.GridPicture
-                                End If
-                                If ResGrd(e.Row - tdbParts.Rows.Fixed, 5) = "2" Then
-                                    e.Image = My.Resources.GridPicture2
-                                End If
+                    If Not PicGrd Is Nothing Then
+                        If PicGrd.UpperBound(1) >= CRow Then
+                            ' A value of "1" or "2" in array column 5 selects the picture. Any
+                            ' other value shows none.
+                            If PicGrd(CRow, 5) = "1" Then
+                                e.Image = My.Resources.GridPicture
                             End If
-                        End If
-                    ElseIf FiltArray Then
-                        If Not TmpGrd Is Nothing Then
-                            If TmpGrd.UpperBound(1) >= e.Row - tdbParts.Rows.Fixed Then
-                                ' A value of "1" or "2" in array column 5 selects the picture. Any
-                                ' other value shows none.
-                                If TmpGrd(e.Row - tdbParts.Rows.Fixed, 5) = "1" Then
-                                    e.Image = My.Resources.GridPicture
-                                End If
-                                If TmpGrd(e.Row - tdbParts.Rows.Fixed, 5) = "2" Then
-                                    e.Image = My.Resources.GridPicture2
-                                End If
-                            End If
-                        End If
-                    Else
-                        If Not PrtGrd Is Nothing Then
-                            If PrtGrd.UpperBound(1) >= e.Row - tdbParts.Rows.Fixed Then
-                                If PrtGrd(e.Row - tdbParts.Rows.Fixed, 5) = "1" Then
-                                    e.Image = My.Resources.GridPicture
-                                End If
-                                If PrtGrd(e.Row - tdbParts.Rows.Fixed, 5) = "2" Then
-                                    e.Image = My.Resources.GridPicture2
-                                End If
+                            If PicGrd(CRow, 5) = "2" Then
+                                e.Image = My.Resources.GridPicture2
                             End If
                         End If
                     End If
@@ -219,28 +196,10 @@ Partial Public Class MainForm
             End If
             If e.Col = 5 AndAlso e.Row > 0 Then
                 If tdbParts.Cols(5).Visible Then
-                    If UseRes Then
-                        If Not ResGrd Is Nothing Then
-                            If ResGrd.UpperBound(1) >= e.Row - tdbParts.Rows.Fixed Then
-                                If ResGrd(e.Row - tdbParts.Rows.Fixed, 6) = "1" Then
-                                    e.Image = My.Resources.GridPictureCol5
-                                End If
-                            End If
-                        End If
-                    ElseIf FiltArray Then
-                        If Not TmpGrd Is Nothing Then
-                            If TmpGrd.UpperBound(1) >= e.Row - tdbParts.Rows.Fixed Then
-                                If TmpGrd(e.Row - tdbParts.Rows.Fixed, 6) = "1" Then
-                                    e.Image = My.Resources.GridPictureCol5
-                                End If
-                            End If
-                        End If
-                    Else
-                        If Not PrtGrd Is Nothing Then
-                            If PrtGrd.UpperBound(1) >= e.Row - tdbParts.Rows.Fixed Then
-                                If PrtGrd(e.Row - tdbParts.Rows.Fixed, 6) = "1" Then
-                                    e.Image = My.Resources.GridPictureCol5
-                                End If
+                    If Not PicGrd Is Nothing Then
+                        If PicGrd.UpperBound(1) >= CRow Then
+                            If PicGrd(CRow, 6) = "1" Then
+                                e.Image = My.Resources.GridPictureCol5
                             End If
                         End If
                     End If

@@ -117,8 +117,6 @@ Partial Public Class MainForm
 
     Private Sub lstPrgGrp_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles lstPrgGrp.Leave
         Try
-            Dim I As Integer
-            Dim bEnd As Boolean
             Dim ctlObj As Control
 
             ' With no group chosen, only the colours are reset and the subgroup list is left
@@ -156,42 +154,8 @@ Partial Public Class MainForm
 
             lstSubGrp.Items.Clear()
 
-            bEnd = False
-            ' Same scan as on selection; "* " is stripped from the group text before the lookup.
-            I = PrsGAr.Find(0, 0, Replace(lstPrgGrp.Text, "* ", String.Empty), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT)
-            If I >= 0 Then
-                lstSubGrp.Items.Add(PrsGAr(I, 2))
-                Do Until bEnd = True
-                    I = I + 1
-                    If I > PrsGAr.UpperBound(1) Then
-                        Exit Do
-                    Else
-                        I = PrsGAr.Find(I, 0, Replace(lstPrgGrp.Text, "* ", String.Empty), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT)
-                    End If
-
-                    If I = -1 Then
-                        bEnd = True
-                    End If
-
-                    If bEnd = False Then
-                        lstSubGrp.Items.Add(PrsGAr(I, 2))
-                    End If
-
-                Loop
-            Else
-                I = NewGrp.Find(0, 1, Replace(lstPrgGrp.Text, "* ", ""), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ,
-                                    XTYPE.XTYPE_STRING)
-                Do Until I < 0
-                    lstSubGrp.Items.Add(Field(NewGrp(I, 0), "^", 3))
-                    I = I + 1
-                    If I <= NewGrp.UpperBound(1) Then
-                        I = NewGrp.Find(I, 1, Replace(lstPrgGrp.Text, "* ", ""), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ,
-                                            XTYPE.XTYPE_STRING)
-                    Else
-                        I = -1
-                    End If
-                Loop
-            End If
+            ' Same scan as on selection.
+            FillSubGroups()
 
             lstPrgGrp.BackColor = Tab_Off
             ' Tag holds the subgroup text at fill time, for the check on the next Leave.
@@ -264,48 +228,7 @@ Partial Public Class MainForm
                 lstProdCodeLevel.Items.Clear()
             End If
 
-            Dim bEnd As Boolean
-            Dim I As Integer
-            bEnd = False
-            I = -1
-
-            ' Every "* " in the group text is removed before the lookup, so "* Brakes" is searched
-            ' as "Brakes" in column 0 of PrsGAr.
-            I = PrsGAr.Find(0, 0, Replace(lstPrgGrp.Text, "* ", String.Empty), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT)
-            ' Each match adds column 2 of that row. The next search starts one row past the last
-            ' match, so no row is added twice, and the loop ends when a search returns -1.
-            If I >= 0 Then
-                lstSubGrp.Items.Add(PrsGAr(I, 2))
-                Do Until bEnd = True
-                    I = I + 1
-                    If I > PrsGAr.UpperBound(1) Then
-                        Exit Do
-                    Else
-                        I = PrsGAr.Find(I, 0, Replace(lstPrgGrp.Text, "* ", String.Empty), XORDER.XORDER_ASCEND,
-                                            XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT)
-                    End If
-                    If I = -1 Then
-                        bEnd = True
-                    Else
-                        lstSubGrp.Items.Add(PrsGAr(I, 2))
-                    End If
-                Loop
-            Else
-                ' When PrsGAr has no row for the group, NewGrp is searched on column 1 instead,
-                ' and field 3 of column 0, split on "^", gives the subgroup name.
-                I = NewGrp.Find(0, 1, Replace(lstPrgGrp.Text, "* ", ""), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ,
-                                    XTYPE.XTYPE_STRING)
-                Do Until I < 0
-                    lstSubGrp.Items.Add(Field(NewGrp(I, 0), "^", 3))
-                    I = I + 1
-                    If I <= NewGrp.UpperBound(1) Then
-                        I = NewGrp.Find(I, 1, Replace(lstPrgGrp.Text, "* ", ""), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ,
-                                            XTYPE.XTYPE_STRING)
-                    Else
-                        I = -1
-                    End If
-                Loop
-            End If
+            FillSubGroups()
 
 
             lstSubGrp.Tag = lstSubGrp.Text()
@@ -321,6 +244,54 @@ Partial Public Class MainForm
             E7000(ModuleName & System.Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Fills lstSubGrp with the subgroups of the group picked in lstPrgGrp.
+    ''' </summary>
+    Private Sub FillSubGroups()
+        Dim bEnd As Boolean
+        Dim I As Integer
+        bEnd = False
+        I = -1
+
+        ' Every "* " in the group text is removed before the lookup, so "* Brakes" is searched
+        ' as "Brakes" in column 0 of PrsGAr.
+        I = PrsGAr.Find(0, 0, Replace(lstPrgGrp.Text, "* ", String.Empty), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT)
+        ' Each match adds column 2 of that row. The next search starts one row past the last
+        ' match, so no row is added twice, and the loop ends when a search returns -1.
+        If I >= 0 Then
+            lstSubGrp.Items.Add(PrsGAr(I, 2))
+            Do Until bEnd = True
+                I = I + 1
+                If I > PrsGAr.UpperBound(1) Then
+                    Exit Do
+                Else
+                    I = PrsGAr.Find(I, 0, Replace(lstPrgGrp.Text, "* ", String.Empty), XORDER.XORDER_ASCEND,
+                                        XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT)
+                End If
+                If I = -1 Then
+                    bEnd = True
+                Else
+                    lstSubGrp.Items.Add(PrsGAr(I, 2))
+                End If
+            Loop
+        Else
+            ' When PrsGAr has no row for the group, NewGrp is searched on column 1 instead,
+            ' and field 3 of column 0, split on "^", gives the subgroup name.
+            I = NewGrp.Find(0, 1, Replace(lstPrgGrp.Text, "* ", ""), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ,
+                                XTYPE.XTYPE_STRING)
+            Do Until I < 0
+                lstSubGrp.Items.Add(Field(NewGrp(I, 0), "^", 3))
+                I = I + 1
+                If I <= NewGrp.UpperBound(1) Then
+                    I = NewGrp.Find(I, 1, Replace(lstPrgGrp.Text, "* ", ""), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ,
+                                        XTYPE.XTYPE_STRING)
+                Else
+                    I = -1
+                End If
+            Loop
+        End If
     End Sub
 
     Private Sub lstPrgGrp_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles lstPrgGrp.Enter

@@ -232,7 +232,7 @@ Partial Public Class MainForm
                 End If
                 ' The alt text comes from column 0 of the current row, so the caller must have
                 ' checked that row against ApartGrd first.
-                sw.WriteLine("    <img src=" & Chr(34) & PicUrl & CurImg & Chr(34) & " alt=" & Chr(34) & Replace(Replace(CStr(ApartGrd(GetRow(tdbAPartInfo), GetAPartGridCol(0))), "&", "&amp;"), Chr(34), "&quot;") & Chr(34) & " hspace = " & Chr(34) & "0" & Chr(34) & "></font></tr></td>")
+                sw.WriteLine("    <img src=" & Chr(34) & PicUrl & CurImg & Chr(34) & " alt=" & Chr(34) & HtmlAttr(ApartGrd(GetRow(tdbAPartInfo), GetAPartGridCol(0))) & Chr(34) & " hspace = " & Chr(34) & "0" & Chr(34) & "></font></tr></td>")
                 If ImageProp = 0 Then
                     sw.WriteLine("</body>")
                 End If

@@ -21,11 +21,7 @@ Partial Public Class frmExhaust
             Esupp2.Clear()
             Esupp2.ReDim(-1, -1, 0, 0)
             ' Column 7 of FullPrt holds the catalogue row that each grid row came from.
-            If GetRow(GrdComp) = 0 Then
-                lngRw = CInt(FullPrt(0, 7))
-            Else
-                lngRw = CInt(FullPrt(GetRow(GrdComp), 7))
-            End If
+            lngRw = CInt(FullPrt(GetRow(GrdComp), 7))
             myrow = frmMain.flxCatParts.Rows(lngRw)
             ' Always joins 20 fields, keeping empty ones, so each field's position matches a
             ' SuppInfo label column in PopProdInfo.
