@@ -151,7 +151,6 @@ Partial Public Class FrmSecUpdate
                 & Trim(txtID.Text) & "&MAMr=" & Replace$(Trim(Me.Text2.Text), "&", "amp;") & "^" & Format(Now, "MMM dd yyyy", False)
             Dim xd As New XmlDocument()
             Dim sParseErr As String = String.Empty
-            Dim xDoc As XmlDocument = Nothing
             If GetRemoteXML(Url, xd, sParseErr, 0) Then
                 If InStr(xd.OuterXml, "<Updated>true</Updated>") = 0 Then
                     MsgBox("Error updating data query log.           ", MsgBoxStyle.Information, "Failed")

@@ -246,8 +246,6 @@ Public Class Printer
     Private Sub pd_PrintPage(ByVal sender As System.Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
         Try
             Dim LineToPrint As String = Nothing
-            Dim LinesPerPage As Single = 0
-            Dim Count As Integer = 0
             Dim YPos As Single = 0
             Dim LeftMargin As Single = 0
             Dim TopMargin As Single = 0
@@ -258,7 +256,6 @@ Public Class Printer
             Static Line As Integer = 0
             ' Each row takes the height of its own entry's Font, and rows are drawn while their top
             ' lies inside the margins.
-            LinesPerPage = ev.MarginBounds.Height / printFont.GetHeight(ev.Graphics)
             YPos = TopMargin
             While YPos < TopMargin + ev.MarginBounds.Height
                 If Line > UBound(WhatToPrint) Then
@@ -283,7 +280,6 @@ Public Class Printer
                     End If
                     YPos += .Font.GetHeight(ev.Graphics)
                 End With
-                Count += 1
                 Line += 1
             End While
 
