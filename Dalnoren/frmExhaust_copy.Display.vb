@@ -281,7 +281,7 @@ Partial Public Class frmExhaust_copy
                     If Globals.ImageProp = 0 Then
                         SBl.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & ">")
                     End If
-                    SBl.WriteLine("    <img src=" & Chr(34) & Globals.PicUrl & Globals.Sec & "/" & CurImg & Chr(34) & "></font></tr></td>")
+                    SBl.WriteLine("    <img src=" & Chr(34) & Globals.PicUrl & Replace(Globals.Sec, "OGF", "TIO") & "/" & CurImg & Chr(34) & "></font></tr></td>")
                     If Globals.ImageProp = 0 Then
                         SBl.WriteLine("</body>")
                     End If
@@ -323,7 +323,7 @@ Partial Public Class frmExhaust_copy
                     If Globals.ImageProp = 0 Then
                         SBl.WriteLine("<body oncontextmenu=" & Chr(34) & "return false" & Chr(34) & ">")
                     End If
-                    SBl.WriteLine("    <img src=" & Chr(34) & Globals.PicUrl & Globals.Sec & "/" & CurImg & Chr(34) & "></font></tr></td>")
+                    SBl.WriteLine("    <img src=" & Chr(34) & Globals.PicUrl & Replace(Globals.Sec, "OGF", "TIO") & "/" & CurImg & Chr(34) & "></font></tr></td>")
                     If Globals.ImageProp = 0 Then
                         SBl.WriteLine("</body>")
                     End If
@@ -334,7 +334,6 @@ Partial Public Class frmExhaust_copy
                 If Globals.UseAPGrid = True AndAlso Strings.Left(Globals.SYBEMEXCode, 4) <> "APLL" Then tdbAPartInfo.Visible = True
                 txtExhaust.Visible = True
 
-                tdbAPartInfo.Visible = True
                 txtExhaust.Visible = True
                 GrdExh.Visible = True
                 cmdComp.Text = "Comp/3"
@@ -389,7 +388,7 @@ Partial Public Class frmExhaust_copy
             End If
             Dim I As Integer
             I = GetRow(tdbAPartInfo)
-            If I < ApartGrd.UpperBound(1) Then
+            If I <= ApartGrd.UpperBound(1) Then
                 strData = Globals.CurMake & ", " & Globals.CurModel & "^" & "" & "^" & ApartGrd(I, Me.GetAPartCol(3)) & "^" & ApartGrd(I, GetAPartCol(0)) & "*" & SerialNumber & "*" & logNumber & "*" & ApartGrd(I, GetAPartCol(0)) & "*" & ApartGrd(I, GetAPartCol(3))
             Else
                 strData = Globals.CurMake & ", " & Globals.CurModel & "^" & "" & "^" & "" & "^" & "" & "*" & SerialNumber & "*" & logNumber & "*" & "" & "*" & ""

@@ -364,9 +364,8 @@ Partial Public Class frmNewExhaustVer2
             Dim RunExactCallB As Boolean
             RunExactCallB = RunLarge
 
-            ' Only rows below the upper bound send part data. The last row, or a row beyond it,
-            ' sends blank fields.
-            If GetRow(tdbAPartInfo) < ApartGrd.UpperBound(1) Then
+            ' Rows up to the upper bound send part data. A row beyond it sends blank fields.
+            If GetRow(tdbAPartInfo) <= ApartGrd.UpperBound(1) Then
                 ' Layout: "make, model^^col3^col0*vehicle*code*col0*col3". The feedback screen
                 ' receives it as built here.
                 strng = CurMake & ", " & CurModel & "^^" & ApartGrd(GetRow(tdbAPartInfo), GetAPartCol(3)) & "^" & ApartGrd(GetRow(tdbAPartInfo), GetAPartCol(0)) & "*" & x & "*" & CodeUsed & "*" & ApartGrd(GetRow(tdbAPartInfo), GetAPartCol(0)) & "*" & ApartGrd(GetRow(tdbAPartInfo), GetAPartCol(3))
