@@ -25,8 +25,8 @@ Partial Public Class frmExhaust_copy
             If GetRemoteXML(XmlUrl, XDoc, VRMxmlstr, 0) = True Then
                 Dim NodeList As System.Xml.XmlNodeList
                 If XDoc.GetElementsByTagName("AC").Count > 0 Or XDoc.GetElementsByTagName("AC1").Count > 0 Or XDoc.GetElementsByTagName("AC2").Count > 0 Or XDoc.GetElementsByTagName("AC3").Count > 0 Or XDoc.GetElementsByTagName("AC4").Count > 0 Or XDoc.GetElementsByTagName("AC5").Count > 0 Or XDoc.GetElementsByTagName("AC6").Count > 0 Then
-                    ' Reads AC, then AC1 to AC5.
-                    For l As Integer = 0 To 5
+                    ' Reads AC, then AC1 to AC6.
+                    For l As Integer = 0 To 6
                         If l = 0 Then
                             NodeList = XDoc.GetElementsByTagName("AC")
                         Else
@@ -95,6 +95,7 @@ Partial Public Class frmExhaust_copy
             ' part.
             dt = String.Empty
             Sec = String.Empty
+            CurImg = String.Empty
 
             Dim XDoc As New System.Xml.XmlDocument
 
