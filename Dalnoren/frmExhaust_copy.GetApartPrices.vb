@@ -58,9 +58,9 @@ Partial Public Class frmExhaust_copy
                     ApartGrd(AtPos, GetAPartCol(7)) = CStr(ArncAr(Posn, 5))
                     ApartGrd(AtPos, GetAPartCol(8)) = CStr(ArncAr(Posn, 7))
 
-                    ' When the next start position reaches the upper bound, the search stops
+                    ' When the next start position passes the upper bound, the search stops
                     ' instead of calling Find again.
-                    If Posn + 1 >= ArncAr.UpperBound(1) Then
+                    If Posn + 1 > ArncAr.UpperBound(1) Then
                         Posn = -1
                     Else
                         If ArncAr Is Nothing Then
@@ -130,7 +130,7 @@ Partial Public Class frmExhaust_copy
                     ApartGrd(AtPos, GetAPartCol(2)) = Format(PriceFileArr(Posn, 3), "0.00")
                     ApartGrd(AtPos, GetAPartCol(4)) = CStr(PriceFileArr(Posn, 4))
 
-                    If Posn + 1 >= PriceFileArr.UpperBound(1) Then
+                    If Posn + 1 > PriceFileArr.UpperBound(1) Then
                         Posn = -1
                     Else
                         If PriceFileArr Is Nothing Then
