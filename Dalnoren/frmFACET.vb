@@ -96,10 +96,11 @@ Public Class frmFACET
         'position
         tempdt = dv.ToTable(True, "Pos")
         MaxLen = 0
+        myGraphics.Dispose()
         myGraphics = chkLstPos.CreateGraphics()
         For Each dr As DataRow In tempdt.Rows
             ' Blank positions are not listed.
-            If dr("Pos") <> "" Then
+            If dr("Pos") & "" <> "" Then
                 count = dt.Select("Pos = '" & Replace(dr("Pos") & "", "'", "''") & "'").Length
                 chkLstPos.Items.Add(dr("Pos") & " (" & count & ")")
             End If
@@ -109,6 +110,7 @@ Public Class frmFACET
             If len > MaxLen Then MaxLen = len
         Next
         chkLstPos.ColumnWidth = MaxLen
+        myGraphics.Dispose()
     End Sub
 
 
@@ -177,14 +179,14 @@ Public Class frmFACET
         End If
         If e.NewValue = CheckState.Checked Then
             temp = chkLstPos.Items(e.Index)
-            ' Unlike suppliers, a position is cut at its first "(".
-            temp = temp.Remove(temp.IndexOf("(")).Trim()
+            ' As with suppliers, a position is cut at its last "(".
+            temp = temp.Remove(temp.LastIndexOf("(")).Trim()
             filteredList.Add(temp)
 
             For count = 0 To chkLstPos.Items.Count - 1
                 If chkLstPos.GetItemChecked(count) Then
                     temp = chkLstPos.Items(count)
-                    temp = temp.Remove(temp.IndexOf("(")).Trim()
+                    temp = temp.Remove(temp.LastIndexOf("(")).Trim()
                     filteredList.Add(temp)
                 End If
             Next
@@ -195,7 +197,7 @@ Public Class frmFACET
                 For count = 0 To chkLstPos.Items.Count - 1
                     If chkLstPos.GetItemChecked(count) = True And e.Index <> count Then
                         temp = chkLstPos.Items(count)
-                        temp = temp.Remove(temp.IndexOf("(")).Trim()
+                        temp = temp.Remove(temp.LastIndexOf("(")).Trim()
                         filteredList.Add(temp)
                     End If
                 Next
