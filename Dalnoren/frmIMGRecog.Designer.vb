@@ -631,6 +631,7 @@ Partial Class frmIMGRecog
         Me.PictureBox8.MinimumSize = New System.Drawing.Size(232, 195)
         Me.PictureBox8.Name = "PictureBox8"
         Me.PictureBox8.Size = New System.Drawing.Size(232, 195)
+        Me.PictureBox8.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
         Me.PictureBox8.TabIndex = 254
         Me.PictureBox8.TabStop = False
         '
