@@ -139,7 +139,7 @@ Public Class frmIMGRecog
             ' without filters.
             rows = FilteredDt.Select("ImgPath <> ''")
 
-            For i = 0 To 7
+            For i = 0 To Math.Min(7, rows.Length - 1)
 
                 LCode = rows(i)("ImgPath")
                 ' ImgPath can hold several "~"-separated paths, and only the first is shown.
@@ -161,7 +161,7 @@ Public Class frmIMGRecog
             cmdPrev.Enabled = False
 
 
-            If totalPageCount > 0 Then
+            If totalPageCount > 1 Then
                 cmdNext.Enabled = True
             End If
 
@@ -234,8 +234,6 @@ Public Class frmIMGRecog
     Private Sub cmdNext_Click(sender As Object, e As EventArgs) Handles cmdNext.Click
         Try
 
-            currentIndex += 1
-
             Dim Desc As String = String.Empty
             Dim PartNo As String = String.Empty
             Dim lDesc As String = String.Empty
@@ -248,6 +246,7 @@ Public Class frmIMGRecog
                 Exit Sub
             End If
 
+            currentIndex += 1
             cmdPrev.Enabled = True
 
             Dim filterquery As String = GetSelectedFilters()
@@ -264,10 +263,10 @@ Public Class frmIMGRecog
             ' Example: after the first Next, currentIndex is 1 and slots 0 to 7 show rows 1 to 8.
             For Pg = currentIndex To currentIndex + 7
 
-                ' Example with 10 rows: at currentIndex 1 the test is 8 < 9 and the page is drawn.
-                ' At currentIndex 2 it is 9 < 9, so Next is disabled and the slots keep their
+                ' Example with 10 rows: at currentIndex 2 the test is 9 <= 9 and the page is drawn.
+                ' At currentIndex 3 it is 10 <= 9, so Next is disabled and the slots keep their
                 ' previous images.
-                If (currentIndex + 7 < rows.Count - 1) Then
+                If (currentIndex + 7 <= rows.Count - 1) Then
 
                     ' Rows without an image path are skipped without advancing arrCount, so fewer
                     ' than eight slots may be refilled.
@@ -289,6 +288,7 @@ Public Class frmIMGRecog
 
                 Else
                     cmdNext.Enabled = False
+                    currentIndex -= 1
 
                     Exit For
 
@@ -659,7 +659,7 @@ Public Class frmIMGRecog
 
             Dim row() As DataRow = dt.Select("[Part Number] = '" & Replace(PartNo, "'", "''") & "'")
 
-            If row.Count >= 0 Then
+            If row.Count > 0 Then
 
                 Dim i As Integer
 
@@ -783,11 +783,11 @@ Public Class frmIMGRecog
                     Comment = If(rowItem("ImgPath").ToString.Contains("~"), [Field](rowItem("Imgpath"), "~", 1), rowItem("Imgpath")) & "~" & rowItem("Part Number") & " " & rowItem("Pos")
                     ' Entries are keyed by first image path, part number and position, so a
                     ' repeated combination is listed once.
-                    If PicD.Contains(Comment) = False Then
+                    If ("," & PicD).Contains("," & Comment & ",") = False Then
                         PicD = PicD & Comment & ","
                         ' PicDAdd gains an entry exactly when PicD does, so the same index i reads
                         ' the matching supplier and model details from both lists below.
-                        PicDAdd = PicDAdd & "Description - " & rowItem("Supplier") & "~" & rowItem("Model Details") & ","
+                        PicDAdd = PicDAdd & rowItem("Description") & " - " & rowItem("Supplier") & "~" & rowItem("Model Details") & ","
                     End If
                 End If
             Next
