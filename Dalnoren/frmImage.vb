@@ -148,7 +148,7 @@ Public Class frmImage
                     PartNr = String.Empty
                     ColorUsed = Color.White
                     NumCols = 0
-                    For ListIdx = 1 To ApartGrd.UpperBound(1)
+                    For ListIdx = 0 To ApartGrd.UpperBound(1)
                         okToAdd = False
                         PartLeft8 = Strings.Left(ApartGrd(ListIdx, 0), 8)
                         ' PartNr is a "^"-joined list of prefixes, and InStr looks for a substring
@@ -156,9 +156,9 @@ Public Class frmImage
                         If (InStr(PartNr, Strings.Left(ApartGrd(ListIdx, 0), 8)) = 0) Then
                             PartNr = PartNr & Strings.Left(ApartGrd(ListIdx, 0), 8) & "^"
                         Else
-                            For ListIdx1 = 1 To ApartGrd.UpperBound(1)
+                            For ListIdx1 = 0 To ApartGrd.UpperBound(1)
                                 If (Strings.Left(ApartGrd(ListIdx1, 0), 8) = PartLeft8 And ApartGrd(ListIdx1, 13) = String.Empty) Then
-                                    ApartGrd(ListIdx1, 13) = ColorUsed
+                                    ApartGrd(ListIdx1, 13) = ColorUsed.Name
                                     ' PartList records which colours have been handed out. The
                                     ' colour only moves on the first time it is used for a group.
                                     If (InStr(PartList, ColorUsed.ToString.Replace("Color [", String.Empty).Replace("]", String.Empty)) = 0) Then
@@ -833,7 +833,7 @@ Public Class frmImage
                 tzh = Math.Floor(dh)
                 If tzh > browserHeight Then
                     tzh = browserHeight
-                    tzw = Math.Floor(browserHeight / dh)
+                    tzw = Math.Floor(browserHeight * (w / h))
                 End If
             Else
                 tzh = browserHeight
@@ -842,7 +842,7 @@ Public Class frmImage
                 tzw = Math.Floor(dh)
                 If tzw > browserWidth Then
                     tzw = browserWidth
-                    tzh = Math.Floor(browserWidth / dh)
+                    tzh = Math.Floor(browserWidth * (h / w))
                 End If
             End If
 
