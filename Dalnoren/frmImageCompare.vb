@@ -629,8 +629,8 @@ Public Class frmImageCompare
                     ' Rows may already exist from the ProdInfo copy, so a row is appended only
                     ' past the current end.
                     If ProdInfo2.UpperBound(1) < j Then ProdInfo2.AppendRows(1)
-                    ProdInfo2(j, 0) = Globals.Field(PrStr, "^", 2)
-                    ProdInfo2(j, 1) = Globals.Field(PrStr, "^", 1)
+                    ProdInfo2(j, 0) = Globals.Field(PrStr, "^", 1)
+                    ProdInfo2(j, 1) = Globals.Field(PrStr, "^", 2)
                     PrStr = ""
                     k = 0
                 End If
@@ -667,12 +667,11 @@ Public Class frmImageCompare
                     PrStr &= "info^"
                 End If
                 If m <> -1 AndAlso (Globals.SYBEMEXCode = "EPS" Or Globals.SYBEMEXCode = "ECPLPL") _
-                And UCase(SuppInfo(m, i - Cola)) = "QTY OF FIT" Then
+                AndAlso UCase(SuppInfo(m, i - Cola)) = "QTY OF FIT" Then
                     ' For EPS and ECPLPL a "QTY OF FIT" entry is dropped: its label is taken back
                     ' out of PrStr and its value is never appended.
                     Sw = True
                     PrStr = Replace(PrStr, "QTY OF FIT^", "", 1, -1, vbTextCompare)
-                    k -= 1
                 End If
                 If Not Sw Then
                     k += 1
