@@ -39,6 +39,7 @@ Public Class frmKitsScreen
     Private Esupp1 As XArrayDB = xArrayCOM.newXArrayDB '-Array - used for supplier grid
     Private ImgArr As XArrayDB = xArrayCOM.newXArrayDB '-Array - pictures to display
     Private NewArr As XArrayDB = xArrayCOM.newXArrayDB '-Array - which suppliers make various parts
+    Private CompRows() As Integer '-NewArr row for each filtered components grid row, Nothing when unfiltered
     Private ScrType As String '-Screen name clutch kit/brake kit/spark plug - from main screen
     '-Main screen settings - used for the Inc/11 field
     Private MainCmbVrmLast As String
@@ -445,12 +446,15 @@ Public Class frmKitsScreen
 
             If noset Then
                 'Nothing selected look at everything in array.
+                CompRows = Nothing
                 Call UpdateTdbGrid(grdComponents, NewArr)
 
             Else
 
                 'Write out only the part rows to be looked at.
                 x1.ReDim(0, 0, 0, Me.NewArr.UpperBound(2))
+                ReDim CompRows(0)
+                CompRows(0) = -1
 
                 'Go through each row of the part data in the array.
 
@@ -505,6 +509,8 @@ Public Class frmKitsScreen
 
                         'Re-Dimension each time - not efficient, but clear way to write it.
                         x1.ReDim(0, arrindex, 0, Me.NewArr.UpperBound(2))
+                        ReDim Preserve CompRows(arrindex)
+                        CompRows(arrindex) = k
 
                         '- Now put the part data for row k into row index arrindex in order
                         '  to be able to create a grid based on x1 array.
@@ -828,6 +834,7 @@ Public Class frmKitsScreen
             ' copied config, for clutch kits the size field.
             Call NewArr.QuickSort(NewArr.LowerBound(1), NewArr.UpperBound(1), 14, Globals.SortOrder.XORDER_ASCEND, Globals.DataType.XTYPE_STRING) 'Sort by supplier
 
+            CompRows = Nothing
             Call UpdateTdbGrid(grdComponents, NewArr)
             ' The grid selects row 1 only if NewArr has at least two rows. It then runs the
             ' picture and text refresh for that row.
@@ -1120,21 +1127,24 @@ Public Class frmKitsScreen
 
                 Select Case col
                     'Insert 1 in array if part made by the selected supplier
-                    Case "3", "5", "7", "9"
+                    Case "3", "5", "7", "9", "11"
                         ' A tick column holds blank, False, 0 or 1. A blank or False cell becomes
                         ' 1 and anything else becomes 0, in both the grid and the matching NewArr
                         ' row, which cmdInclude later reads.
                         If grdComponents.GetDataDisplay(row, col) = String.Empty _
                        Or grdComponents.GetData(row, col) = False Then
                             grdComponents(row, col) = 1
-                            NewArr(GetRow(grdComponents), col) = 1
+                            If CompArrRow() >= 0 Then NewArr(CompArrRow(), col) = 1
                         Else
                             grdComponents(row, col) = 0
-                            NewArr(GetRow(grdComponents), col) = 0
+                            If CompArrRow() >= 0 Then NewArr(CompArrRow(), col) = 0
                         End If
                         'Clear kit next to box you can't have a brake kit with out a brake padd
                         'Instert zero kit if padd isn't made by same supplier
-                        If grdComponents.GetData(row, col + 1) = String.Empty Then grdComponents(row, col) = 0
+                        If grdComponents.GetData(row, col + 1) = String.Empty Then
+                            grdComponents(row, col) = 0
+                            If CompArrRow() >= 0 Then NewArr(CompArrRow(), col) = 0
+                        End If
                         'BDIK=Disc w/Axle, BKPA=Pads, BDIS=disc, BKFK=Fit Kit, WEAI-Wear Sensor
                         'BDRM-Drum, BDIK=Disc
                         'BKSH=Shoe
@@ -1322,6 +1332,11 @@ Public Class frmKitsScreen
         End Try
     End Sub
 
+    Private Function CompArrRow() As Integer
+        If CompRows Is Nothing Then Return GetRow(grdComponents)
+        Return CompRows(GetRow(grdComponents))
+    End Function
+
     Private Sub GenerateImageFile(ByVal FilePath As String, _
                                         ByVal ImgName As String)
 
@@ -1374,11 +1389,7 @@ Public Class frmKitsScreen
             ' instead of showing the previous part.
             If tdbParts.GetDataDisplay(tdbParts.Row, 3) = String.Empty Then Exit Sub
 
-            If FiltArray Then 'part filter on screen
-                newDets = TmpGrd(GetRow(tdbParts), 44)
-            Else
-                newDets = PrtGrd(GetRow(tdbParts), 44)
-            End If
+            newDets = FullPrt(GetRow(tdbParts), 17)
 
             If FiltArray Then
                 ' Path holds the first row whose column 44 equals newDets, or a negative value
