@@ -245,7 +245,7 @@ Partial Class frmLegend
         '
         'lblOrangeLine
         '
-        Me.lblOrangeLine.BackColor = System.Drawing.Color.White
+        Me.lblOrangeLine.BackColor = System.Drawing.Color.Orange
         Me.lblOrangeLine.ForeColor = System.Drawing.Color.White
         Me.lblOrangeLine.Location = New System.Drawing.Point(12, 337)
         Me.lblOrangeLine.Name = "lblOrangeLine"
