@@ -238,7 +238,7 @@ Public Class frmMOTHistory
                     Dim TestPanel As New Panel
                     ' The panel name must match the combobox item text exactly, because the
                     ' selection handler finds the panel with Controls.Find on that text. If two
-                    ' tests share a date and result, Find returns the first.
+                    ' tests share a date and result, the item's position picks among the matches.
                     TestPanel.Name = DateTime.Parse(T.CompetedDate).ToShortDateString & " - " & T.TestResult
                     TestPanel.Width = pnlMotTests.Width - 20
                     TestPanel.Location = Location
@@ -342,9 +342,9 @@ Public Class frmMOTHistory
                             Label.Location = New Point(20, LabelHeight)
                             Label.Width = TestPanel.Width - 20
                             ' When the measured text is wider than the label, 23 pixels are added
-                            ' for one extra line only. For example, a 1000 pixel text in an 829
+                            ' for each extra line needed. For example, a 1000 pixel text in an 829
                             ' pixel label gets one extra line.
-                            If Label.Width < Size.Width Then Label.Height += 23
+                            If Label.Width < Size.Width Then Label.Height += 23 * (CInt(Math.Ceiling(Size.Width / Label.Width)) - 1)
                             TestPanel.Controls.Add(Label)
 
                             LabelHeight += Label.Height
@@ -377,7 +377,7 @@ Public Class frmMOTHistory
                             Dim Size As Size = TextRenderer.MeasureText(Label.Text, Label.Font)
                             Label.Location = New Point(20, LabelHeight)
                             Label.Width = TestPanel.Width - 20
-                            If Label.Width < Size.Width Then Label.Height += 23
+                            If Label.Width < Size.Width Then Label.Height += 23 * (CInt(Math.Ceiling(Size.Width / Label.Width)) - 1)
                             TestPanel.Controls.Add(Label)
 
                             LabelHeight += Label.Height
@@ -430,8 +430,13 @@ Public Class frmMOTHistory
             ' Make sure the panel associated with the item selected in the combobox has the backcolor changed to highlight it
             Dim ctrl As Control
             ' Passing False searches only the direct children, which are the test panels. If
-            ' nothing matches, First throws, and the handler logs it.
-            ctrl = pnlMotTests.Controls.Find(cbMotTestDate.Text, False).First
+            ' nothing matches, indexing throws, and the handler logs it.
+            Dim Matches() As Control = pnlMotTests.Controls.Find(cbMotTestDate.Text, False)
+            Dim Occurrence As Integer = 0
+            For I = 0 To cbMotTestDate.SelectedIndex - 1
+                If cbMotTestDate.Items(I).ToString = cbMotTestDate.Text Then Occurrence += 1
+            Next
+            ctrl = Matches(Occurrence)
 
             If ctrl IsNot Nothing Then
                 ctrl.Focus()
@@ -448,7 +453,9 @@ Public Class frmMOTHistory
 
         'This line goes straight across the screen and is a line with a width of 2 and coloured lightgray
 
-        e.Graphics.DrawLine(New Pen(Color.LightGray, 2), 5, pnlMotTests.Top - 5, Width - 5, pnlMotTests.Top - 5)
+        Using LinePen As New Pen(Color.LightGray, 2)
+            e.Graphics.DrawLine(LinePen, 5, pnlMotTests.Top - 5, Width - 5, pnlMotTests.Top - 5)
+        End Using
 
     End Sub
 
