@@ -227,7 +227,7 @@ Partial Public Class frmMain
                             End If
                         End If
                     End If
-                    If InStr(Replace(PrtGrd(PartLine, SNo), " ", String.Empty), Replace(Field(EngineCode, "/", 1), " ", String.Empty)) > 0 Then
+                    If InStr(Replace(PrtGrd(PartLine, SNo), " ", String.Empty), Replace(Field(EngineCode, "/", 1), " ", String.Empty)) > 0 And Trim(EngineCode) <> String.Empty Then
                         'Loop through this array for multiple values, then check if each element is in the first Engine_code array, if the same, write part data
                         For SNo2 = 1 To Field_Max(PrtGrd(PartLine, SNo), " ") + 1
                             ' Each space-separated token of the cell may be a comma pair. A match
@@ -345,9 +345,9 @@ Partial Public Class frmMain
                             End If
                         End If
                         If EngOptnMulti = False Then
-                            Replace(PrtGrd(PartLine, SNo), ".", String.Empty)
-                            Replace(PrtGrd(PartLine, SNo), " ", String.Empty)
-                            If InStr(Replace(PrtGrd(PartLine, SNo), "-", String.Empty), EngineCode) > 0 Then
+                            TempCell = Replace(PrtGrd(PartLine, SNo), ".", String.Empty)
+                            TempCell = Replace(TempCell, " ", String.Empty)
+                            If InStr(Replace(TempCell, "-", String.Empty), EngineCode) > 0 Then
                                 If CheckExactEngcodeMatch(Replace(PrtGrd(PartLine, SNo), " ", String.Empty), EngineCode) = True Then
                                     PrtGrd(PartLine, Col) = PrtGrd(PartLine, Col - 6) & "^" & PrtGrd(PartLine, 7) & "^" & PrtGrd(PartLine, Col - 7) & PrtGrd(PartLine, 3) & "^" & EngCd & "^" & PrtGrd(PartLine, 4) & "^" & PartLine
                                     PrtGrd(PartLine, 52) = "X"
@@ -583,7 +583,7 @@ Partial Public Class frmMain
                             PrtGrd(PartLine, 47) = PrtGrd(PartLine, 47) & "IDENT^"
                         End If
                     End If
-                    If InStr(UCase(PrtGrd(PartLine, 1)), DecVin) > 0 Then
+                    If FoundIdent = False AndAlso InStr(UCase(PrtGrd(PartLine, 1)), DecVin) > 0 Then
                         FoundIdent = True
                         PrtGrd(PartLine, 47) = PrtGrd(PartLine, 47) & "IDENT^"
                     End If
@@ -714,6 +714,7 @@ Partial Public Class frmMain
                         If Trim(EngineCode) = String.Empty Then
                             TempStr = Replace(TempStr, "ENGNO", String.Empty)
                             PrtGrd(PartLine, 52) = "X"
+                            Found = True
                         End If
                     End If
                 End If
