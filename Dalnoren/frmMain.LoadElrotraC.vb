@@ -163,6 +163,7 @@ Partial Public Class frmMain
             If download = True Then
 Redo:
                 LoadFile = True        '29/05/13
+                download = True
                 If Not IO.File.Exists(Path & "upfile.exe") Then
                     DownloadFile("https://www.parts-catalogue.example/acweb/download/arnc/upfile.exe", Path & "upfile.exe", False)
                 End If
@@ -172,7 +173,7 @@ Redo:
                 DownloadFile("https://www.parts-catalogue.example/download/arnc/arcnew.zip", Path & "arcnew.zip", False)
                 DoingEvents = True : System.Windows.Forms.Application.DoEvents() : DoingEvents = False
                 IO.File.Create(Path & "ARCLL.dl").Dispose()
-                Call Shell("""" & Path & "upfile.exe"" """ & Path & "arcnew.zip""", AppWinStyle.Hide)
+                Call Shell("""" & Path & "upfile.exe"" """ & Path & "arcnew.zip""", AppWinStyle.Hide, True)
                 Me.Enabled = True
                 Me.Text = msg
                 DoingEvents = True : System.Windows.Forms.Application.DoEvents() : DoingEvents = False
@@ -192,12 +193,12 @@ Redo:
                 Loop
                 FileClose(frSN)
                 If line = 0 Then
-                    If InStr(msg, "BACKUP SERVER") = 0 Then GoTo Redo
+                    If InStr(msg, "BACKUP SERVER") = 0 And Not download Then GoTo Redo
                     MsgBox("Please quit and reload Autocat+ to download the latest Price/Stock information.   ", MsgBoxStyle.Information, "Download Stock/Price Information")
                     Exit Sub
                 End If
                 DoingEvents = True : System.Windows.Forms.Application.DoEvents() : DoingEvents = False
-                ArncAr.ReDim(0, line, 0, 7)
+                ArncAr.ReDim(0, line - 1, 0, 7)
                 Dim rowcount As Integer = -1
 
                 frSN = FreeFile()

@@ -19,6 +19,7 @@ Partial Public Class frmMain
 
         Dim CurrentProc As Object
         Dim PreviousProc As String = String.Empty
+        Dim WinTitle As String = Me.Text
 
         Try
 
@@ -36,8 +37,7 @@ Partial Public Class frmMain
             Dim LineCount As Integer
             Dim LastDL As String
             Dim CDLF As Boolean
-
-            Dim WinTitle As String = Me.Text
+            Dim Downloaded As Boolean = False
 
             If Not File.Exists(Path & "qcb" & Pcn) Then 'show what's new ONCE only
                 Dim xFrm As New frmWhatsNew
@@ -85,6 +85,7 @@ Partial Public Class frmMain
 tryagain:
 
             LoadFile = True
+            Downloaded = True
             Enabled = False
             Me.Text = "    PLEASE WAIT.....   DOWNLOADING LATEST STOCK AND PRICE INFORMATION"
             Me.Cursor = Cursors.WaitCursor
@@ -106,7 +107,7 @@ tryagain:
             DoingEvents = True
             Application.DoEvents()
             DoingEvents = False
-            Shell("""" & Path & "upfile.exe"" """ & Path & "qco.zip""", AppWinStyle.Hide, False)
+            Shell("""" & Path & "upfile.exe"" """ & Path & "qco.zip""", AppWinStyle.Hide, True)
 
             DoingEvents = True
             Application.DoEvents()
@@ -132,7 +133,7 @@ DontLoad:
                 Loop
                 CloseReader(InFile, True)
                 If LineCount = 0 Then
-                    If InStr(WinTitle, "BACKUP SERVER", CompareMethod.Text) = 0 Then GoTo tryagain
+                    If InStr(WinTitle, "BACKUP SERVER", CompareMethod.Text) = 0 And Not Downloaded Then GoTo tryagain
                     MsgBox("Please quit and reload Dalnoren+ to download the latest Price/Stock information.   ", MsgBoxStyle.Information, "Download Stock/Price Information")
                     Return
                 End If
@@ -141,7 +142,7 @@ DontLoad:
                 Application.DoEvents()
                 DoingEvents = False
 
-                ArncAr.ReDim(0, LineCount, 0, 30)
+                ArncAr.ReDim(0, LineCount - 1, 0, 30)
 
                 TimePassed = -1
                 InFile = OpenReader(Path & "qco.dl")
@@ -178,7 +179,7 @@ DontLoad:
                 flxAutoPartDets.Cols(2).Caption = "Supplier"
                 flxAutoPartDets.Cols(3).Caption = "Description"
                 flxAutoPartDets.Cols(4).Caption = "Cost"
-                flxAutoPartDets.Cols(6).Caption = "Group"
+                If Not SyvofenVelvotoBranch Then flxAutoPartDets.Cols(6).Caption = "Group"
                 flxAutoPartDets.Cols(5).Caption = "RRP"
                 flxAutoPartDets.Cols(8).Caption = "Group"
                 flxAutoPartDets.Cols(9).Caption = "Trade"
@@ -225,13 +226,16 @@ DontLoad:
             Progress.Hide()
 
         Catch ex As Exception
+            Enabled = True
+            Me.Text = WinTitle
+            Me.Cursor = Cursors.Default
+            Progress.Hide()
+            E7000(CurrentProc & System.Reflection.MethodInfo.GetCurrentMethod().Name, ex, "", False)
 
             If PreviousProc = "KillQCO" Then
                 If File.Exists(Path & "qco.zip") Then
                     File.Move(Path & "qco.zip", Path & Format(Now, "HHmmss", False) & "qco.zip")
                 End If
-            Else
-                E7000(CurrentProc & System.Reflection.MethodInfo.GetCurrentMethod().Name, ex, "", False)
             End If
 
         End Try
@@ -396,6 +400,7 @@ DontLoad:
         Catch ex As Exception
 
             WriteAClog("PerformStandardLookup - " & ex.Message)
+            ResumeLayout()
         End Try
     End Sub
 
