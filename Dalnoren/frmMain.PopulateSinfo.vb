@@ -202,6 +202,7 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             Globals.WriteAClog("PerformTreeListLookup - " & ex.Message)
+            ResumeLayout()
         End Try
     End Sub
 
@@ -528,7 +529,7 @@ Partial Public Class frmMain
             'it is setting the cell image for ALL the cells in this column
             'loop through the array to add picture cells to default in the  column {4}
 
-            flxCatParts.SetCellImage(Row.DataIndex, 4, My.Resources.GridPicture)
+            If Row.Index >= flxCatParts.Rows.Fixed Then flxCatParts.SetCellImage(Row.Index, 4, My.Resources.GridPicture)
         Next
     End Sub
 
