@@ -61,8 +61,8 @@ Partial Public Class frmMain
                 ApartGrd(Y, GetAPartGridCol(7)) = ArncAr(X, 7)
 
                 ' Each Find resumes one past the previous match. The loop stops once that start
-                ' would reach the upper bound.
-                If X + 1 >= ArncAr.UpperBound(1) Then
+                ' would pass the upper bound.
+                If X + 1 > ArncAr.UpperBound(1) Then
                     X = -1
                 Else
                     X = ArncAr.Find(X + 1, 0, CatPart, XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING)
@@ -133,7 +133,7 @@ Partial Public Class frmMain
                             ApartGrd(jLoop, 3) = Format(PriceFileArr(iLoop, 2), "0.00")
                             ApartGrd(jLoop, 2) = Format(PriceFileArr(iLoop, 3), "0.00")
                             ApartGrd(jLoop, 4) = PriceFileArr(iLoop, 4)
-                            If iLoop + 1 >= PriceFileArr.UpperBound(1) Then
+                            If iLoop + 1 > PriceFileArr.UpperBound(1) Then
                                 iLoop = -1
                             Else
                                 iLoop = PriceFileArr.Find(iLoop + 1, 0, CatPart, XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING)
@@ -393,7 +393,8 @@ Partial Public Class frmMain
             End If
 
         Catch ex As Exception
-            WriteAClog("GetAPPart - err " & ResultCount)
+            APCatPart = String.Empty
+            WriteAClog("GetAPPart - err " & ResultCount & " " & ex.Message)
         End Try
 
     End Sub

@@ -101,8 +101,8 @@ Partial Public Class frmMain
                     End If
                 Next
 
-                ' Ends the loop rather than starting Find at or past the upper bound.
-                If i + 1 >= ArncAr.UpperBound(1) Then
+                ' Ends the loop rather than starting Find past the upper bound.
+                If i + 1 > ArncAr.UpperBound(1) Then
                     i = -1
                 Else
                     i = ArncAr.Find(i + 1, 0, UCaseSYBEMEXCode, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)

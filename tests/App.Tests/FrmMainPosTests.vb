@@ -348,6 +348,12 @@ Public Class FrmMainPosTests
         Assert.Contains(Rows(Main.flxAutoPartDets), Function(l) l.StartsWith("|P24061|Brembo front pad set|") AndAlso l.Contains("|Dundee|B03|"))
         ' Its retries use the upfile.exe that the first start left beside the program.
         Assert.DoesNotContain("upfile.exe", Server.Log.Substring(requests))
+        ' Today's file, whose last line is the part's second branch: both branches are listed.
+        Main.Dispose()
+        File.WriteAllText(arc, "P24061^33.00^1^Brembo front pad set^24.00^BREMBO^Glasgow^A12" & vbCrLf & "P24061^33.00^2^Brembo front pad set^24.00^BREMBO^Dundee^B03" & vbCrLf)
+        Start()
+        LookUp("AB12CDE", "Pads", "P24061")
+        Assert.Equal(2, Rows(Main.flxAutoPartDets).Where(Function(l) l.StartsWith("|P24061|")).Count)
     End Sub
 
     <Fact>
