@@ -319,6 +319,7 @@ Partial Public Class frmMain
                 End If
             End With
         Catch ex As Exception
+            E7000(System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
 
 
         End Try
