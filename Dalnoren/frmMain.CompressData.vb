@@ -53,7 +53,7 @@ Partial Public Class frmMain
         Dim newv7dv As New DataView(dt)
         ' There is one summary row for each distinct combination of these columns. The rows it
         ' merges are matched only on Part Number, Sec and Years.
-        Dim rn1 As DataTable = newv7dv.ToTable(True, "Part Number", "Sec", "ProdCode", "Years", "Pos", "FT", "Description", "Supplier", "custom1", "custom2", "adHoc1", "adHoc2", "adHoc3", "adHoc4", "adHoc5", "ImgPath", "PrefOrder", "Note", "Prefix")
+        Dim rn1 As DataTable = newv7dv.ToTable(True, "Part Number", "Sec", "ProdCode", "Years", "Description", "Supplier", "custom1", "custom2", "adHoc1", "adHoc2", "adHoc3", "adHoc4", "adHoc5", "ImgPath", "PrefOrder", "Note", "Prefix")
 
         Try
 
@@ -96,9 +96,9 @@ Partial Public Class frmMain
 
                     Dim colDetails As String() = row("Model Details").ToString().Split(New Char() {" "c})
                     For Each details As String In colDetails
-                        ' This is a substring test, so a word that already appears anywhere in the
-                        ' text is skipped. For example, GT is skipped after GTI.
-                        If Not ModelDetails.Contains(details) Then
+                        ' Words are matched whole, so GT is still added after GTI. Empty words
+                        ' from double spaces are skipped.
+                        If details <> "" And Not (" " & ModelDetails.Replace("^", " ")).Contains(" " & details & " ") Then
                             ModelDetails = ModelDetails & details & " "
                         End If
 
@@ -152,7 +152,7 @@ Partial Public Class frmMain
 
                     If tempTo = "" Then tempTo = varYto
 
-                    If varYQtrFrom > 50 And varYQtrFrom <= 99 Then
+                    If Val(varYQtrFrom) > 50 And Val(varYQtrFrom) <= 99 Then
                         If varFrom > 50 And varFrom <= 99 Then
                             If varYQtrFrom <= varFrom Then
                                 varFrom = varYQtrFrom
@@ -190,12 +190,12 @@ Partial Public Class frmMain
                     End If
 
                     If Not IsDBNull(row("Pos")) Then
-                        If row("Pos") <> "" And varPos.Contains(row("Pos")) = False Then
+                        If row("Pos") <> "" And (DecPoint & varPos).Contains(DecPoint & row("Pos") & DecPoint) = False Then
                             varPos = varPos & row("Pos") & DecPoint
                         End If
                     End If
                     If Not IsDBNull(row("FT")) Then
-                        If row("FT") <> "" And varFT.Contains(row("FT")) = False Then
+                        If row("FT") <> "" And (DecPoint & varFT).Contains(DecPoint & row("FT") & DecPoint) = False Then
                             varFT = varFT & row("FT") & DecPoint
                         End If
                         ' An empty FT is listed as "Blank" only once some other FT is already
@@ -209,7 +209,7 @@ Partial Public Class frmMain
                     ' only entry.
                     If Not IsDBNull(row("Body")) Then
                         If row("Body") <> "" Then
-                            If varBody.Contains(row("Body")) = False Then
+                            If (DecPoint & varBody).Contains(DecPoint & row("Body") & DecPoint) = False Then
                                 varBody = varBody & row("Body") & DecPoint
                             End If
                         Else
@@ -225,25 +225,24 @@ Partial Public Class frmMain
 
                     End If
                     If Not IsDBNull(row("CC")) Then
-                        ' An empty value is never appended, because every string contains the
-                        ' empty string. The same holds for Cyl, Cam and Trans.
-                        If varCC.Contains(row("CC")) = False Then
+                        ' An empty value is never appended. The same holds for Cyl, Cam and Trans.
+                        If row("CC") <> "" And (DecPoint & varCC).Contains(DecPoint & row("CC") & DecPoint) = False Then
                             varCC = varCC & row("CC") & DecPoint
                         End If
                     End If
                     If Not IsDBNull(row("Cyl")) Then
-                        If varCyl.Contains(row("Cyl")) = False Then
+                        If row("Cyl") <> "" And (DecPoint & varCyl).Contains(DecPoint & row("Cyl") & DecPoint) = False Then
                             varCyl = varCyl & row("Cyl") & DecPoint
                         End If
                     End If
                     If Not IsDBNull(row("Cam")) Then
-                        If varCam.Contains(row("Cam")) = False Then
+                        If row("Cam") <> "" And (DecPoint & varCam).Contains(DecPoint & row("Cam") & DecPoint) = False Then
                             varCam = varCam & row("Cam") & DecPoint
                         End If
                     End If
                     If Not IsDBNull(row("Valve")) Then
                         If row("Valve") <> "" Then
-                            If varValve.Contains(row("Valve")) = False Then
+                            If (DecPoint & varValve).Contains(DecPoint & row("Valve") & DecPoint) = False Then
                                 varValve = varValve & row("Valve") & DecPoint
                             End If
                         Else
@@ -258,7 +257,7 @@ Partial Public Class frmMain
 
                     End If
                     If Not IsDBNull(row("Trans")) Then
-                        If varTransv.Contains(row("Trans")) = False Then
+                        If row("Trans") <> "" And (DecPoint & varTransv).Contains(DecPoint & row("Trans") & DecPoint) = False Then
                             varTransv = varTransv & row("Trans") & DecPoint
                         End If
                     End If
@@ -267,9 +266,9 @@ Partial Public Class frmMain
                         If Not IsDBNull(row("Xinfo" & mycount)) Then
                             If row("Xinfo" & mycount) <> "" Then
                                 ' Each value is stored with a trailing "^" and a "," separator,
-                                ' and the "^" is part of the duplicate check. For example, ABS and
-                                ' ESP build "ABS^,ESP^,", which is output as "ABS,ESP".
-                                If xinfoArr((mycount - 1)).Contains(row("Xinfo" & mycount) & "^") = False Then
+                                ' and the duplicate check matches a whole value. For example, ABS
+                                ' and ESP build "ABS^,ESP^,", which is output as "ABS,ESP".
+                                If ("," & xinfoArr((mycount - 1))).Contains("," & row("Xinfo" & mycount) & "^,") = False Then
                                     xinfoArr((mycount - 1)) = xinfoArr((mycount - 1)) & row("Xinfo" & mycount) & "^,"
 
                                 End If
@@ -372,7 +371,7 @@ Partial Public Class frmMain
             ' Deleting rows from the array that Select returns leaves the loop's input unchanged.
             ' Groups whose v7 = 'B' rows had no model words (or that had no such rows) end with
             ' empty Model Details and are dropped here.
-            For Each jRow As DataRow In newv7dt.Select("[Model Details] = ''")
+            For Each jRow As DataRow In newv7dt.Select("[Model Details] = '' AND v7 = 'B'")
                 jRow.Delete()
             Next
 
