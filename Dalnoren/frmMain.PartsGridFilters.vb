@@ -37,7 +37,7 @@ Partial Public Class frmMain
         If frmBuyersXref.Visible = False Then
             frmBuyersXref.Show()
         Else
-            frmBuyersGuide.Activate()
+            frmBuyersXref.Activate()
             frmBuyersXref.BringToFront()
         End If
     End Sub
@@ -58,6 +58,8 @@ Partial Public Class frmMain
             ' matches "(Unknown)".
             If lstSelEng.Text.ToUpper = "(Unknown)" Then
                 MsgBox("Please select a valid engine size.", MsgBoxStyle.Information)
+                btnFwd.Enabled = True
+                btnBk.Enabled = True
                 Exit Sub
             End If
             lstPos += 1
@@ -151,6 +153,8 @@ Partial Public Class frmMain
         If lstSubProd.Count > 1 OrElse ACDATASET.Tables("ProductTreeSelection").Rows.Count > 1 Then
             If lstSelEng.Text.ToUpper = "(Unknown)" Then
                 MsgBox("Please select a valid engine size.", MsgBoxStyle.Information)
+                btnFwd.Enabled = True
+                btnBk.Enabled = True
                 Exit Sub
             End If
             lstPos -= 1
