@@ -167,11 +167,9 @@ Partial Public Class frmMain
                             AddDataHeader(s)
                         End If
                     Else
-                        If Array.IndexOf(OtherSec.Split(","c), s) = OtherSec.Split(","c).Length - 1 Then
-                            OtherSec = OtherSec.Replace(s, "")
-                        Else
-                            OtherSec = OtherSec.Replace(s & ",", "")
-                        End If
+                        Dim secs As New List(Of String)(OtherSec.Split(","c))
+                        secs.Remove(s)
+                        OtherSec = String.Join(",", secs)
                     End If
                 Next
                 ' Every chosen section was already loaded, so nothing is reloaded.
