@@ -176,6 +176,9 @@ Partial Public Class frmMain
         Catch ex As Exception
             Dim Elrr As ErrObject = Err()
             E7000(n & "LoadLastVRM", Elrr)
+        Finally
+            ' Releases the file number if an exception left the file open.
+            FileClose(Valeur)
         End Try
     End Sub
 
