@@ -252,7 +252,7 @@ Partial Public Class frmMain
             grdVRMnew.DrawMode = DrawModeEnum.OwnerDraw
 
             DoingVrm = True
-            cmbVrm.Text = vrmParam & " - " & Vmodel
+            cmbVrm.Text = Trim(Globals.field(vrmParam, "-", 1)) & " - " & Vmodel
             cmbVrm.Tag = vrmParam
             ddCarList.Text = Vmake
 
@@ -277,7 +277,8 @@ Partial Public Class frmMain
             Globals.ShownCarMsg = False
 
         Catch ex As Exception
-
+            DoingVrm = False
+            WriteAClog("flxLookHistory_GetRowInfo - " & ex.Message)
         End Try
 
         ' These sit outside the Try, so the grid is shown again and layout resumed even when the
