@@ -243,8 +243,9 @@ Partial Public Class frmMain
     End Sub
     Private Sub DisplayExhaust(ByVal index As Integer)
         Dim MethodName As Object
+        Dim frmNew As frmExhaust = Nothing
         Try
-            Dim frmNew As New frmExhaust
+            frmNew = New frmExhaust
             Dim xEx As String
             Dim Cnt As Integer
             Dim currow As C1.Win.C1FlexGrid.Row = flxCatParts.Rows(index)
@@ -283,6 +284,8 @@ Partial Public Class frmMain
             DisplayPartImage()
         Catch ex As Exception
             E7000(MethodName & Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
+        Finally
+            If frmNew IsNot Nothing Then frmNew.Dispose()
         End Try
     End Sub
 
