@@ -118,7 +118,7 @@ Partial Public Class frmMain
             ' Suppliers are upper-cased for the match. After each hit, the search resumes from the
             ' next row until it passes the upper bound.
             b = WebSadd.Find(0, 0, UCase(suppRow.Item(0)), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING)
-            Do While b > 0
+            Do While b >= 0
                 lstWSItems.Add(WebSadd(b, 1) & "    (" & WebSadd(b, 0) & ")")
                 b = b + 1
                 If b <= WebSadd.UpperBound(1) Then
@@ -214,9 +214,9 @@ Partial Public Class frmMain
             For Each r As DataRow In imgfil
                 If r("ImgPath").ToString.Trim <> "" Then
                     picItem = (If(r("ImgPath").ToString.Contains("~"), field(r("Imgpath"), "~", 1), r("Imgpath")) & "~" & r("Part Number") & " " & r("Pos"))
-                    ' This is a substring test, so an item contained in an entry already in PicD
+                    ' Entries are matched whole between commas, so only an item already in PicD
                     ' is treated as a duplicate.
-                    If PicD.Contains(picItem) = False Then
+                    If ("," & PicD).Contains("," & picItem & ",") = False Then
                         PicD += picItem & ","
                         PicDAdd += "Description - " & r("Supplier") & "~" & r("Model Details") & ","
                     End If
