@@ -174,7 +174,7 @@ Partial Public Class frmMain
             WriteAClog("matchvrmfields finish")
 
         Catch ex As Exception
-
+            WriteAClog("matchvrmfields error " & ex.ToString)
         End Try
     End Sub
 #End Region
@@ -266,9 +266,8 @@ Partial Public Class frmMain
                                 If dr("Invoice") = "1" Then
                                     sMt = dr("Note")
                                 End If
-
+                                ACDATASET.Tables("CatNotes").Rows.Add(dr)
                             End If
-                            ACDATASET.Tables("CatNotes").Rows.Add(dr)
                         Next
                     End If
 
@@ -277,15 +276,16 @@ Partial Public Class frmMain
                 'national notes
                 If ds.Tables("AC1").Rows.Count > 0 Then
                     If Prn Then
-                        PrnArray.ReDim(0, ds.Tables("AC1").Rows.Count - 1, 0, 8)
+                        Dim P As Integer = PrnArray.UpperBound(1) + 1
+                        PrnArray.ReDim(0, P + ds.Tables("AC1").Rows.Count - 1, 0, 8)
                         For C = 0 To ds.Tables("AC1").Rows.Count - 1
                             If SharedNotesINV.Find(0, 0, ds.Tables("AC1").Rows(C).Item(3), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_DEFAULT) = -1 Then
-                                PrnArray(C, 0) = field(ds.Tables("AC1").Rows(C).Item(0), "^", 1)
-                                PrnArray(C, 1) = field(ds.Tables("AC1").Rows(C).Item(0), "^", 2)
-                                PrnArray(C, 2) = field(ds.Tables("AC1").Rows(C).Item(0), "^", 3)
-                                PrnArray(C, 5) = Replace(field(ds.Tables("AC1").Rows(C).Item(0), "^", 4), Chr(194), String.Empty)
-                                PrnArray(C, 4) = ds.Tables("AC1").Rows(C).Item(1)
-                                PrnArray(C, 3) = Format(ds.Tables("AC1").Rows(C).Item(2), "0.0")
+                                PrnArray(P + C, 0) = field(ds.Tables("AC1").Rows(C).Item(0), "^", 1)
+                                PrnArray(P + C, 1) = field(ds.Tables("AC1").Rows(C).Item(0), "^", 2)
+                                PrnArray(P + C, 2) = field(ds.Tables("AC1").Rows(C).Item(0), "^", 3)
+                                PrnArray(P + C, 5) = Replace(field(ds.Tables("AC1").Rows(C).Item(0), "^", 4), Chr(194), String.Empty)
+                                PrnArray(P + C, 4) = ds.Tables("AC1").Rows(C).Item(1)
+                                PrnArray(P + C, 3) = Format(ds.Tables("AC1").Rows(C).Item(2), "0.0")
                             End If
 
                         Next
