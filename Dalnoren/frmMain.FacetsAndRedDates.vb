@@ -40,6 +40,7 @@ Partial Public Class frmMain
             If fwidth > longest Then longest = fwidth
         Next
         chkLstSupp.ColumnWidth = longest
+        gdi.Dispose()
 
         '_______________________________________
         ' Chklst POS
@@ -59,6 +60,7 @@ Partial Public Class frmMain
             End If
         Next
         chkLstPos.ColumnWidth = longest
+        gdi.Dispose()
         btnViewMore.Enabled = True
         btnClearFacet.Enabled = True
         Globals.WriteAClog("populatefacetlists finish")
@@ -105,9 +107,9 @@ Partial Public Class frmMain
         Dim bf As New List(Of String)
         cf = flxCatParts.Cols("Pos").Filter
         Dim itm As String = chkLstPos.Items(e.Index)
-        ' Everything from the first "(" is dropped and the rest is trimmed, so "Front (8)" gives
+        ' Everything from the last "(" is dropped and the rest is trimmed, so "Front (8)" gives
         ' "Front".
-        itm = itm.Remove(itm.IndexOf("(")).Trim
+        itm = itm.Remove(itm.LastIndexOf("(")).Trim
         bf.Add(itm)
         If e.NewValue = CheckState.Checked Then
             cf.Filtered.Add(itm)
@@ -311,16 +313,16 @@ Partial Public Class frmMain
 
         ' V7/8 grid styles
         If grdVRMnew.Styles.Item("Matched") Is Nothing Then
-            matchedCell = flxCatParts.Styles.Add("Matched")
+            matchedCell = grdVRMnew.Styles.Add("Matched")
             matchedCell.BackColor = Color.Aqua
         End If
         If grdVRMnew.Styles.Item("UnMatched") Is Nothing Then
-            unMatchedCell = flxCatParts.Styles.Add("UnMatched")
+            unMatchedCell = grdVRMnew.Styles.Add("UnMatched")
             unMatchedCell.BackColor = Color.FromArgb(255, 192, 128)
         End If
 
         If grdVRMnew.Styles.Item("Normal") Is Nothing Then
-            normalCell = flxCatParts.Styles.Add("Normal")
+            normalCell = grdVRMnew.Styles.Add("Normal")
             normalCell.BackColor = Color.White
             normalCell.ForeColor = Color.Black
         End If
