@@ -62,7 +62,7 @@ Partial Public Class frmMain
             flxAutoPartDets.Rows(row).Item("Qty") &= e.KeyChar
         ElseIf e.KeyChar = vbBack Then
             ' The length check stops Remove(-1) from throwing when the quantity is already empty.
-            If flxAutoPartDets.Rows(row).Item("Qty").ToString.Length > 0 Then
+            If Convert.ToString(flxAutoPartDets.Rows(row).Item("Qty")).Length > 0 Then
                 flxAutoPartDets.Rows(row).Item("Qty") = flxAutoPartDets.Rows(row).Item("Qty").ToString.Remove(flxAutoPartDets.Rows(row).Item("Qty").ToString.Length - 1)
             End If
         End If
