@@ -269,7 +269,7 @@ Partial Public Class frmMain
                                 ' Lines "A", "B" become "A / B / ", and dropping the last
                                 ' separator leaves "A / B".
                                 OutString = OutString.Replace(vbCrLf, " / ")
-                                OutString = OutString.Remove(OutString.LastIndexOf(" / "))
+                                If OutString.LastIndexOf(" / ") >= 0 Then OutString = OutString.Remove(OutString.LastIndexOf(" / "))
                                 SetFoc = If(SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPL", True, False)
                             Else
                                 SetFoc = True
@@ -414,7 +414,7 @@ Partial Public Class frmMain
                     ' quantity 3 at 12.50 gives 37.50.
                     Dim ndr As DataRow = ACDATASET.Tables("Included").NewRow
                     ndr("Part Number") = PartNum
-                    ndr("Product Line") = rowSelPart("Description")
+                    ndr("Product Line") = ProdLine
                     ndr("Qty") = Qty
                     ndr("Unit Price") = PPrice
                     ndr("Ext Price") = Qty * PPrice

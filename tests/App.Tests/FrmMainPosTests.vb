@@ -138,7 +138,7 @@ Public Class FrmMainPosTests
                                     Press(f, Keys.Escape)
                                 End Sub
         Press(Main, Keys.F8)
-        Assert.Equal({"P24061|Front brake pad set|1|34.2|34.2"}, listed.Select(Function(r) String.Join("|", r.Split("|"c).Take(5))))
+        Assert.Equal({"P24061|Brembo front pad set|1|34.2|34.2"}, listed.Select(Function(r) String.Join("|", r.Split("|"c).Take(5))))
         Press(Main, Keys.F9)
         Assert.Contains(Till(mark), Function(l) l.Contains("ShowB214 P24061"))
         ' Refresh resets the parts' filters (every column's, the unnamed fixed one too).
