@@ -268,6 +268,7 @@ Partial Public Class frmMain
             btnBuyers.Enabled = True
             btnPartsCmp.Enabled = True
             btnExhaust.Enabled = True
+            btnIncluded.Enabled = True
             btnInclude.Enabled = True
             btnStock.Enabled = True
             btnRefreah.Enabled = True
@@ -286,6 +287,7 @@ Partial Public Class frmMain
             btnBuyers.Enabled = False
             btnPartsCmp.Enabled = False
             btnExhaust.Enabled = False
+            btnIncluded.Enabled = False
             btnInclude.Enabled = False
             btnStock.Enabled = False
             btnRefreah.Enabled = False
@@ -566,7 +568,7 @@ Partial Public Class frmMain
     Private Sub flxCatParts_DoubleClick(sender As Object, e As System.EventArgs) Handles flxCatParts.DoubleClick
         Dim x As Integer = flxCatParts.MouseRow
         Dim y As Integer = flxCatParts.MouseCol
-        Dim colName As String = flxCatParts.Cols(y).Name.ToLower
+        Dim colName As String = If(y > 0, flxCatParts.Cols(y).Name.ToLower, "")
         Dim sValue As String
         ' Double-clicking a data cell narrows its column to exactly that value. The header row,
         ' column 0 and the icon, emark and tick columns are never filtered this way.
