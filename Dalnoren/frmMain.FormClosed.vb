@@ -70,13 +70,14 @@ Partial Public Class frmMain
     Private Sub ConnectToADP()
         Try
             If Not System.IO.File.Exists("c:\aconline\veldatix.csv") Then
-                System.IO.File.Create("c:\aconline\veldatix.csv")
+                System.IO.File.Create("c:\aconline\veldatix.csv").Close()
             End If
             Dim wsdlurl As String
             If System.IO.File.Exists("c:\aconline\FPSwsdl.txt") Then
                 Dim FPSwsdlDet As StreamReader
                 FPSwsdlDet = System.IO.File.OpenText("c:\aconline\FPSwsdl.txt")
                 wsdlurl = FPSwsdlDet.ReadLine
+                FPSwsdlDet.Close()
             End If
 
 
@@ -90,6 +91,8 @@ Partial Public Class frmMain
                 Dim request = CType(HttpWebRequest.Create(FPSurl), HttpWebRequest)
                 Dim response = CType(request.GetResponse(), HttpWebResponse)
                 responseStream = CType(response.GetResponseStream(), IO.Stream)
+                responseStream.Close()
+                response.Close()
                 Me.Text = tmp
                 Me.Text = "Autocat " & AutocatVer & " (" & SYBEMEXCode & ") ADP Connected (" & Pcn & ")"
             End If
