@@ -223,6 +223,7 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             E7000("Redo INI - Err " & MethodBase.GetCurrentMethod.Name, ex, "", False)
+            Throw
         Finally
             CloseReader(sr, False)
             CloseWriter(sw, False)
@@ -277,8 +278,13 @@ Partial Public Class frmMain
             If VrmSupplier = "SYBEMEX" And Trim(BackupVRMURL) <> "" Then
                 WriteAClog("Run VRM backup")
                 RunBackupVRMURL = True
-                MAMURL = BackupVRMURL + _
-                            "Username=" & VRMUserName & "&Password=" & VRMPword & "&Vrm=" & Trim(field(cmbVrm.Text, "-", 1))
+                If field(cmbVrm.Text, "-", 1).Length = 17 AndAlso VRMAcc = VRMAccountType.HP Then
+                    MAMURL = BackupVRMURL.Replace("Find?", "FindVIN?") + _
+                            "Username=" & GlobalVRMUser & "&Password=" & VRMPword & "&VIN=" & Trim(field(cmbVrm.Text, "-", 1))
+                Else
+                    MAMURL = BackupVRMURL + _
+                            "Username=" & GlobalVRMUser & "&Password=" & VRMPword & "&Vrm=" & Trim(field(cmbVrm.Text, "-", 1))
+                End If
                 GetVRM(MAMURL)
 
             End If
@@ -347,7 +353,9 @@ Partial Public Class frmMain
 
                 '***** Change Sort values to take account of Valve, BHP and Cubes
                 'Set Sort to match format of VRM return value
-                dr("Sort") = Double.Parse(dr("Sort").ToString().Insert(dr("Sort").ToString().LastIndexOf(".") + 1, "9"))
+                Dim sortText As String = dr("Sort").ToString()
+                If sortText.IndexOf(".") < 0 Then sortText &= "."
+                dr("Sort") = Double.Parse(sortText.Insert(sortText.LastIndexOf(".") + 1, "9"))
 
                 'If both Cubes and Valves match then reduce return value
                 'If only 1 matches Then increase it
