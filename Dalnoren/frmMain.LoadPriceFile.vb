@@ -46,12 +46,12 @@ Partial Public Class frmMain
 
             WriteAClog("LoadPriceFile - 2")
             For Each tFile As String In Directory.GetFiles(Path & "pricefiles\")
-                ' Option Compare Text and CompareMethod.Text make this case-insensitive, and it
-                ' matches ".dl" anywhere in the name, not only at the end.
-                If InStr(System.IO.Path.GetFileName(tFile), ".dl", CompareMethod.Text) Then
-                    ' Only the text before the first dot is kept, and the file is reopened later
+                ' The extension test is case-insensitive and matches ".dl" only as the final
+                ' extension.
+                If String.Compare(System.IO.Path.GetExtension(tFile), ".dl", True) = 0 Then
+                    ' The name without its extension is kept, and the file is reopened later
                     ' as that stem plus ".dl". Names collect as e.g. "ford^vw^".
-                    tmpFiles &= field(System.IO.Path.GetFileName(tFile), ".", 1) & "^"
+                    tmpFiles &= System.IO.Path.GetFileNameWithoutExtension(tFile) & "^"
                 End If
             Next
 
@@ -508,7 +508,7 @@ Partial Public Class frmMain
             flxAutoPartDets.Styles.Highlight.Border.Style = BorderStyleEnum.Double
             flxAutoPartDets.Styles.Highlight.Border.Direction = BorderDirEnum.Vertical
         Else
-            flxCatParts.Styles.Highlight.Border.Width = 0
+            flxAutoPartDets.Styles.Highlight.Border.Width = 0
         End If
 
 
