@@ -171,6 +171,8 @@ Partial Public Class frmMain
     Private Sub DisplayAPGrid()
         Try
             WriteAClog("DisplayAPGrid - Start")
+            Dim prevCostVis As Boolean = False
+            If flxAutoPartDets.DataSource IsNot Nothing AndAlso flxAutoPartDets.Cols.Contains("Cost Price") Then prevCostVis = flxAutoPartDets.Cols("Cost Price").Visible
             flxAutoPartDets.DataSource = Nothing
             flxAutoPartDets.Clear()
             If UsePriceFA Then
@@ -202,8 +204,8 @@ Partial Public Class frmMain
                 Dim CPVis As Boolean = False
                 If dtAP IsNot Nothing Then
                     WriteAClog("DisplayAPGrid - dtAP = Start")
-                    If flxAutoPartDets.DataSource IsNot Nothing Then
-                        CPVis = flxAutoPartDets.Cols("Cost Price").Visible
+                    If prevCostVis Then
+                        CPVis = prevCostVis
                     Else
                         CPVis = False
                     End If
@@ -316,9 +318,9 @@ Partial Public Class frmMain
                             ApartGrd(i, 4) = PriceFileArr(c, 4)
                             ' Each pass searches again from the row after the last match, so every
                             ' row equal to the part number is appended in turn. The loop ends when
-                            ' Find returns a negative index or the next start would reach the
+                            ' Find returns a negative index or the next start would pass the
                             ' array's upper bound.
-                            If c + 1 >= PriceFileArr.UpperBound(1) Then
+                            If c + 1 > PriceFileArr.UpperBound(1) Then
                                 c = -1
                             Else
                                 c = PriceFileArr.Find(c + 1, 0, APCATDESC, XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING)
@@ -357,6 +359,7 @@ Partial Public Class frmMain
                                 ' price; 6 is product information, 7 is order quantity, 8 is stock
                                 ' text, and 12 and 13 are Min and Max.
                                 Dim s1() As String = pstrPrice.Split("^")
+                                Dim infoText As String = CStr(lblInfo.Invoke(New Func(Of String)(Function() lblInfo.Text)))
 
 
                                 For Each pstr As String In s1
@@ -372,7 +375,7 @@ Partial Public Class frmMain
                                         AProw("Part Number") = strSplit(0)
                                         AProw("Description") = strSplit(1)
 
-                                        If lblInfo.Text = "PLUG-FI" Then
+                                        If infoText = "PLUG-FI" Then
                                             ' For supplier-held parts, Qty comes from the xinfo
                                             ' field whose number is the first SuppInfo column for
                                             ' that supplier that mentions PLUG. If the supplier is
@@ -483,6 +486,8 @@ Partial Public Class frmMain
 
             End If
         Catch ex As Exception
+            WriteAClog("GetAPPartBW ERROR - " & ex.Message)
+            dtAP = Nothing
         End Try
 
     End Sub
