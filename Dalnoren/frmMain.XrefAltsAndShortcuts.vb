@@ -96,6 +96,7 @@ Partial Public Class frmMain
             End If
         Catch ex As Exception
             WriteAClog("PopulateSubGrpTree - " & ex.Message)
+            tvSubGrp.EndUpdate()
         End Try
     End Sub
 
@@ -238,6 +239,7 @@ Partial Public Class frmMain
                 SelectAPGridPart()
                 bp = New Bitmap(Panel1.Width, Panel1.Height)
                 Me.Panel1.DrawToBitmap(bp, Panel1.ClientRectangle)
+                bp.Dispose()
                 pnlCatParts.BringToFront()
                 flxCatParts.Focus()
             Else
@@ -250,7 +252,10 @@ Partial Public Class frmMain
             ResloveShortcutButtons(True)
         Catch ex As Exception
             WriteAClog("PerformShortCutLookup - " & ex.Message)
+            Cursor = Cursors.Default
+            EnableDisableMainBtns(True)
             ShortCutLookup = False
+            ResloveShortcutButtons(True)
         End Try
     End Sub
 #End Region
@@ -329,7 +334,7 @@ Partial Public Class frmMain
                         If tempInt > 0 Then
                             flxAutoPartDets.Rows(intrtr).Visible = True
                         Else
-                            If flxAutoPartDets.Rows(intrtr).Item("Part Number") <> flxCatParts.Rows(flxCatParts.Row).Item("Part Number") Then flxAutoPartDets.Rows(intrtr).Visible = False
+                            If flxCatParts.Row < 0 OrElse flxAutoPartDets.Rows(intrtr).Item("Part Number") <> flxCatParts.Rows(flxCatParts.Row).Item("Part Number") Then flxAutoPartDets.Rows(intrtr).Visible = False
                         End If
                     Else
                         flxAutoPartDets.Rows(intrtr).Visible = False
@@ -438,7 +443,7 @@ Partial Public Class frmMain
                         ACLink.APGetPrices(Partnumber, PrefCust1, Cust1, Cust2, PartListKey)
                         WriteAClog("DisplatXrefAlts - Partlist = " & PartListKey)
 
-                        Dim prarr() As String = PartListKey.Split("^")
+                        Dim prarr() As String = PartListKey.Split(New Char() {"^"c}, StringSplitOptions.RemoveEmptyEntries)
                         ' PartListKey holds ^-separated entries. Within each entry, ~ fields are:
                         ' 0 part number, 1 description, 2 Cust1, 3 Cust2, 4 free stock, 5 cost
                         ' price, 6 product information, 7 order qty, 8 stock breakdown, 12 Min, 13
