@@ -400,7 +400,7 @@ Partial Public Class frmMain
                             model1 = model1.ToLower.Replace(vrmDoc.SelectSingleNode("//Vrm:Make", nsmgr).InnerText.ToLower, "").Trim
                         End If
                         If model1.IndexOf("(") >= 0 Then
-                            model1 = model1.Remove(model1.IndexOf("(") - 1)
+                            model1 = model1.Substring(0, model1.IndexOf("(")).Trim
                         End If
                         model1 = model1.ToUpper
                         ' sDisplay must list the same rows in the same order as the cached path,
@@ -485,7 +485,7 @@ Partial Public Class frmMain
                         For I3 = 1 To (field_max(sDisplay.ToString, "^") + 1)
                             temp = ACDATASET.Tables("VRM").NewRow
                             tmpItem = field(sDisplay.ToString, "^", I3)
-                            temp("l2") = ""
+                            temp("l2") = If(CStr(tmpItem).EndsWith("~"), "1", "")
                             temp("l1") = field(tmpItem, "~", 1)
                             ACDATASET.Tables("VRM").Rows.Add(temp)
                         Next
@@ -732,7 +732,7 @@ Partial Public Class frmMain
             End If
 
             ' set reigster
-            If (InStr("VOLKSWAGEN,AUDI,SEAT,SKODA", CurMake, CompareMethod.Text) <> 0) AndAlso Strings.Left(SYBEMEXCode, 4) = "APLL" Then
+            If CurMake <> "" AndAlso (InStr("VOLKSWAGEN,AUDI,SEAT,SKODA", CurMake, CompareMethod.Text) <> 0) AndAlso Strings.Left(SYBEMEXCode, 4) = "APLL" Then
                 ' Characters 9 and 11 are dropped. A 17-character value becomes 8 characters, a
                 ' dash, 1 character, a dash, then the last 6 characters.
                 Dim vinA As String = Strings.Left(VRMVinNo, 8) & "-"
