@@ -27,6 +27,9 @@ Partial Public Class frmMain
             Dim ControlObject As New Panel
 
             al.Clear()
+            For i As Integer = grdVRMnew.Controls.Count - 1 To 0 Step -1
+                If TypeOf grdVRMnew.Controls(i) Is Panel Then grdVRMnew.Controls(i).Dispose()
+            Next
             grdVRMnew.Controls.Clear()
 
             If Field(vinstr, "^", 1) <> "" Then
