@@ -54,27 +54,27 @@ Partial Public Class frmMain
                 ' These tests do not stop at the first hit. Every matching test runs, and later
                 ' ones overwrite DoorCode and Level, so order decides the result. For example,
                 ' "DOUBLE CAB VAN" with 14 in column 45 passes DOUBLE CAB (9), then DOUBLE CAB VAN
-                ' and VAN (14, VAN). Column 45 is tested by substring, so a list holding "14,"
-                ' also passes the "1" and "4" tests.
+                ' and VAN (14, VAN). Column 45 is tested code by code, so a list holding "14,"
+                ' passes only the "14" tests.
                 If InStr(FindBody, "CAR DERIVED VAN", vbTextCompare) > 0 And
                    InStr(PrtGrd(e, 45), "14", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     Level = "VAN"
                 End If
                 If InStr(FindBody, "COUPE", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "5", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",5,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "5"
                     Level = "COUPE"
                 End If
                 If InStr(FindBody, "CONVERTIBLE", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "4", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",4,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "4"
                     Level = "CONV"
                 End If
                 If InStr(FindBody, "CREW CAB", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "9", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",9,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "9"
                 End If
@@ -84,22 +84,22 @@ Partial Public Class frmMain
                     DoorCode = "14"
                 End If
                 If InStr(FindBody, "DAY CAB", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "9", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",9,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "9"
                 End If
                 If InStr(FindBody, "DOUBLE CAB", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "9", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",9,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "9"
                 End If
                 If InStr(FindBody, "DOUBLE CAB PICK UP", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "9", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",9,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "9"
                 End If
                 If InStr(FindBody, "DOUBLE CAB PICK-UP", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "9", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",9,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "9"
                 End If
@@ -110,24 +110,24 @@ Partial Public Class frmMain
                     Level = "VAN"
                 End If
                 If InStr(FindBody, "DROPSIDE", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "9", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",9,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "9"
                 End If
                 If InStr(FindBody, "ESTATE", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "6", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",6,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "6"
                     Level = "ESTATE"
                 End If
                 If InStr(FindBody, "HATCHBACK", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "7", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",7,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "7"
                     Level = "HATCH"
                 End If
                 If InStr(FindBody, "KING CAB", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "9", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",9,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "9"
                 End If
@@ -153,7 +153,7 @@ Partial Public Class frmMain
                     DoorCode = "14"
                 End If
                 If InStr(FindBody, "MPV", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "8", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",8,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "8"
                 End If
@@ -164,12 +164,12 @@ Partial Public Class frmMain
                     Level = "VAN"
                 End If
                 If InStr(FindBody, "PICK-UP", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "9", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",9,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "9"
                 End If
                 If InStr(FindBody, "PICK UP", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "9", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",9,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "9"
                 End If
@@ -185,7 +185,7 @@ Partial Public Class frmMain
                     DoorCode = "13"
                 End If
                 If InStr(FindBody, "TIPPER", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "9", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",9,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "9"
                 End If
@@ -199,14 +199,14 @@ Partial Public Class frmMain
                 End If
                 If InStr(FindBody, "WINDOW VAN", vbTextCompare) > 0 And
                   (InStr(PrtGrd(e, 45), "14", vbTextCompare) Or
-                   InStr(PrtGrd(e, 45), "8", vbTextCompare)) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",8,", vbTextCompare)) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "14"
                     Level = "VAN"
                 End If
                 ' An estate listed under door code 3 is still reported with door code 6.
                 If InStr(FindBody, "ESTATE", vbTextCompare) > 0 And
-                   InStr(PrtGrd(e, 45), "3", vbTextCompare) Then
+                   InStr("," & PrtGrd(e, 45) & ",", ",3,", vbTextCompare) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "6"
                     Level = "ESTATE"
@@ -219,8 +219,8 @@ Partial Public Class frmMain
                 End If
                 ' An ATV listed under 2 or 3 is always reported with door code 2.
                 If InStr(FindBody, "ATV", vbTextCompare) > 0 And
-                        (InStr(PrtGrd(e, 45), "2", vbTextCompare) Or
-                        InStr(PrtGrd(e, 45), "3", vbTextCompare)) Then
+                        (InStr("," & PrtGrd(e, 45) & ",", ",2,", vbTextCompare) Or
+                        InStr("," & PrtGrd(e, 45) & ",", ",3,", vbTextCompare)) Then
                     PrtGrd(e, 53) = "X"
                     DoorCode = "2"
                     Level = "ATV"
