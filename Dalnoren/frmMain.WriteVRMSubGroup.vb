@@ -54,6 +54,7 @@ Partial Public Class frmMain
         Dim sGp As String = ""
         Dim sLib As New List(Of String)
         Dim fileString As String = String.Empty
+        Dim lockHeld As Boolean = False
         Try
             ' Start from a single empty slot, so a missing history file still leaves room for one
             ' new record.
@@ -79,8 +80,8 @@ Partial Public Class frmMain
                     End If
                 Next
                 If okay Then
-                    ReDim Preserve AllHist(Y + 1)
-                    AllHist(Y + 1) = Trim([field](cmbVrm.Text, "-", 1)) & "¦"
+                    ReDim Preserve AllHist(Y)
+                    AllHist(Y) = Trim([field](cmbVrm.Text, "-", 1)) & "¦"
                 End If
 
             End If
@@ -100,6 +101,7 @@ Partial Public Class frmMain
 
                 sr1 = OpenWriter(VRMPath & "lvhV8.lck", False)
                 CloseWriter(sr1, True)
+                lockHeld = True
             End If
             If MultiListItem <> "" Then
                 sGp = MultiListItem
@@ -169,12 +171,15 @@ Partial Public Class frmMain
                     ' processed.
                     okay = False
 
-                    ' Without a matching record, index 0 is replaced by a new record
-                    ' "registration¦entry¦". When no history file existed, that is the only slot.
+                    ' Without a matching record, index 0 holds a new record
+                    ' "registration¦entry¦entry¦". When no history file existed, that is the only slot.
                     If Not lmatch Then
 
                         'no topic match found write to global only
-                        AllHist(0) = Trim([field](cmbVrm.Text, "-", 1)) & "¦" & s & "¦"
+                        If [field](AllHist(0), "¦", 1) <> Trim([field](cmbVrm.Text, "-", 1)) Then
+                            AllHist(0) = Trim([field](cmbVrm.Text, "-", 1)) & "¦"
+                        End If
+                        AllHist(0) = AllHist(0) & s & "¦"
                         okay = True
                     Else
                         ' Y still holds the index found by the search loop above, so nothing
@@ -225,15 +230,16 @@ Partial Public Class frmMain
                     CloseWriter(sr1, True)
                 End If
             End If
-            ' This also runs when WriteFile is False. File.Delete does not throw when the file is
-            ' absent.
-            File.Delete(VRMPath & "lvhV8.lck")
         Catch Ex As Exception
             MsgBox("Problem writing VRM history - " & Err.Description, 0 + 64, "Write VRM History")
             E7000(Thismethod & Reflection.MethodBase.GetCurrentMethod.Name, Ex, "", True)
         Finally
             CloseReader(sr, False)
             CloseWriter(sr1, False)
+            ' Only the lock created by this call is removed.
+            If lockHeld Then
+                File.Delete(VRMPath & "lvhV8.lck")
+            End If
         End Try
     End Sub
 
