@@ -120,17 +120,17 @@ Public Class frmMultiSelect
                         Dim x As Integer
                         For x = 1 To n
                             ' Under Option Compare Text this equality ignores case. The checks on
-                            ' the other lists use InStr on the joined string, which tests
-                            ' containment rather than whole-field equality.
+                            ' the other lists use InStr on the joined string with the value
+                            ' wrapped in commas, so only a whole field matches.
                             If field(tmpSupp, ",", x) = PrtGrd(i, 7) Then
                                 LetIn = True
                                 If Trim(tmpDesc) <> String.Empty Then
-                                    If InStr(tmpDesc, PrtGrd(i, 3)) = 0 Then
+                                    If InStr("," & tmpDesc, "," & PrtGrd(i, 3) & ",") = 0 Then
                                         LetIn = False
                                     End If
                                 End If
                                 If Trim(tmpMod) <> String.Empty Then
-                                    If InStr(tmpMod, PrtGrd(i, 1)) = 0 Then
+                                    If InStr("," & tmpMod, "," & PrtGrd(i, 1) & ",") = 0 Then
                                         LetIn = False
                                     End If
                                 End If
@@ -147,12 +147,12 @@ Public Class frmMultiSelect
                             If field(tmpMod, ",", x) = PrtGrd(i, 1) Then
                                 LetIn = True
                                 If Trim(tmpDesc) <> String.Empty Then
-                                    If InStr(tmpDesc, PrtGrd(i, 3)) = 0 Then
+                                    If InStr("," & tmpDesc, "," & PrtGrd(i, 3) & ",") = 0 Then
                                         LetIn = False
                                     End If
                                 End If
                                 If Trim(tmpSupp) <> String.Empty Then
-                                    If InStr(tmpSupp, PrtGrd(i, 7)) = 0 Then
+                                    If InStr("," & tmpSupp, "," & PrtGrd(i, 7) & ",") = 0 Then
                                         LetIn = False
                                     End If
                                 End If
@@ -169,12 +169,12 @@ Public Class frmMultiSelect
                             If field(tmpDesc, ",", x) = PrtGrd(i, 3) Then
                                 LetIn = True
                                 If Trim(tmpSupp) <> String.Empty Then
-                                    If InStr(tmpSupp, PrtGrd(i, 7)) = 0 Then
+                                    If InStr("," & tmpSupp, "," & PrtGrd(i, 7) & ",") = 0 Then
                                         LetIn = False
                                     End If
                                 End If
                                 If Trim(tmpMod) <> String.Empty Then
-                                    If InStr(tmpMod, PrtGrd(i, 1)) = 0 Then
+                                    If InStr("," & tmpMod, "," & PrtGrd(i, 1) & ",") = 0 Then
                                         LetIn = False
                                     End If
                                 End If
@@ -334,6 +334,9 @@ Public Class frmMultiSelect
                     End If
                 End If
 
+                If Not UseSupp And Not UseMod And Not UseDesc Then
+                    LetIn = True
+                End If
                 If LetIn = True Then
                     With PrtGrd
                         If optSupp0.Checked Then
