@@ -195,7 +195,7 @@ Partial Public Class frmNewExhaust
                 ' Every row's mark is reset to "Z" before matching, so marks left by an earlier
                 ' search are cleared. Replace starts at position 1 and changes each occurrence of
                 ' the first "^" field's text in the cell.
-                grid(lpcountr, Coln) = Replace(grid(lpcountr, Coln), [Field](grid(lpcountr, Coln), "^", 1), "Z", 1)
+                grid(lpcountr, Coln) = Replace(grid(lpcountr, Coln), [Field](grid(lpcountr, Coln), "^", 1), "Z", 1, 1)
                 'First we check to see if a Model Filtering is required
                 If Trim(Sp) <> String.Empty Then 'if search based on model other than All Models
                     ' A blank Sp means all models. Otherwise column 7 must equal Sp before any
@@ -220,7 +220,7 @@ Partial Public Class frmNewExhaust
                                         'Active Line No part is in the model,checking if All Commom Name has to be clubbed
                                         If chkSelAll1.Checked = False Then
                                             'Putting Y in the col to highlight co-lumn
-                                            grid(lpcountr, Coln) = Replace(grid(lpcountr, Coln), [Field](grid(lpcountr, Coln), "^", 1), "Y", 1)
+                                            grid(lpcountr, Coln) = Replace(grid(lpcountr, Coln), [Field](grid(lpcountr, Coln), "^", 1), "Y", 1, 1)
                                             ' Exit For leaves only the name loop. The column loop
                                             ' goes on, and any further match keeps the mark at
                                             ' "Y".
@@ -230,7 +230,7 @@ Partial Public Class frmNewExhaust
                                             ' is added once to StTemp. After all columns are
                                             ' scanned, the row is marked only if StTemp holds as
                                             ' many names as st.
-                                            If InStr(StTemp, [Field](st, "^", Lpcountr3)) = 0 Then
+                                            If InStr("^" & StTemp, "^" & [Field](st, "^", Lpcountr3) & "^") = 0 Then
                                                 StTemp = StTemp & [Field](st, "^", Lpcountr3) & "^"
                                             End If
                                         End If
@@ -239,10 +239,10 @@ Partial Public Class frmNewExhaust
                                     'If no Line wise filtering required just search for the Part Name
                                     If chkSelAll1.Checked = False Then
                                         'Putting Y in the col to highlight co-lumn
-                                        grid(lpcountr, Coln) = Replace(grid(lpcountr, Coln), [Field](grid(lpcountr, Coln), "^", 1), "Y", 1)
+                                        grid(lpcountr, Coln) = Replace(grid(lpcountr, Coln), [Field](grid(lpcountr, Coln), "^", 1), "Y", 1, 1)
                                         Exit For
                                     Else
-                                        If InStr(StTemp, [Field](st, "^", Lpcountr3)) = 0 Then
+                                        If InStr("^" & StTemp, "^" & [Field](st, "^", Lpcountr3) & "^") = 0 Then
                                             StTemp = StTemp & [Field](st, "^", Lpcountr3) & "^"
                                         End If
                                     End If
@@ -259,7 +259,7 @@ Partial Public Class frmNewExhaust
                     If field_max(StTemp, "^") = field_max(st, "^") Then
                         'In the above code we are also maked the Search flag as Y we have will highlight the rows
                         'Putting Y in the col to highlight
-                        grid(lpcountr, Coln) = Replace(grid(lpcountr, Coln), [Field](grid(lpcountr, Coln), "^", 1), "Y", 1)
+                        grid(lpcountr, Coln) = Replace(grid(lpcountr, Coln), [Field](grid(lpcountr, Coln), "^", 1), "Y", 1, 1)
                     End If
                 End If
             Next Lpcountr
