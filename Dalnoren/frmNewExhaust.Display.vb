@@ -17,7 +17,7 @@ Partial Public Class frmNewExhaust
         Try
             'v8.4.0.1 Added moving handling of getting the passed product code into .product2 here since its needed in application code now
             If FiltArray Then
-                ' Sec keeps its previous value when no row in prtGrd matches the typed number.
+                ' Sec is cleared when no row in prtGrd matches the typed number.
                 Sec = tmpGrd(GetRow(tdbParts), 37)
             Else
                 Dim f As Integer = -1
@@ -25,24 +25,27 @@ Partial Public Class frmNewExhaust
                 f = prtGrd.Find(0, 4, txtExhaust.Text, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
                 If f >= 0 Then
                     Sec = prtGrd(f, 37)
+                Else
+                    Sec = String.Empty
                 End If
             End If
 
             'v8.4.4 Keep image the same if different product code but same (system) number
             ImageUsing = String.Empty
             'v8.4.0.1 If they type in a product with no system number, then pick up the system number on the grid for that product and show that instead
+            Dim typedCode As String = txtExhaust.Text
             txtExhaust.Text = tdbParts.GetData(tdbParts.Row, 3)
-            'v8.4.0.5 changed to get column caption instead of number
-            If tdbParts.Cols(3).Caption = String.Empty Then Exit Sub
+            'v8.4.0.5 check the system number taken from the grid
+            If Trim(txtExhaust.Text) = String.Empty Then Exit Sub
 
-            ' txtExhaust now holds the grid's system number, so this lookup can match a different
-            ' row from the one searched with the typed text above.
+            ' txtExhaust now holds the grid's system number, so this lookup uses the typed text
+            ' kept above.
             If FiltArray Then
                 prd = tmpGrd(GetRow(tdbParts), 44)
             Else
                 Dim k As Integer = -1
                 If Not prtGrd Is Nothing Then
-                    k = prtGrd.Find(0, 4, txtExhaust.Text, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
+                    k = prtGrd.Find(0, 4, typedCode, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
                 End If
                 If k >= 0 Then
                     prd = prtGrd(k, 44)
@@ -386,9 +389,9 @@ Partial Public Class frmNewExhaust
             Else
                 p.xUseVrm = False
             End If
-            ' Rows before the last carry part number and description. The last row, or no row,
-            ' sends blanks in the same layout.
-            If GetRow(tdbAPartInfo) < ApartGrd.UpperBound(1) Then
+            ' A selected row carries part number and description. No row sends blanks in the
+            ' same layout.
+            If GetRow(tdbAPartInfo) <= ApartGrd.UpperBound(1) Then
                 ' Layout: "make, model^^desc^part*vehicle*config*part*desc".
                 prodstr = CurMake & ", " & CurModel & "^^" & ApartGrd(GetRow(tdbAPartInfo), GetAPartCol(3)) & "^" & ApartGrd(GetRow(tdbAPartInfo), GetAPartCol(0)) & "*" & VehStr & "*" & config & "*" & ApartGrd(GetRow(tdbAPartInfo), GetAPartCol(0)) & "*" & ApartGrd(GetRow(tdbAPartInfo), GetAPartCol(3))
             Else
