@@ -61,10 +61,12 @@ Partial Public Class frmNewExhaust
                 ' With no ExhArr rows, only the current grid row is sent, always with quantity
                 ' "1". In filtered mode the key is column 37 with "^EXHT-EX" appended, while
                 ' FullPrt column 18 is matched as stored.
-                If FiltArray = True Then
-                    Findloc = PrefAr2.Find(0, 4, tmpGrd(GetRow(tdbParts), 37) & "^EXHT-EX", XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING)
-                Else
-                    Findloc = PrefAr2.Find(0, 4, FullPrt(GetRow(tdbParts), 18), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING)
+                If Not PrefAr2 Is Nothing Then
+                    If FiltArray = True Then
+                        Findloc = PrefAr2.Find(0, 4, tmpGrd(GetRow(tdbParts), 37) & "^EXHT-EX", XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING)
+                    Else
+                        Findloc = PrefAr2.Find(0, 4, FullPrt(GetRow(tdbParts), 18), XORDER.XORDER_ASCEND, XCOMP.XCOMP_EQ, XTYPE.XTYPE_STRING)
+                    End If
                 End If
 
                 If Findloc >= 0 Then strAcatNo = PrefAr2.Item(Findloc, 3)
@@ -182,7 +184,7 @@ Partial Public Class frmNewExhaust
             Dim iCol As Integer
             ' Combos are reset to "(All)" before refilling, so values from the previous source do
             ' not carry over.
-            For j As Integer = 0 To 12
+            For j As Integer = 0 To cmbFilter.Count - 3
                 cmbFilter(j).Items.Clear()
                 cmbFilter(j).Items.Add("(All)")
             Next
