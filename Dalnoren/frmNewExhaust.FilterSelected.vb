@@ -34,6 +34,7 @@ Partial Public Class frmNewExhaust
             Dim q13 As String = String.Empty
             Dim q14 As String = String.Empty
             Dim q15 As String = String.Empty
+            Dim q16 As String = String.Empty
             Dim q0 As String = String.Empty
             Dim qR As String = String.Empty
             Dim fld1, fld2 As Integer
@@ -340,6 +341,7 @@ xnxt_i:
                 q13 = cmbFilter12.Text
                 q14 = cmbFilter13.Text
                 q15 = cmbFilter14.Text
+                q16 = cmbFilter15.Text
             End If
 
             m = 0
@@ -379,7 +381,7 @@ xnxt_i:
             For i = 1 To tmpGrd.UpperBound(1)
                 If [Field](tmpGrd(i, 40), "^", 6) = "EXHT-EX" Then
                     If RunLarge Then
-                        w = 15
+                        w = 16
                     Else
                         w = 6
                     End If
@@ -469,6 +471,7 @@ xnxt_i:
                 If Trim(q13) <> String.Empty Then SetCombo(cmbFilter12, q13, False, False)
                 If Trim(q14) <> String.Empty Then SetCombo(cmbFilter13, q14, False, False)
                 If Trim(q15) <> String.Empty Then SetCombo(cmbFilter14, q15, False, False)
+                If Trim(q16) <> String.Empty Then SetCombo(cmbFilter15, q16, False, False)
             End If
 
             If RunLarge Then
@@ -490,6 +493,7 @@ xnxt_i:
             ' Cleared last, so user changes to a dropdown filter the grid again.
             Filterrun = False
         Catch ex As Exception
+            Filterrun = False
             E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
