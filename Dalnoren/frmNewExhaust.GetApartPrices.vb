@@ -247,7 +247,7 @@ TryNow:
                         Next
 
                         For i As Integer = 2 To field_max(WPart, "(TO)") + 1
-                            KCpyLines = field(WPart, "(T)", i)
+                            KCpyLines = field(WPart, "(TO)", i)
                             KCpyLines = field(KCpyLines, "!", 2)
                             KCpyLines = field(KCpyLines, "@", 1)
                             If Val(KCpyLines) > 0 Then
@@ -267,6 +267,7 @@ TryNow:
                     tdbAPartInfo.Cols(9).Visible = True
                     tdbAPartInfo.Cols(9).Width = CInt(TwipIt(550))
                 End If
+                UpdateTdbGrid(tdbAPartInfo, Me.ApartGrd)
                 SetRow(tdbAPartInfo, 1, False, False)
             End If
         Catch ex As Exception
