@@ -78,7 +78,7 @@ Partial Public Class frmNewExhaust
 			FullPrt.ReDim(0, 0, 0, 18)
 
 			'Initializes Filter Combo Boxes
-			For c = 0 To 12
+			For c = 0 To cmbFilter.Count - 3
 				cmbFilter(c).Items.Clear()
 				cmbFilter(c).Items.Add("(All)")
 			Next
@@ -131,7 +131,7 @@ Partial Public Class frmNewExhaust
 									cmbFilter(c).Items.Add(FullPrt(d, c + 2))
 								End If
 							Else
-								If prtGrd.Value(a, 38) = "2" Then
+								If tmpGrd.Value(a, 38) = "2" Then
 									If InList(cmbFilter(c), FullPrt(d, c), False) = False And Trim(FullPrt(d, c)) <> String.Empty Then
 										cmbFilter(c).Items.Add(FullPrt(d, c))
 									End If
