@@ -33,13 +33,11 @@ Partial Public Class frmNewExhaust
                 lblVehDets.Text = "Vehicle Details : " & field(field(value, "^", 4), "\/", 1)
                 ' Option Compare Text makes this comparison case-insensitive, so "Vehicle Details
                 ' : " followed by an empty details field matches here.
-                If lblVehDets.Text = "Vehicle details : " Then
+                ' A details field made only of comma-and-space separators counts as no vehicle.
+                If lblVehDets.Text = "Vehicle details : " OrElse field(field(value, "^", 4), "\/", 1) = ",  ,  ,  " Then
                     cmdComp.Visible = False
                     tsscmdComp.Visible = False
-                End If
-                ' A details field made only of comma-and-space separators counts as no vehicle.
-                ' This check runs after the one above, so where both hold it decides visibility.
-                If field(field(value, "^", 4), "\/", 1) <> ",  ,  ,  " Then
+                Else
                     cmdComp.Visible = True
                     tsscmdComp.Visible = True
                 End If
