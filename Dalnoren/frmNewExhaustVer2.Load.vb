@@ -40,12 +40,10 @@ Partial Public Class frmNewExhaustVer2
                 lblVehDets.Text = "Vehicle Details : " & field(field(value, "^", 4), "\/", 1)
                 ' Option Compare Text makes this comparison ignore case, so it matches the
                 ' "Vehicle Details : " text set above when the vehicle field is empty.
-                If lblVehDets.Text = "Vehicle details : " Then
+                If lblVehDets.Text = "Vehicle details : " OrElse (field(field(value, "^", 4), "\/", 1)) = ",  ,  ,  " Then
                     cmdComp.Visible = False
                     tsscmdComp.Visible = False
-                End If
-
-                If (field(field(value, "^", 4), "\/", 1)) <> ",  ,  ,  " Then 'Only display the compare button if the Vehicle details are not blank.
+                Else 'Only display the compare button if the Vehicle details are not blank.
                     cmdComp.Visible = True
                     tsscmdComp.Visible = True
                 End If
