@@ -98,7 +98,7 @@ Partial Public Class frmNewExhaustVer2
             Else
                 ' Without the list, the search is the single selected GrdPrtInfo cell and ColStr
                 ' stays empty.
-                SrchTxt = GrdPrtInfo(GetRow(GrdPrtInfo), GrdPrtInfo.Col) & "^"
+                If Trim(GrdPrtInfo(GetRow(GrdPrtInfo), GrdPrtInfo.Col)) <> String.Empty Then SrchTxt = GrdPrtInfo(GetRow(GrdPrtInfo), GrdPrtInfo.Col) & "^"
             End If
             ' An empty search only warns when it came from a grid cell, but the list frame is
             ' closed either way.
