@@ -98,6 +98,7 @@ Partial Public Class frmNewExhaustVer2
             If Code = "WAL" Then
                 CurImg = txtExsys1.Text & ".rle"
             ElseIf Code = "EEC" Then
+                CurImg = IName
             Else
                 CurImg = txtExsys1.Text & ".gif"
             End If
