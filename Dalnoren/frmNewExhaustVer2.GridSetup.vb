@@ -255,7 +255,7 @@ Partial Public Class frmNewExhaustVer2
                 SelectedItems = String.Empty
                 ' Every row is reset to "Z" before matching, so marks from an earlier run never
                 ' carry over.
-                grid.Value(i, Coln) = Replace(grid.Value(i, Coln), field(grid.Value(i, Coln), "^", 1), "Z")
+                grid.Value(i, Coln) = Replace(grid.Value(i, Coln), field(grid.Value(i, Coln), "^", 1), "Z", 1, 1)
                 If Trim(Sp) <> String.Empty Then
                     ' A non-blank Sp limits matching to rows whose column 7 equals it exactly.
                     ' Other rows keep "Z".
@@ -279,23 +279,23 @@ Partial Public Class frmNewExhaustVer2
                                         ' For leaves only the J1 loop, so the j loop keeps
                                         ' running, but it can only set "Y" again.
                                         If chkSelAll1.Checked = False Then
-                                            grid.Value(i, Coln) = Replace(grid.Value(i, Coln), field(grid.Value(i, Coln), "^", 1), "Y")
+                                            grid.Value(i, Coln) = Replace(grid.Value(i, Coln), field(grid.Value(i, Coln), "^", 1), "Y", 1, 1)
                                             Exit For
                                         Else
                                             ' When chkSelAll1 is checked, each distinct matched
                                             ' value is collected here. The row is marked later,
                                             ' only once every value in st has been found.
-                                            If InStr(SelectedItems, field(st, "^", J1)) = 0 Then
+                                            If InStr("^" & SelectedItems, "^" & field(st, "^", J1) & "^") = 0 Then
                                                 SelectedItems = SelectedItems & field(st, "^", J1) & "^"
                                             End If
                                         End If
                                     End If
                                 Else
                                     If chkSelAll1.Checked = False Then
-                                        grid.Value(i, Coln) = Replace(grid.Value(i, Coln), field(grid.Value(i, Coln), "^", 1), "Y")
+                                        grid.Value(i, Coln) = Replace(grid.Value(i, Coln), field(grid.Value(i, Coln), "^", 1), "Y", 1, 1)
                                         Exit For
                                     Else
-                                        If InStr(SelectedItems, field(st, "^", J1)) = 0 Then
+                                        If InStr("^" & SelectedItems, "^" & field(st, "^", J1) & "^") = 0 Then
                                             SelectedItems = SelectedItems & field(st, "^", J1) & "^"
                                         End If
                                     End If
@@ -307,7 +307,7 @@ Partial Public Class frmNewExhaustVer2
                 End If
                 If chkSelAll1.Checked = True Then
                     If field_max(SelectedItems, "^") = field_max(st, "^") Then
-                        grid.Value(i, Coln) = Replace(grid.Value(i, Coln), field(grid.Value(i, Coln), "^", 1), "Y")
+                        grid.Value(i, Coln) = Replace(grid.Value(i, Coln), field(grid.Value(i, Coln), "^", 1), "Y", 1, 1)
                     End If
                 End If
             Next i
