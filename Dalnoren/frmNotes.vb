@@ -169,7 +169,7 @@ Public Class frmNotes
             E7000(ModuleName & MethodBase.GetCurrentMethod().Name, ex, "", False)
         End Try
     End Sub
-    Private Sub ProcessKeys(ByVal fKey As System.Windows.Forms.Keys, Optional ByVal SuppressKey As Boolean = False)
+    Private Sub ProcessKeys(ByVal fKey As System.Windows.Forms.Keys, Optional ByRef SuppressKey As Boolean = False)
         Try
             Select Case fKey
                 Case Keys.Escape
