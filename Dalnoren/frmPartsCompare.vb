@@ -59,7 +59,7 @@ Public Class frmPartsCompare
         Fman = New SYBEMEXFocusManager()
         Fman.AddForm(Me, "", "", "")
 
-        If Strings.Left(SYBEMEXCode, 4) = "DALVAREX" Then
+        If Strings.Left(SYBEMEXCode, 8) = "DALVAREX" Then
             flxSInfo1.Styles.Normal.BackColor = Color.FromArgb(255, 250, 205)
             flxSInfo2.Styles.Normal.BackColor = Color.FromArgb(255, 250, 205)
             flxSInfo3.Styles.Normal.BackColor = Color.FromArgb(255, 250, 205)
