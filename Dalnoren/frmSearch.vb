@@ -118,7 +118,7 @@ Public Class frmSearch
             ' RunLarge is set.
             j = 11
             If RunLarge Then j = 16
-            For i = 1 To TmpGrd.UpperBound(1)
+            For i = 0 To TmpGrd.UpperBound(1)
                 Found = False
                 ' The test ignores case, and an empty cell never matches.
                 If InStr(UCase(TmpGrd(i, 1)), UCase(txtModSearch.Text)) > 0 Then Found = True
@@ -139,17 +139,17 @@ Public Class frmSearch
             ' is left unchanged but is still sorted and redisplayed below.
             If SearchAr.UpperBound(1) >= 1 Then
                 TmpGrd.Clear()
-                TmpGrd.ReDim(0, SearchAr.UpperBound(1), 1, 61)
-                TmpGrd(0, 31) = "1" 'For the first line, plant flag is used to idetify if the array has some records e.g.(SearchAr.Upperbound =1). 
-                '                           plant flag also use for GjcSaveDetails after Goldmine has been run (to save newly allocated items)
-                '                           Therefore cannot be left as 0 here as the record will be ignored when being saved back to mainform.SearchAr (Quick Fix).
-                For i = 0 To SearchAr.UpperBound(1)
+                TmpGrd.ReDim(0, SearchAr.UpperBound(1) - 1, 1, 61)
+                For i = 0 To SearchAr.UpperBound(1) - 1
                     ' Only columns 1 to 47 are carried over; columns 48 to 61 stay empty after the
                     ' ReDim.
                     For j = 1 To 47
                         TmpGrd(i, j) = SearchAr(i, j)
                     Next j
                 Next i
+                TmpGrd(0, 31) = "1" 'For the first line, plant flag is used to idetify if the array has some records e.g.(SearchAr.Upperbound =1). 
+                '                           plant flag also use for GjcSaveDetails after Goldmine has been run (to save newly allocated items)
+                '                           Therefore cannot be left as 0 here as the record will be ignored when being saved back to mainform.SearchAr (Quick Fix).
             Else
                 If optExclude.Checked Then
                     MsgBox("All lines must contain " & txtModSearch.Text & "       ", MsgBoxStyle.Information, "Search Details")
