@@ -371,7 +371,7 @@ Partial Public Class frmParamMaintenance
             ' The wait cursor is always restored, and the reader and writer are always closed, in
             ' Finally even when loading fails.
             Cursor = Cursors.WaitCursor
-            If IO.File.Exists(Path & "sapfl.dl") = False Then
+            If IO.File.Exists(Path & "sapf.dl") = False Then
                 sf = OpenWriter(Path & "sapf.dl", False)
                 sf.WriteLine(String.Empty)
                 CloseWriter(sf, True)
@@ -461,7 +461,7 @@ Partial Public Class frmParamMaintenance
             Else
                 ' On this branch the button keeps its save caption and the panel stays open, so
                 ' the user can retry.
-                If Trim(txtExPW.Text) = String.Empty Then
+                If Trim(txtExPW.Text) = String.Empty Or Trim(txtNPW.Text) = String.Empty Then
                     MsgBox("You must enter your existing and new Passwords      ", MsgBoxStyle.Information, "Set Password")
                 Else
                     ' Option Compare Text makes this comparison case-insensitive, and the typed
