@@ -279,6 +279,7 @@ Partial Public Class frmParamMaintenance
     Private Sub lstSI_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSI.SelectedIndexChanged
         Try
             If Not Me.Created Then Exit Sub
+            If lstSI.SelectedIndex < 0 Then Exit Sub
             ' The two-column limit is checked before adding. A third pick only shows the message
             ' and stores nothing.
             If lstSIF.Items.Count >= 2 Then
