@@ -431,12 +431,16 @@ Partial Public Class frmParamMaintenance
                 & "^" & chkExplorer.Checked & "^" & chkOther.Checked & "^" & chkImg.Checked & "^" & chkFPS.Checked _
                     & "^" & chkInclude.Checked _
                     & "^" & UpartUseHPIVRM & "^" & chkShowNote.Checked & "&Mchn=MAMONLY"
-            GetRemoteXML(XmlUrl, Nothing, "", 0)
-            ' The FPS fields are updated whatever the service returned.
-            FPSuname = txtFPSUname.Text
-            FPSpwd = txtFPSPword.Text
-            FPSurl = txtFPSurl.Text
-            MsgBox("FPS Parameter Update Complete             ", vbInformation, "FPS Parameter Setup")
+            Dim RemoteReturn As String = String.Empty
+            ' The FPS fields are updated only when the service accepts the change.
+            If GetRemoteXML(XmlUrl, Nothing, RemoteReturn, 0) Then
+                FPSuname = txtFPSUname.Text
+                FPSpwd = txtFPSPword.Text
+                FPSurl = txtFPSurl.Text
+                MsgBox("FPS Parameter Update Complete             ", vbInformation, "FPS Parameter Setup")
+            Else
+                MsgBox("Update Failed: " & RemoteReturn & "             ", vbCritical, "FPS Parameter Setup")
+            End If
 
         Catch ex As Exception
             E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
