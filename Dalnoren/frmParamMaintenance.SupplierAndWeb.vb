@@ -127,6 +127,9 @@ Partial Public Class frmParamMaintenance
             cmdUpdate.Enabled = False
             cmdQuit.Enabled = False
             If SYBEMEXCode = "EPS" Or SYBEMEXCode = "ECPL" Then
+                VALLEROSysID = txtECPID.Text
+                ECPpwd = txtECPPW.Text
+                ECPurl = txtKURL.Text
                 XmlUrl = MainUrl & "UpTm?MAMC=" & SYBEMEXCode & "&Tm=" & chkUpd.Checked & "^" &
                          chkShAll.Checked & "^" & chkMSG.Checked & "^" & chkMsgScroll.Checked & "^" &
                          chkCompCol.Checked & "^" & VALLEROSysID & "^" & ECPpwd & "^" &
@@ -134,9 +137,6 @@ Partial Public Class frmParamMaintenance
                          chkOther.Checked & "^" & chkImg.Checked & "^" & chkFPS.Checked & "^" & _
                          chkInclude.Checked & "^" & UpartUseHPIVRM & "^" & chkShowNote.Checked & "&Mchn=MAMONLY"
                 GetRemoteXML(XmlUrl, Nothing, "", 0)
-                VALLEROSysID = txtECPID.Text
-                ECPpwd = txtECPPW.Text
-                ECPurl = txtKURL.Text
                 If Trim(txtMCHUrl.Text) <> String.Empty Then
                     swu = OpenWriter(Path & "ECPU.dl", False)
 
