@@ -214,14 +214,14 @@ Partial Class frmParamMaintenance
         '
         'txtExPW
         '
-        Me.txtExPW.Location = New System.Drawing.Point(200, 614)
+        Me.txtExPW.Location = New System.Drawing.Point(200, 0)
         Me.txtExPW.Name = "txtExPW"
         Me.txtExPW.Size = New System.Drawing.Size(211, 22)
         Me.txtExPW.TabIndex = 28
         '
         'txtNPW
         '
-        Me.txtNPW.Location = New System.Drawing.Point(200, 634)
+        Me.txtNPW.Location = New System.Drawing.Point(200, 24)
         Me.txtNPW.Name = "txtNPW"
         Me.txtNPW.Size = New System.Drawing.Size(211, 22)
         Me.txtNPW.TabIndex = 29
