@@ -141,6 +141,7 @@ Public Class frmShortcutsSetup
             tlpPreview.ColumnStyles.Clear()
             tlpPreview.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 100))
             tlpPreview.RowStyles.Clear()
+            tlpPreview.RowCount = 1
             tlpPreview.RowStyles.Add(New RowStyle(SizeType.Absolute, 50))
 
             If tlpPreview.Controls.Count > 0 Then
@@ -262,6 +263,7 @@ Public Class frmShortcutsSetup
             End If
 
             'Add empty placeholder button
+            pnlShortcuts.Enabled = btnCnt < 30
             If btnCnt < 30 Then
                 ' The placeholder goes in the next free cell. Example: 12 shortcuts fill row 0 and
                 ' row 1 columns 0–1, so it lands at row 1 column 2. With 30 shortcuts no
@@ -278,6 +280,13 @@ Public Class frmShortcutsSetup
             Dim Point As New Point(0, 0)
             Dim BtnColPos As Integer = 0
 
+            For Each ctl As Control In pnlShortcuts.Controls.Cast(Of Control)().ToList()
+                Dim oldBtn As Button = TryCast(ctl, Button)
+                If oldBtn IsNot Nothing AndAlso oldBtn.Image IsNot Nothing Then
+                    oldBtn.Image.Dispose()
+                End If
+                ctl.Dispose()
+            Next
             pnlShortcuts.Controls.Clear()
 
             For Each Shortcut In DefaultShortcutsList
@@ -443,13 +452,13 @@ Public Class frmShortcutsSetup
                 'On left click determine where to move the button or move it back to its origin position
                 If e.Button = Windows.Forms.MouseButtons.Left Then
                     ' The target cell follows the pointer. The inside-preview tests below use the
-                    ' button's top-left corner in form coordinates instead.
+                    ' button's top-left corner instead, both mapped to screen coordinates.
                     Dim MousePos As TableLayoutPanelCellPosition = GetCellPosotion(tlpPreview)
 
                     'Check if dragged from preview area
                     If DragParent.Name = "tlpPreview" Then
                         'is the end of the drag in the preview area
-                        If Not tlpPreview.ClientRectangle.Contains(bt.Location) Then
+                        If Not tlpPreview.RectangleToScreen(tlpPreview.ClientRectangle).Contains(Me.PointToScreen(bt.Location)) Then
                             tlpPreview.Controls.Add(bt, OrigPos.Column, OrigPos.Row)
                         Else
                             'Swap the position of the preview buttons
@@ -458,7 +467,7 @@ Public Class frmShortcutsSetup
                         End If
                     Else
                         'Is the end of the drag in the preview area
-                        If Not tlpPreview.ClientRectangle.Contains(bt.Location) Then
+                        If Not tlpPreview.RectangleToScreen(tlpPreview.ClientRectangle).Contains(Me.PointToScreen(bt.Location)) Then
                             bt.Parent = DragParent
                             bt.Location = OrigLocation
                         Else
@@ -667,7 +676,7 @@ Public Class frmShortcutsSetup
             Dim ExitLoops As Boolean = False
 
             'If it is the preview button then update the name
-            If NewBtn.Name = "PreviewButton" Then
+            If NewBtn.Name = "PreviewButton" AndAlso tlpPreview.GetControlFromPosition(Pos.Column, Pos.Row) IsNot Nothing Then
                 'Setup the button name and add product codes
                 NewBtn.Name = NewBtn.Text & "~"
                 Dim dvProdCodes As New DataView(SelectedProducts)
@@ -1158,9 +1167,9 @@ Public Class frmShortcutsSetup
     End Sub
 
     Private Sub btnUpdate_Click(sender As Object, e As EventArgs) Handles btnUpdate.Click
-        UpdateShortcutDetails()
-
         Saved = True
+
+        UpdateShortcutDetails()
     End Sub
 
     Private Sub UpdateShortcutDetails()
@@ -1202,6 +1211,7 @@ Public Class frmShortcutsSetup
             MsgBox("Update Complete.  Please restart Autocat for the changes to take effect.", MsgBoxStyle.Information, "Shortcuts Setup")
         Catch ex As Exception
             WriteAClog("UpdateShortcutDetails - " & ex.Message)
+            Saved = False
         Finally
             Me.Cursor = Cursors.Default
         End Try
