@@ -240,7 +240,9 @@ Public Class frmShowDistinct
             ' A hidden search is limited to the current part's supplier unless "Search all
             ' Suppliers" is ticked.
             If Me.Visible = False AndAlso chkAllS.Checked = False Then
-                If FiltArray Then
+                If UseRes Then
+                    xPrimaryKey = ResGrd(GetRow(MForm.tdbParts), 7)
+                ElseIf FiltArray Then
                     xPrimaryKey = TmpGrd(GetRow(MForm.tdbParts), 7)
                 Else
                     xPrimaryKey = PrtGrd(GetRow(MForm.tdbParts), 7)
@@ -347,7 +349,7 @@ Public Class frmShowDistinct
                 ' Every row starts unmarked. The first "^" field of the marker column becomes "Z",
                 ' so a later "Y" sorts ahead of it in the ascending sort below. Replace changes
                 ' every case-insensitive occurrence of that text in the cell.
-                grid(cCount, Coln) = Replace(grid(cCount, Coln), field(grid(cCount, Coln), "^", 1), "Z", 1, -1, CompareMethod.Text)
+                grid(cCount, Coln) = Replace(grid(cCount, Coln), field(grid(cCount, Coln), "^", 1), "Z", 1, 1, CompareMethod.Text)
                 ' An empty SP or PN means no filter on supplier (column 7) or part number (column
                 ' 4). Rows that fail a filter stay "Z".
                 If Trim(SP) <> String.Empty Then
@@ -382,7 +384,7 @@ Public Class frmShowDistinct
                                     ' by index.
                                     If field(ChkField, "^", cnt2) = z_col Then
                                         If chkSelAll1.Checked = False Then
-                                            grid(cCount, Coln) = Replace(grid(cCount, Coln), field(grid(cCount, Coln), "^", 1), "Y", 1, -1, CompareMethod.Text)
+                                            grid(cCount, Coln) = Replace(grid(cCount, Coln), field(grid(cCount, Coln), "^", 1), "Y", 1, 1, CompareMethod.Text)
                                             ' Exit For leaves only the term loop; later columns
                                             ' still run but can only mark the row again.
                                             Exit For
@@ -394,7 +396,7 @@ Public Class frmShowDistinct
                                     End If
                                 Else
                                     If chkSelAll1.Checked = False Then
-                                        grid(cCount, Coln) = Replace(grid(cCount, Coln), field(grid(cCount, Coln), "^", 1), "Y", 1, -1, CompareMethod.Text)
+                                        grid(cCount, Coln) = Replace(grid(cCount, Coln), field(grid(cCount, Coln), "^", 1), "Y", 1, 1, CompareMethod.Text)
                                         Exit For
                                     Else
                                         If InStr(my_tcst, field(st, "^", cnt2)) = 0 Then
@@ -411,7 +413,7 @@ Public Class frmShowDistinct
                 ' somewhere. Otherwise the first hit of any term marks the row.
                 If Me.chkSelAll1.Checked Then
                     If (field_max(my_tcst, "^") = field_max(st, "^")) Then
-                        grid(cCount, Coln) = Replace(grid(cCount, Coln), field(grid(cCount, Coln), "^", 1), "Y", 1, -1, CompareMethod.Text)
+                        grid(cCount, Coln) = Replace(grid(cCount, Coln), field(grid(cCount, Coln), "^", 1), "Y", 1, 1, CompareMethod.Text)
                     End If
                 End If
             Next cCount
@@ -575,6 +577,11 @@ Public Class frmShowDistinct
                                 End If
                             Next xIndex1
                         End If
+                        If Trim(xTextStr) <> String.Empty AndAlso InList(lstDistinct, xTextStr, False) = False Then
+
+                            lstDistinct.Items.Add(xTextStr)
+
+                        End If
                     Next xIndex
                 End If
             End If
@@ -720,6 +727,11 @@ Public Class frmShowDistinct
                                 End If
                             Next xIndex1
                         End If
+                        If Trim(xStrArr) <> String.Empty AndAlso InList(lstDistinct, xStrArr, False) = False Then
+
+                            lstDistinct.Items.Add(xStrArr)
+
+                        End If
                     Next xIndex
                 End If
             End If
@@ -860,6 +872,7 @@ Public Class frmShowDistinct
                 If MForm.GrdPrtInfo.Editor IsNot Nothing Then
                     currentTextBox = MForm.GrdPrtInfo.Editor
                     GetMainGrdPrtInfoText = currentTextBox.SelectedText
+                    If GetMainGrdPrtInfoText <> String.Empty Then GetMainGrdPrtInfoText &= "^"
                 Else
                     ' Without a data row there is no cell to read, so only the "^" terminator
                     ' comes back.
