@@ -43,7 +43,7 @@ Public Class frmSuppPref
             For rw = 0 To PrsGAr.UpperBound(1)
                 ' Skips a product group name already listed, since PrsGAr holds one row per sub
                 ' group.
-                If lstProdGrp.FindString(PrsGAr(rw, 0)) < 0 Then
+                If lstProdGrp.FindStringExact(PrsGAr(rw, 0)) < 0 Then
                     lstProdGrp.Items.Add(PrsGAr(rw, 0))
                 End If
             Next rw
@@ -137,10 +137,10 @@ Public Class frmSuppPref
             End If
             Dim idx As String = String.Empty
             Dim sg As Integer = 0
-            ' The first sub group whose name matches gives the code sent to the service. Under
-            ' Option Compare Text the match ignores case.
+            ' The first sub group of the chosen product group whose name matches gives the code
+            ' sent to the service. Under Option Compare Text the match ignores case.
             For sg = 0 To PrsGAr.UpperBound(1)
-                If PrsGAr(sg, 2) = lstSubGrp.Text Then
+                If PrsGAr(sg, 2) = lstSubGrp.Text And PrsGAr(sg, 0) = lstProdGrp.Text Then
                     idx = PrsGAr(sg, 3)
                     Debug.Print(PrsGAr(sg, 0))
                     Exit For
@@ -318,8 +318,8 @@ Public Class frmSuppPref
 
                 ix = -1
                 List = XmlData.GetElementsByTagName("AC")
-                ' When no AC elements come back, the array is left with no rows and an empty file
-                ' is written.
+                ' When the request succeeds but no AC elements come back, the array is left with
+                ' no rows and an empty file is written.
                 V7Arr.ReDim(0, List.Count - 1, 0, 0)
                 For sCtr = 0 To List.Count - 1
                     ix = ix + 1
@@ -328,21 +328,24 @@ Public Class frmSuppPref
                 XmlData = Nothing
 
                 're-create the file
-                wr = OpenWriter(Path & "\svs.dl", False)
-                For ix = 0 To V7Arr.UpperBound(1)
-                    wr.WriteLine(V7Arr(ix, 0))
-                Next ix
-                CloseWriter(wr, True)
+                If WebErr = String.Empty Then
+                    wr = OpenWriter(Path & "\svs.dl", False)
+                    For ix = 0 To V7Arr.UpperBound(1)
+                        wr.WriteLine(V7Arr(ix, 0))
+                    Next ix
+                    CloseWriter(wr, True)
+                End If
 
             Else
                 ix = -1
-                ' There is room for 3001 lines while reading. The array is trimmed afterwards to
-                ' the lines read, and an empty file leaves it with no rows.
+                ' There is room for 3001 lines at first, and the array grows when more are read.
+                ' It is trimmed afterwards to the lines read, and an empty file leaves it with no rows.
                 V7Arr.ReDim(0, 3000, 0, 0)
                 s7 = OpenReader(Path & "\svs.dl")
                 Do Until s7.EndOfStream
                     ln = s7.ReadLine
                     ix = ix + 1
+                    If ix > V7Arr.UpperBound(1) Then V7Arr.ReDim(0, ix * 2, 0, 0)
                     V7Arr(ix, 0) = ln
                 Loop
                 CloseReader(s7, True)
@@ -532,7 +535,7 @@ Public Class frmSuppPref
                 OutParams = String.Empty
                 If rbProdGrp.Checked Then
                     For rw = 0 To PrsGAr.UpperBound(1)
-                        If PrsGAr(rw, 2) = lstSubGrp.Text Then
+                        If PrsGAr(rw, 2) = lstSubGrp.Text And PrsGAr(rw, 0) = lstProdGrp.Text Then
                             OutParams = PrsGAr(rw, 3)
                             Exit For
                         End If
@@ -588,7 +591,7 @@ Public Class frmSuppPref
                             & "           <SecCode>" & flxSuppPref.Rows(rw).Item(1) & "</SecCode>" & vbCrLf _
                             & "           <SPref>" & I & "</SPref>" & vbCrLf _
                             & "           <SubGp>" & OutParams & "</SubGp>" & vbCrLf _
-                            & "           <PS>" & Suff & "</PS>" & vbCrLf _
+                            & "           <PS>" & System.Security.SecurityElement.Escape(Suff) & "</PS>" & vbCrLf _
                             & "          </SuppPrefs>" & vbCrLf
                     Next rw
 
@@ -740,7 +743,7 @@ Public Class frmSuppPref
                         End If
                         dr.Item("SGrpCode") = field(ln, "^", 3)
                         dr.Item("Supplier") = Suppl
-                        If lstProdGrp.FindString(Suppl) < 0 Then
+                        If lstProdGrp.FindStringExact(Suppl) < 0 Then
                             If Not Exporting Then lstProdGrp.Items.Add(Suppl)
                         End If
 
@@ -934,6 +937,7 @@ Public Class frmSuppPref
             End If
 
         End If
+        valChanged = False
     End Sub
 
     ''' <summary>
@@ -1003,6 +1007,7 @@ Public Class frmSuppPref
                 End If
             Else
                 ' Export All fetches every supplier again, leaving the dropdown as it is.
+                dtSupps.Clear()
                 ShowSupp(True)
                 dvw = New DataView(dtSupps)
                 If ApartLink Then
@@ -1020,7 +1025,7 @@ Public Class frmSuppPref
                 Using sw As New IO.StreamWriter(file1)
                     sw.WriteLine(heads)
                     For Each r As DataRow In dvw.ToTable.Rows
-                        If rbProdGrp.Checked Then
+                        If rbProdGrp.Checked And Not ExportAll Then
                             If ApartLink Then
                                 ' The fields follow the order of dtProds: Section, Description,
                                 ' Pref, Prefix/Suffix, Supplier, matching heads above.
