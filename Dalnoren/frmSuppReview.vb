@@ -49,17 +49,19 @@ Public Class frmSuppReview
                     Dim sPart() As String
                     Dim dr As DataRow
 
-                    ' A non-blank line needs at least two carets, or the reads of parts 1 and 2
-                    ' throw; extra fields are ignored.
+                    ' A non-blank line needs at least two carets, or it is skipped; extra fields
+                    ' are ignored.
                     sPart = sLine.Split(New Char() {"^"c})
 
-                    dr = dtReview.NewRow()
+                    If sPart.Length >= 3 Then
+                        dr = dtReview.NewRow()
 
-                    dr("Test Account") = sPart(0)
-                    dr("Supplier") = sPart(1)
-                    dr("Table Name") = sPart(2)
+                        dr("Test Account") = sPart(0)
+                        dr("Supplier") = sPart(1)
+                        dr("Table Name") = sPart(2)
 
-                    dtReview.Rows.Add(dr)
+                        dtReview.Rows.Add(dr)
+                    End If
                 End If
             End While
 
