@@ -316,6 +316,7 @@ Public Class frmTiles
         Select Case e.KeyCode
             Case Keys.Escape
                 If frmPword.Visible = True Then
+                    Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedSingle
                     frmPword.Visible = False
                 Else
                     ' When the password frame is not showing, Escape disposes the whole menu.
@@ -324,6 +325,7 @@ Public Class frmTiles
 
             Case Keys.F3
                 If frmPword.Visible = True Then
+                    Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedSingle
                     frmPword.Visible = False
                 End If
             Case Keys.F4
