@@ -101,7 +101,7 @@ Public Class frmUserGroups
                         ' is a substring test on that caret list. Sub groups are copied into
                         ' PrsGAr, SubProdGrps and ProdCodesDt for those groups and skipped for
                         ' groups already present.
-                        If InStr(BrandName, field(Combo, "^", 1), CompareMethod.Text) > 0 Then
+                        If InStr("^" & BrandName, "^" & field(Combo, "^", 1) & "^", CompareMethod.Text) > 0 Then
                             Dim PsPtr As Integer = PrsGAr.UpperBound(1) + 1
                             PrsGAr.ReDim(0, PsPtr, 0, 4)
                             PrsGAr(PsPtr, 0) = field(Combo, "^", 2)
@@ -167,6 +167,15 @@ Public Class frmUserGroups
                 cb.Checked = CBool(r("SetChecked"))
                 al.Add(New HostedControl(flxProdGrps, cb, r.Index, 1))
             End If
+        Next
+    End Sub
+    Private Sub StoreChecks()
+        Dim Chk As CheckBox
+        For Each hc As HostedControl In al
+            Chk = CType(hc._ctl, CheckBox)
+            For Each Dr As DataRow In USERGRPS.Tables("ProdGrps").Rows
+                If CStr(Dr("Product Group")) = Chk.Name Then Dr("SetChecked") = If(Chk.Checked, "1", "0")
+            Next
         Next
     End Sub
     ''' <summary>
@@ -258,7 +267,7 @@ Public Class frmUserGroups
         ' copies. Removing a row needs both this copy and the USERGRPS table, as btnDelSGrp does.
         Dim DT As DataTable = USERGRPS.Tables("SubProdGrps").Clone
 
-        FD = USERGRPS.Tables("SubProdGrps").Select("[Product Group] = '" + ProdCode + "'")
+        FD = USERGRPS.Tables("SubProdGrps").Select("[Product Group] = '" + ProdCode.Replace("'", "''") + "'")
 
         If FD.Count > 0 Then
             For Each Dr In FD
@@ -268,7 +277,7 @@ Public Class frmUserGroups
             ' ProdGrps here is the shared defaults DataSet (columns PrdGrp, PrdSGrp, SProdCode),
             ' not the ProdGrps table in USERGRPS. Sub groups copied from it are cached in
             ' SubProdGrps, so the next call takes the first branch.
-            FD = ProdGrps.Tables("ProdGrps").Select("PrdGrp = '" + ProdCode + "'")
+            FD = ProdGrps.Tables("ProdGrps").Select("PrdGrp = '" + ProdCode.Replace("'", "''") + "'")
             For Each Dr In FD
                 Sprod = Dr("PrdSGrp")
                 SCode = Dr("SProdCode")
@@ -320,9 +329,8 @@ Public Class frmUserGroups
             Dim iVal As Integer = -1
             Dim DT As DataTable = USERGRPS.Tables("ProdItems").Clone
 
-            ' The lookup is by sub group name alone, so the first ProdCodesDt row with that name
-            ' is used whatever group it belongs to.
-            FD = ProdCodesDt.Select("SubProduct = '" + SubGrpName + "'").FirstOrDefault
+            ' The lookup is by sub group name within the group selected in the group grid.
+            FD = ProdCodesDt.Select("Product = '" + CStr(flxProdGrps.Rows(flxProdGrps.Row)("Product Group")) + "' and SubProduct = '" + SubGrpName + "'").FirstOrDefault
 
             If FD Is Nothing Then
 
@@ -528,11 +536,6 @@ Public Class frmUserGroups
             ' each Exit Sub inside the Try.
             cmdUpdate.Enabled = False
 
-            ' The delete request goes out before the payload is built or checked, and its reply is
-            ' not read. Any exit at the sub group checks below therefore happens after the delete
-            ' has already been sent.
-            XmlUrl = MainUrl + "ACDelPGUser?SYBEMEXCode=" + SYBEMEXCode
-            GetRemoteXML(XmlUrl, Nothing, "", False)
             DoingEvents = True
             Application.DoEvents()
             DoingEvents = False
@@ -612,9 +615,9 @@ Public Class frmUserGroups
                         ' "SubProdCode^SubProduct^item codes". c carries Counter + 1, so numbering
                         ' starts at 1 and continues across all ticked groups.
                         s1 = s1 + "          " + "<pg>" + vbCrLf _
-                            + "            " + "<a>" + value + "</a>" + vbCrLf _
-                            + "            " + "<b>" + Combo2 + "^" + Combo3 + "</b>" + vbCrLf _
-                            + "            " + "<mamcode>" + SYBEMEXCode + "</mamcode>" + vbCrLf _
+                            + "            " + "<a>" + System.Security.SecurityElement.Escape(value) + "</a>" + vbCrLf _
+                            + "            " + "<b>" + System.Security.SecurityElement.Escape(Combo2 + "^" + Combo3) + "</b>" + vbCrLf _
+                            + "            " + "<mamcode>" + System.Security.SecurityElement.Escape(SYBEMEXCode) + "</mamcode>" + vbCrLf _
                             + "            " + "<c>" + Format(Counter + 1, "000", False) + "</c>" + vbCrLf _
                             + "          " + "</pg>" + vbCrLf
                         Counter += 1
@@ -636,15 +639,18 @@ Public Class frmUserGroups
                 + "  " + "</soap:Body>" + vbCrLf _
                 + "</soap:Envelope>" + vbCrLf
 
-            ' Only ampersands are escaped, and only after the envelope is complete; the envelope
-            ' text itself contains none.
-            s1 = s1.Replace("&", "&amp;")
+            ' Each inserted value is escaped as it is written into the envelope; the envelope
+            ' text itself needs none.
 
             Urls(0, 0) = "Host" : Urls(0, 1) = "www.partsservice.example"
             Urls(1, 0) = "Content-Type" : Urls(1, 1) = "text/xml; charset=utf-8"
             Urls(2, 0) = "Content-Length" : Urls(2, 1) = Len(s1)
             Urls(3, 0) = "SOAPAction" : Urls(3, 1) = "https://www.partsservice.example/services/ACWeb/ACUpPGUser"
 
+            ' The delete request goes out only after the payload is built and checked, and its
+            ' reply is not read.
+            XmlUrl = MainUrl + "ACDelPGUser?SYBEMEXCode=" + SYBEMEXCode
+            GetRemoteXML(XmlUrl, Nothing, "", False)
             url1 = "https://www.partsservice.example/ACWeb/acweb.asmx"
             If PostWS(s1, Urls, url1, "POST", Reasons, ReturnValue, Nothing) Then
                 DoingEvents = True
@@ -693,6 +699,7 @@ Public Class frmUserGroups
     Private Sub btnMoveUp_Click(sender As Object, e As EventArgs) Handles btnMoveUp.Click
         If flxProdGrps.Row > 1 Then
 
+            StoreChecks()
             Dim DT As DataTable = flxProdGrps.DataSource
             Dim rw As Integer = flxProdGrps.Row
             ' The DataTable index is the grid row minus one, because grid row 0 is the header. The
@@ -704,8 +711,8 @@ Public Class frmUserGroups
             DT.Rows.Remove(DR1)
             DT.Rows.InsertAt(DR2, rw - 2)
             ' UpdateFlxProdGrps appends to al and adds new checkboxes, so the old hosted controls
-            ' and list are discarded first. The rebuilt ticks come from SetChecked, which nothing
-            ' on this form updates from the checkboxes.
+            ' and list are discarded first. The rebuilt ticks come from SetChecked, which
+            ' StoreChecks updates from the checkboxes first.
             flxProdGrps.Controls.Clear()
             al = New ArrayList
             UpdateFlxProdGrps()
@@ -715,6 +722,7 @@ Public Class frmUserGroups
 
     Private Sub btnMoveDown_Click(sender As Object, e As EventArgs) Handles btnMoveDown.Click
         If flxProdGrps.Row < flxProdGrps.Rows.Count - 1 Then
+            StoreChecks()
             Dim DT As DataTable = flxProdGrps.DataSource
             Dim rw As Integer = flxProdGrps.Row
             ' After removing index rw - 1, inserting the copy at index rw puts it one place lower.
@@ -754,11 +762,11 @@ Public Class frmUserGroups
                     Exit For
                 Else
                     If IsNumeric(ddr("ProdCode")) Then
-                        tdrCode = Int32.Parse(ddr("ProdCode"))
+                        tdrCode = Math.Max(tdrCode, Int32.Parse(ddr("ProdCode")))
                     End If
                 End If
             Next
-            ' tdrCode is the last numeric ProdCode met in the distinct view, plus one, written
+            ' tdrCode is the highest numeric ProdCode met in the distinct view, plus one, written
             ' with at least two digits: 7 becomes "08" and 123 becomes "124". Non-numeric codes
             ' are skipped, so with none numeric the code is "01". When the name already exists the
             ' loop stops early and the code is unused.
@@ -785,6 +793,7 @@ Public Class frmUserGroups
                 Dr = PrdG.NewRow
                 Dr("Product Group") = value
                 Dr("SetChecked") = "1"
+                StoreChecks()
                 PrdG.Rows.Add(Dr)
                 flxProdGrps.Controls.Clear()
                 al = New ArrayList
@@ -810,6 +819,7 @@ Public Class frmUserGroups
 
     Private Sub btnDelSGrp_Click(sender As Object, e As EventArgs) Handles btnDelSGrp.Click
         Dim SubProdDt As DataTable = flxSubGrp.DataSource
+        If SubProdDt Is Nothing Then Exit Sub
         ' The DataTable index is the grid row minus one, because grid row 0 is the header.
         Dim DR As DataRow = SubProdDt.Rows(flxSubGrp.Row - 1)
         Dim ProdCode As String = DR("Product Group")
@@ -832,7 +842,7 @@ Public Class frmUserGroups
             Dim pv As DataView = New DataView(ProdCodesDt)
             For Each ddr As DataRow In pv.ToTable(True, "Product", "ProdCode").Rows
                 If IsNumeric(ddr("ProdCode")) Then
-                    tdrCode = Int32.Parse(ddr("ProdCode"))
+                    tdrCode = Math.Max(tdrCode, Int32.Parse(ddr("ProdCode")))
                 End If
             Next
             tdrCode += 1
@@ -925,6 +935,7 @@ Public Class frmUserGroups
         ' rows in al.
         LoadPrg()
         LoadAllPrg()
+        LoadOtherGrps()
         flxProdGrps.Controls.Clear()
         al = New ArrayList
         UpdateFlxProdGrps()
