@@ -362,7 +362,7 @@ Public Class frmUserGroupsNew
             If newProdGrp <> "" Then
 
                 'Check if the product already exists
-                If Globals.ProdCodesDt.Select("Product = '" & newProdGrp & "'").FirstOrDefault Is Nothing Then
+                If Globals.ProdCodesDt.Select("Product = '" & Replace(newProdGrp, "'", "''") & "'").FirstOrDefault Is Nothing Then
 
                     'Get the latest product code
                     Dim ProdCode As Integer = 0
@@ -486,6 +486,10 @@ Public Class frmUserGroupsNew
             Dim Dr As DataRow = Globals.ProdCodesDt.Select(SearchCriteria.ToString).FirstOrDefault
 
             Dr("OtherProds") &= ProdCode & "^"
+
+            If Dr.Item("Status") = String.Empty Then
+                Dr.Item("Status") = "Amended"
+            End If
 
             flxSubGrp.Rows(flxSubGrp.Row)("OtherProds") &= ProdCode & "^"
 
@@ -926,7 +930,7 @@ Public Class frmUserGroupsNew
             Dim PrVer As String
             'Delete productver file
 
-            If System.IO.File.Exists(Globals.ParPath + "\prodVer") = True Then
+            If System.IO.File.Exists(Globals.ParPath + "\prodVer" + Globals.SYBEMEXCode) = True Then
                 System.IO.File.Delete(Globals.ParPath + "\prodVer" + Globals.SYBEMEXCode)
             End If
 
@@ -944,8 +948,12 @@ Public Class frmUserGroupsNew
             'Create product groups
             CreateProdGrps(True, False)
 
+            'Take a fresh backup so a later discard keeps the uploaded groups
+            BackupProdCodes()
+
         Catch ex As Exception
             Globals.WriteAClog("UpdateUserGroups - " & ex.Message)
+            cmdUpdate.Enabled = True
         End Try
 
     End Sub
