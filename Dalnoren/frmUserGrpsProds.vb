@@ -112,7 +112,7 @@ Public Class frmUserGrpsProds
     ' Looks up AllPrg column 2 (sub-product code); column 0 gives the product name and column 1
     ' its item code.
     ndx = AllPrg.Find(0, 2, SubProdCode, XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
-    If ndx > 0 Then
+    If ndx >= 0 Then
       Do While ndx >= 0
 
         ' One list row per product name, however many AllPrg rows share it. Quotes are doubled for
@@ -196,15 +196,15 @@ Public Class frmUserGrpsProds
                   ' FirstSubProdCode is set only when the row is created.
                   dri("FirstSubProdCode") = cmbSubGrps.SelectedValue
                   OtherProdItemsDt.Rows.Add(dri)
-                ElseIf Not dri("ProdItemCode").ToString.Contains(AllPrg(ndx, 1)) Then
+                ElseIf Not ("^" & dri("ProdItemCode").ToString).Contains("^" & AllPrg(ndx, 1) & "^") Then
                   dri("ProdItemCode") = dri("ProdItemCode") & AllPrg(ndx, 1) & "^"
                   dri("ProdItemCount") = dri("ProdItemCount") & AllPrg(ndx, 1) & "=" & 1 & "^"
                 Else
                   Dim str As String() = dri("ProdItemCount").ToString.Split("^")
                   For Each s As String In str
-                    If s.Contains(AllPrg(ndx, 1)) Then
+                    If s.StartsWith(AllPrg(ndx, 1) & "=") Then
                       ' Adds one to the count for this code, e.g. "A=1^" becomes "A=2^".
-                      dri("ProdItemCount") = dri("ProdItemCount").ToString.Replace(s, field(s, "=", 1) & "=" & (CDbl(field(s, "=", 2)) + 1).ToString)
+                      dri("ProdItemCount") = ("^" & dri("ProdItemCount").ToString).Replace("^" & s & "^", "^" & field(s, "=", 1) & "=" & (CDbl(field(s, "=", 2)) + 1).ToString & "^").Substring(1)
                       Exit For
                     End If
                   Next
@@ -231,15 +231,15 @@ Public Class frmUserGrpsProds
               dri("ProdItemCount") = AllPrg(ndx, 1) & "=" & 1 & "^"
               dri("FirstSubProdCode") = cmbSubGrps.SelectedValue
               OtherProdItemsDt.Rows.Add(dri)
-            ElseIf Not dri("ProdItemCode").ToString.Contains(AllPrg(ndx, 1)) Then
+            ElseIf Not ("^" & dri("ProdItemCode").ToString).Contains("^" & AllPrg(ndx, 1) & "^") Then
               dri("ProdItemCode") = dri("ProdItemCode") & AllPrg(ndx, 1) & "^"
               dri("ProdItemCount") = dri("ProdItemCount") & AllPrg(ndx, 1) & "=" & 1 & "^"
             Else
               Dim str As String() = dri("ProdItemCount").ToString.Split("^")
               For Each s As String In str
-                If s.Contains(AllPrg(ndx, 1)) Then
+                If s.StartsWith(AllPrg(ndx, 1) & "=") Then
 
-                  dri("ProdItemCount") = dri("ProdItemCount").ToString.Replace(s, field(s, "=", 1) & "=" & (CDbl(field(s, "=", 2)) + 1).ToString)
+                  dri("ProdItemCount") = ("^" & dri("ProdItemCount").ToString).Replace("^" & s & "^", "^" & field(s, "=", 1) & "=" & (CDbl(field(s, "=", 2)) + 1).ToString & "^").Substring(1)
 
                   Exit For
                 End If
@@ -296,23 +296,24 @@ Public Class frmUserGrpsProds
       ndx = AllPrg.Find(0, 0, dra("Product Item"), XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
 
       If ndx >= 0 Then
+        Do While ndx >= 0
         If Not drx Is Nothing Then
 
           Dim str As String() = drx("ProdItemCount").ToString.Split("^")
           ' A well-formed count string ends in "^", so it splits into at least two parts.
           If str.Count > 1 Then
             For Each s As String In str
-              If s.Contains(AllPrg(ndx, 1)) Then
+              If s.StartsWith(AllPrg(ndx, 1) & "=") Then
 
                 ' A count of 1 removes the code from both strings, e.g. "A=1^B=2^" becomes "B=2^".
                 ' Higher counts go down by one.
                 If field(s, "=", 2) = "1" Then
                   'need to remove from Prodcode and Prod Item Count string
-                  drx("ProdItemCount") = drx("ProdItemCount").ToString.Replace(s & "^", "")
-                  drx("ProdItemCode") = drx("ProdItemCode").ToString.Replace(AllPrg(ndx, 1).ToString & "^", "")
+                  drx("ProdItemCount") = ("^" & drx("ProdItemCount").ToString).Replace("^" & s & "^", "^").Substring(1)
+                  drx("ProdItemCode") = ("^" & drx("ProdItemCode").ToString).Replace("^" & AllPrg(ndx, 1).ToString & "^", "^").Substring(1)
                 Else
                   'Need to decrement count string
-                  drx("ProdItemCount") = drx("ProdItemCount").ToString.Replace(s, field(s, "=", 1) & "=" & (CDbl(field(s, "=", 2)) - 1).ToString)
+                  drx("ProdItemCount") = ("^" & drx("ProdItemCount").ToString).Replace("^" & s & "^", "^" & field(s, "=", 1) & "=" & (CDbl(field(s, "=", 2)) - 1).ToString & "^").Substring(1)
                 End If
               End If
 
@@ -321,11 +322,13 @@ Public Class frmUserGrpsProds
           End If
 
         End If
+        ndx = AllPrg.Find(ndx + 1, 0, dra("Product Item"), XArrayDBObject.XORDER.XORDER_ASCEND, XArrayDBObject.XCOMP.XCOMP_EQ, XArrayDBObject.XTYPE.XTYPE_STRING)
+        Loop
 
       Else
         ' When the product is not in AllPrg, the whole count row for this group and sub-product is
         ' dropped.
-        OtherProdItemsDt.Rows.Remove(drx)
+        If Not drx Is Nothing Then OtherProdItemsDt.Rows.Remove(drx)
 
       End If
       ' The placeholder is added before the row is removed, so row 0 still exists afterwards.
