@@ -44,8 +44,14 @@ Public Class frmUserSettings
         End If
         SavedSettings = True
         ' This is the same request as the load, with the chosen size added after the last caret.
-        ' Only the server copy is written here; the local file is written only on Quit.
+        ' Both the server copy and the local file are written here.
         ACwebPrimaryAllServices.CWREP(UserName, Encr(Password, False), "", "", "", "", (SYBEMEXCode & "^" & Pcn & "^" & "FONTSIZE^" & cmbTextSize.Text), 203, 0)
+        'save changes back to the not encrypted file
+        Dim FontWriter As Object = OpenWriter(Application.StartupPath & "\" & Pcn & "largerfont.dl", False)
+        With FontWriter
+            .WriteLine(cmbTextSize.Text)
+            CloseWriter(FontWriter, True)
+        End With
         OriginalSize = cmbTextSize.Text
     End Sub
 
