@@ -39,7 +39,7 @@ Public Class frmUserSubGrpsNew
                 For p As Integer = 0 To AllSG.UpperBound(1) - 1
                     ' Sub-groups already assigned to the product are left out, so each one appears
                     ' in only one grid.
-                    oRow = oDT.Select("[SubProduct] = '" & Trim(AllSG(p, 0)) & "'").FirstOrDefault
+                    oRow = oDT.Select("[SubProduct] = '" & Replace(Trim(AllSG(p, 0)), "'", "''") & "'").FirstOrDefault
 
                     If oRow Is Nothing Then
                         oRow = SubGroupsTable.NewRow()
