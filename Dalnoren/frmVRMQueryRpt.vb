@@ -258,7 +258,7 @@ Public Class frmVRMQueryRpt
     Private Sub grdPref_MouseEnterCell(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdPref.MouseEnterCell
         If grdPref.MouseCol > 0 And grdPref.MouseRow > 0 Then
             Dim str As String = CStr(Me.grdPref.Rows.Item(grdPref.MouseRow).Item(grdPref.MouseCol))
-            ToolTip = New C1SuperTooltip
+            If ToolTip Is Nothing Then ToolTip = New C1SuperTooltip
             ToolTip.IsBalloon = True
             ToolTip.RoundedCorners = True
             ToolTip.MaximumWidth = 500
