@@ -32,9 +32,9 @@ Public Class frmVin
     ''' Fills the form from VRMVinNo for the current make. The top row of Label140 to Label148 shows
     ''' raw VIN characters, each coloured like the caption on its matching row. Label150 to Label157
     ''' show the decoded text beside captions Label6 to Label93. Returns the first VIN character and
-    ''' Label157 joined by ^. Any exception is swallowed: the function then returns Nothing and the
-    ''' labels stay as far as they got. Years are written into row 13 of VRMPass, so the caller's
-    ''' DataSet changes.
+    ''' Label157 joined by ^. Any exception is reported through E7000: the function then returns
+    ''' Nothing and the labels stay as far as they got. Years are written into row 13 of VRMPass,
+    ''' so the caller's DataSet changes.
     ''' </summary>
     Public Function DecodeVIN() As String
         Try
@@ -42,7 +42,7 @@ Public Class frmVin
             Dim tmpNw2 As String = String.Empty
             ' Select with no filter returns every row of the VRM table. Row 13, column 0 is read
             ' and written as the year, and row 0, column 0 is the text read for Audi. A table with
-            ' fewer than 14 rows throws on first use and ends the decode silently.
+            ' fewer than 14 rows throws on first use and ends the decode in the Catch.
             Dim rowsVRM() As DataRow = VRMPass.Tables("VRM").Select
             ' Every value label is cleared so that a make filling fewer of them shows nothing left
             ' from the designer or an earlier call. The captions Label6 to Label93 are not
@@ -326,10 +326,10 @@ Public Class frmVin
                         Case Is >= "1" : If Val(Mid(tmpNw2, 10, 1)) > 0 Then tmpNw1 = "200" & UCase(Mid(tmpNw2, 10, 1))
                     End Select
                     Label156.Text = tmpNw1
-                    ' The year goes into the record as a number, and an unmatched character gives
-                    ' Val of empty text, which is 0. The model rules below read this value, so
+                    ' The year goes into the record as a number, and an unmatched character leaves
+                    ' the record's year as it was. The model rules below read this value, so
                     ' this line must stay before them.
-                    rowsVRM(13).Item(0) = Val(Label156.Text)
+                    If Label156.Text <> String.Empty Then rowsVRM(13).Item(0) = Val(Label156.Text)
 
                     Label146.Text = UCase(Mid(tmpNw2, 10, 1))
 
@@ -633,6 +633,7 @@ Public Class frmVin
             ' Vauxhall and Volkswagen.
             DecodeVIN = Label140.Text & "^" & Label157.Text
         Catch ex As Exception
+            E7000(CStr(Nothing) & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
 
         End Try
     End Function
