@@ -113,7 +113,7 @@ Public Class frmVRMQry
       Dim oWriter As StreamWriter = Nothing
       Try
 
-         If chkVRM1.Checked = False AndAlso chkVRM2.Checked = False AndAlso chkVRM3.Checked = False AndAlso _
+         If chkVRM0.Checked = False AndAlso chkVRM1.Checked = False AndAlso chkVRM2.Checked = False AndAlso chkVRM3.Checked = False AndAlso _
             chkVRM4.Checked = False AndAlso chkVRM5.Checked = False AndAlso chkVRM6.Checked = False AndAlso _
             chkVRM7.Checked = False AndAlso chkVRM8.Checked = False AndAlso chkVRM9.Checked = False AndAlso _
             chkVRM10.Checked = False AndAlso chkVRM11.Checked = False AndAlso chkVRM12.Checked = False AndAlso _
@@ -182,8 +182,8 @@ Public Class frmVRMQry
             SoapRequest &= "        <VRM>" & Trim$(field(lblVrm.Text, "-", 1)) & "</VRM>" & vbCrLf
             ' A raw "&" would make the envelope invalid XML, so it is sent as "and". The date is
             ' prefixed with a "^" separator.
-            SoapRequest &= "        <Uc>" & Format(Now, "MMM dd yyyy") & "^" & Replace(txtDataLog.Text.Trim, "&", "and") & "</Uc>" & vbCrLf
-            SoapRequest &= "        <Cdets>" & txtCConn.Text.Trim & "^" & txtCCno.Text.Trim & "^" & txtCemail.Text.Trim & "^" & strVRM & "</Cdets>" & vbCrLf
+            SoapRequest &= "        <Uc>" & Format(Now, "MMM dd yyyy") & "^" & System.Security.SecurityElement.Escape(Replace(txtDataLog.Text.Trim, "&", "and")) & "</Uc>" & vbCrLf
+            SoapRequest &= "        <Cdets>" & System.Security.SecurityElement.Escape(txtCConn.Text.Trim) & "^" & System.Security.SecurityElement.Escape(txtCCno.Text.Trim) & "^" & System.Security.SecurityElement.Escape(txtCemail.Text.Trim) & "^" & strVRM & "</Cdets>" & vbCrLf
             SoapRequest &= "    </UpVRMerr>" & vbCrLf
             SoapRequest &= "  </soap:Body>" & vbCrLf
             SoapRequest &= "</soap:Envelope>"
