@@ -40,7 +40,7 @@ Partial Public Class frmWhatsNew
 
             If e.KeyCode = Keys.F3 And Me.cmdPrev.Enabled And Me.cmdPrev.Visible = True Then cmdPrev_Click(cmdPrev, New System.EventArgs)
             If e.KeyCode = Keys.F4 And Me.cmdNext.Enabled And Me.cmdNext.Visible = True Then cmdNext_Click(cmdNext, New System.EventArgs)
-            If e.KeyCode = Keys.F3 Then Me.cmdPrint.PerformClick()
+            If e.KeyCode = Keys.F3 And Not Me.cmdPrev.Visible Then Me.cmdPrint.PerformClick()
             If e.KeyCode = Keys.F2 Then Me.CmdEmail.PerformClick()
             If e.KeyCode = Keys.Escape Then
                 ' The key press is suppressed so Escape does not also reach the control that has
@@ -146,14 +146,13 @@ Partial Public Class frmWhatsNew
             VrmAr = Nothing
             ReDim VrmAr(0)
             If File.Exists(VRMPath & "lv.dl") Then File.Delete(VRMPath & "lv.dl")
-        Catch ex As Exception
-            E7000(ModuleName & System.Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
-        Finally
             Me.cmdClearLV.Visible = False
             MsgBox(
                  "Now Complete              ",
                 vbInformation,
                 "Complete")
+        Catch ex As Exception
+            E7000(ModuleName & System.Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", False)
         End Try
     End Sub
 
@@ -266,7 +265,7 @@ Partial Public Class frmWhatsNew
             WebBrowser1.Navigate("http://api.clickatell.com/mms/si_push?api_id=YOUR_API_ID&" &
                                  "user=YOUR_USER&password=YOUR_PASSWORD&" &
                                  "to=" & txtMob.Text &
-                                 "&si_text=" & Replace(txtMsg.Text, " ", "+") &
+                                 "&si_text=" & Uri.EscapeDataString(txtMsg.Text) &
                                  "&si_id=101" &
                                  "&si_url=" & SMSurl)
             MsgBox("Image has been sent    ", vbInformation + MsgBoxStyle.OkCancel, "Sent")
@@ -344,7 +343,8 @@ Partial Public Class frmWhatsNew
     Private Sub cmdClearECPLog_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles cmdClearECPLog.Click
         Try
-            If File.Exists(Path & "ecplog.txt") Then File.Delete(Path & "ecplog.txt")
+            If SYBEMEXCode = "FPS" AndAlso File.Exists(Path & "fpslog.txt") Then File.Delete(Path & "fpslog.txt")
+            If SYBEMEXCode <> "FPS" AndAlso File.Exists(Path & "ecplog.txt") Then File.Delete(Path & "ecplog.txt")
             ' The list is cleared along with the file so the screen matches the deleted log.
             Me.lstNew.Items.Clear()
         Catch ex As Exception
