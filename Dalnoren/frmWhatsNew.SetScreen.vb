@@ -67,16 +67,17 @@ Partial Public Class frmWhatsNew
                     lblServer1.BringToFront()
 
                     If VrmSupplier = "BB" Then
-                        lblVrm1.Text = "Kestrel"
+                        lblVrm1.Text = "Kestrel : "
                     ElseIf InStr(VrmUrlini, "vrm") > 0 Then
-                        lblVrm1.Text = VrmSupplier & " : VI"
+                        lblVrm1.Text = VrmSupplier & " : VI "
                     Else
                         lblVrm1.Text = VrmSupplier & " : "
                     End If
                     lblVrm1.BringToFront()
-                    lblVrm1.Text = "Primary - " & Field(VrmUrlini, "/", 3)
                     If RunBackupVRMURL = True Then
-                        lblVrm1.Text = "Backup - " & Field(BackupVRMURL, "/", 3)
+                        lblVrm1.Text &= "Backup - " & Field(BackupVRMURL, "/", 3)
+                    Else
+                        lblVrm1.Text &= "Primary - " & Field(VrmUrlini, "/", 3)
                     End If
 
                     If Trim(Branch) <> String.Empty Then lblVrmPath2.Text = Branch Else lblVrmPath2.Text = "Stand Alone"
