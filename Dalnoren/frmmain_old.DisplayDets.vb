@@ -9,7 +9,7 @@ Partial Public Class frmmain_old
 #Region "Display"
     Private Sub DisplayDets()
         Dim SubName As Object
-        Dim XmlDoc As XmlDocument
+        Dim XmlDoc As New XmlDocument
         Dim PartNums As String
         Dim CatPart As String
 
@@ -114,6 +114,7 @@ Partial Public Class frmmain_old
                 With New frmWhatsNew
                     .xWhichScreen = 9
                     .ShowDialog()
+                    .Dispose()
                 End With
             End If
         End If
@@ -178,7 +179,7 @@ Partial Public Class frmmain_old
         ' DataSource is cleared before parsing, so it is still Nothing at the end when the reply
         ' has no data node, and NoPartsSec is then set.
         flxCatParts.DataSource = Nothing
-        If root.LastChild.FirstChild IsNot Nothing Then
+        If root IsNot Nothing AndAlso root.LastChild IsNot Nothing AndAlso root.LastChild.FirstChild IsNot Nothing Then
             Dim catnodes As XmlNodeList
             catnodes = root.LastChild.FirstChild.SelectNodes("AC")
 
