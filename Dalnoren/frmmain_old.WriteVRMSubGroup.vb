@@ -68,6 +68,7 @@ Partial Public Class frmmain_old
         Dim VRMNew As Boolean
         Dim FileLine As String
         Dim LockDate As String
+        Dim LockHeld As Boolean = False
         If RecHist Then Exit Sub
         Dim SrdbR As IO.StreamReader = Nothing
         Dim SrdbW As IO.StreamWriter = Nothing
@@ -115,6 +116,7 @@ Partial Public Class frmmain_old
                 'Now can confidently go and write the flat file
                 SrdbW = OpenWriter(VRMPath & "lvh.lck", False)
                 CloseWriter(SrdbW, True)
+                LockHeld = True
             End If
             'Now add the program group and subgroup to the VRM's entry in the history,
             'or start a new entry if the VRM is not yet there.
@@ -172,12 +174,13 @@ NoVRMSave:
                 End If
             End If
             'Delete related lock file to allow other users to update the history file.
-            IO.File.Delete(VRMPath & "lvh.lck")
+            If LockHeld Then IO.File.Delete(VRMPath & "lvh.lck") : LockHeld = False
         Catch ex As Exception
             MsgBox("Problem writing VRM history - " & Err.Description, MsgBoxStyle.Information, "Write VRM History")
             E7000(OKName & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", True)
         Finally
             CloseReader(SrdbR, False) : CloseWriter(SrdbW, False)
+            If LockHeld Then IO.File.Delete(VRMPath & "lvh.lck")
         End Try
     End Sub
     '*************************************************************
