@@ -707,7 +707,7 @@ Partial Public Class frmmain_old
                         End If
                     End If
 
-                    If InStr(UCase(PrtGrd(r, 1)), DecVin, CompareMethod.Text) > 0 Then
+                    If Not RecIsIDENT AndAlso InStr(UCase(PrtGrd(r, 1)), DecVin, CompareMethod.Text) > 0 Then
                         RecIsIDENT = True : PrtGrd(r, 47) = PrtGrd(r, 47) & "IDENT" & "^"
                     End If
                     If Not RecIsIDENT Then
@@ -723,13 +723,13 @@ Partial Public Class frmmain_old
                     End If
 
                     If InStr(DecVin, ";", CompareMethod.Text) Then
+                        Dim IdentBefore As Boolean = RecIsIDENT
                         DecVin = Replace(DecVin, "(", "", 1, -1, CompareMethod.Text)
                         DecVin = Replace(DecVin, ")", "", 1, -1, CompareMethod.Text)
                         ' The loops run to field_max + 1, treating field_max as the number of
                         ' separators, so "A;B;C" gives three parts. The first part found stops the
-                        ' loop. If no part is found, the IDENT flag ends False whatever the
-                        ' earlier checks decided, but any "IDENT^" already added to column 47
-                        ' stays.
+                        ' loop. If no part is found, the IDENT flag keeps the result of the
+                        ' earlier checks, along with any "IDENT^" already added to column 47.
                         For y = 1 To field_max(DecVin, ";") + 1
                             If InStr(PrtGrd(r, 1), field(DecVin, ";", y), CompareMethod.Text) Then
                                 RecIsIDENT = True : Exit For
@@ -738,6 +738,7 @@ Partial Public Class frmmain_old
                             End If
                         Next
                         If RecIsIDENT Then PrtGrd(r, 47) = PrtGrd(r, 47) & "IDENT" & "^" : RecMatchedExact = True
+                        If IdentBefore Then RecIsIDENT = True
                     End If
 
                     ' If DecVin held a ";", its brackets were already removed above, so this
@@ -794,7 +795,7 @@ Partial Public Class frmmain_old
 
                     ElseIf Trim(PrtGrd(r, 47)) <> String.Empty Then
                         'CN VIN ENGINO MUST COME IN ORDER DEFINED, SO PUT VIN FIRST THEN TAIL IN ENGNO .... (EXPECTING THEM TO BE MUTUALLY EXCLUSIVE)
-                        If InStr(PrtGrd(r, 47), VrmC.EngC, CompareMethod.Text) = 0 Then
+                        If InStr(PrtGrd(r, 47), "ENGNO", CompareMethod.Text) = 0 Then
                             PrtGrd(r, 47) = PrtGrd(r, 47) & "ENGNO^"
                         End If
 
