@@ -27,6 +27,7 @@ Partial Public Class frmmain_old
                 Dim memStream As New IO.MemoryStream
                 Dim tooltipText As System.Text.StringBuilder
 
+                Try
                 If curImgPath <> "" Then
                     Dim imgPath As String = PicUrl & RowItem("ImgPath")
                     If imgPath.Contains("~") Then
@@ -80,10 +81,11 @@ Partial Public Class frmmain_old
                     ToolTip.BackgroundGradient = C1.Win.C1SuperTooltip.BackgroundGradient.None
                     ToolTip.BackColor = Color.White
                     ToolTip.SetToolTip(flxCatParts, tooltipText.ToString)
-
+                End If
+                Finally
                     wbClient.Dispose()
                     memStream.Dispose()
-                End If
+                End Try
             End If
 
         Catch ex As Exception
@@ -140,10 +142,10 @@ Partial Public Class frmmain_old
                     drAP("Cust1") = APPartDets(2)
 
                     If APPartDets.Length > 6 Then
-                        drAP("Order Qty") = APPartDets(7)
+                        If APPartDets.Length > 7 Then drAP("Order Qty") = APPartDets(7)
                         drAP("Product Information") = APPartDets(6)
                     End If
-                    If APPartDets.Length > 10 Then
+                    If APPartDets.Length > 14 Then
                         drAP("Cust2") = APPartDets(14)
                     End If
                     ACDATASET.Tables("AutoPartParts").Rows.Add(drAP)
@@ -201,14 +203,17 @@ Partial Public Class frmmain_old
     Private Sub ddCarList_DropDownClosed(sender As Object, e As C1.Win.C1Input.DropDownClosedEventArgs) Handles ddCarList.DropDownClosed
 
         ' Only a five-part "Make^Model^Sub-model^Engine^Year" entry is applied; any other text is
-        ' ignored. The order of the assignments matters: when KeepRunning is set, each combo's
-        ' TextChanged handler clears the levels below it.
+        ' ignored. The guard is held off while the combos are assigned, since when KeepRunning is
+        ' set each combo's TextChanged handler clears the levels below it.
         Dim xCar() As String = ddCarList.Text.Split("^")
         If xCar.Count = 5 Then
+            Dim xKeep As Boolean = KeepRunning
+            KeepRunning = False
             lstSelMod.Text = xCar(1)
             lstSelSmod.Text = xCar(2)
             lstSelEng.Text = xCar(3)
             lstSelYear.Text = xCar(4)
+            If xKeep Then KeepRunning = True
             ' The make is written back last, replacing the combined text.
             ddCarList.Text = xCar(0)
             ' Once cleared, RePopulatePartsGrid opens frmConfig only if NoPartsSec is set again
