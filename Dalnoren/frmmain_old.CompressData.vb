@@ -65,16 +65,14 @@ Partial Public Class frmmain_old
                 ' Slot i - 1 collects column Xinfo i, for i from 1 to 20.
                 xinfo = New List(Of String)(New String() {"", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", ""})
 
-                ' The filter is built by concatenation. A value containing a single quote makes
-                ' the expression invalid, and the Catch then ends the whole loop.
-                Dim rows() As DataRow = dt.Select(("[Part Number] = '" & dr("Part Number") & "' AND Sec = '" & dr("Sec") & "' AND Years = '" & dr("Years") & "'"))
+                ' The filter is built by concatenation, with any single quote in a value doubled.
+                Dim rows() As DataRow = dt.Select(("[Part Number] = '" & dr("Part Number").ToString.Replace("'", "''") & "' AND Sec = '" & dr("Sec").ToString.Replace("'", "''") & "' AND Years = '" & dr("Years").ToString.Replace("'", "''") & "'"))
                 For Each row As DataRow In rows
-                    ' Tokens are deduplicated by substring, so "GT" is skipped once "GTI" is
-                    ' present. Empty tokens from double spaces are always skipped, because
-                    ' Contains("") is True.
+                    ' Tokens are deduplicated as whole words, so "GT" is still added once "GTI" is
+                    ' present. Empty tokens from double spaces are always skipped.
                     Dim details() As String = row("Model Details").ToString.Split(" ")
                     For Each det As String In details
-                        If Not modeldetails.Contains(det) Then
+                        If det <> "" And Not (" " & modeldetails.Replace("^", " ")).Contains(" " & det & " ") Then
                             modeldetails = modeldetails & det & " "
                         End If
                     Next
@@ -141,9 +139,9 @@ Partial Public Class frmmain_old
                         em1 = ey
                     End If
 
-                    ' sm is a string compared with numbers here. An empty sm, from a Years value
-                    ' that is null or has no "-", cannot convert to Double and throws.
-                    If sm > 50 And sm <= 99 Then
+                    ' Val turns an empty sm, from a Years value that is null or has no "-", into 0
+                    ' instead of throwing.
+                    If Val(sm) > 50 And Val(sm) <= 99 Then
                         If sm1 > 50 And sm1 <= 99 Then
                             ' Both operands are strings here, so this is a text comparison: "9"
                             ' sorts after "10".
@@ -196,14 +194,14 @@ Partial Public Class frmmain_old
                     End If
 
                     If Not IsDBNull(row("Pos")) Then
-                        ' Substring dedup: "LH" is not added once "LHF" is present.
-                        If row("Pos") <> "" And Not pos.Contains(row("Pos")) Then
+                        ' Whole-value dedup: "LH" is still added once "LHF" is present.
+                        If row("Pos") <> "" And Not (delimiter & pos).Contains(delimiter & row("Pos") & delimiter) Then
                             pos = pos & row("Pos") & delimiter
                         End If
                     End If
 
                     If Not IsDBNull(row("FT")) Then
-                        If row("FT") <> "" And Not ft.Contains(row("FT")) Then
+                        If row("FT") <> "" And Not (delimiter & ft).Contains(delimiter & row("FT") & delimiter) Then
                             ft = ft & row("FT") & delimiter
                         End If
 
@@ -219,7 +217,7 @@ Partial Public Class frmmain_old
 
                     If Not IsDBNull(row("Body")) Then
                         If row("Body") <> "" Then
-                            If Not body.Contains(row("Body")) Then
+                            If Not (delimiter & body).Contains(delimiter & row("Body") & delimiter) Then
                                 body = body & row("Body") & delimiter
                             End If
                         Else
@@ -233,30 +231,29 @@ Partial Public Class frmmain_old
                         End If
                     End If
 
-                    ' An empty CC, Cyl, Cam or Trans is never appended, because Contains("") is
-                    ' True.
+                    ' An empty CC, Cyl, Cam or Trans is never appended.
                     If Not IsDBNull(row("CC")) Then
-                        If Not cc.Contains(row("CC")) Then
+                        If row("CC").ToString <> "" And Not (delimiter & cc).Contains(delimiter & row("CC") & delimiter) Then
                             cc = cc & row("CC") & delimiter
                         End If
                     End If
 
                     If Not IsDBNull(row("Cyl")) Then
-                        If Not cyl.Contains(row("Cyl")) Then
+                        If row("Cyl").ToString <> "" And Not (delimiter & cyl).Contains(delimiter & row("Cyl") & delimiter) Then
                             cyl = cyl & row("Cyl") & delimiter
                         End If
                     End If
 
 
                     If Not IsDBNull(row("Cam")) Then
-                        If Not camvalve.Contains(row("Cam")) Then
+                        If row("Cam").ToString <> "" And Not (delimiter & camvalve).Contains(delimiter & row("Cam") & delimiter) Then
                             camvalve = camvalve & row("Cam") & delimiter
                         End If
                     End If
 
                     If Not IsDBNull(row("Valve")) Then
                         If row("Valve") <> "" Then
-                            If Not valves.Contains(row("Valve")) Then
+                            If Not (delimiter & valves).Contains(delimiter & row("Valve") & delimiter) Then
                                 valves = valves & row("Valve") & delimiter
                             End If
                         Else
@@ -271,7 +268,7 @@ Partial Public Class frmmain_old
                     End If
 
                     If Not IsDBNull(row("Trans")) Then
-                        If Not trans.Contains(row("Trans")) Then
+                        If row("Trans").ToString <> "" And Not (delimiter & trans).Contains(delimiter & row("Trans") & delimiter) Then
                             trans = trans & row("Trans") & delimiter
                         End If
                     End If
@@ -279,9 +276,9 @@ Partial Public Class frmmain_old
                     For i = 1 To 20
                         If Not IsDBNull(row("Xinfo" & i)) Then
                             If row("Xinfo" & i) <> "" Then
-                                ' The trailing "^" makes a match end at a value boundary. "AB" is
-                                ' still added after "ABC^,", but "C" is not.
-                                If Not xinfo(i - 1).Contains(row("Xinfo" & i) & "^") Then
+                                ' The leading "," and trailing "^," make a match cover a whole
+                                ' value, so "AB" and "C" are both still added after "ABC^,".
+                                If Not ("," & xinfo(i - 1)).Contains("," & row("Xinfo" & i) & "^,") Then
                                     xinfo(i - 1) = xinfo(i - 1) & row("Xinfo" & i) & "^,"
                                 End If
                             End If
