@@ -448,6 +448,7 @@ Public Class frmUserCatDetails
             ' rebinds the grid to NwDat.
             GetList()
         Catch ex As Exception
+            frmList.Enabled = True
             E7000(ModuleName & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
         Finally
             Me.Cursor = Cursors.Default
@@ -924,7 +925,7 @@ Public Class frmUserCatDetails
 
     Private Sub lstEng_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstEng.SelectedValueChanged
         ' Ticking or unticking "(All)" applies the same state to every other size.
-        If lstEng.SelectedItem.ToString.ToUpper = "(ALL)" Then
+        If lstEng.SelectedItem IsNot Nothing AndAlso lstEng.SelectedItem.ToString.ToUpper = "(ALL)" Then
 
             If lstEng.GetItemChecked(lstEng.SelectedIndex) = True Then
                 For I = 1 To lstEng.Items.Count - 1
