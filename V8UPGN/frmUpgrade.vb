@@ -58,8 +58,10 @@ Public Class frmUpgrade
                                 IO.File.Delete(Acatini & "oldacat.exe")
                                 ListBox1.Items.Add("Delete oldacat.exe")
                             End If
-                            Rename(Acatini & "acat.exe", Acatini & "oldacat.exe")
-                            ListBox1.Items.Add("acat.exe = oldacat.exe")
+                            If IO.File.Exists(Acatini & "acat.exe") Then
+                                Rename(Acatini & "acat.exe", Acatini & "oldacat.exe")
+                                ListBox1.Items.Add("acat.exe = oldacat.exe")
+                            End If
                         Catch ex As Exception
                             Rename(Acatini & "acat.exe", Acatini & "oldacat" & Now.Hour & Now.Minute & Now.Second & ".exe")
                             ListBox1.Items.Add("acat.exe = oldacat" & Now.Hour & Now.Minute & Now.Second & ".exe")
@@ -91,6 +93,9 @@ Public Class frmUpgrade
             End
 
         Catch ex As Exception
+            ListBox1.Items.Add("Update failed - " & ex.Message)
+            lblInfo.Text = "Update failed"
+            MsgBox("Update failed: " & ex.Message, vbExclamation)
             If IO.File.Exists(Acatini & "acatV8.zip") Then
                 IO.File.Delete(Acatini & "acatV8.zip")
                 ListBox1.Items.Add("Delete acatV8.zip")
