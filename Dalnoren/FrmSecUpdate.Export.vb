@@ -21,7 +21,7 @@ Partial Public Class FrmSecUpdate
             ' case-insensitive anyway. Any title other than the two checked here falls through to
             ' the query export.
             If UCase(Me.Text) = "STATISTICS REPORT" Then
-                If Strings.Left(UCase(SYBEMEXCode), 5) = "DORRADEX" Then
+                If Strings.Left(UCase(SYBEMEXCode), 8) = "DORRADEX" Then
                     ' "/" is removed from the report name because it would otherwise be read as a
                     ' path separator in the file name.
                     path = "q:\aconline\" & Replace(Me.cmbRep.Text, "/", "") & "-" & Me.cmbMonth.Text & ".txt"
@@ -55,7 +55,7 @@ Partial Public Class FrmSecUpdate
 
                 Dalnoren.CloseWriter(W, True)
                 Me.Cursor = Cursors.Default
-                If Strings.Left(UCase(SYBEMEXCode), 5) = "DORRADEX" Then
+                If Strings.Left(UCase(SYBEMEXCode), 8) = "DORRADEX" Then
                     MsgBox("Report exported to -> Q:Aconline\" & Replace(Me.cmbRep.Text, "/", "") & "-" & Me.cmbMonth.Text & ".txt", MsgBoxStyle.OkOnly)
                 Else
                     MsgBox("Report exported to -> " & Dalnoren.Path & Replace(Me.cmbRep.Text, "/", "") & "-" & Me.cmbMonth.Text & ".txt", MsgBoxStyle.OkOnly)
@@ -245,9 +245,13 @@ Partial Public Class FrmSecUpdate
                             End If
                             ' Logical column 13 fills the "Unique ID" header column, which is
                             ' always last.
-                            sb.Append(vbTab & """" & Trim(Me.RepD(I, NewIndex(13))) & """")
+                            If SYBEMEXCode = "DALVAREX" Then
+                                sb.Append(vbTab & Trim(Me.RepD(I, NewIndex(13))))
+                            Else
+                                sb.Append(vbTab & """" & Trim(Me.RepD(I, NewIndex(13))) & """")
+                            End If
 
-                            W.WriteLine(sb.ToString)
+                            W.WriteLine(Replace(sb.ToString, vbLf, " "))
                         End If
                     Next
                 End If
