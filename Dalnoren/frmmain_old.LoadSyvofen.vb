@@ -34,6 +34,7 @@ Partial Public Class frmmain_old
             If DownloadNewFile = True Then
 DownloadLatest:
                 LoadFile = True
+                DownloadNewFile = True
 
                 If Not File.Exists("upfile.exe") Then
                     DownloadFile("https://www.partscatalogue.example/acweb/download/stock/upfile.exe", Path + "upfile.exe", False)
@@ -46,16 +47,19 @@ DownloadLatest:
                 DownloadFile("https://www.partscatalogue.example/download/stock/arcnew.zip", Path + "arcnew.zip", False)
 
                 Application.DoEvents()
-                System.IO.File.Create("ARCLL.dl")
+                System.IO.File.Create(Path + "ARCLL.dl")
 
-                Shell(Path + "upfile.exe" + " " + Path + "arcnew.zip", AppWinStyle.Hide)
+                Shell(Path + "upfile.exe" + " " + Path + "arcnew.zip", AppWinStyle.Hide, True)
 
                 Me.Enabled = True
                 Me.Text = SaveTitle
             End If
 
             If LoadFile = True Then
-                If Not File.Exists(Path + "arc.dl") Then GoTo DownloadLatest
+                If Not File.Exists(Path + "arc.dl") Then
+                    If DownloadNewFile = True Then Exit Sub
+                    GoTo DownloadLatest
+                End If
                 ArncAr = xArrayCOM.newXArrayDB
                 ArncAr.Clear()
 
@@ -104,6 +108,8 @@ DownloadLatest:
             End If
 
         Catch exSQL As Exception
+            Me.Enabled = True
+            Me.Text = SaveTitle
 
             E7000(x & MethodBase.GetCurrentMethod().Name, exSQL, "", False)
         Finally
@@ -135,6 +141,7 @@ DownloadLatest:
             If (File.Exists(Path & "qcb" & PCname)) Then
                 Dim rdr As StreamReader = OpenReader(Path & "qcb" & Pcn)
                 Do Until rdr.EndOfStream
+                    If Counter > 2 Then Exit Do
                     If Counter = 0 Then SyvofenBranchs = rdr.ReadLine
                     If Counter = 1 Then SyvofenEmails = rdr.ReadLine
                     If Counter = 2 Then SyvofenVelvotoBranch = Not (Val(rdr.ReadLine) = 0)
@@ -154,6 +161,7 @@ DownloadLatest:
             If DownloadNewFile = True Then
 DownloadLatest:
                 LoadFile = True
+                DownloadNewFile = True
 
                 Me.Enabled = False
                 Me.Text = "    PLEASE WAIT.....   DOWNLOADING LATEST STOCK AND PRICE INFORMATION"
@@ -178,7 +186,7 @@ DownloadLatest:
                 End If
 
                 Application.DoEvents()
-                Shell("""" & Path & "upfile.exe"" """ & Path & "qco.zip""", AppWinStyle.Hide)
+                Shell("""" & Path & "upfile.exe"" """ & Path & "qco.zip""", AppWinStyle.Hide, True)
 
                 Application.DoEvents()
 
@@ -188,7 +196,10 @@ DownloadLatest:
             End If
 
             If LoadFile = True Then
-                If Not File.Exists(Path & "qco.dl") Then GoTo DownloadLatest
+                If Not File.Exists(Path & "qco.dl") Then
+                    If DownloadNewFile = True Then Exit Sub
+                    GoTo DownloadLatest
+                End If
                 ArncAr = xArrayCOM.newXArrayDB
 
                 Dim SyvofenItems As Integer
@@ -244,6 +255,9 @@ DownloadLatest:
             End If
 
         Catch exSQL As Exception
+            Me.Enabled = True
+            Me.Text = SaveTitle
+            Me.Cursor = Cursors.Default
             If ErrCtl = "KillQCO" Then
                 If File.Exists(Path & "qco.zip") Then
                     File.Move(Path & "qco.zip", Path & Format(Now, "HHmmss", False) & "qco.zip")
@@ -427,7 +441,7 @@ DownloadLatest:
     End Sub
     Private Sub flxCatParts_DataBindingComplete(sender As Object, e As EventArgs) Handles flxCatParts.DataBindingComplete
         For Each rw As C1.Win.C1FlexGrid.Row In flxCatParts.Rows
-            flxCatParts.SetCellImage(rw.DataIndex, 4, CType(My.Resources.ResourceManager.GetObject("GridPicture"), Image))
+            If rw.Index >= flxCatParts.Rows.Fixed Then flxCatParts.SetCellImage(rw.Index, 4, CType(My.Resources.ResourceManager.GetObject("GridPicture"), Image))
         Next
     End Sub
     Private Sub SetImageCol()
