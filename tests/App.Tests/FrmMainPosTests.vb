@@ -346,7 +346,7 @@ Public Class FrmMainPosTests
         Assert.DoesNotContain("PLEASE WAIT", Main.Text)
         LookUp("AB12CDE", "Pads", "P24061")
         Assert.Contains(Rows(Main.flxAutoPartDets), Function(l) l.StartsWith("|P24061|Brembo front pad set|") AndAlso l.Contains("|Dundee|B03|"))
-        ' Its retries use the upfile.exe that the first start left beside the program.
+        ' Its download uses the upfile.exe that the first start left beside the program.
         Assert.DoesNotContain("upfile.exe", Server.Log.Substring(requests))
         ' Today's file, whose last line is the part's second branch: both branches are listed.
         Main.Dispose()
