@@ -204,11 +204,7 @@ Partial Public Class frmMain
                 Dim CPVis As Boolean = False
                 If dtAP IsNot Nothing Then
                     WriteAClog("DisplayAPGrid - dtAP = Start")
-                    If prevCostVis Then
-                        CPVis = prevCostVis
-                    Else
-                        CPVis = False
-                    End If
+                    CPVis = prevCostVis
                     flxAutoPartDets.AllowResizing = C1.Win.C1FlexGrid.AllowResizingEnum.Columns
                     flxAutoPartDets.AllowFiltering = True
                     flxAutoPartDets.AllowEditing = False

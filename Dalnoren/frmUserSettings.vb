@@ -11,13 +11,7 @@ Public Class frmUserSettings
         ' change.
         If OriginalSize <> cmbTextSize.Text Then
             If MsgBox("Do you want to save your changes?", MsgBoxStyle.YesNo, "Save or Discard changes") = MsgBoxResult.Yes Then
-                'save changes back to the not encrypted file
-                Dim FontWriter As Object = OpenWriter(Application.StartupPath & "\" & Pcn & "largerfont.dl", False)
-                With FontWriter
-                    .WriteLine(cmbTextSize.Text)
-                    CloseWriter(FontWriter, True)
-                End With
-                OriginalSize = cmbTextSize.Text
+                SaveLocalSize()
                 SavedSettings = True
             End If
         End If
@@ -46,6 +40,10 @@ Public Class frmUserSettings
         ' This is the same request as the load, with the chosen size added after the last caret.
         ' Both the server copy and the local file are written here.
         ACwebPrimaryAllServices.CWREP(UserName, Encr(Password, False), "", "", "", "", (SYBEMEXCode & "^" & Pcn & "^" & "FONTSIZE^" & cmbTextSize.Text), 203, 0)
+        SaveLocalSize()
+    End Sub
+
+    Private Sub SaveLocalSize()
         'save changes back to the not encrypted file
         Dim FontWriter As Object = OpenWriter(Application.StartupPath & "\" & Pcn & "largerfont.dl", False)
         With FontWriter
