@@ -1,11 +1,11 @@
 Namespace Dalnoren
-Module Module1
+Module RandomColours
     ''' <summary>
     ''' The same seed always gives the same colour. Each channel is 0 to 127, so the colour is dark.
     ''' </summary>
     Public Function RandomColour(ByVal Seed As Integer) As Color
         Dim RndColour(2) As [Byte]
-        Dim RndNumber As Object = New Random(Seed)
+        Dim RndNumber As New Random(Seed)
         RndColour(0) = RndNumber.[Next](128)
         RndColour(1) = RndNumber.[Next](128)
         RndColour(2) = RndNumber.[Next](128)
