@@ -37,7 +37,7 @@ Public Class CarList
             Dim [cdate] As String = Format(Now(), "yyyy", False)
             Dim ydate As String = "1980"
             ' One entry for each year from the current year back to 1980, with both ends included.
-            For x As Integer = 0 To CInt(CStr(Val([cdate]) - Val(ydate)))
+            For x As Integer = 0 To CInt(Val([cdate]) - Val(ydate))
                 lstYear.Items.Add([cdate] - x)
                 MForm.lstSelYear.Items.Add([cdate] - x)
             Next x

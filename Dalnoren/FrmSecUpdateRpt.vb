@@ -1015,13 +1015,13 @@ Public Class FrmSecUpdateRpt
         If DoingEvents Then Exit Sub
         If e.Row <= 0 Then Exit Sub
         ' Grid row 1 is RepD row 0, because grid row 0 is the header.
-        Dim myRowNum As Object = CType(e.Row - 1, Object)
+        Dim myRowNum As Integer = e.Row - 1
 
         ' The current row is left unstyled so the selection highlight shows.
         If Not e.Row = grdPref.Row Then
-            If RepD.UpperBound(1) >= CInt(myRowNum) Then
+            If RepD.UpperBound(1) >= myRowNum Then
                 If RepD.UpperBound(2) >= NewIndex(5) Then
-                    If field(UCase(RepD(CInt(myRowNum), NewIndex(4))), "^", 2) = "X" Then
+                    If field(UCase(RepD(myRowNum, NewIndex(4))), "^", 2) = "X" Then
                         grdPref.Rows(e.Row).Style = ACColours.GreyLine
                         e.Style = ACColours.GreyLine
                     End If

@@ -349,7 +349,7 @@ Partial Public Class MainForm
             If SYBEMEXCode = "UPART" Or SYBEMEXCode = "UPARTE" Then
                 ' On leave this list goes back to RGB 0,51,102 rather than the black used by the
                 ' vehicle lists.
-                lstSubGrp.ForeColor = Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(51, Byte), Integer), CType(CType(102, Byte), Integer))
+                lstSubGrp.ForeColor = Color.FromArgb(0, 51, 102)
                 SetFontBold(lstSubGrp, False)
             End If
 

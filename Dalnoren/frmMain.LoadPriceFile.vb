@@ -388,8 +388,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub grdVRMnew_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grdVRMnew.MouseMove
-        SetToolTip(CType(CType(sender, C1.Win.C1FlexGrid.C1FlexGrid), SYBEMEXFlexGrid), ToolTip1)
-        SetToolTipCopied(CType(CType(sender, C1.Win.C1FlexGrid.C1FlexGrid), SYBEMEXFlexGrid), copiedToolTip)
+        SetToolTip(CType(sender, SYBEMEXFlexGrid), ToolTip1)
+        SetToolTipCopied(CType(sender, SYBEMEXFlexGrid), copiedToolTip)
     End Sub
 
 

@@ -214,7 +214,7 @@ Public Class frmPartsCompare
                 ' The row index is stored as the box name and read back with CInt in Check_Checked
                 ' and cmdComp_Click. Sorting is turned off above so that a row never moves away
                 ' from its box.
-                checkBox1.Name = CType(CType(R.Index, Integer), String)
+                checkBox1.Name = CType(R.Index, String)
 
                 AddHandler checkBox1.Click, AddressOf Check_Checked
 
