@@ -7,11 +7,11 @@ Public Class frmUpgrade
     Dim shObj = CreateObject("Shell.Application")
 
     Private Sub frmUpgrade_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim Acatini As String = "C:\garrevex\"
+        Dim AcatPath As String = "C:\garrevex\"
         Dim ZipFileName As String = ""
 
         Try
-            If IO.File.Exists(Acatini & "noV8upd.dl") Then
+            If IO.File.Exists(AcatPath & "noV8upd.dl") Then
                 ListBox1.Items.Add("Found noV8upd.dl")
                 End
             End If
@@ -28,58 +28,58 @@ Public Class frmUpgrade
                 Dim dwns As New Net.WebClient
 
                 'Get updated Autocat
-                dwns.DownloadFile(ZipFileName, Acatini & "acatV8.zip")
+                dwns.DownloadFile(ZipFileName, AcatPath & "acatV8.zip")
                 ListBox1.Items.Add("Downloaded acatv8.zip")
                 lblInfo.Text = "Download Complete - Please Wait..."
 
-                If IO.File.Exists(Acatini & "acatV8.zip") Then
-                    If IO.File.Exists(Acatini & "autocat.exe") Then
+                If IO.File.Exists(AcatPath & "acatV8.zip") Then
+                    If IO.File.Exists(AcatPath & "autocat.exe") Then
                         Try
-                            If IO.File.Exists(Acatini & "oldacatv8.exe") Then
-                                IO.File.Delete(Acatini & "oldacatv8.exe")
+                            If IO.File.Exists(AcatPath & "oldacatv8.exe") Then
+                                IO.File.Delete(AcatPath & "oldacatv8.exe")
                                 ListBox1.Items.Add("autocat.exe = oldacatv8.exe")
                                 ListBox1.Items.Add("Delete oldacatv8.exe")
                             End If
-                            Rename(Acatini & "autocat.exe", Acatini & "oldacatv8.exe")
+                            Rename(AcatPath & "autocat.exe", AcatPath & "oldacatv8.exe")
                         Catch ex As Exception
-                            Rename(Acatini & "autocat.exe", Acatini & "oldacatv8" & Now.Hour & Now.Minute & Now.Second & ".exe")
+                            Rename(AcatPath & "autocat.exe", AcatPath & "oldacatv8" & Now.Hour & Now.Minute & Now.Second & ".exe")
                             ListBox1.Items.Add("autocat.exe = oldacatv8" & Now.Hour & Now.Minute & Now.Second & ".exe")
                         End Try
                     End If
 
-                    Unzip(Acatini)
+                    Unzip(AcatPath)
                     ListBox1.Items.Add("autocat.exe unzipped")
 
-                    IO.File.Delete(Acatini & "acatV8.zip")
+                    IO.File.Delete(AcatPath & "acatV8.zip")
 
-                    If IO.File.Exists(Acatini & "autocat.exe") Then
+                    If IO.File.Exists(AcatPath & "autocat.exe") Then
                         Try
-                            If IO.File.Exists(Acatini & "oldacat.exe") Then
-                                IO.File.Delete(Acatini & "oldacat.exe")
+                            If IO.File.Exists(AcatPath & "oldacat.exe") Then
+                                IO.File.Delete(AcatPath & "oldacat.exe")
                                 ListBox1.Items.Add("Delete oldacat.exe")
                             End If
-                            If IO.File.Exists(Acatini & "acat.exe") Then
-                                Rename(Acatini & "acat.exe", Acatini & "oldacat.exe")
+                            If IO.File.Exists(AcatPath & "acat.exe") Then
+                                Rename(AcatPath & "acat.exe", AcatPath & "oldacat.exe")
                                 ListBox1.Items.Add("acat.exe = oldacat.exe")
                             End If
                         Catch ex As Exception
-                            Rename(Acatini & "acat.exe", Acatini & "oldacat" & Now.Hour & Now.Minute & Now.Second & ".exe")
+                            Rename(AcatPath & "acat.exe", AcatPath & "oldacat" & Now.Hour & Now.Minute & Now.Second & ".exe")
                             ListBox1.Items.Add("acat.exe = oldacat" & Now.Hour & Now.Minute & Now.Second & ".exe")
                         End Try
 
-                        If IO.File.Exists(Acatini & "acatV8.zip") Then
-                            IO.File.Delete(Acatini & "acatV8.zip")
+                        If IO.File.Exists(AcatPath & "acatV8.zip") Then
+                            IO.File.Delete(AcatPath & "acatV8.zip")
                             ListBox1.Items.Add("Delete acatV8.zip")
                         End If
 
-                        IO.File.Copy(Acatini & "autocat.exe", Acatini & "acat.exe")
+                        IO.File.Copy(AcatPath & "autocat.exe", AcatPath & "acat.exe")
                         ListBox1.Items.Add("autocat.exe renamed to acat.exe")
                     End If
                 End If
             End If
 
             'Delete old exe
-            Dim oldFiles As [String]() = IO.Directory.GetFiles(Acatini, "oldacat*.exe", IO.SearchOption.TopDirectoryOnly)
+            Dim oldFiles As [String]() = IO.Directory.GetFiles(AcatPath, "oldacat*.exe", IO.SearchOption.TopDirectoryOnly)
             For Each file As [String] In oldFiles
                 If IO.Path.GetFileName(file) <> "oldacat.exe" And IO.Path.GetFileName(file) <> "oldacatv8.exe" Then
                     Try
@@ -96,8 +96,8 @@ Public Class frmUpgrade
             ListBox1.Items.Add("Update failed - " & ex.Message)
             lblInfo.Text = "Update failed"
             MsgBox("Update failed: " & ex.Message, vbExclamation)
-            If IO.File.Exists(Acatini & "acatV8.zip") Then
-                IO.File.Delete(Acatini & "acatV8.zip")
+            If IO.File.Exists(AcatPath & "acatV8.zip") Then
+                IO.File.Delete(AcatPath & "acatV8.zip")
                 ListBox1.Items.Add("Delete acatV8.zip")
             End If
         End Try
