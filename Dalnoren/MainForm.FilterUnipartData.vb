@@ -145,8 +145,6 @@ Partial Public Class MainForm
             ResGrd.Clear()
             Ix = -1
 
-            If UPD Then Ix = -1
-
             For I = 0 To PrtGrd.UpperBound(1)
                 CPD = False
                 If UPD Then

@@ -211,16 +211,13 @@ Partial Public Class MainForm
                     Call CloseWriter(Rewr, True)
                 End If
             End If
-
-            'remove lock
-            If LockHeld Then File.Delete(VRMPath & "lvh.lck")
-            LockHeld = False
         Catch ex As Exception
             MsgBox("Problem writing VRM history - " & Err.Description, MsgBoxStyle.Information, "Write VRM History")
             Call E7000(ModuleName & System.Reflection.MethodInfo.GetCurrentMethod.Name, ex, "", True)
         Finally
             Call CloseReader(Rerd, False)
             Call CloseWriter(Rewr, False)
+            'remove lock
             If LockHeld Then File.Delete(VRMPath & "lvh.lck")
         End Try
     End Sub

@@ -158,10 +158,8 @@ Partial Public Class frmBuyersXref
                 ' loaded here instead.
                 If checkedChanged = False Then
                     Call DisplayXrefGrid(txtBuyXref.Text)
-                    checkedChanged = False
-                Else
-                    checkedChanged = False
                 End If
+                checkedChanged = False
             Case "Buyers"
                 txtBuyXref.Focus() ' stops it selecting whole part number
                 txtBuyXref.Text = Me.PartNumber
@@ -170,10 +168,8 @@ Partial Public Class frmBuyersXref
                 flxPartInfo.Visible = True
                 If checkedChanged = False Then
                     Call DisplayBuyersGrid(txtBuyXref.Text)
-                    checkedChanged = False
-                Else
-                    checkedChanged = False
                 End If
+                checkedChanged = False
         End Select
     End Sub
 

@@ -193,8 +193,8 @@ Partial Public Class frmNewExhaust
                 MatchCol = True
                 StTemp = String.Empty
                 ' Every row's mark is reset to "Z" before matching, so marks left by an earlier
-                ' search are cleared. Replace starts at position 1 and changes each occurrence of
-                ' the first "^" field's text in the cell.
+                ' search are cleared. Replace starts at position 1 and changes only the first
+                ' occurrence of the first "^" field's text in the cell.
                 grid(lpcountr, Coln) = Replace(grid(lpcountr, Coln), [Field](grid(lpcountr, Coln), "^", 1), "Z", 1, 1)
                 'First we check to see if a Model Filtering is required
                 If Trim(Sp) <> String.Empty Then 'if search based on model other than All Models

@@ -348,7 +348,7 @@ Public Class frmShowDistinct
                 my_tcst = String.Empty
                 ' Every row starts unmarked. The first "^" field of the marker column becomes "Z",
                 ' so a later "Y" sorts ahead of it in the ascending sort below. Replace changes
-                ' every case-insensitive occurrence of that text in the cell.
+                ' only the first case-insensitive occurrence of that text in the cell.
                 grid(cCount, Coln) = Replace(grid(cCount, Coln), field(grid(cCount, Coln), "^", 1), "Z", 1, 1, CompareMethod.Text)
                 ' An empty SP or PN means no filter on supplier (column 7) or part number (column
                 ' 4). Rows that fail a filter stay "Z".

@@ -173,13 +173,12 @@ NoVRMSave:
                     CloseWriter(SrdbW, True)
                 End If
             End If
-            'Delete related lock file to allow other users to update the history file.
-            If LockHeld Then IO.File.Delete(VRMPath & "lvh.lck") : LockHeld = False
         Catch ex As Exception
             MsgBox("Problem writing VRM history - " & Err.Description, MsgBoxStyle.Information, "Write VRM History")
             E7000(OKName & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", True)
         Finally
             CloseReader(SrdbR, False) : CloseWriter(SrdbW, False)
+            'Delete related lock file to allow other users to update the history file.
             If LockHeld Then IO.File.Delete(VRMPath & "lvh.lck")
         End Try
     End Sub
