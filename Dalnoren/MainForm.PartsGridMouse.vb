@@ -45,8 +45,7 @@ Partial Public Class MainForm
                         If RunBackupURL Then
                             MsgBox("This feature isn't available when running on the Backup server     ", MsgBoxStyle.Information, "Not Available")
                         Else
-                            XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & "&Password=" & Enc.Encr(Password, False) & "&MAMc=" & SYBEMEXCode & "^" & chkX & "^0" & "&V=" & "118"
-                            GetRemoteXML(XmlUrl, Nothing, "", 0)
+                            ACwebPrimaryAllServices.GetCustDatQ(UserName, Enc.Encr(Password, False), SYBEMEXCode & "^" & chkX & "^0", "118")
                         End If
 
                     End If

@@ -136,8 +136,7 @@ Public Class frmNotes
                     Else
                         Dim q As String = Tg(GetRow(GrdSNote), 7)
                         If Trim(q) <> String.Empty Then
-                            XmlUrl = MainUrl & "GetCustDatQ?UserName=" & UserName & "&Password=" & Enc.Encr(Password, False) & "&MAMc=" & SYBEMEXCode & "^" & q & "^0" & "&V=122"
-                            GetRemoteXML(XmlUrl, Nothing, "", 0)
+                            ACwebPrimaryAllServices.GetCustDatQ(UserName, Enc.Encr(Password, False), SYBEMEXCode & "^" & q & "^0", "122")
                         End If
                     End If
                 End If
