@@ -861,7 +861,7 @@ Public Class FrmSecUpdateRpt
             RCnt = 0
             TRecF = 0
             If SYBEMEXCode = "EPS" Then
-                XmlUrl = MainUrl & "CWREP?UserName=" & UserName & "&Password=" & Enc.Encr(Password) & "&Mamc=" & MyDate & "&Sg=" & EndDate & "&Mfg=0&modl=0&Supp=&V=9&Lim=0"
+                DnDv = ACwebPrimaryAllServices.CWREP(UserName, Enc.Encr(Password), MyDate, EndDate, "0", "0", "", "9", 0)
             Else
                 DnDv = ACwebPrimaryAllServices.GetSecInfo(UserName, Enc.Encr(Password), MyDate, EndDate)
             End If
