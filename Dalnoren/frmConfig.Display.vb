@@ -107,7 +107,7 @@ Partial Public Class frmConfig
 
                 If SYBEMEXCode = "EPS" Then
 
-                    XmlUrl = MainUrl & "GetSecOthFTECP?UserName=" & UserName & "&Password=" & Encr(Password, False) & "&Mamc=" & SYBEMEXCode & "&Sg=" & OtherSg & "^" & OtherProdCodes & "&Mfg=" & CurMake & "&Modl=" & CurModel & "&Smod=" & CurSMod & "&Engs=" & TmpStr & "&Styr=" & CurYear & "&EdYr=" & CurYear & "&ft=" & CurFuel
+                    ds = ACwebPrimaryAllServices.GetSecOthFTECP(UserName, Encr(Password, False), SYBEMEXCode, OtherSg & "^" & OtherProdCodes, CurMake, CurModel, CurSMod, CDbl(TmpStr), CurYear, CurYear, CurFuel)
                 Else
 
                     If pref = False Then
