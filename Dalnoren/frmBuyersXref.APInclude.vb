@@ -98,7 +98,6 @@ Partial Public Class frmBuyersXref
                 FPSIncude()
             Else
                 APInclude()
-                flxAutoPartDets.Rows(flxAutoPartDets.Row)("Qty") = "SOLD"
             End If
         End If
 
