@@ -69,11 +69,10 @@ Partial Public Class frmExhaust_copy
 
             Else
                 EstParts = xArrayCOM.newXArrayDB
+                ' A new EstParts starts with no rows and columns 0 to 13; each branch below
+                ' appends its own row for this part.
+                EstParts.ReDim(-1, -1, 0, 13)
             End If
-
-            ' Leaves EstParts with no rows and columns 0 to 13, so each branch below appends its
-            ' own single row for this part.
-            EstParts.ReDim(-1, -1, 0, 13)
 
             ' This route copies the selected part into the estimate and exits without marking it
             ' Sold or calling the link.
