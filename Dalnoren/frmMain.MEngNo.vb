@@ -10,14 +10,14 @@ Partial Public Class frmMain
     Inherits C1.Win.C1Ribbon.C1RibbonForm
 
     ''' <summary>
-    ''' Matches the current part line against the selected vehicle's engine code, engine number and,
-    ''' for APLL, the decoded VIN text. Results are written into the line. Column 52 becomes "X"
-    ''' when matched and "W" or "Z" otherwise. Column Col holds a '^'-joined record, and column 47
-    ''' collects "IDENT^", "VIN^" and "ENGNO^" tags. Under Option Compare Text, comparisons with =
-    ''' and InStr ignore case.
+    ''' Matches part line PartLine (a row of PrtGrd) against the selected vehicle's engine code,
+    ''' engine number and, for APLL, the decoded VIN text. Results are written into the line.
+    ''' Column 52 becomes "X" when matched and "W" or "Z" otherwise. Column Col holds a '^'-joined
+    ''' record, and column 47 collects "IDENT^", "VIN^" and "ENGNO^" tags. Under Option Compare
+    ''' Text, comparisons with = and InStr ignore case.
     ''' </summary>
-    Private Sub MEngNo()
-        Dim PartLine As Object, ModName As Object
+    Private Sub MEngNo(ByVal PartLine As Object)
+        Dim ModName As Object
         Dim EngCd As String, SNo As Integer, Row As Integer
         Dim Col As Integer, SNo2 As Integer
         Dim Found As Boolean, VinCheck As Boolean

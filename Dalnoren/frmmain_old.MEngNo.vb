@@ -17,9 +17,8 @@ Partial Public Class frmmain_old
     ''' engine-code columns. It writes the match key to column c, the status to column 52 and the
     ''' VIN/ENGNO request tokens to column 47.
     ''' </summary>
-    Private Sub MEngNo()
+    Private Sub MEngNo(ByVal r As Object)
 
-        Dim r As Object
         Dim SECTIONNAME As Object
 
         Dim EngCode1 As String = String.Empty
