@@ -362,6 +362,10 @@ Public Class FrmMainTilesTests
         Dim seen As New List(Of String)
         ' Latest section data: the sections updated in the last fortnight (Pagid's front pads).
         OnTile(Of FrmSecUpdateRpt)(main, Function(t) t.Tile2, Sub(f) seen.Add(f.Label3.Text & "|" & CStr(f.grdPref(f.grdPref.Rows.Fixed, 1))))
+        ' As EPS the same sections come through CWREP V=9.
+        Globals.SYBEMEXCode = "EPS"
+        OnTile(Of FrmSecUpdateRpt)(main, Function(t) t.Tile2, Sub(f) seen.Add(f.Label3.Text & "|" & CStr(f.grdPref(f.grdPref.Rows.Fixed, 1))))
+        Globals.SYBEMEXCode = "DEMO01"
         ' A lost sale, logged on the catalogue query screen as the exhaust screen opens it
         ' (frmNewExhaustVer2.cmdFback: screen 3, the part line and the vehicle), query type Lost Sale,
         ' on the PC that the program was started for (/PCN=).
@@ -421,7 +425,7 @@ Public Class FrmMainTilesTests
                                          seen.Add(f.WebBrowser1.Document.Title)
                                      End Sub)
         Next
-        Assert.Equal({"Total sections : 1|Pagid Front Pads", "Total Lost Sales : " & lost & "|FORD|FOCUS|ZETEC|1.6|2008|Exhaust Systems|BOSAL|EXH123|TESTPC1|Jo Bloggs, 01234 567890, ", """BOSAL""""EXH123""", Date.Now.ToString("MMM yyyy", New Globalization.CultureInfo("en-GB")) & "|Brake Pads", "Autocat+ Disclaimer|True",
+        Assert.Equal({"Total sections : 1|Pagid Front Pads", "Total sections : 1|Pagid Front Pads", "Total Lost Sales : " & lost & "|FORD|FOCUS|ZETEC|1.6|2008|Exhaust Systems|BOSAL|EXH123|TESTPC1|Jo Bloggs, 01234 567890, ", """BOSAL""""EXH123""", Date.Now.ToString("MMM yyyy", New Globalization.CultureInfo("en-GB")) & "|Brake Pads", "Autocat+ Disclaimer|True",
                       "What's New in Version 9", "Supplier Review", "Training - Walkthrough"}, seen)
         Assert.Equal("", Errors())
         main.Dispose()
