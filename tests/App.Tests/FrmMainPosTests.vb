@@ -161,6 +161,16 @@ Public Class FrmMainPosTests
         Press(Main, Keys.F11)
         Assert.Contains(Till(mark), Function(l) l.Contains("B101FreeChk  | P24061 | 7 | 2"))
         Assert.Contains(Till(mark), Function(l) l.Contains("PassPartToPOS P24061~7B~AB12CDE"))
+        ' The cross-reference screen refuses it too, and its line can then still be included.
+        Main.btnXRef.PerformClick()
+        Dim xref = Application.OpenForms.OfType(Of frmBuyersXref).First
+        xref.flxAutoPartDets.Rows(1)("Qty") = "lots"
+        xref.cmdInclude.PerformClick()
+        Assert.Equal("", xref.flxAutoPartDets.Rows(1)("Qty"))
+        xref.cmdInclude.PerformClick()
+        Assert.Equal("SOLD", xref.flxAutoPartDets.Rows(1)("Qty"))
+        Assert.Single(Till(mark), Function(l) l.Contains("PassPartToPOS 2355101~1B~AB12CDE"))
+        xref.Dispose()
     End Sub
 
     <Fact>
