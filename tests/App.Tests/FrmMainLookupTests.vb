@@ -306,6 +306,24 @@ Public Class FrmMainLookupTests
     End Sub
 
     <Fact>
+    Public Sub AlternativeSuppliersAsEpsListTheOtherSections()
+        ' The alternative suppliers, as ShowAltSuppliers opens them, for the vehicle looked up:
+        ' EPS reads the other sub-product's sections through GetSecOthFTECP.
+        Dim main = Start()
+        LookUp(main, "AB12CDE")
+        Globals.SYBEMEXCode = "EPS"
+        Dim seen As String = Nothing
+        WhenShown(Of frmConfig)(Sub(f) seen = CStr(f.grdPref(f.grdPref.Rows.Fixed, 0)) & "|" & CStr(f.grdPref(f.grdPref.Rows.Fixed, 2)))
+        Using alt As New frmConfig With {.xScr = False, .xSgrp = "DISC-BR^", .xSOther = True}
+            alt.ShowDialog(main)
+        End Using
+        Globals.SYBEMEXCode = "DEMO01"
+        Check()
+        main.Dispose()
+        Assert.Equal("BRD1|Brembo Front Discs", seen)
+    End Sub
+
+    <Fact>
     Public Sub TreeViewSwitchShowsTheProductTree()
         Dim main = Start()
         LookUp(main, "AB12CDE")
