@@ -181,7 +181,7 @@ Public Class frmUserSubGrps
             Dim tempText As String = ProdCodesDt.Select("Product ='" + Prod + "'").FirstOrDefault.Item("ProdCode")
             ' Prodid ends as the last numeric code in row order, plus one, not the largest. Codes
             ' "01","02","05" give "06". With no numeric code it gives "01".
-            For Each row As DataRow In dvSub.ToTable("SubProdCode").Rows
+            For Each row As DataRow In dvSub.ToTable(False, "SubProdCode").Rows
                 If IsNumeric(row(0)) Then
                     Prodid = Integer.Parse(row(0))
                 End If
