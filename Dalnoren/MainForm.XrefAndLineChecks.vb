@@ -69,10 +69,10 @@ Partial Public Class MainForm
             If VrmC.MAMKEY = Details Then
                 aMAMKEYOK = True
             End If
-            ' A 16-character key also matches when its first 15 characters equal MAMKEY. Option
+            ' A 16-character key also matches when its last 15 characters equal MAMKEY. Option
             ' Compare Text makes both tests case-insensitive.
             If Len(Details) = 16 Then
-                If Strings.Left(Details, 15) = VrmC.MAMKEY Then
+                If Strings.Right(Details, 15) = VrmC.MAMKEY Then
                     aMAMKEYOK = True
                 End If
             End If

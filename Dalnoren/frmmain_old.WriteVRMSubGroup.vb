@@ -45,11 +45,11 @@ Partial Public Class frmmain_old
         Try
             ' Under Option Compare Text this match ignores case.
             If VrmC.MAMKEY = Details Then Return True
-            ' A 16-character key passes when its first 15 characters equal MAMKEY, so one trailing
+            ' A 16-character key passes when its last 15 characters equal MAMKEY, so one leading
             ' extra character is accepted.
             If Len(Details) = 16 Then
                 'Determine if the MAMKEY with a preceeding character is OK
-                If Microsoft.VisualBasic.Left(Details, 15) = VrmC.MAMKEY Then Return True
+                If Microsoft.VisualBasic.Right(Details, 15) = VrmC.MAMKEY Then Return True
             End If
         Catch ex As Exception
             E7000(OKName & System.Reflection.MethodBase.GetCurrentMethod().Name, ex, "", False)
