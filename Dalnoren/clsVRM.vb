@@ -176,11 +176,11 @@ Public Class clsVRM
 
         Catch ex As Exception
             _ErrorNumber = Err.Number
+            VrmErr = Err.Description
         End Try
 
         Try
             If _ErrorNumber > 0 Then
-                VrmErr = Err.Description
                 Call GetVRM_999(ObjXml, ErrCnt, GetVRM, VrmErr)
                 Exit Function
             End If
