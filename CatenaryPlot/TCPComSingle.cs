@@ -183,9 +183,10 @@ namespace CatenaryPlot
                                 {
                                     int minsize = 2;
 
-                                    // Fields 8 to 10 need at least two characters. Shorter ones
-                                    // skip the update but still return 1. Fewer than 11 fields
-                                    // throws and counts as a miss.
+                                    // Fields 8 to 10 need at least two characters. Shorter ones,
+                                    // and telegrams of other transponders, are skipped for the
+                                    // next telegram. Fewer than 11 fields throws and counts as a
+                                    // miss.
                                     if (_telegramparser[8].Length >= minsize
                                         && _telegramparser[9].Length >= minsize
                                         && _telegramparser[10].Length >= minsize)
@@ -198,9 +199,9 @@ namespace CatenaryPlot
                                             _lasthipap_data.transp_name = _telegramparser[2];
                                             
                                             lasthipaptelegram = telegram;
+                                            return 1;
                                         }
                                     }
-                                    return 1;
                                 }
                             }
                         }

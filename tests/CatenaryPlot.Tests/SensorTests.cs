@@ -58,6 +58,8 @@ namespace CatenaryPlot.Tests
             var frm = Solved();
             Tick(frm, "PSIMSSB,120001.00,B02,A,,C,H,M,70.00,5.00,310.00,0.5,N,,");
             Assert.Equal(50.0, Get<TCPcomSingle>(frm, "tcp_HIPAP").lasthipap_data.x);
+            Tick(frm, "PSIMSSB,120002.00,B02,A,,C,H,M,70.00,5.00,310.00,0.5,N,,$PSIMSSB,120002.00,B01,A,,C,H,M,60.00,0.00,300.00,0.5,N,,");
+            Assert.Equal(60.0, Get<TCPcomSingle>(frm, "tcp_HIPAP").lasthipap_data.x);
             Assert.Equal(-26.8020576, TCPcomSingle.ConvertDDmmToDD("2648.123456", " s"), 7);
             Assert.Equal(22.5, TCPcomSingle.ConvertDDmmToDD("2230.0", "N"), 9);
             Assert.Throws<ArgumentException>(() => TCPcomSingle.ConvertDDmmToDD("48.1", "N"));
