@@ -635,6 +635,7 @@ ContLi:
         Catch ex As Exception
             Dim frm As frmWhatsNew = Application.OpenForms("frmWhatsNew")
             If Not frm Is Nothing Then frm.Dispose()
+            E7000("frmMain/" & System.Reflection.MethodBase.GetCurrentMethod.Name, ex, "", True)
         End Try
 
     End Sub
