@@ -271,7 +271,7 @@ Partial Public Class frmNewExhaustVer2
             ' Tag records the last system number actually displayed.
             txtExhaust.Tag = txtExhaust.Text
         Catch ex As Exception
-
+            E7000(ModuleName & Reflection.MethodBase.GetCurrentMethod.Name, ex, "", False)
 
         Finally
             ' Runs on every exit path, including the early Exit Sub lines.
