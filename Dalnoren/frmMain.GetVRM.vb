@@ -19,9 +19,9 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Looks the VRM up in the local cache first and falls back to the remote service. Returns
-    ''' False only for a timeout, a service-down reply or a fetch/parse failure. Any exception
-    ''' inside the Try ends the lookup early, but ReWriteVRM, showing the grid and ResumeLayout
-    ''' still run.
+    ''' False only for a timeout, a service-down reply, a fetch/parse failure or an exception. Any
+    ''' exception inside the Try ends the lookup early, but ReWriteVRM, showing the grid and
+    ''' ResumeLayout still run.
     ''' </summary>
     Private Function GetVRM(ByVal VrmUrl As String) As Boolean
         Globals.WriteAClog("GetVRM - Start")
@@ -393,8 +393,8 @@ Partial Public Class frmMain
 
 
                         ' Every node read below must be present except MSCode, CWC and Eire. A
-                        ' missing one throws, and the Catch ends GetVRM with the grid and the VRMc
-                        ' row only partly filled.
+                        ' missing one throws, and the Catch ends GetVRM with False, the grid and the
+                        ' VRMc row only partly filled.
                         Dim model1 As String = vrmDoc.SelectSingleNode("//Vrm:Model", nsmgr).InnerText
                         If vrmDoc.SelectSingleNode("//Vrm:Make", nsmgr).InnerText.ToLower <> "" Then
                             model1 = model1.ToLower.Replace(vrmDoc.SelectSingleNode("//Vrm:Make", nsmgr).InnerText.ToLower, "").Trim
@@ -744,8 +744,11 @@ Partial Public Class frmMain
                 Me.grdVRMnew.Rows(11).Item(1) = vinA & vinB & vinC
             End If
         Catch ex As Exception
+            VRMErr = "Parse error = " & ex.Message
+            GetVRM = False
+            vrmError = True
         End Try
-        ' This runs after the Try in every case, including after a swallowed exception.
+        ' This runs after the Try in every case, including after a caught exception.
         ReWriteVRM()
 
         ' The grid was hidden at the start and is shown again here on every exit, whether the
