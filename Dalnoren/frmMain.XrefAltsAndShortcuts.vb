@@ -167,6 +167,7 @@ Partial Public Class frmMain
                     MsgBox("Please select a valid engine size.", MsgBoxStyle.Information)
                     EnableDisableMainBtns(True)
                     Cursor = Cursors.Default
+                    ShortCutLookup = False
                     Return
                 End If
                 _ShortcutText = ProductDesc
